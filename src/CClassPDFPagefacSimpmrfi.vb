@@ -1,0 +1,160 @@
+Imports System.Data.SqlClient
+Imports System.Data.OleDb
+Imports iTextSharp.text
+Imports iTextSharp.text.pdf
+Imports iTextSharp.text.html
+Imports System.Security.Cryptography
+
+
+''' <summary>
+''' Page event for a corrective invoice issued against a simplified invoice. It runs at every page
+''' start and redraws the header, title, notice, footer and logo.
+''' </summary>
+Public Class CClassPDFPagefacSimpmrfi
+    Inherits PdfPageEventHelper
+
+    ''' <summary>
+    ''' Reads numfac1, fechafac1, the payment amounts, Facobserva, VERSIONsght and PDFPorrah, so
+    ''' they must be set before the first page begins.
+    ''' </summary>
+    Public Overrides Sub OnStartPage(ByVal writer As PdfWriter, ByVal document As Document)
+
+
+        Dim color As BaseColor = New BaseColor(0, 74, 75)
+        Dim fontTotales As Font = FontFactory.GetFont("Helvetica", 8, Font.NORMAL, color)
+
+        Dim cb As PdfContentByte
+
+
+        ' escribimos el encabezado en el documento
+
+        cb = writer.DirectContent
+
+
+        With cb
+
+            .BeginText()
+
+            ' GetFont's size 12 is ignored; only its BaseFont is kept, and the second argument
+            ' sets the drawn size.
+            .SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, Font.NORMAL).BaseFont, 10)
+            .SetColorFill(BaseColor.BLACK)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Albergue El Robledal", 130, 780, 0)
+
+            .SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, Font.NORMAL).BaseFont, 8)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "CIF R0000000A", 130, 770, 0)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Camino del Ejemplo S/n", 130, 760, 0)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "00000 Villaejemplo (Provincia)", 130, 750, 0)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Telf. 900000000 - 600000000", 130, 740, 0)
+
+            .SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, Font.NORMAL).BaseFont, 24)
+
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Factura Rectificativa", 200, 630, 0)
+
+            .SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, Font.NORMAL).BaseFont, 10)
+            ' The "R" prefix marks the corrective number; numfac1 is printed after it unchanged.
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Factura nº R" & numfac1, 475, 720, 0)
+
+            ' Keeps the first 10 characters of fechafac1, which drops a time part only if the date
+            ' comes first and is 10 characters long.
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Fecha " & Mid(fechafac1, 1, 10), 475, 700, 0)
+
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Facturar a ", 30, 680, 0)
+            .SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, Font.NORMAL).BaseFont, 8)
+            ' With no named customer, the bill-to slot shows the words "Factura Simplificada" at
+            ' 8pt instead of a name.
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Factura Simplificada", 90, 680, 0)
+
+
+            .SetFontAndSize(FontFactory.GetFont(FontFactory.TIMES_ITALIC, 12, Font.NORMAL).BaseFont, 20)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "¡¡ Gracias por su visita !!", 30, 170, 0)
+
+
+            ' The customer fields are emptied at every page start; this layout never prints them.
+            NomcliPDF = ""
+            DNIPDF = ""
+            direccionPDF = ""
+            LocPDF = ""
+
+            .EndText()
+
+        End With
+
+
+        ' This is the same object as cb, so the earlier text block has to be ended before
+        ' BeginText is called again.
+        Dim cb2 As PdfContentByte = writer.DirectContent
+
+        ' take control of the page with a PdfContentByte
+
+        cb2.BeginText()
+
+        ' Only the font and size 6 apply here; GetFont's teal is not used, and the fill stays
+        ' black from the header.
+        cb2.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA, 12, Font.ITALIC, color).BaseFont, 6)
+
+        ' set x,y position (0,0 is at the bottom left of the page)
+
+        cb2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", 32, 95, 0)
+        cb2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "la relación contractual. La legitimación para el tratamiento de sus datos es la ejecución de un contrato o medidas precontractuales.", 32, 87, 0)
+        cb2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Los datos proporcionados se conservarán durante el tiempo necesario para cumplir con las exigencias legales y para determinar las posibles responsabilidades que se pudieran derivar de dicha  finalidad", 32, 79, 0)
+        cb2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "y del tratamiento de los datos. No se cederán datos a terceros, salvo obligación legal, y usted tiene derecho a presentar una reclamación ante la Agencia Española de Protección de Datos (www.aepd.es).", 32, 71, 0)
+        cb2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Para el ejercicio de sus derechos de acceso, rectificación o supresión, limitación de su tratamiento, portabilidad y/u oposición podrá dirigirse al responsable del tratamiento:ALBERGUE EL ROBLEDAL,", 32, 63, 0)
+        cb2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Camino del Ejemplo S/n, 00000 Villaejemplo (Provincia) o info@robledal.example. Delegado de protección de datos: dpd@protecciondatos.example", 32, 55, 0)
+
+        cb2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Documento gestionado automáticamente por Gestión-Hospedería(" & VERSIONsght & ")", 32, 45, 0)
+        cb2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Número de documento: " & PDFPorrah, 32, 37, 0)
+
+        cb2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Albergue El Robledal", 32, 29, 0)
+
+        cb2.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA, 12, Font.NORMAL).BaseFont, 8)
+        cb2.SetColorFill(BaseColor.BLACK)
+        cb2.ShowTextAligned(PdfContentByte.ALIGN_CENTER, "Página: " & writer.PageNumber, 550, 25, 0)
+
+        ' Collects methods with an amount above zero in the order cash, card, Bizum, transfer.
+        ' Card plus transfer gives "Tarjeta , Transferencia ". If none, only the label prints.
+        Dim FormPag As String
+        FormPag = ""
+        If Efectivofac > 0 Then FormPag = "Efectivo "
+        If Tarjetafac > 0 Then
+            If FormPag = "" Then
+                FormPag = "Tarjeta "
+            Else
+                FormPag = FormPag & ", Tarjeta "
+            End If
+        End If
+        If Bizumfac > 0 Then
+            If FormPag = "" Then
+                FormPag = "Bizum "
+            Else
+                FormPag = FormPag & ", Bizum "
+            End If
+        End If
+        If Transffac > 0 Then
+            If FormPag = "" Then
+                FormPag = "Transferencia "
+            Else
+                FormPag = FormPag & ", Transferencia "
+            End If
+        End If
+        ' Drawn at the 8pt size set for the page number, so moving this line before that call
+        ' changes its size.
+        cb2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Forma de pago: " & FormPag, 32, 150, 0)
+        cb2.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA, 12, Font.NORMAL).BaseFont, 12)
+        ' One line at 12pt with no wrapping, so long notes overflow the page width.
+        cb2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, Facobserva, 32, 133, 0)
+        cb2.EndText()
+        ' Emptied here, so only the first page shows the document number.
+        PDFPorrah = ""
+        Dim imagen As Image
+
+        imagen = Image.GetInstance(My.Resources.logocruzg2, Drawing.Imaging.ImageFormat.Png)
+
+        ' Placed absolutely at 40% scale, left of the header text that starts at x=130.
+        imagen.SetAbsolutePosition(24, 710)
+        imagen.ScalePercent(40.0F)
+        document.Add(imagen)
+
+    End Sub
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class ControlFacturas
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Label5 As Label
+    Friend WithEvents TextBoxNomBuscf As TextBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents PictureBoxAsigTra As PictureBox
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents FolderBrowserDialogch As FolderBrowserDialog
+    Friend WithEvents DataGridViconfac As DataGridView
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Panel7 As Panel
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents TextBoxnumres As TextBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents TextBoxbusnfac As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents PictureBox4 As PictureBox
+    Friend WithEvents PictureBox1CCLI As PictureBox
+    Friend WithEvents CheckBoxgrsimpcf As CheckBox
+    Friend WithEvents PictureBox2 As PictureBox
+    Friend WithEvents Panel8 As Panel
+    Friend WithEvents Panel6 As Panel
+    Friend WithEvents DataGridViewdetfac As DataGridView
+    Friend WithEvents PictureBoxgenfacref As PictureBox
+    Friend WithEvents PictureBox3 As PictureBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents MaskedTextBoxfinbuscf As MaskedTextBox
+    Friend WithEvents MaskedTextBoxinibuscf As MaskedTextBox
+    Friend WithEvents ComboBoxrtcontrolgrs As ComboBox
+    Friend WithEvents ComboBoxrtcontrolgr As ComboBox
+    Friend WithEvents PictureBoxCD As PictureBox
+    Friend WithEvents Button1 As Button
+    Friend WithEvents PictureBox5 As PictureBox
+    Friend WithEvents CheckBoxigfech As CheckBox
+End Class

@@ -1,0 +1,4 @@
+Partial Class ControlFacturasGestoria
+    Inherits System.Windows.Forms.Form
+
+End Class

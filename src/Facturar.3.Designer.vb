@@ -1,0 +1,4 @@
+Partial Class Facturar
+    Inherits System.Windows.Forms.Form
+
+End Class

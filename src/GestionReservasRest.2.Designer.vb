@@ -1,0 +1,49 @@
+Partial Class GestionReservasRest
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PictureBoxretact As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxrtpdf As System.Windows.Forms.PictureBox
+    Friend WithEvents DateTimePickergrrt As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Panelnumhab As System.Windows.Forms.Panel
+    Friend WithEvents Checkporresv As System.Windows.Forms.CheckBox
+    Friend WithEvents Checkpornumhab As System.Windows.Forms.CheckBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewgrrt As System.Windows.Forms.DataGridView
+    Friend WithEvents FolderBrowserDialogrt As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents ComboBoxrtcontrol As System.Windows.Forms.ComboBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel14 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents CheckBoxrtagpresv As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxrthoy As System.Windows.Forms.CheckBox
+    Friend WithEvents Labelestado As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents PictureBoxactcomd As System.Windows.Forms.PictureBox
+    Friend WithEvents Labeltotcomidas As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Labelfechart As System.Windows.Forms.Label
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents CheckBoxVerTod As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxVerRest As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxVerHosp As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents CheckBoxVerTCen As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxVerTDes As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxVerTCom As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxVerTTodas As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxGupCant As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents DataGridViewgrtgrupos As DataGridView
+    Friend WithEvents Label1 As Label
+End Class

@@ -1,0 +1,51 @@
+Partial Class Principal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ReservasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents FlowLayoutBotones As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents GestiónDeReservasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ControlToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExtrasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HabitacionesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MantenimientoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClientesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReservaRestauranteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProveedoresToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NuevoProveedorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GraficoDeOcupaciónPorMesesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AdminisradorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ControlAccionesReservasRestauranteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ControlAccionesReservasRestauranteToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListadosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListadoPuertaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Timerchk As System.Windows.Forms.Timer
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents CrearFicheroGuardiaCivilToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NuevoProductoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AñadirPedidoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LiberarHabitacionesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CierreDiarioToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FacturasToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FacturaManualToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ControlFacturasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ControlFacturasRectificativasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DesarolloToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FechasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents LabelUsuarioConc As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Labelprversion As Label
+    Friend WithEvents PanelContenedor As Panel
+    Friend WithEvents ControlFacturasGestoriaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PasePuertaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PaseManualToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ControlDíaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FacturarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ControlCierresToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FACTURToolStripMenuItem As ToolStripMenuItem
+End Class
