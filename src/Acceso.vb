@@ -23,7 +23,7 @@ Public Class Acceso
         If conequipo.State = ConnectionState.Open Then
 
             ConexionShercoh = conequipo
-            CadenaConexionPrivaviaH = "Data Source=10.10.11.254,50152;User ID=sa; password=<password>;initial catalog=SHERCOGESTIONHOTEL;Integrated Security=false;Connection Timeout=2"
+            CadenaConexionPrivaviaH = My.Settings.CadenaConexionLan
         Else
             Try
                 conexion.Open()
