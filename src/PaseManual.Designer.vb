@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class ImprimirPasesPuerta
+Partial Class PaseManual
     Inherits System.Windows.Forms.Form
 
     'Form reemplaza a Dispose para limpiar la lista de componentes.
@@ -22,7 +22,7 @@ Partial Class ImprimirPasesPuerta
     'No lo modifique con el editor de código.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ImprimirPasesPuerta))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PaseManual))
         Me.FolderBrowserDialogch = New System.Windows.Forms.FolderBrowserDialog()
         Me.Panel3 = New System.Windows.Forms.Panel()
         Me.DataGridViewconhab = New System.Windows.Forms.DataGridView()
@@ -258,7 +258,7 @@ Partial Class ImprimirPasesPuerta
         Me.PictureBox4.TabIndex = 137
         Me.PictureBox4.TabStop = False
         '
-        'ImprimirPasesPuerta
+        'PaseManual
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -269,7 +269,7 @@ Partial Class ImprimirPasesPuerta
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.Panel4)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
-        Me.Name = "ImprimirPasesPuerta"
+        Me.Name = "PaseManual"
         Me.Text = "Imprimir Pases Puerta"
         CType(Me.DataGridViewconhab, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Panel4.ResumeLayout(False)
