@@ -520,7 +520,7 @@ Partial Public Class ControlFacturas
         ' disposed.
         For Each c As Control In Principal.FlowLayoutBotones.Controls
 
-            If c.Text = "Control de Facturas" Then c.Dispose()
+            If c.Text = Text Then c.Dispose()
 
         Next
         Dispose()

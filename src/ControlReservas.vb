@@ -17,10 +17,7 @@ Public Class ControlReservas
                 MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
                 Exit Sub
             End If
-            Dim cmd As SqlCommand = New SqlCommand("SELECT DISTINCT RESRNOMBRECOMPLETO as nombre
-            FROM SHERCOGESTIONHOTEL.dbo.RESERVASREST
-            where RESRNOMBRECOMPLETO like '%' + @nombre + '%'
-            ORDER BY RESRNOMBRECOMPLETO ", cnn)
+            Dim cmd As SqlCommand = New SqlCommand(SQLNombres(), cnn)
             cmd.Parameters.AddWithValue("@nombre", TextBoxahnombusacrt.Text.Trim())
 
             Dim lista As DataTable = New DataTable()
@@ -57,9 +54,7 @@ Public Class ControlReservas
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
             Exit Sub
         End If
-        Dim cmd As SqlCommand = New SqlCommand("SELECT DISTINCT RESRNOMBRECOMPLETO as nombre
-            FROM SHERCOGESTIONHOTEL.dbo.RESERVASREST
-            where RESRNOMBRECOMPLETO = @nombre", cnn)
+        Dim cmd As SqlCommand = New SqlCommand(SQLNombre(), cnn)
         cmd.Parameters.AddWithValue("@nombre", Convert.ToString(INaho))
 
         Dim list As DataTable = New DataTable()
@@ -110,18 +105,7 @@ Public Class ControlReservas
                 Operador = "="
         End Select
 
-        ' The picker date becomes text in the current culture and is cut to its first ten
-        ' characters. With dd/MM/yyyy, 25/03/2024 14:30:00 becomes 25/03/2024. The empty COMNOMBRE
-        ' keeps the thirteen columns in the order the header code below indexes by position.
-        Dim SQL As String = "SELECT RESRID,RESRPAX,RESRNOMBRECOMPLETO,RESRFECHARES,RESRHORA,TCONOMBRE,'' as COMNOMBRE
-        ,RESRTESTADO,TZFECHA,TTZACCION,TZOBSERVACION,EMUSUARIO,RESRTIPOCOMIDA
-        FROM trazas 
-        inner join SHERCOGESTIONHOTEL.dbo.RESERVASREST on RESRID = TZRESERVA
-        inner join TIPOTRAZA on TZIDACCION = TTZID
-        inner join TIPOCOMIDA on RESRTIPOCOMIDA = TCOID   
-        inner join EMPLEADOS on EMID = TZEMPLEADO
-        where TZDONDE = 1 and RESRFECHARES " & Operador & " '" & Mid(DateTimePickergrrtacrt.Value, 1, 10) & "' " & Res & " "
-        Dim cmd As SqlCommand = New SqlCommand(SQL, cnn)
+        Dim cmd As SqlCommand = ComandoTrazas(Operador, Res, cnn)
         ' Both parameters are always added, so the appended condition alone decides which one
         ' applies.
         cmd.Parameters.AddWithValue("@resrid", TextBoxresvrtacc.Text.Trim())
@@ -187,4 +171,42 @@ Public Class ControlReservas
         Next
 
     End Sub
+
+    ''' <summary>
+    ''' Names offered while typing (@nombre). ControlReservasHabit offers the clients of the room
+    ''' reservations.
+    ''' </summary>
+    Protected Overridable Function SQLNombres() As String
+        Return "SELECT DISTINCT RESRNOMBRECOMPLETO as nombre
+            FROM SHERCOGESTIONHOTEL.dbo.RESERVASREST
+            where RESRNOMBRECOMPLETO like '%' + @nombre + '%'
+            ORDER BY RESRNOMBRECOMPLETO "
+    End Function
+
+    ''' <summary>The name picked in the list, looked up again by exact match (@nombre).</summary>
+    Protected Overridable Function SQLNombre() As String
+        Return "SELECT DISTINCT RESRNOMBRECOMPLETO as nombre
+            FROM SHERCOGESTIONHOTEL.dbo.RESERVASREST
+            where RESRNOMBRECOMPLETO = @nombre"
+    End Function
+
+    ''' <summary>
+    ''' The traces of the reservations whose date compares by Operador with the picker, with the
+    ''' extra condition Res on RESRID (@resrid) or RESRNOMBRECOMPLETO (@nombre): here the restaurant
+    ''' bookings (TZDONDE = 1). The thirteen columns keep the order and names the grid code reads.
+    ''' </summary>
+    Protected Overridable Function ComandoTrazas(Operador As String, Res As String, cnn As SqlConnection) As SqlCommand
+        ' The picker date becomes text in the current culture and is cut to its first ten
+        ' characters. With dd/MM/yyyy, 25/03/2024 14:30:00 becomes 25/03/2024. The empty COMNOMBRE
+        ' keeps the thirteen columns in the order the header code of PictureBoxaccrt_Click indexes
+        ' by position.
+        Return New SqlCommand("SELECT RESRID,RESRPAX,RESRNOMBRECOMPLETO,RESRFECHARES,RESRHORA,TCONOMBRE,'' as COMNOMBRE
+        ,RESRTESTADO,TZFECHA,TTZACCION,TZOBSERVACION,EMUSUARIO,RESRTIPOCOMIDA
+        FROM trazas 
+        inner join SHERCOGESTIONHOTEL.dbo.RESERVASREST on RESRID = TZRESERVA
+        inner join TIPOTRAZA on TZIDACCION = TTZID
+        inner join TIPOCOMIDA on RESRTIPOCOMIDA = TCOID   
+        inner join EMPLEADOS on EMID = TZEMPLEADO
+        where TZDONDE = 1 and RESRFECHARES " & Operador & " '" & Mid(DateTimePickergrrtacrt.Value, 1, 10) & "' " & Res & " ", cnn)
+    End Function
 End Class
