@@ -161,15 +161,17 @@ ByVal elementName As String, ByVal innerText As String)
         ExcelApp1 = Nothing
         Me.Cursor = Cursors.Default
     End Sub
-    Private Sub PictureBox4_Click(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Opens the SES.Hospedajes portal, where the police file is sent (EnvioListadoGC's button).
+    ''' </summary>
+    Protected Sub PictureBox4_Click(sender As Object, e As EventArgs)
         Process.Start("https://hospedajes.ses.mir.es/hospedajes-sede/#/comunicacion/inicio")
     End Sub
 
     Private Sub PictureBox5_Click(sender As Object, e As EventArgs) Handles PictureBox5.Click
-        ' The tab button is matched by its caption, so it must stay exactly "Listado Hospedados
-        ' Dia".
+        ' The tab button is matched by its caption, the form's Text.
         For Each ctrls As Control In Principal.FlowLayoutBotones.Controls
-            If ctrls.Text = "Listado Hospedados Dia" Then
+            If ctrls.Text = Text Then
                 ctrls.Dispose()
             End If
         Next
