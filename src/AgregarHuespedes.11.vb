@@ -42,8 +42,8 @@ Partial Public Class AgregarHuespedes
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
             hojaDeTrabajo.Close(False)
             objExcel.Quit()
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
+            If System.Runtime.InteropServices.Marshal.IsComObject(hojaDeTrabajo) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
+            If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
             hojaDeTrabajo = Nothing
             objExcel = Nothing
             GC.Collect()
@@ -169,8 +169,8 @@ Partial Public Class AgregarHuespedes
                             ' text. The comparison is exact, so spacing and case in the cell
                             ' matter.
                             Dim ElDni As String = CompruebaDNI(objExcel.Worksheets.Item("hoja1").cells(fila, 7).value)
-                            Dim DniExcel As String = objExcel.Worksheets.Item("hoja1").cells(fila, 7).value
-                            If ElDni <> DniExcel Then
+                            Dim DniCelda As String = objExcel.Worksheets.Item("hoja1").cells(fila, 7).value
+                            If ElDni <> DniCelda Then
                                 stringerrores = stringerrores & "En la linea " & fila & " el DNI/NIE " & objExcel.Worksheets.Item("hoja1").cells(fila, 7).value & " no es correcto" & vbLf
                                 arregloerrores(contestoerr) = "En la linea " & fila & " el DNI/NIE " & objExcel.Worksheets.Item("hoja1").cells(fila, 7).value & " no es correcto"
                                 Dim obj As New TError
@@ -479,8 +479,8 @@ Partial Public Class AgregarHuespedes
             objExcel.Quit()
 
             ' Liberar memoria utilizada por Excel
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
+            If System.Runtime.InteropServices.Marshal.IsComObject(hojaDeTrabajo) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
+            If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
             hojaDeTrabajo = Nothing
             objExcel = Nothing
             GC.Collect()
@@ -556,8 +556,8 @@ Partial Public Class AgregarHuespedes
             worksheet.Shapes.AddPicture(logoPath, Microsoft.Office.Core.MsoTriState.msoCTrue, Microsoft.Office.Core.MsoTriState.msoCTrue, 5, 5, 100, 80)
             ' This Excel instance is left open and visible for the user, so it is not quit here.
             excelApp.Application.Visible = True
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(worksheet)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(workbook)
+            If System.Runtime.InteropServices.Marshal.IsComObject(worksheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(worksheet)
+            If System.Runtime.InteropServices.Marshal.IsComObject(workbook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(workbook)
             worksheet = Nothing
             workbook = Nothing
             excelApp = Nothing
@@ -591,8 +591,8 @@ Partial Public Class AgregarHuespedes
                     objExcel.Quit()
 
                     ' Liberar memoria utilizada por Excel
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(hojaDeTrabajo) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
                     hojaDeTrabajo = Nothing
                     objExcel = Nothing
                     GC.Collect()
@@ -822,8 +822,8 @@ Partial Public Class AgregarHuespedes
                 objExcel.Quit()
 
                 ' Liberar memoria utilizada por Excel
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
+                If System.Runtime.InteropServices.Marshal.IsComObject(hojaDeTrabajo) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
+                If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
                 hojaDeTrabajo = Nothing
                 objExcel = Nothing
                 GC.Collect()
@@ -902,8 +902,8 @@ Partial Public Class AgregarHuespedes
                     objExcel.Quit()
 
                     ' Liberar memoria utilizada por Excel
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(hojaDeTrabajo) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
                     hojaDeTrabajo = Nothing
                     objExcel = Nothing
                     GC.Collect()
@@ -956,8 +956,8 @@ Partial Public Class AgregarHuespedes
                 objExcel.Quit()
 
                 ' Liberar memoria utilizada por Excel
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
+                If System.Runtime.InteropServices.Marshal.IsComObject(hojaDeTrabajo) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
+                If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
                 hojaDeTrabajo = Nothing
                 objExcel = Nothing
                 GC.Collect()
@@ -994,8 +994,8 @@ Partial Public Class AgregarHuespedes
                     objExcel.Quit()
 
                     ' Liberar memoria utilizada por Excel
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(hojaDeTrabajo) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
                     hojaDeTrabajo = Nothing
                     objExcel = Nothing
                     GC.Collect()
@@ -1028,8 +1028,8 @@ Partial Public Class AgregarHuespedes
                     objExcel.Quit()
 
                     ' Liberar memoria utilizada por Excel
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(hojaDeTrabajo) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
                     hojaDeTrabajo = Nothing
                     objExcel = Nothing
                     GC.Collect()
@@ -1056,8 +1056,8 @@ Partial Public Class AgregarHuespedes
         objExcel.Quit()
 
         ' Liberar memoria utilizada por Excel
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
+        If System.Runtime.InteropServices.Marshal.IsComObject(hojaDeTrabajo) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
+        If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
         hojaDeTrabajo = Nothing
         objExcel = Nothing
         GC.Collect()

@@ -48,9 +48,9 @@ Partial Public Class AgregarHuespedes
             oBook.Close(False)
             oApp.Quit()
             'quitamos el oBook de la memoria
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(
+            If Marshal.IsComObject(oBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                             oBook)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(
+            If Marshal.IsComObject(oApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                                oApp)
             oBook = Nothing
             oApp = Nothing
@@ -439,9 +439,9 @@ Partial Public Class AgregarHuespedes
             oBook.Close(False)
             oApp.Quit()
             'quitamos el oBook de la memoria
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(
+            If Marshal.IsComObject(oBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                             oBook)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(
+            If Marshal.IsComObject(oApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                                oApp)
             oBook = Nothing
             oApp = Nothing
@@ -520,9 +520,9 @@ Partial Public Class AgregarHuespedes
 
             'abrimos el libro
             oApp5.Application.Visible = True
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(
+            If Marshal.IsComObject(oExcelvh) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                            oExcelvh)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(
+            If Marshal.IsComObject(oBook5) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                            oBook5)
             oExcelvh = Nothing
             oBook5 = Nothing
@@ -556,9 +556,9 @@ Partial Public Class AgregarHuespedes
                         oBook.Close(False)
                         oApp.Quit()
                         'quitamos el oBook de la memoria
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(
+                        If Marshal.IsComObject(oBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                         oBook)
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(
+                        If Marshal.IsComObject(oApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                            oApp)
                         oBook = Nothing
                         oApp = Nothing
@@ -804,9 +804,9 @@ Partial Public Class AgregarHuespedes
                     oBook.Close()
                     oApp.Quit()
                     'quitamos el oBook de la memoria
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(
+                    If Marshal.IsComObject(oBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                             oBook)
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(
+                    If Marshal.IsComObject(oApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                                oApp)
                     oBook = Nothing
                     oApp = Nothing
@@ -879,9 +879,9 @@ Partial Public Class AgregarHuespedes
                         oBook.Close()
                         oApp.Quit()
                         'quitamos el oBook de la memoria
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(
+                        If Marshal.IsComObject(oBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                         oBook)
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(
+                        If Marshal.IsComObject(oApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                            oApp)
                         oBook = Nothing
                         oApp = Nothing
@@ -930,9 +930,9 @@ Partial Public Class AgregarHuespedes
                     oBook.Close()
                     oApp.Quit()
                     'quitamos el oBook de la memoria
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(
+                    If Marshal.IsComObject(oBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                         oBook)
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(
+                    If Marshal.IsComObject(oApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                            oApp)
                     oBook = Nothing
                     oApp = Nothing
@@ -967,9 +967,9 @@ Partial Public Class AgregarHuespedes
                         oBook.Close()
                         oApp.Quit()
                         'quitamos el oBook de la memoria
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(
+                        If Marshal.IsComObject(oBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                             oBook)
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(
+                        If Marshal.IsComObject(oApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                                oApp)
                         oBook = Nothing
                         oApp = Nothing
@@ -1000,9 +1000,9 @@ Partial Public Class AgregarHuespedes
                         oBook.Close()
                         oApp.Quit()
                         'quitamos el oBook de la memoria
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(
+                        If Marshal.IsComObject(oBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                             oBook)
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(
+                        If Marshal.IsComObject(oApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                                oApp)
                         oBook = Nothing
                         oApp = Nothing
@@ -1027,9 +1027,9 @@ Partial Public Class AgregarHuespedes
             oBook.Close()
             oApp.Quit()
             'quitamos el oBook de la memoria
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(
+            If Marshal.IsComObject(oBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                             oBook)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(
+            If Marshal.IsComObject(oApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(
                                oApp)
             oBook = Nothing
             oApp = Nothing
