@@ -67,22 +67,22 @@ Public Class AñadirMenus
 
             ' Images are placed at absolute positions on each page. ScalePercent(200) doubles the
             ' background, while 15 and 5 shrink the logo and icons.
-            IMG = iTextSharp.text.Image.GetInstance(My.Resources.MENUFONDO3, System.Drawing.Imaging.ImageFormat.Png)
+            IMG = iTextSharp.text.Image.GetInstance(ImagenEnBytes(My.Resources.MENUFONDO3, System.Drawing.Imaging.ImageFormat.Png))
             IMG.SetAbsolutePosition(24, 200)
             IMG.ScalePercent(200)
             document.Add(IMG)
 
-            IMG = iTextSharp.text.Image.GetInstance(My.Resources.Logo, System.Drawing.Imaging.ImageFormat.Png)
+            IMG = iTextSharp.text.Image.GetInstance(ImagenEnBytes(My.Resources.Logo, System.Drawing.Imaging.ImageFormat.Png))
             IMG.SetAbsolutePosition(20, 750)
             IMG.ScalePercent(15)
             document.Add(IMG)
 
-            IMG = iTextSharp.text.Image.GetInstance(My.Resources.fijo, System.Drawing.Imaging.ImageFormat.Png)
+            IMG = iTextSharp.text.Image.GetInstance(ImagenEnBytes(My.Resources.fijo, System.Drawing.Imaging.ImageFormat.Png))
             IMG.SetAbsolutePosition(35, 715)
             IMG.ScalePercent(5)
             document.Add(IMG)
 
-            IMG = iTextSharp.text.Image.GetInstance(My.Resources.movil, System.Drawing.Imaging.ImageFormat.Png)
+            IMG = iTextSharp.text.Image.GetInstance(ImagenEnBytes(My.Resources.movil, System.Drawing.Imaging.ImageFormat.Png))
             IMG.SetAbsolutePosition(35, 698)
             IMG.ScalePercent(5)
             document.Add(IMG)

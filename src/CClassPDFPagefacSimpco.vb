@@ -145,7 +145,7 @@ Public Class CClassPDFPagefacSimpco
         PDFPorrah = ""
         Dim imagen As Image
 
-        imagen = Image.GetInstance(My.Resources.logocruzg2, Drawing.Imaging.ImageFormat.Png)
+        imagen = Image.GetInstance(ImagenEnBytes(My.Resources.logocruzg2, Drawing.Imaging.ImageFormat.Png))
 
         imagen.SetAbsolutePosition(24, 710)
         imagen.ScalePercent(40.0F)

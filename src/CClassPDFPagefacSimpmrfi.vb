@@ -148,7 +148,7 @@ Public Class CClassPDFPagefacSimpmrfi
         PDFPorrah = ""
         Dim imagen As Image
 
-        imagen = Image.GetInstance(My.Resources.logocruzg2, Drawing.Imaging.ImageFormat.Png)
+        imagen = Image.GetInstance(ImagenEnBytes(My.Resources.logocruzg2, Drawing.Imaging.ImageFormat.Png))
 
         ' Placed absolutely at 40% scale, left of the header text that starts at x=130.
         imagen.SetAbsolutePosition(24, 710)

@@ -149,7 +149,7 @@ Public Class CClassPDFPagefacf2
         PDFPorrah = ""
         Dim imagen As Image
 
-        imagen = Image.GetInstance(My.Resources.Logo, Drawing.Imaging.ImageFormat.Png)
+        imagen = Image.GetInstance(ImagenEnBytes(My.Resources.Logo, Drawing.Imaging.ImageFormat.Png))
 
         ' Placed absolutely at 15% scale, at y=730 rather than 710, left of the header text at
         ' x=130.

@@ -111,7 +111,7 @@ Public Class CClassPDFPagefacfS2
         LasVariables.PDFPorrah = ""
 
         'Logotipo
-        logo = Image.GetInstance(My.Resources.Resources.Logo, System.Drawing.Imaging.ImageFormat.Png)
+        logo = Image.GetInstance(ImagenEnBytes(My.Resources.Resources.Logo, System.Drawing.Imaging.ImageFormat.Png))
         ' The absolute position places the logo at the top left regardless of text flow. It is
         ' scaled to 15%.
         logo.SetAbsolutePosition(24, 730)

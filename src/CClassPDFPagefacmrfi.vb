@@ -152,7 +152,7 @@ Public Class CClassPDFPagefacmrfi
         PDFPorrah = ""
         Dim imagen As Image
 
-        imagen = Image.GetInstance(My.Resources.logocruzg2, Drawing.Imaging.ImageFormat.Png)
+        imagen = Image.GetInstance(ImagenEnBytes(My.Resources.logocruzg2, Drawing.Imaging.ImageFormat.Png))
 
         ' The absolute position at 40% scale keeps the logo clear of the header text that starts
         ' at x=130.

@@ -61,7 +61,7 @@ Public Class CClassPDFPagertptaCH
         ' later pages print the label alone.
         PDFPorrah = ""
         Dim foto As iTextSharp.text.Image
-        foto = iTextSharp.text.Image.GetInstance(My.Resources.logocruzg2, System.Drawing.Imaging.ImageFormat.Png)
+        foto = iTextSharp.text.Image.GetInstance(ImagenEnBytes(My.Resources.logocruzg2, System.Drawing.Imaging.ImageFormat.Png))
         foto.SetAbsolutePosition(24, 550)
         foto.ScalePercent(13)
         document.Add(foto)

@@ -319,16 +319,16 @@ Partial Public Class ControlFacturas
 
             celdaCantidad.HorizontalAlignment = Element.ALIGN_CENTER
             celdaCantidad.VerticalAlignment = Element.ALIGN_TOP
-            celdaCantidad.BackgroundColor = BaseColor.LIGHT_GRAY
+            celdaCantidad.BackgroundColor = BaseColor.LightGray
             celdaDescripcion.HorizontalAlignment = Element.ALIGN_LEFT
             celdaDescripcion.VerticalAlignment = Element.ALIGN_TOP
-            celdaDescripcion.BackgroundColor = BaseColor.LIGHT_GRAY
+            celdaDescripcion.BackgroundColor = BaseColor.LightGray
             celdaPrecio.HorizontalAlignment = Element.ALIGN_RIGHT
             celdaPrecio.VerticalAlignment = Element.ALIGN_TOP
-            celdaPrecio.BackgroundColor = BaseColor.LIGHT_GRAY
+            celdaPrecio.BackgroundColor = BaseColor.LightGray
             celdaSubtotal.HorizontalAlignment = Element.ALIGN_RIGHT
             celdaSubtotal.VerticalAlignment = Element.ALIGN_TOP
-            celdaSubtotal.BackgroundColor = BaseColor.LIGHT_GRAY
+            celdaSubtotal.BackgroundColor = BaseColor.LightGray
 
             celdaSubtotal.Border = 0
             celdaPrecio.Border = 0
@@ -410,16 +410,16 @@ Partial Public Class ControlFacturas
                     celdaSubtotal = New PdfPCell(New Phrase("Total", FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.BLACK)))
                     celdaCantidad.HorizontalAlignment = Element.ALIGN_CENTER
                     celdaCantidad.VerticalAlignment = Element.ALIGN_TOP
-                    celdaCantidad.BackgroundColor = BaseColor.LIGHT_GRAY
+                    celdaCantidad.BackgroundColor = BaseColor.LightGray
                     celdaDescripcion.HorizontalAlignment = Element.ALIGN_LEFT
                     celdaDescripcion.VerticalAlignment = Element.ALIGN_TOP
-                    celdaDescripcion.BackgroundColor = BaseColor.LIGHT_GRAY
+                    celdaDescripcion.BackgroundColor = BaseColor.LightGray
                     celdaPrecio.HorizontalAlignment = Element.ALIGN_RIGHT
                     celdaPrecio.VerticalAlignment = Element.ALIGN_TOP
-                    celdaPrecio.BackgroundColor = BaseColor.LIGHT_GRAY
+                    celdaPrecio.BackgroundColor = BaseColor.LightGray
                     celdaSubtotal.HorizontalAlignment = Element.ALIGN_RIGHT
                     celdaSubtotal.VerticalAlignment = Element.ALIGN_TOP
-                    celdaSubtotal.BackgroundColor = BaseColor.LIGHT_GRAY
+                    celdaSubtotal.BackgroundColor = BaseColor.LightGray
 
                     MiTablaConceptos.AddCell(celdaCantidad)
                     MiTablaConceptos.AddCell(celdaDescripcion)
@@ -631,16 +631,16 @@ Partial Public Class ControlFacturas
 
             celdaCantidad.HorizontalAlignment = Element.ALIGN_CENTER
             celdaCantidad.VerticalAlignment = Element.ALIGN_TOP
-            celdaCantidad.BackgroundColor = BaseColor.LIGHT_GRAY
+            celdaCantidad.BackgroundColor = BaseColor.LightGray
             celdaDescripcion.HorizontalAlignment = Element.ALIGN_LEFT
             celdaDescripcion.VerticalAlignment = Element.ALIGN_TOP
-            celdaDescripcion.BackgroundColor = BaseColor.LIGHT_GRAY
+            celdaDescripcion.BackgroundColor = BaseColor.LightGray
             celdaPrecio.HorizontalAlignment = Element.ALIGN_RIGHT
             celdaPrecio.VerticalAlignment = Element.ALIGN_TOP
-            celdaPrecio.BackgroundColor = BaseColor.LIGHT_GRAY
+            celdaPrecio.BackgroundColor = BaseColor.LightGray
             celdaSubtotal.HorizontalAlignment = Element.ALIGN_RIGHT
             celdaSubtotal.VerticalAlignment = Element.ALIGN_TOP
-            celdaSubtotal.BackgroundColor = BaseColor.LIGHT_GRAY
+            celdaSubtotal.BackgroundColor = BaseColor.LightGray
 
             celdaSubtotal.Border = 0
             celdaPrecio.Border = 0
@@ -746,16 +746,16 @@ Partial Public Class ControlFacturas
                     celdaSubtotal = New PdfPCell(New Phrase("Total", FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.BLACK)))
                     celdaCantidad.HorizontalAlignment = Element.ALIGN_CENTER
                     celdaCantidad.VerticalAlignment = Element.ALIGN_TOP
-                    celdaCantidad.BackgroundColor = BaseColor.LIGHT_GRAY
+                    celdaCantidad.BackgroundColor = BaseColor.LightGray
                     celdaDescripcion.HorizontalAlignment = Element.ALIGN_LEFT
                     celdaDescripcion.VerticalAlignment = Element.ALIGN_TOP
-                    celdaDescripcion.BackgroundColor = BaseColor.LIGHT_GRAY
+                    celdaDescripcion.BackgroundColor = BaseColor.LightGray
                     celdaPrecio.HorizontalAlignment = Element.ALIGN_RIGHT
                     celdaPrecio.VerticalAlignment = Element.ALIGN_TOP
-                    celdaPrecio.BackgroundColor = BaseColor.LIGHT_GRAY
+                    celdaPrecio.BackgroundColor = BaseColor.LightGray
                     celdaSubtotal.HorizontalAlignment = Element.ALIGN_RIGHT
                     celdaSubtotal.VerticalAlignment = Element.ALIGN_TOP
-                    celdaSubtotal.BackgroundColor = BaseColor.LIGHT_GRAY
+                    celdaSubtotal.BackgroundColor = BaseColor.LightGray
 
                     MiTablaConceptos.AddCell(celdaCantidad)
                     MiTablaConceptos.AddCell(celdaDescripcion)

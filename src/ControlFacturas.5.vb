@@ -564,7 +564,7 @@ Public Class CClassPDFPagefacimpco
 
         ' The logo is placed absolutely at (24, 710) and scaled to 40%, next to the issuer text at
         ' x 130.
-        headerImage = iTextSharp.text.Image.GetInstance(My.Resources.logocruzg2, Imaging.ImageFormat.Png)
+        headerImage = iTextSharp.text.Image.GetInstance(ImagenEnBytes(My.Resources.logocruzg2, Imaging.ImageFormat.Png))
         headerImage.SetAbsolutePosition(24, 710)
         headerImage.ScalePercent(40)
         document.Add(headerImage)

@@ -233,11 +233,11 @@ Partial Public Class ControlFacturasGestoria
                 ' table below the top part of every page.
                 doc1.SetMargins(28.5F, 28.5F, 220, 57)
 
-                Dim fuentetablafinal11 As Font = FontFactory.GetFont("Helvetica-Bold", 9, Font.NORMAL, BaseColor.BLACK)
-                Dim fuentelugar As Font = FontFactory.GetFont("Helvetica-Bold", 8, Font.NORMAL, BaseColor3)
-                Dim fuentefacatura As Font = FontFactory.GetFont("Helvetica-Bold", 8, Font.NORMAL, BaseColor2)
-                Dim MormalBlack As Font = FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL, BaseColor.BLACK)
-                Dim MormalBlack10 As Font = FontFactory.GetFont("Helvetica-Bold", 10, Font.NORMAL, BaseColor.BLACK)
+                Dim fuentetablafinal11 As Font = FontFactory.GetFont("Helvetica-Bold", 9, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+                Dim fuentelugar As Font = FontFactory.GetFont("Helvetica-Bold", 8, iTextSharp.text.Font.NORMAL, BaseColor3)
+                Dim fuentefacatura As Font = FontFactory.GetFont("Helvetica-Bold", 8, iTextSharp.text.Font.NORMAL, BaseColor2)
+                Dim MormalBlack As Font = FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+                Dim MormalBlack10 As Font = FontFactory.GetFont("Helvetica-Bold", 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
                 ' Four columns: Cantidad, Concepto, Precio and Total. Every row below must add
                 ' exactly four cells, or all later cells shift into the wrong columns.
                 Dim TablFinal1 As PdfPTable = New PdfPTable(4)
@@ -266,16 +266,16 @@ Partial Public Class ControlFacturasGestoria
                 Dim cabecera41 As Object = New PdfPCell(New Phrase("Total", FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.BLACK)))
                 cabecera11.HorizontalAlignment = Element.ALIGN_CENTER
                 cabecera11.VerticalAlignment = Element.ALIGN_TOP
-                cabecera11.BackgroundColor = BaseColor.LIGHT_GRAY
+                cabecera11.BackgroundColor = BaseColor.LightGray
                 cabecera21.HorizontalAlignment = Element.ALIGN_LEFT
                 cabecera21.VerticalAlignment = Element.ALIGN_TOP
-                cabecera21.BackgroundColor = BaseColor.LIGHT_GRAY
+                cabecera21.BackgroundColor = BaseColor.LightGray
                 cabecera31.HorizontalAlignment = Element.ALIGN_RIGHT
                 cabecera31.VerticalAlignment = Element.ALIGN_TOP
-                cabecera31.BackgroundColor = BaseColor.LIGHT_GRAY
+                cabecera31.BackgroundColor = BaseColor.LightGray
                 cabecera41.HorizontalAlignment = Element.ALIGN_RIGHT
                 cabecera41.VerticalAlignment = Element.ALIGN_TOP
-                cabecera41.BackgroundColor = BaseColor.LIGHT_GRAY
+                cabecera41.BackgroundColor = BaseColor.LightGray
                 cabecera41.Border = 0
                 cabecera31.Border = 0
                 cabecera21.Border = 0
@@ -357,16 +357,16 @@ Partial Public Class ControlFacturasGestoria
                         cabecera41 = New PdfPCell(New Phrase("Total", FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.BLACK)))
                         cabecera11.HorizontalAlignment = Element.ALIGN_CENTER
                         cabecera11.VerticalAlignment = Element.ALIGN_TOP
-                        cabecera11.BackgroundColor = BaseColor.LIGHT_GRAY
+                        cabecera11.BackgroundColor = BaseColor.LightGray
                         cabecera21.HorizontalAlignment = Element.ALIGN_LEFT
                         cabecera21.VerticalAlignment = Element.ALIGN_TOP
-                        cabecera21.BackgroundColor = BaseColor.LIGHT_GRAY
+                        cabecera21.BackgroundColor = BaseColor.LightGray
                         cabecera31.HorizontalAlignment = Element.ALIGN_RIGHT
                         cabecera31.VerticalAlignment = Element.ALIGN_TOP
-                        cabecera31.BackgroundColor = BaseColor.LIGHT_GRAY
+                        cabecera31.BackgroundColor = BaseColor.LightGray
                         cabecera41.HorizontalAlignment = Element.ALIGN_RIGHT
                         cabecera41.VerticalAlignment = Element.ALIGN_TOP
-                        cabecera41.BackgroundColor = BaseColor.LIGHT_GRAY
+                        cabecera41.BackgroundColor = BaseColor.LightGray
                         TablFinal1.AddCell(cabecera11)
                         TablFinal1.AddCell(cabecera21)
                         TablFinal1.AddCell(cabecera31)
@@ -668,11 +668,11 @@ Partial Public Class ControlFacturasGestoria
                         doc1.AddSubject("Facturas simplificadas")
                         doc1.SetMargins(28.5F, 28.5F, 220, 57)
 
-                        Dim fuentetablafinal1 As Font = FontFactory.GetFont("Helvetica-Bold", 9, Font.NORMAL, BaseColor.BLACK)
-                        Dim fuentelugar As Font = FontFactory.GetFont("Helvetica-Bold", 8, Font.NORMAL, BaseColor3)
-                        Dim fuentefacatura As Font = FontFactory.GetFont("Helvetica-Bold", 8, Font.NORMAL, BaseColor2)
-                        Dim MormalBlack As Font = FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL, BaseColor.BLACK)
-                        Dim MormalBlack10 As Font = FontFactory.GetFont("Helvetica-Bold", 10, Font.NORMAL, BaseColor.BLACK)
+                        Dim fuentetablafinal1 As Font = FontFactory.GetFont("Helvetica-Bold", 9, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+                        Dim fuentelugar As Font = FontFactory.GetFont("Helvetica-Bold", 8, iTextSharp.text.Font.NORMAL, BaseColor3)
+                        Dim fuentefacatura As Font = FontFactory.GetFont("Helvetica-Bold", 8, iTextSharp.text.Font.NORMAL, BaseColor2)
+                        Dim MormalBlack As Font = FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+                        Dim MormalBlack10 As Font = FontFactory.GetFont("Helvetica-Bold", 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
                         Dim TablFinal1 As PdfPTable = New PdfPTable(4)
 
                         Dim cabtabtitufinal(4) As Object
@@ -695,16 +695,16 @@ Partial Public Class ControlFacturasGestoria
                         Dim cabecera4 As Object = New PdfPCell(New Phrase("Total", FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.BLACK)))
                         cabecera1.HorizontalAlignment = Element.ALIGN_CENTER
                         cabecera1.VerticalAlignment = Element.ALIGN_TOP
-                        cabecera1.BackgroundColor = BaseColor.LIGHT_GRAY
+                        cabecera1.BackgroundColor = BaseColor.LightGray
                         cabecera2.HorizontalAlignment = Element.ALIGN_LEFT
                         cabecera2.VerticalAlignment = Element.ALIGN_TOP
-                        cabecera2.BackgroundColor = BaseColor.LIGHT_GRAY
+                        cabecera2.BackgroundColor = BaseColor.LightGray
                         cabecera3.HorizontalAlignment = Element.ALIGN_RIGHT
                         cabecera3.VerticalAlignment = Element.ALIGN_TOP
-                        cabecera3.BackgroundColor = BaseColor.LIGHT_GRAY
+                        cabecera3.BackgroundColor = BaseColor.LightGray
                         cabecera4.HorizontalAlignment = Element.ALIGN_RIGHT
                         cabecera4.VerticalAlignment = Element.ALIGN_TOP
-                        cabecera4.BackgroundColor = BaseColor.LIGHT_GRAY
+                        cabecera4.BackgroundColor = BaseColor.LightGray
                         cabecera4.Border = 0
                         cabecera3.Border = 0
                         cabecera2.Border = 0
@@ -780,16 +780,16 @@ Partial Public Class ControlFacturasGestoria
                             cabecera4 = New PdfPCell(New Phrase("Total", FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.BLACK)))
                             cabecera1.HorizontalAlignment = Element.ALIGN_CENTER
                             cabecera1.VerticalAlignment = Element.ALIGN_TOP
-                            cabecera1.BackgroundColor = BaseColor.LIGHT_GRAY
+                            cabecera1.BackgroundColor = BaseColor.LightGray
                             cabecera2.HorizontalAlignment = Element.ALIGN_LEFT
                             cabecera2.VerticalAlignment = Element.ALIGN_TOP
-                            cabecera2.BackgroundColor = BaseColor.LIGHT_GRAY
+                            cabecera2.BackgroundColor = BaseColor.LightGray
                             cabecera3.HorizontalAlignment = Element.ALIGN_RIGHT
                             cabecera3.VerticalAlignment = Element.ALIGN_TOP
-                            cabecera3.BackgroundColor = BaseColor.LIGHT_GRAY
+                            cabecera3.BackgroundColor = BaseColor.LightGray
                             cabecera4.HorizontalAlignment = Element.ALIGN_RIGHT
                             cabecera4.VerticalAlignment = Element.ALIGN_TOP
-                            cabecera4.BackgroundColor = BaseColor.LIGHT_GRAY
+                            cabecera4.BackgroundColor = BaseColor.LightGray
                             TablFinal1.AddCell(cabecera1)
                             TablFinal1.AddCell(cabecera2)
                             TablFinal1.AddCell(cabecera3)
@@ -1017,11 +1017,11 @@ Partial Public Class ControlFacturasGestoria
                     doc1.AddSubject("Facturas simplificadas")
                     doc1.SetMargins(28.5F, 28.5F, 220, 57)
 
-                    Dim fuentetablafinal1 As Font = FontFactory.GetFont("Helvetica-Bold", 9, Font.NORMAL, BaseColor.BLACK)
-                    Dim fuentelugar As Font = FontFactory.GetFont("Helvetica-Bold", 8, Font.NORMAL, BaseColor3)
-                    Dim fuentefacatura As Font = FontFactory.GetFont("Helvetica-Bold", 8, Font.NORMAL, BaseColor2)
-                    Dim MormalBlack As Font = FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL, BaseColor.BLACK)
-                    Dim MormalBlack10 As Font = FontFactory.GetFont("Helvetica-Bold", 10, Font.NORMAL, BaseColor.BLACK)
+                    Dim fuentetablafinal1 As Font = FontFactory.GetFont("Helvetica-Bold", 9, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+                    Dim fuentelugar As Font = FontFactory.GetFont("Helvetica-Bold", 8, iTextSharp.text.Font.NORMAL, BaseColor3)
+                    Dim fuentefacatura As Font = FontFactory.GetFont("Helvetica-Bold", 8, iTextSharp.text.Font.NORMAL, BaseColor2)
+                    Dim MormalBlack As Font = FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+                    Dim MormalBlack10 As Font = FontFactory.GetFont("Helvetica-Bold", 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
                     Dim TablFinal1 As PdfPTable = New PdfPTable(4)
 
                     Dim cabtabtitufinal(4) As Object
@@ -1047,16 +1047,16 @@ Partial Public Class ControlFacturasGestoria
                     Dim cabecera4 As Object = New PdfPCell(New Phrase("Total", FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.BLACK)))
                     cabecera1.HorizontalAlignment = Element.ALIGN_CENTER
                     cabecera1.VerticalAlignment = Element.ALIGN_TOP
-                    cabecera1.BackgroundColor = BaseColor.LIGHT_GRAY
+                    cabecera1.BackgroundColor = BaseColor.LightGray
                     cabecera2.HorizontalAlignment = Element.ALIGN_LEFT
                     cabecera2.VerticalAlignment = Element.ALIGN_TOP
-                    cabecera2.BackgroundColor = BaseColor.LIGHT_GRAY
+                    cabecera2.BackgroundColor = BaseColor.LightGray
                     cabecera3.HorizontalAlignment = Element.ALIGN_RIGHT
                     cabecera3.VerticalAlignment = Element.ALIGN_TOP
-                    cabecera3.BackgroundColor = BaseColor.LIGHT_GRAY
+                    cabecera3.BackgroundColor = BaseColor.LightGray
                     cabecera4.HorizontalAlignment = Element.ALIGN_RIGHT
                     cabecera4.VerticalAlignment = Element.ALIGN_TOP
-                    cabecera4.BackgroundColor = BaseColor.LIGHT_GRAY
+                    cabecera4.BackgroundColor = BaseColor.LightGray
                     cabecera4.Border = 0
                     cabecera3.Border = 0
                     cabecera2.Border = 0
@@ -1184,16 +1184,16 @@ Partial Public Class ControlFacturasGestoria
                             cabecera4 = New PdfPCell(New Phrase("Total", FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.BLACK)))
                             cabecera1.HorizontalAlignment = Element.ALIGN_CENTER
                             cabecera1.VerticalAlignment = Element.ALIGN_TOP
-                            cabecera1.BackgroundColor = BaseColor.LIGHT_GRAY
+                            cabecera1.BackgroundColor = BaseColor.LightGray
                             cabecera2.HorizontalAlignment = Element.ALIGN_LEFT
                             cabecera2.VerticalAlignment = Element.ALIGN_TOP
-                            cabecera2.BackgroundColor = BaseColor.LIGHT_GRAY
+                            cabecera2.BackgroundColor = BaseColor.LightGray
                             cabecera3.HorizontalAlignment = Element.ALIGN_RIGHT
                             cabecera3.VerticalAlignment = Element.ALIGN_TOP
-                            cabecera3.BackgroundColor = BaseColor.LIGHT_GRAY
+                            cabecera3.BackgroundColor = BaseColor.LightGray
                             cabecera4.HorizontalAlignment = Element.ALIGN_RIGHT
                             cabecera4.VerticalAlignment = Element.ALIGN_TOP
-                            cabecera4.BackgroundColor = BaseColor.LIGHT_GRAY
+                            cabecera4.BackgroundColor = BaseColor.LightGray
                             TablFinal1.AddCell(cabecera1)
                             TablFinal1.AddCell(cabecera2)
                             TablFinal1.AddCell(cabecera3)

@@ -770,51 +770,51 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
             ' 1 is Element.ALIGN_CENTER and 4 is Element.ALIGN_TOP.
             celdaok1.HorizontalAlignment = 1
             celdaok1.VerticalAlignment = 4
-            celdaok1.BackgroundColor = iTextSharp.text.BaseColor.LIGHT_GRAY
+            celdaok1.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
             celdahabt2.HorizontalAlignment = 1
             celdahabt2.VerticalAlignment = 4
-            celdahabt2.BackgroundColor = iTextSharp.text.BaseColor.LIGHT_GRAY
+            celdahabt2.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
             celdaestado3.HorizontalAlignment = 1
             celdaestado3.VerticalAlignment = 4
-            celdaestado3.BackgroundColor = iTextSharp.text.BaseColor.LIGHT_GRAY
+            celdaestado3.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
             celdACONDICION4.HorizontalAlignment = 1
             celdACONDICION4.VerticalAlignment = 4
-            celdACONDICION4.BackgroundColor = iTextSharp.text.BaseColor.LIGHT_GRAY
+            celdACONDICION4.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
             celdaCambioSab5.HorizontalAlignment = 1
             celdaCambioSab5.VerticalAlignment = 4
-            celdaCambioSab5.BackgroundColor = iTextSharp.text.BaseColor.LIGHT_GRAY
+            celdaCambioSab5.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
             celdaTipoCAMA5.HorizontalAlignment = 1
             celdaTipoCAMA5.VerticalAlignment = 4
-            celdaTipoCAMA5.BackgroundColor = iTextSharp.text.BaseColor.LIGHT_GRAY
+            celdaTipoCAMA5.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
             celdaOBg6.HorizontalAlignment = 1
             celdaOBg6.VerticalAlignment = 4
-            celdaOBg6.BackgroundColor = iTextSharp.text.BaseColor.LIGHT_GRAY
+            celdaOBg6.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
             celdaUrg7.HorizontalAlignment = 1
             celdaUrg7.VerticalAlignment = 4
-            celdaUrg7.BackgroundColor = iTextSharp.text.BaseColor.LIGHT_GRAY
+            celdaUrg7.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
             celdacu8.HorizontalAlignment = 1
             celdacu8.VerticalAlignment = 4
-            celdacu8.BackgroundColor = iTextSharp.text.BaseColor.LIGHT_GRAY
+            celdacu8.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
             celdasup9.HorizontalAlignment = 1
             celdasup9.VerticalAlignment = 4
-            celdasup9.BackgroundColor = iTextSharp.text.BaseColor.LIGHT_GRAY
+            celdasup9.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
             celdacal10.HorizontalAlignment = 1
             celdacal10.VerticalAlignment = 4
-            celdacal10.BackgroundColor = iTextSharp.text.BaseColor.LIGHT_GRAY
+            celdacal10.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
             celdaobsh11.HorizontalAlignment = 1
             celdaobsh11.VerticalAlignment = 4
-            celdaobsh11.BackgroundColor = iTextSharp.text.BaseColor.LIGHT_GRAY
+            celdaobsh11.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
             tabla.AddCell(celdaok1)
             tabla.AddCell(celdahabt2)

@@ -370,7 +370,7 @@ Partial Public Class Facturar
         ''' </summary>
         Public Overrides Sub OnStartPage(writer As iTextSharp.text.pdf.PdfWriter, document As iTextSharp.text.Document)
             Dim CMYKColorBLUEEDS As New iTextSharp.text.BaseColor(0, 74, 75)
-            Dim MyFont As iTextSharp.text.Font = FontFactory.GetFont("Helvetica", 8, Font.NORMAL, CMYKColorBLUEEDS)
+            Dim MyFont As iTextSharp.text.Font = FontFactory.GetFont("Helvetica", 8, iTextSharp.text.Font.NORMAL, CMYKColorBLUEEDS)
             ' Takes the first 10 characters of the culture's date-time text. This gives the date
             ' alone only when the short date is 10 characters long, as with dd/MM/yyyy.
             Dim todaysfechatexto As String = Mid(Date.Now, 1, 10)
@@ -379,27 +379,27 @@ Partial Public Class Facturar
 
             ' Write some text in the custom location
             secondcb.BeginText()
-            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, Font.NORMAL).BaseFont, 10)
+            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
             secondcb.SetColorFill(iTextSharp.text.BaseColor.BLACK)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "Albergue Monte Claro", 130, 780, 0)
-            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, Font.NORMAL).BaseFont, 8)
+            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "CIF X0000000X", 130, 770, 0)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "Calle Ejemplo S/n", 130, 760, 0)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "00000 Villaejemplo (Provincia)", 130, 750, 0)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "Telf. 900000000 - 600000000", 130, 740, 0)
-            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, Font.NORMAL).BaseFont, 24)
+            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, iTextSharp.text.Font.NORMAL).BaseFont, 24)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "  Factura", 250, 695, 0)
-            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, Font.NORMAL).BaseFont, 10)
+            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "Factura nº " & NumFacPDF, 475, 720, 0)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "Fecha " & todaysfechatexto, 475, 700, 0)
-            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, Font.NORMAL).BaseFont, 8)
+            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "Facturar a ", 30, 680, 0)
-            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, Font.NORMAL).BaseFont, 8)
+            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, NomcliPDF, 90, 680, 0)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, DNIPDF, 90, 670, 0)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, direccionPDF, 90, 660, 0)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, LocPDF, 90, 650, 0)
-            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.TIMES_ITALIC, 12, Font.NORMAL).BaseFont, 20)
+            secondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.TIMES_ITALIC, 12, iTextSharp.text.Font.NORMAL).BaseFont, 20)
             secondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "¡¡ Gracias por su visita !!", 32, 160, 0)
             secondcb.EndText()
 
@@ -426,7 +426,7 @@ Partial Public Class Facturar
             thirsecondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "Número de documento: " & PDFPorrah, 32, 37, 0)
             thirsecondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "Albergue Monte Claro", 32, 29, 0)
 
-            thirsecondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA, 12, Font.NORMAL).BaseFont, 8)
+            thirsecondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA, 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
             thirsecondcb.SetColorFill(iTextSharp.text.BaseColor.BLACK)
             thirsecondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_CENTER, "Página: " & writer.PageNumber, 550, 25, 0)
             Dim tipopago As String = ""
@@ -458,7 +458,7 @@ Partial Public Class Facturar
 
             End If
             thirsecondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "Forma de pago: " & tipopago, 32, 120, 0)
-            thirsecondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA, 12, Font.NORMAL).BaseFont, 12)
+            thirsecondcb.SetFontAndSize(FontFactory.GetFont(FontFactory.HELVETICA, 12, iTextSharp.text.Font.NORMAL).BaseFont, 12)
             thirsecondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, Facobserva, 32, 133, 0)
             thirsecondcb.EndText()
 
@@ -468,7 +468,7 @@ Partial Public Class Facturar
 
 
             ' añadir logo
-            varlogo = iTextSharp.text.Image.GetInstance(My.Resources.Logo, System.Drawing.Imaging.ImageFormat.Png)
+            varlogo = iTextSharp.text.Image.GetInstance(ImagenEnBytes(My.Resources.Logo, System.Drawing.Imaging.ImageFormat.Png))
             varlogo.SetAbsolutePosition(24, 730)
             ' Scales the logo to 15 % of its native size.
             varlogo.ScalePercent(15)

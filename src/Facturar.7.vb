@@ -18,7 +18,7 @@ Partial Public Class Facturar
             Dim Cb As PdfContentByte
 
             Dim color As New BaseColor(0, 74, 75)
-            fuente = FontFactory.GetFont("Helvetica", 8, Font.NORMAL, color)
+            fuente = FontFactory.GetFont("Helvetica", 8, iTextSharp.text.Font.NORMAL, color)
 
             Dim FechaSin As String
             ' Date.Now is turned into text using the current culture and cut to its first 10
@@ -36,28 +36,28 @@ Partial Public Class Facturar
                 .BeginText()
                 ' Only the BaseFont is taken from the Font. The 12 passed to GetFont has no
                 ' effect; the drawn size is the second argument of SetFontAndSize.
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 10)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
                 .SetColorFill(BaseColor.BLACK)
                 ' Alignment 0 means left-aligned at the given x. The final 0 is the rotation in
                 ' degrees.
                 .ShowTextAligned(0, "Albergue El Mirador", 130, 780, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 8)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
                 .ShowTextAligned(0, "CIF R0000000A", 130, 770, 0)
                 .ShowTextAligned(0, "Calle Ejemplo 1", 130, 760, 0)
                 .ShowTextAligned(0, "00000 Villaejemplo (Provincia)", 130, 750, 0)
                 .ShowTextAligned(0, "Telf. 900000000 - 600000000", 130, 740, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 24)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 24)
                 .ShowTextAligned(0, "Factura Simplificada", 150, 680, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 10)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
                 .ShowTextAligned(0, "Factura nº " & LasVariables.NumFacPDF, 475, 720, 0)
                 .ShowTextAligned(0, "Fecha " & FechaSin, 475, 700, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 8)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
 
-                .SetFontAndSize(FontFactory.GetFont("Times-Italic", 12, Font.NORMAL).BaseFont, 20)
+                .SetFontAndSize(FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.NORMAL).BaseFont, 20)
                 .ShowTextAligned(0, "¡¡ Gracias por su visita !!", 32, 160, 0)
                 .EndText()
             End With
@@ -70,7 +70,7 @@ Partial Public Class Facturar
             Cb = writer.DirectContent
             With Cb
                 .BeginText()
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, Font.ITALIC, color).BaseFont, 6)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.ITALIC, color).BaseFont, 6)
                 .ShowTextAligned(0, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", 32, 95, 0)
                 .ShowTextAligned(0, "la relación contractual. La legitimación para el tratamiento de sus datos es la ejecución de un contrato o medidas precontractuales.", 32, 87, 0)
                 .ShowTextAligned(0, "Los datos proporcionados se conservarán durante el tiempo necesario para cumplir con las exigencias legales y para determinar las posibles responsabilidades que se pudieran derivar de dicha  finalidad", 32, 79, 0)
@@ -83,7 +83,7 @@ Partial Public Class Facturar
                 .ShowTextAligned(0, "Número de documento: " & LasVariables.PDFPorrah, 32, 37, 0)
 
                 .ShowTextAligned(0, "Albergue El Mirador", 32, 29, 0)
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, Font.NORMAL).BaseFont, 8)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
                 .SetColorFill(BaseColor.BLACK)
                 ' Alignment 1 centres the text on x 550. PageNumber is the page now starting.
                 .ShowTextAligned(1, "Página: " & writer.PageNumber, 550, 25, 0)
@@ -123,7 +123,7 @@ Partial Public Class Facturar
                 ' line that follows.
                 .ShowTextAligned(0, "Forma de pago: " & Efec, 32, 120, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, Font.NORMAL).BaseFont, 12)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 12)
                 ' Facobserva is drawn as one unwrapped 12-point line at y 133, between the
                 ' thank-you line at 160 and the payment line at 120. A long note runs off the
                 ' page.
@@ -140,7 +140,7 @@ Partial Public Class Facturar
             ' The resource bitmap is converted through PNG into an iText image. It is placed at a
             ' fixed absolute position, outside the text flow, and scaled to 15 % of its natural
             ' size.
-            logo = Image.GetInstance(My.Resources.Logo, System.Drawing.Imaging.ImageFormat.Png)
+            logo = Image.GetInstance(ImagenEnBytes(My.Resources.Logo, System.Drawing.Imaging.ImageFormat.Png))
             logo.SetAbsolutePosition(24, 730)
             logo.ScalePercent(15)
             document.Add(logo)
@@ -161,7 +161,7 @@ Partial Public Class Facturar
             Dim Cb As PdfContentByte
 
             Dim color As New BaseColor(0, 74, 75)
-            fuente = FontFactory.GetFont("Helvetica", 8, Font.NORMAL, color)
+            fuente = FontFactory.GetFont("Helvetica", 8, iTextSharp.text.Font.NORMAL, color)
 
             Dim FechaSin As String
             FechaSin = Mid(Date.Now, 1, 10)
@@ -174,26 +174,26 @@ Partial Public Class Facturar
 
             With PIE
                 .BeginText()
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 10)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
                 .SetColorFill(BaseColor.BLACK)
                 .ShowTextAligned(0, "Albergue El Mirador", 130, 780, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 8)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
                 .ShowTextAligned(0, "CIF R0000000A", 130, 770, 0)
                 .ShowTextAligned(0, "Calle Ejemplo 1", 130, 760, 0)
                 .ShowTextAligned(0, "00000 Villaejemplo (Provincia)", 130, 750, 0)
                 .ShowTextAligned(0, "Telf. 900000000 - 600000000", 130, 740, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 24)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 24)
                 .ShowTextAligned(0, "Factura Simplificada", 150, 680, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 10)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
                 .ShowTextAligned(0, "Factura nº " & LasVariables.NumFacPDF, 475, 720, 0)
                 .ShowTextAligned(0, "Fecha " & FechaSin, 475, 700, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 8)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
 
-                .SetFontAndSize(FontFactory.GetFont("Times-Italic", 12, Font.NORMAL).BaseFont, 30)
+                .SetFontAndSize(FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.NORMAL).BaseFont, 30)
                 ' At 30 points and y 200, this line sits above the payment line at 150 and the
                 ' notes at 133.
                 .ShowTextAligned(0, "¡¡ Gracias por su visita !!", 50, 200, 0)
@@ -210,7 +210,7 @@ Partial Public Class Facturar
             Cb = writer.DirectContent
             With Cb
                 .BeginText()
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, Font.ITALIC, color).BaseFont, 6)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.ITALIC, color).BaseFont, 6)
                 .ShowTextAligned(0, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", 32, 95, 0)
                 .ShowTextAligned(0, "la relación contractual. La legitimación para el tratamiento de sus datos es la ejecución de un contrato o medidas precontractuales.", 32, 87, 0)
                 .ShowTextAligned(0, "Los datos proporcionados se conservarán durante el tiempo necesario para cumplir con las exigencias legales y para determinar las posibles responsabilidades que se pudieran derivar de dicha  finalidad", 32, 79, 0)
@@ -221,7 +221,7 @@ Partial Public Class Facturar
                 .ShowTextAligned(0, "Número de documento: " & LasVariables.PDFPorrah, 32, 37, 0)
 
                 .ShowTextAligned(0, "Albergue El Mirador", 32, 29, 0)
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, Font.NORMAL).BaseFont, 8)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
                 .SetColorFill(BaseColor.BLACK)
                 .ShowTextAligned(1, "Página: " & writer.PageNumber, 550, 25, 0)
 
@@ -255,7 +255,7 @@ Partial Public Class Facturar
                 ' CClassPDFPagefacfS.
                 .ShowTextAligned(0, "Forma de pago: " & Efec, 32, 150, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, Font.NORMAL).BaseFont, 12)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 12)
                 .ShowTextAligned(0, LasVariables.Facobserva, 32, 133, 0)
 
                 .EndText()
@@ -265,7 +265,7 @@ Partial Public Class Facturar
             LasVariables.PDFPorrah = ""
 
             Dim logo As Image
-            logo = Image.GetInstance(My.Resources.logocruzg2, System.Drawing.Imaging.ImageFormat.Png)
+            logo = Image.GetInstance(ImagenEnBytes(My.Resources.logocruzg2, System.Drawing.Imaging.ImageFormat.Png))
             logo.SetAbsolutePosition(24, 730)
             logo.ScalePercent(15)
             document.Add(logo)
@@ -286,7 +286,7 @@ Partial Public Class Facturar
             Dim Cb As PdfContentByte
 
             Dim color As New BaseColor(0, 74, 75)
-            fuente = FontFactory.GetFont("Helvetica", 8, Font.NORMAL, color)
+            fuente = FontFactory.GetFont("Helvetica", 8, iTextSharp.text.Font.NORMAL, color)
 
             Dim FechaSin As String
             FechaSin = Mid(Date.Now, 1, 10)
@@ -297,26 +297,26 @@ Partial Public Class Facturar
 
             With PIE
                 .BeginText()
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 10)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
                 .SetColorFill(BaseColor.BLACK)
                 .ShowTextAligned(0, "Albergue El Mirador", 130, 780, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 8)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
                 .ShowTextAligned(0, "CIF R0000000A", 130, 770, 0)
                 .ShowTextAligned(0, "Calle Ejemplo 1", 130, 760, 0)
                 .ShowTextAligned(0, "00000 Villaejemplo (Provincia)", 130, 750, 0)
                 .ShowTextAligned(0, "Telf. 900000000 - 600000000", 130, 740, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 24)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 24)
                 .ShowTextAligned(0, "Factura Simplificada", 150, 680, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 10)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
                 .ShowTextAligned(0, "Factura nº " & LasVariables.NumFacPDF, 475, 720, 0)
                 .ShowTextAligned(0, "Fecha " & FechaSin, 475, 700, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 8)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
 
-                .SetFontAndSize(FontFactory.GetFont("Times-Italic", 12, Font.NORMAL).BaseFont, 20)
+                .SetFontAndSize(FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.NORMAL).BaseFont, 20)
                 .ShowTextAligned(0, "¡¡ Gracias por su visita !!", 190, 170, 0)
 
                 LasVariables.NomcliPDF = ""
@@ -329,7 +329,7 @@ Partial Public Class Facturar
             Cb = writer.DirectContent
             With Cb
                 .BeginText()
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, Font.ITALIC, color).BaseFont, 6)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.ITALIC, color).BaseFont, 6)
                 .ShowTextAligned(0, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", 32, 95, 0)
                 .ShowTextAligned(0, "la relación contractual. La legitimación para el tratamiento de sus datos es la ejecución de un contrato o medidas precontractuales.", 32, 87, 0)
                 .ShowTextAligned(0, "Los datos proporcionados se conservarán durante el tiempo necesario para cumplir con las exigencias legales y para determinar las posibles responsabilidades que se pudieran derivar de dicha  finalidad", 32, 79, 0)
@@ -340,14 +340,14 @@ Partial Public Class Facturar
                 .ShowTextAligned(0, "Número de documento: " & LasVariables.PDFPorrah, 32, 37, 0)
 
                 .ShowTextAligned(0, "Albergue El Mirador", 32, 29, 0)
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, Font.NORMAL).BaseFont, 8)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
                 .SetColorFill(BaseColor.BLACK)
                 .ShowTextAligned(1, "Página: " & writer.PageNumber, 550, 25, 0)
 
                 ' imppartida is printed as it stands; an empty value leaves the label on its own.
                 .ShowTextAligned(0, "Forma de pago: " & LasVariables.imppartida, 32, 150, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, Font.NORMAL).BaseFont, 12)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 12)
                 .ShowTextAligned(0, LasVariables.Facobserva, 32, 133, 0)
 
                 .EndText()
@@ -356,7 +356,7 @@ Partial Public Class Facturar
             LasVariables.PDFPorrah = ""
 
             Dim logo As Image
-            logo = Image.GetInstance(My.Resources.logocruzg2, System.Drawing.Imaging.ImageFormat.Png)
+            logo = Image.GetInstance(ImagenEnBytes(My.Resources.logocruzg2, System.Drawing.Imaging.ImageFormat.Png))
             ' The logo sits 20 points lower than in CClassPDFPagefacfS and CClassPDFPagefacSf.
             logo.SetAbsolutePosition(24, 710)
             logo.ScalePercent(15)
@@ -377,7 +377,7 @@ Partial Public Class Facturar
             Dim Cb As PdfContentByte
 
             Dim color As New BaseColor(0, 74, 75)
-            fuente = FontFactory.GetFont("Helvetica", 8, Font.NORMAL, color)
+            fuente = FontFactory.GetFont("Helvetica", 8, iTextSharp.text.Font.NORMAL, color)
 
             Dim FechaSin As String
             FechaSin = Mid(Date.Now, 1, 10)
@@ -390,26 +390,26 @@ Partial Public Class Facturar
 
             With PIE
                 .BeginText()
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 10)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
                 .SetColorFill(BaseColor.BLACK)
                 .ShowTextAligned(0, "Albergue El Mirador", 130, 780, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 8)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
                 .ShowTextAligned(0, "CIF R0000000A", 130, 770, 0)
                 .ShowTextAligned(0, "Calle Ejemplo 1", 130, 760, 0)
                 .ShowTextAligned(0, "00000 Villaejemplo (Provincia)", 130, 750, 0)
                 .ShowTextAligned(0, "Telf. 900000000 - 600000000", 130, 740, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 24)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 24)
                 .ShowTextAligned(0, "Factura Simplificada", 150, 680, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 10)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
                 .ShowTextAligned(0, "Factura nº " & LasVariables.NumFacPDF, 475, 720, 0)
                 .ShowTextAligned(0, "Fecha " & FechaSin, 475, 700, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 8)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
 
-                .SetFontAndSize(FontFactory.GetFont("Times-Italic", 12, Font.NORMAL).BaseFont, 20)
+                .SetFontAndSize(FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.NORMAL).BaseFont, 20)
                 .ShowTextAligned(0, "¡¡ Gracias por su visita !!", 32, 160, 0)
                 .EndText()
             End With
@@ -418,7 +418,7 @@ Partial Public Class Facturar
             Cb = writer.DirectContent
             With Cb
                 .BeginText()
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, Font.ITALIC, color).BaseFont, 6)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.ITALIC, color).BaseFont, 6)
                 .ShowTextAligned(0, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", 32, 95, 0)
                 .ShowTextAligned(0, "la relación contractual. La legitimación para el tratamiento de sus datos es la ejecución de un contrato o medidas precontractuales.", 32, 87, 0)
                 .ShowTextAligned(0, "Los datos proporcionados se conservarán durante el tiempo necesario para cumplir con las exigencias legales y para determinar las posibles responsabilidades que se pudieran derivar de dicha  finalidad", 32, 79, 0)
@@ -429,7 +429,7 @@ Partial Public Class Facturar
                 .ShowTextAligned(0, "Número de documento: " & LasVariables.PDFPorrah, 32, 37, 0)
 
                 .ShowTextAligned(0, "Albergue El Mirador", 32, 29, 0)
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, Font.NORMAL).BaseFont, 8)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
                 .SetColorFill(BaseColor.BLACK)
                 .ShowTextAligned(1, "Página: " & writer.PageNumber, 550, 25, 0)
 
@@ -462,7 +462,7 @@ Partial Public Class Facturar
 
                 .ShowTextAligned(0, "Forma de pago: " & Efec, 32, 120, 0)
 
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, Font.NORMAL).BaseFont, 12)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 12)
                 .ShowTextAligned(0, LasVariables.Facobserva, 32, 133, 0)
 
                 .EndText()
@@ -471,7 +471,7 @@ Partial Public Class Facturar
             LasVariables.PDFPorrah = ""
 
             Dim logo As Image
-            logo = Image.GetInstance(My.Resources.Logo, System.Drawing.Imaging.ImageFormat.Png)
+            logo = Image.GetInstance(ImagenEnBytes(My.Resources.Logo, System.Drawing.Imaging.ImageFormat.Png))
             logo.SetAbsolutePosition(24, 710)
             logo.ScalePercent(15)
             document.Add(logo)

@@ -25,7 +25,7 @@ Partial Public Class Facturar
                                          ByVal document As Document)
 
             Dim footfont As BaseColor = New BaseColor(0, 74, 75)
-            Dim NFont As Font = FontFactory.GetFont("Helvetica", 8, Font.NORMAL, footfont)
+            Dim NFont As Font = FontFactory.GetFont("Helvetica", 8, iTextSharp.text.Font.NORMAL, footfont)
 
             Dim fecha As String = Mid(Date.Now, 1, 10)
             Dim cb As PdfContentByte
@@ -178,7 +178,7 @@ Partial Public Class Facturar
             ' The image is added after EndText, outside the text object. It must not be placed
             ' between BeginText and EndText.
             Dim image As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance _
-           (My.Resources.logocruzg2, System.Drawing.Imaging.ImageFormat.Png)
+           (ImagenEnBytes(My.Resources.logocruzg2, System.Drawing.Imaging.ImageFormat.Png))
 
             ' SetAbsolutePosition sets the lower-left corner of the logo, and ScalePercent(40)
             ' draws it at 40% of its natural size. If the logo is made larger, it may reach the
@@ -202,7 +202,7 @@ Partial Public Class Facturar
                                          ByVal document As Document)
 
             Dim footfont As BaseColor = New BaseColor(0, 74, 75)
-            Dim NFont As Font = FontFactory.GetFont("Helvetica", 8, Font.NORMAL, footfont)
+            Dim NFont As Font = FontFactory.GetFont("Helvetica", 8, iTextSharp.text.Font.NORMAL, footfont)
 
             Dim fecha As String = Mid(Date.Now, 1, 10)
             Dim cb As PdfContentByte
@@ -323,7 +323,7 @@ Partial Public Class Facturar
             LasVariables.PDFPorrah = ""
 
             Dim image As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance _
-           (My.Resources.logocruzg2, System.Drawing.Imaging.ImageFormat.Png)
+           (ImagenEnBytes(My.Resources.logocruzg2, System.Drawing.Imaging.ImageFormat.Png))
 
             image.SetAbsolutePosition(24, 710)
 

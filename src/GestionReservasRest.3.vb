@@ -82,11 +82,11 @@ Partial Public Class GestionReservasRest
         ' Margins are in points, in the order left, right, top, bottom. 28.5 pt is about 1 cm.
         document.SetMargins(28.5, 28.5, 105, 57)
         ''–define fonts
-        Dim _standardFont1 As Font = FontFactory.GetFont(FontFactory.HELVETICA, 9, Font.NORMAL, BaseColor.BLACK)
-        Dim _standardFontT1 As Font = FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 8, Font.NORMAL, Color3)
-        Dim _standardFontT2 As Font = FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 8, Font.NORMAL, Color2)
-        Dim _standardFontN As Font = FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, Font.NORMAL, BaseColor.BLACK)
-        Dim _standardFontNB As Font = FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 10, Font.NORMAL, BaseColor.BLACK)
+        Dim _standardFont1 As Font = FontFactory.GetFont(FontFactory.HELVETICA, 9, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+        Dim _standardFontT1 As Font = FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 8, iTextSharp.text.Font.NORMAL, Color3)
+        Dim _standardFontT2 As Font = FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 8, iTextSharp.text.Font.NORMAL, Color2)
+        Dim _standardFontN As Font = FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 12, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+        Dim _standardFontNB As Font = FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
 
         'Tabla maestra de salvaguarda
@@ -129,40 +129,40 @@ Partial Public Class GestionReservasRest
         ' In iTextSharp, horizontal alignment 1 centres the text and vertical alignment 4 sets it
         ' to the top.
         _CabOK.VerticalAlignment = 4
-        _CabOK.BackgroundColor = BaseColor.LIGHT_GRAY
+        _CabOK.BackgroundColor = BaseColor.LightGray
         _CabMesa.HorizontalAlignment = 1
         _CabMesa.VerticalAlignment = 4
-        _CabMesa.BackgroundColor = BaseColor.LIGHT_GRAY
+        _CabMesa.BackgroundColor = BaseColor.LightGray
         _CabPax.HorizontalAlignment = 1
         _CabPax.VerticalAlignment = 4
-        _CabPax.BackgroundColor = BaseColor.LIGHT_GRAY
+        _CabPax.BackgroundColor = BaseColor.LightGray
         _CabNombre.HorizontalAlignment = 1
         _CabNombre.VerticalAlignment = 4
-        _CabNombre.BackgroundColor = BaseColor.LIGHT_GRAY
+        _CabNombre.BackgroundColor = BaseColor.LightGray
         _CabServicio.HorizontalAlignment = 1
         _CabServicio.VerticalAlignment = 4
-        _CabServicio.BackgroundColor = BaseColor.LIGHT_GRAY
+        _CabServicio.BackgroundColor = BaseColor.LightGray
         _CabProc.HorizontalAlignment = 1
         _CabProc.VerticalAlignment = 4
-        _CabProc.BackgroundColor = BaseColor.LIGHT_GRAY
+        _CabProc.BackgroundColor = BaseColor.LightGray
         _CabHabit.HorizontalAlignment = 1
         _CabHabit.VerticalAlignment = 4
-        _CabHabit.BackgroundColor = BaseColor.LIGHT_GRAY
+        _CabHabit.BackgroundColor = BaseColor.LightGray
         _CabResv.HorizontalAlignment = 1
         _CabResv.VerticalAlignment = 4
-        _CabResv.BackgroundColor = BaseColor.LIGHT_GRAY
+        _CabResv.BackgroundColor = BaseColor.LightGray
         _CabGrupo.HorizontalAlignment = 1
         _CabGrupo.VerticalAlignment = 4
-        _CabGrupo.BackgroundColor = BaseColor.LIGHT_GRAY
+        _CabGrupo.BackgroundColor = BaseColor.LightGray
         _CabHora.HorizontalAlignment = 1
         _CabHora.VerticalAlignment = 4
-        _CabHora.BackgroundColor = BaseColor.LIGHT_GRAY
+        _CabHora.BackgroundColor = BaseColor.LightGray
         _CabComedor.HorizontalAlignment = 1
         _CabComedor.VerticalAlignment = 4
-        _CabComedor.BackgroundColor = BaseColor.LIGHT_GRAY
+        _CabComedor.BackgroundColor = BaseColor.LightGray
         _CabObserv.HorizontalAlignment = 1
         _CabObserv.VerticalAlignment = 4
-        _CabObserv.BackgroundColor = BaseColor.LIGHT_GRAY
+        _CabObserv.BackgroundColor = BaseColor.LightGray
         _pdftable.AddCell(_CabOK)
         _pdftable.AddCell(_CabMesa)
         _pdftable.AddCell(_CabPax)

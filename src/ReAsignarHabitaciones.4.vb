@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Drawing.Printing
 Imports System.Runtime.InteropServices
-Imports System.Windows.Forms.ComboBox
 
 
 Partial Public Class ReAsignarHabitaciones

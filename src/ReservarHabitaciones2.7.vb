@@ -1,6 +1,5 @@
 Imports System.Net.Mime.MediaTypeNames
 Imports System.Windows.Forms
-Imports System.Windows.Forms.ComboBox
 Imports System.Windows.Forms.Control
 
 Partial Public Class ReservarHabitaciones2
