@@ -313,9 +313,9 @@ CREATE TABLE dbo.EXTRASRESERVA (
     ARFECHAACCION date,
     AROBSERVACION nvarchar(max),
     ARIVA int,
-    ARPREFACTURADA int,
+    ARPREFACTURADA int DEFAULT 0,
     ARCHECKOUT nvarchar(1),
-    ARLISTADO int,
+    ARLISTADO int DEFAULT 0,
     ARTIPOSERVICIO nvarchar(50)
 );
 GO
