@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 Public Class ControlReservasHabit
     Inherits ControlReservas
 
-    Private Const NombreCliente As String = "rtrim(isnull(USNOMBRE,'')) + ' ' + rtrim(isnull(USAPELLIDO1,'')) + ' ' + rtrim(isnull(USAPELLIDO2,''))"
+    Private Const NombreCliente As String = "rtrim(rtrim(isnull(USNOMBRE,'')) + ' ' + rtrim(isnull(USAPELLIDO1,'')) + ' ' + isnull(USAPELLIDO2,''))"
 
     Public Sub New()
         Name = "ControlReservasHabit"

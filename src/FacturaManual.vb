@@ -25,10 +25,10 @@ Public Class FacturaManual
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
             Exit Sub
         End If
-        Dim cmd As New SqlCommand("SELECT top 50 USID,CASE WHEN usempresa IS NULL OR usempresa = '' THEN rtrim(isnull(USNOMBRE,'')) + ' ' + rtrim(isnull(USAPELLIDO1,'')) + ' ' + rtrim(isnull(USAPELLIDO2,'')) ELSE usempresa END AS nombre,
+        Dim cmd As New SqlCommand("SELECT top 50 USID,CASE WHEN usempresa IS NULL OR usempresa = '' THEN rtrim(rtrim(isnull(USNOMBRE,'')) + ' ' + rtrim(isnull(USAPELLIDO1,'')) + ' ' + isnull(USAPELLIDO2,'')) ELSE usempresa END AS nombre,
         USDNI,USDIRECCION,rtrim(isnull(USCP,'')) + ' ' + rtrim(isnull(USMUNICIPIO,'')) + ' ' + rtrim(isnull(USPROVINCIA,'')) as loca
         FROM SHERCOGESTIONHOTEL.dbo.CLIENTES
-        where rtrim(isnull(USNOMBRE,'')) + ' ' + rtrim(isnull(USAPELLIDO1,'')) + ' ' + rtrim(isnull(USAPELLIDO2,'')) like '%' + @nombre + '%'
+        where rtrim(rtrim(isnull(USNOMBRE,'')) + ' ' + rtrim(isnull(USAPELLIDO1,'')) + ' ' + isnull(USAPELLIDO2,'')) like '%' + @nombre + '%'
         or USEMPRESA like '%' + @nombre + '%' or USDNI like '%' + @nombre + '%'
         ORDER BY nombre", conex)
         cmd.Parameters.AddWithValue("@nombre", texto.Trim)

@@ -16,7 +16,7 @@ Public Class ListadoPuerta
             Exit Sub
         End If
         ' A reservation stays the nights from RESFECHAINI to the night before RESFECHAFIN.
-        Dim cmd As New SqlCommand("SELECT RESPAX AS PAX,rtrim(isnull(USNOMBRE,'')) + ' ' + rtrim(isnull(USAPELLIDO1,'')) + ' ' + rtrim(isnull(USAPELLIDO2,'')) AS RESRNOMBRECOMPLETO,
+        Dim cmd As New SqlCommand("SELECT RESPAX AS PAX,rtrim(rtrim(isnull(USNOMBRE,'')) + ' ' + rtrim(isnull(USAPELLIDO1,'')) + ' ' + isnull(USAPELLIDO2,'')) AS RESRNOMBRECOMPLETO,
         'Habitaciones' AS donde,RESFECHAINI AS Desde,RESFECHAFIN AS Hasta
         FROM SHERCOGESTIONHOTEL.dbo.RESERVAS
         inner join CLIENTESRESERVA on USID = RESIDCLIENTE
