@@ -36,7 +36,8 @@ Public Class EnvioListadoGC
         FolderBrowserDialogenv.ShowNewFolderButton = True
         If FolderBrowserDialogenv.ShowDialog() <> DialogResult.OK Then Exit Sub
 
-        Dim xml As New XmlDocument
+        ' Saved as built, without indentation, so an empty value stays an empty element.
+        Dim xml As New XmlDocument With {.PreserveWhitespace = True}
         xml.AppendChild(xml.CreateXmlDeclaration("1.0", "UTF-8", Nothing))
         Dim raiz As XmlElement = xml.CreateElement("comunicacion")
         xml.AppendChild(raiz)
