@@ -1074,4 +1074,14 @@ Public Class ConfigHabitaciones
             End If
         End If
     End Sub
+
+    ' Menú "Cerrar formulario" del botón de arriba en Principal: cierra la pantalla.
+    Public Sub CierraTabla(sender As Object, e As EventArgs)
+        Me.Close()
+    End Sub
+
+    ' Botón de arriba en Principal: trae la pantalla al frente.
+    Public Sub PonMenuContextual2(sender As Object, e As EventArgs)
+        Me.BringToFront()
+    End Sub
 End Class

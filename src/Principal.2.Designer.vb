@@ -48,4 +48,6 @@ Partial Class Principal
     Friend WithEvents FacturarToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ControlCierresToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents FACTURToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MivinexToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SymeviaToolStripMenuItem As ToolStripMenuItem
 End Class

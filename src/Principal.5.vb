@@ -741,4 +741,9 @@ Partial Public Class Principal
 
         Me.Cursor = Cursors.Default
     End Sub
+
+    ' Pulsar el botón de arriba trae su formulario al frente del panel.
+    Private Sub BotonArriba_Click(formu As Form)
+        formu.BringToFront()
+    End Sub
 End Class

@@ -412,4 +412,17 @@ fuera:
 
     End Sub
 
+    ' Los otros tres paneles de camarotes hacen lo mismo que el primero.
+    Private Sub botonHabitacionPanel2barco2_Click(sender As Object, e As EventArgs)
+        botonHabitacionPanel2barco1_Click(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2barco3_Click(sender As Object, e As EventArgs)
+        botonHabitacionPanel2barco1_Click(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2barco4_Click(sender As Object, e As EventArgs)
+        botonHabitacionPanel2barco1_Click(sender, e)
+    End Sub
+
 End Class

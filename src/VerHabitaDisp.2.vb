@@ -78,4 +78,102 @@ Partial Public Class VerHabitaDisp
         Next
     End Sub
 
+    ' Botones de habitación: como en los otros planos, el texto del botón es el número de la
+    ' habitación, que VerHabitacion lee de LasVariables.
+    Private Sub VerHabitacionDelBoton(sender As Object, e As EventArgs)
+        LasVariables.VerHabitaNum = sender.text
+
+        VerHabitacion.ShowDialog()
+    End Sub
+
+    Private Sub botonHabitacionPanel1arriba1_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel1arriba2_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel1dchlat_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel1izqlat_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel1iqzabaj_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel1iqzabaj2_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel1dchabaj2_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel1dchabaj_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2arriba1_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2arriba2_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2dchlat_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2izqlat_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2dchabaj_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2iqzabaj_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2abajoextraiqz_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2abajoextradch_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2barco1_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2barco2_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2barco3_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    Private Sub botonHabitacionPanel2barco4_Click(sender As Object, e As EventArgs)
+        VerHabitacionDelBoton(sender, e)
+    End Sub
+
+    ' Las casillas de habitación de este plano están ocultas y la pantalla no tiene rejilla de
+    ' reserva: solo se guarda el número de la habitación, como hacen los otros planos.
+    Private Sub CheckBoxPlanta1_Click(sender As Object, e As EventArgs)
+        LasVariables.VerHabitaNum = Mid(sender.name, 10, 3)
+    End Sub
+
+    Private Sub CheckBoxPlanta2_Click(sender As Object, e As EventArgs)
+        CheckBoxPlanta1_Click(sender, e)
+    End Sub
+
 End Class
