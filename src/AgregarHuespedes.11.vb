@@ -169,8 +169,8 @@ Partial Public Class AgregarHuespedes
                             ' text. The comparison is exact, so spacing and case in the cell
                             ' matter.
                             Dim ElDni As String = CompruebaDNI(objExcel.Worksheets.Item("hoja1").cells(fila, 7).value)
-                            Dim dnicontrol As String = objExcel.Worksheets.Item("hoja1").cells(fila, 7).value
-                            If ElDni <> dnicontrol Then
+                            Dim DniExcel As String = objExcel.Worksheets.Item("hoja1").cells(fila, 7).value
+                            If ElDni <> DniExcel Then
                                 stringerrores = stringerrores & "En la linea " & fila & " el DNI/NIE " & objExcel.Worksheets.Item("hoja1").cells(fila, 7).value & " no es correcto" & vbLf
                                 arregloerrores(contestoerr) = "En la linea " & fila & " el DNI/NIE " & objExcel.Worksheets.Item("hoja1").cells(fila, 7).value & " no es correcto"
                                 Dim obj As New TError
