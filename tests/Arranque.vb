@@ -1,0 +1,15 @@
+''' <summary>
+''' Before any test: with SELBEVEL_SQL_PORT set, the program's connection strings (the globals and the LAN setting that
+''' the login takes over) point at the SQL Server stand-in on that port instead of 1433, so several runs can share a machine.
+''' </summary>
+<SetUpFixture>
+Public Class Arranque
+    <OneTimeSetUp>
+    Public Sub Preparar()
+        Dim puerto = Environment.GetEnvironmentVariable("SELBEVEL_SQL_PORT")
+        If String.IsNullOrEmpty(puerto) Then Return
+        CadenaConexionPrivaviaH = CadenaConexionPrivaviaH.Replace("127.0.0.1,1433", "127.0.0.1," & puerto)
+        CadenaConexionShercohr = CadenaConexionShercohr.Replace("127.0.0.1,1433", "127.0.0.1," & puerto)
+        Global.SelbeVel.My.MySettings.Default("CadenaConexionLan") = Global.SelbeVel.My.MySettings.Default.CadenaConexionLan.Replace("127.0.0.1,1433", "127.0.0.1," & puerto)
+    End Sub
+End Class
