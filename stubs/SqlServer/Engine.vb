@@ -265,7 +265,7 @@ Public Class Session
 
     Public Sub BeginTran()
         If TranDepth = 0 Then
-            Raw("BEGIN")
+            Raw("BEGIN IMMEDIATE")
             TranId += 1
         End If
         TranDepth += 1
@@ -334,7 +334,7 @@ Public Class Session
             Console.Error.WriteLine($"schema {db}.sql: {ex.Message}")
             Return 1
         End Try
-        Raw("BEGIN")
+        BeginTran()
         For Each b In script.Batches
             Dim ctx As New ExecCtx With {.Vars = New Dictionary(Of String, VarVal)(StringComparer.OrdinalIgnoreCase), .Outs = New List(Of Object)}
             For Each st In b.Statements
@@ -347,7 +347,9 @@ Public Class Session
                 End Try
             Next
         Next
-        Raw("COMMIT")
+        While TranDepth > 0
+            CommitTran()
+        End While
         CurrentDb = LoginDb
         Return failures
     End Function
@@ -376,6 +378,7 @@ Public Class Session
                 ElseIf i < args.Count AndAlso args(i).Key Is Nothing Then
                     arg = args(i).Value
                 End If
+                If arg IsNot Nothing AndAlso arg.Missing Then arg = Nothing
                 Dim value As Object = Nothing
                 If arg IsNot Nothing Then
                     If Not TryTo(ToSqlite(arg.Value, arg.T), t, value) Then Throw New SqlFail(8114, $"Error converting data type {arg.T} to {t}.")
@@ -406,6 +409,7 @@ Public Class Session
         c.CommandTimeout = 60
         For Each n In used
             Dim v = ctx.Vars(n)
+            If v.Missing Then Throw New SqlFail(8178, $"The parameterized query expects the parameter '@{n}', which was not supplied.")
             c.Parameters.AddWithValue("@" & n, ToSqlite(v.Value, v.T))
         Next
         If Verbose Then Console.WriteLine("  sqlite: " & sql)

@@ -311,7 +311,8 @@ Public Module SvFunctions
                                 Dim d = NeedDate(v)
                                 Return Iso(d, S(a, 1) = "date")
                             End Function)
-        Fn(conn, "sv_num", Function(a) ToNumberOrSame(Arg(a, 0)))
+        ' numeric text as a number; empty text is 0, as SQL Server converts '' to int
+        Fn(conn, "sv_num", Function(a) If(TypeOf Arg(a, 0) Is String AndAlso DirectCast(a(0), String).Trim() = "", CObj(0L), ToNumberOrSame(Arg(a, 0))))
         Fn(conn, "sv_plus", Function(a) Plus(Arg(a, 0), Arg(a, 1)))
         Fn(conn, "sv_conv", Function(a) ConvTarget(Arg(a, 0), S(a, 1), If(a.Length > 2 AndAlso Not IsNullish(a(2)), Convert.ToInt64(a(2)), 0L)))
         Fn(conn, "sv_tostr", Function(a) SqlText(Arg(a, 0), S(a, 1), If(a.Length > 2 AndAlso Not IsNullish(a(2)), Convert.ToInt64(a(2)), -1L)))
@@ -405,6 +406,11 @@ Public Module SvFunctions
                                Dim t = Math.Round(ToDouble(a(0)), dec, MidpointRounding.AwayFromZero).ToString("F" & dec.ToString(Inv), Inv)
                                Return If(t.Length > len, New String("*"c, len), t.PadLeft(len))
                            End Function)
+        Fn(conn, "sv_divisor", Function(a)
+                                   Dim v = Arg(a, 0)
+                                   If v IsNot Nothing AndAlso Not TypeOf v Is String AndAlso Convert.ToDouble(v, Inv) = 0 Then Throw Fail(8134, "Divide by zero error encountered.")
+                                   Return v
+                               End Function)
         Fn(conn, "sv_fail", Function(a)
                                 Throw Fail(CInt(ToDouble(a(0))), S(a, 1))
                             End Function, False)

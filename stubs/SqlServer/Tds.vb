@@ -276,8 +276,9 @@ Public Class TdsConnection
                 Dim nl = p(pos) : pos += 1
                 Dim pname = If(nl > 0, Encoding.Unicode.GetString(p, pos, nl * 2), Nothing)
                 pos += nl * 2
-                pos += 1 ' status
+                Dim status = p(pos) : pos += 1
                 Dim v = ReadParam(p, pos)
+                v.Missing = (status And &H2) <> 0
                 args.Add(New KeyValuePair(Of String, VarVal)(pname, v))
             End While
             Dim outs As List(Of Object)
@@ -293,7 +294,6 @@ Public Class TdsConnection
             Else
                 outs = New List(Of Object) From {New ErrorOut With {.Number = 2812, .Message = $"The SQL Server stand-in does not support system procedure id {procId}."}}
             End If
-            Dim last = pos >= p.Length OrElse pos + 1 >= p.Length
             WriteOutputs(o, outs, True)
             If pos < p.Length Then pos += 1 ' batch separator
         End While
@@ -595,7 +595,7 @@ Public Class TdsConnection
                 Else
                     Dim d = CDate(v)
                     Dim days = CInt((d.Date - New DateTime(1900, 1, 1)).TotalDays)
-                    Dim ticks = CUInt(Math.Round(d.TimeOfDay.TotalMilliseconds * 3 / 10))
+                    Dim ticks = CUInt(Math.Min(25919999, Math.Round(d.TimeOfDay.TotalMilliseconds * 3 / 10)))
                     o.U8(8) : o.I32(days) : o.U32(ticks)
                 End If
             Case TK.Date

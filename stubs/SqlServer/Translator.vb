@@ -174,7 +174,7 @@ Public Class Translator
         Dim tgt = TryCast(spec.Target, NamedTableReference)
         If tgt Is Nothing Then Throw Unsupported("this UPDATE target")
         Dim sc As New Scope(Nothing)
-        Dim ti As TableInfo, tgtRef As String = Nothing, fromSql As String = Nothing
+        Dim ti As TableInfo = Nothing, tgtRef As String = Nothing, fromSql As String = Nothing
         If spec.FromClause Is Nothing Then
             ti = ResolveTable(tgt.SchemaObject)
             sc.Srcs.Add(TableSrc(ti, If(tgt.Alias?.Value, ti.Name)))
@@ -962,6 +962,11 @@ Public Class Translator
             Return New X("sv_dateadd('day', -(" & b.S & "), " & a.S & ")", a.T)
         End If
         Dim t = ArithType(op, If(a.T.Kind = TK.Str, b.T, a.T), If(b.T.Kind = TK.Str, a.T, b.T))
+        Dim constDivisor As Double
+        If (op = BinaryExpressionType.Divide OrElse op = BinaryExpressionType.Modulo) AndAlso
+            Not (Double.TryParse(b.S.Trim("("c, ")"c), Globalization.NumberStyles.Float, Inv, constDivisor) AndAlso constDivisor <> 0) Then
+            b = New X("sv_divisor(" & b.S & ")", b.T)
+        End If
         If op = BinaryExpressionType.Divide AndAlso (t.Kind = TK.Dec OrElse t.Kind = TK.Flt) Then
             Return New X("(CAST(" & a.S & " AS REAL) / " & b.S & ")", t)
         End If
@@ -972,17 +977,18 @@ Public Class Translator
         If a.Kind = TK.Flt OrElse b.Kind = TK.Flt Then Return SqlT.Flt
         If a.Kind = TK.Dec OrElse b.Kind = TK.Dec Then
             Dim x = a.AsDec(), y = b.AsDec()
+            Dim p, sc As Integer
             Select Case op
                 Case BinaryExpressionType.Multiply
-                    Return New SqlT(TK.Dec, 38, Math.Min(x.Scale + y.Scale, 12))
+                    p = x.Prec + y.Prec + 1 : sc = x.Scale + y.Scale
                 Case BinaryExpressionType.Divide
-                    Dim s = Math.Max(6, x.Scale + y.Prec + 1)
-                    Dim intDigits = x.Prec - x.Scale + y.Scale
-                    If intDigits + s > 38 Then s = Math.Max(6, 38 - intDigits)
-                    Return New SqlT(TK.Dec, 38, Math.Min(s, 12))
+                    sc = Math.Max(6, x.Scale + y.Prec + 1) : p = x.Prec - x.Scale + y.Scale + sc
                 Case Else
-                    Return New SqlT(TK.Dec, 38, Math.Max(x.Scale, y.Scale))
+                    sc = Math.Max(x.Scale, y.Scale) : p = Math.Max(x.Prec - x.Scale, y.Prec - y.Scale) + sc + 1
             End Select
+            ' SQL Server's rule when the precision passes 38: keep the integer digits, cut the scale (to 6 at least)
+            If p > 38 Then sc = Math.Max(Math.Min(sc, 6), sc - (p - 38)) : p = 38
+            Return New SqlT(TK.Dec, p, sc)
         End If
         If a.Kind = TK.BigInt OrElse b.Kind = TK.BigInt Then Return SqlT.BigInt
         If a.IsNumeric OrElse b.IsNumeric Then Return SqlT.Int
@@ -1273,7 +1279,6 @@ Public Class Translator
                     If TypeOf k Is UniqueConstraintDefinition AndAlso Not DirectCast(k, UniqueConstraintDefinition).IsPrimaryKey Then sb.Append(" UNIQUE")
                 Next
                 If c.DefaultConstraint IsNot Nothing Then
-                    Dim dt As SqlT = Nothing
                     Dim dv = ToTarget(Expr(c.DefaultConstraint.Expression, New Scope(Nothing)), t)
                     sb.Append(" DEFAULT (").Append(dv.S).Append(")")
                 End If

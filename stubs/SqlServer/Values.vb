@@ -117,6 +117,8 @@ End Class
 Public Class VarVal
     Public Value As Object
     Public T As SqlT
+    ''' <summary>Sent by the client as "default" (a parameter whose value is Nothing): not supplied.</summary>
+    Public Missing As Boolean
     Public Sub New(value As Object, t As SqlT)
         Me.Value = value : Me.T = t
     End Sub
