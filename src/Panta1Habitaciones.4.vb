@@ -79,7 +79,8 @@ Partial Public Class Panta1Habitaciones
     ''' handler rather than replacing one. If the designer also wires a button to the same method,
     ''' one click runs it twice and the dialog opens twice.
     ''' </summary>
-    Private Sub Panta1Habitaciones_Load(sender As Object, e As EventArgs)
+    Private Sub Panta1Habitaciones_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ConexionPrivaviaH = New SqlClient.SqlConnection(CadenaConexionPrivaviaH)
 
         ' This top group holds the odd numbers 117 to 149 except 133, which is listed with the
         ' even group below.
@@ -239,6 +240,7 @@ Partial Public Class Panta1Habitaciones
         AddHandler ButtonB18.Click, AddressOf botonHabitacionPanel2barco4_Click
         AddHandler ButtonB19.Click, AddressOf botonHabitacionPanel2barco4_Click
         AddHandler ButtonB20.Click, AddressOf botonHabitacionPanel2barco4_Click
+        CheckBoxverpla1.Checked = True
     End Sub
     ''' <summary>
     ''' This runs both for the panel's own Click, declared by Handles, and for each button attached
