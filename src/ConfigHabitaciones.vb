@@ -423,37 +423,7 @@ Public Class ConfigHabitaciones
         ' grabo los datos de la habitacion para cada fecha
         ' tabla7 contiene todas las fechas a partir del limite
         ' tablah contiene los datos de la habitacion
-        Dim i As Integer = tabla7.Rows.Count - 1
-        Dim j As Integer
-        Dim l As Integer
-        ' One FECHASCONPRECIO row is written per date per room row. tablah is filtered by the room
-        ' number, which the duplicate check has just made unique, so it normally holds one row.
-        ' With 400 dates from today on, this is 400 single inserts on one connection. An exception
-        ' from any insert leaves the rows already written in place.
-        For j = 0 To i
-            For l = 0 To tablah.Rows.Count - 1
-                ' The price comes from the row just inserted, not from the textbox, so it carries
-                ' whatever conversion the database applied. Convert.ToString and the implicit
-                ' conversion back to Decimal both use the current culture.
-                Dim precioforanea As Decimal = Convert.ToString(tablah.Rows(l)("HAPRECIO"))
-                Dim comandoHIs = "insert into [SHERCOGESTIONHOTEL].[dbo].FECHASCONPRECIO (FPFECHA,FPNUMHABIT,FPPRECIO ,[FPTIPOHAB] ,[FPTIPOCAMA]) 
-                values (@fecha,
-                @numhab,@param1,@tipohab,
-                @tipocama)"
-                Dim comandoHI = New SqlCommand(comandoHIs, ConexionPrivaviaH)
-                comandoHI.Parameters.AddWithValue("@fecha", Convert.ToString(tabla7.Rows(j)("dia")))
-                comandoHI.Parameters.AddWithValue("@numhab", Convert.ToString(tablah.Rows(l)("HANUMEROHAB")))
-                comandoHI.Parameters.AddWithValue("@tipohab", Convert.ToString(tablah.Rows(l)("HATIPOHABITACION")))
-                comandoHI.Parameters.AddWithValue("@tipocama", Convert.ToString(tablah.Rows(l)("HAIDCAMA")))
-                Dim adapterHI = New SqlDataAdapter(comandoHI)
-                Dim tablaHI = New DataTable
-                comandoHI.Parameters.AddWithValue("@param1", precioforanea)
-                adapterHI.Fill(tablaHI)
-            Next
-            ' The whole loop runs on the UI thread, so this lets the window repaint and handle
-            ' input between dates.
-            Application.DoEvents()
-        Next
+        GrabaFechasConPrecio(tabla7, tablah, ConexionPrivaviaH)
         Cursor = Cursors.Default
 
         ' Recupero las habitaciones para la tabla
@@ -549,6 +519,44 @@ Public Class ConfigHabitaciones
         TextBoxNOMHA.Text = ""
         TextBoxNUMHAB.Text = ""
         ConexionPrivaviaH.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Writes one FECHASCONPRECIO row per date in tabla7 (column dia) for each room in tablah
+    ''' (HANUMEROHAB, HAPRECIO, HATIPOHABITACION, HAIDCAMA). Creafechas uses it too.
+    ''' </summary>
+    Friend Shared Sub GrabaFechasConPrecio(tabla7 As DataTable, tablah As DataTable, ConexionPrivaviaH As SqlConnection)
+        Dim i As Integer = tabla7.Rows.Count - 1
+        Dim j As Integer
+        Dim l As Integer
+        ' One FECHASCONPRECIO row is written per date per room row. tablah is filtered by the room
+        ' number, which the duplicate check has just made unique, so it normally holds one row.
+        ' With 400 dates from today on, this is 400 single inserts on one connection. An exception
+        ' from any insert leaves the rows already written in place.
+        For j = 0 To i
+            For l = 0 To tablah.Rows.Count - 1
+                ' The price comes from the row just inserted, not from the textbox, so it carries
+                ' whatever conversion the database applied. Convert.ToString and the implicit
+                ' conversion back to Decimal both use the current culture.
+                Dim precioforanea As Decimal = Convert.ToString(tablah.Rows(l)("HAPRECIO"))
+                Dim comandoHIs = "insert into [SHERCOGESTIONHOTEL].[dbo].FECHASCONPRECIO (FPFECHA,FPNUMHABIT,FPPRECIO ,[FPTIPOHAB] ,[FPTIPOCAMA]) 
+                values (@fecha,
+                @numhab,@param1,@tipohab,
+                @tipocama)"
+                Dim comandoHI = New SqlCommand(comandoHIs, ConexionPrivaviaH)
+                comandoHI.Parameters.AddWithValue("@fecha", Convert.ToString(tabla7.Rows(j)("dia")))
+                comandoHI.Parameters.AddWithValue("@numhab", Convert.ToString(tablah.Rows(l)("HANUMEROHAB")))
+                comandoHI.Parameters.AddWithValue("@tipohab", Convert.ToString(tablah.Rows(l)("HATIPOHABITACION")))
+                comandoHI.Parameters.AddWithValue("@tipocama", Convert.ToString(tablah.Rows(l)("HAIDCAMA")))
+                Dim adapterHI = New SqlDataAdapter(comandoHI)
+                Dim tablaHI = New DataTable
+                comandoHI.Parameters.AddWithValue("@param1", precioforanea)
+                adapterHI.Fill(tablaHI)
+            Next
+            ' The whole loop runs on the UI thread, so this lets the window repaint and handle
+            ' input between dates.
+            Application.DoEvents()
+        Next
     End Sub
 
     ''' <summary>

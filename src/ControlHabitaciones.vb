@@ -624,6 +624,7 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
     Private Sub PictureBoxchpdf_Click(sender As Object, e As EventArgs) Handles PictureBoxchpdf.Click
         Dim FechadiaSiguiente As String
         FechadiaSiguiente = Mid(DateTimePickerconhab.Value.AddDays(1).ToString("dd/MM/yyyy"), 1, 10)
+        cuantosmañana = ControlPrevision.TotalDia(FechadiaSiguiente)
 
 
         Cursor = Cursors.WaitCursor
