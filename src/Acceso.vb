@@ -8,6 +8,8 @@ Public Class Acceso
         Dim myVersion As Version = myAssembly.GetName().Version
         LabelVserion.Text = myVersion.ToString
         VERSIONsght = myVersion.ToString
+        VERSIONsghtv = myVersion.ToString(3)
+        VERSIONsghtr = CStr(myVersion.Revision)
 
         strHostName = System.Net.Dns.GetHostName()
         strIPAddress = System.Net.Dns.GetHostByName(strHostName).AddressList(0).ToString

@@ -81,8 +81,8 @@ Partial Public Class Principal
         Next
     End Sub
 
-    Private Sub NuevaToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        Dim NuevoForm = New ReservarHabitaciones
+    Private Sub NuevaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NuevaToolStripMenuItem.Click
+        Dim NuevoForm = New Panta1Habitaciones
         If VerFormAbierto("Panta1Habitaciones") = True Then
             MsgBox("Ya esta abierto este formulario", MsgBoxStyle.Information)
         Else
@@ -97,11 +97,11 @@ Partial Public Class Principal
             'Vamos a poner el botonera con submenu.....
 
             'Botonera
-            NomForm = ReservarHabitaciones.Text
+            NomForm = NuevoForm.Text
             BotonArriba = New Button
             BotonArriba.AutoSize = True
             BotonArriba.Text = NomForm
-            BotonArriba.Name = "ReservarHabitaciones"
+            BotonArriba.Name = "Panta1Habitaciones"
             BotonArriba.Parent = FlowLayoutBotones
             BotonArriba.Dock = DockStyle.Left
             BotonArriba.Font = New Font("Comic Sans MS", 12)
@@ -109,12 +109,12 @@ Partial Public Class Principal
             menuboton = New ContextMenuStrip
             menuboton.Items.Add("Cerrar formulario")
             BotonArriba.ContextMenuStrip = menuboton
-            ' As above, this must equal the button Name "ReservarHabitaciones" for cierrame to
+            ' As above, this must equal the button Name "Panta1Habitaciones" for cierrame to
             ' find the button.
             menuboton.Name = NuevoForm.Name
             FlowLayoutBotones.Controls.Add(BotonArriba)
-            AddHandler menuboton.Click, AddressOf NuevoForm.ReservarHabitaciones_Paint
-            AddHandler BotonArriba.Click, AddressOf NuevoForm.PonMenuContextual2
+            AddHandler menuboton.Click, AddressOf NuevoForm.Close
+            AddHandler BotonArriba.Click, AddressOf NuevoForm.BringToFront
             AddHandler menuboton.Click, AddressOf cierrame
             Cursor = Cursors.Default
         End If

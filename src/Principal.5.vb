@@ -602,7 +602,7 @@ Partial Public Class Principal
     ''' Same steps for BloquearPagWeb. Its name differs from BloquearWebvb, so the two screens can
     ''' be open at the same time.
     ''' </summary>
-    Private Sub BolqueoWebToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BolqueoWebToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BolqueoWebToolStripMenuItem.Click
 
         Dim formu As New BloquearPagWeb
 

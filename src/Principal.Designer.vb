@@ -86,6 +86,15 @@ Partial Class Principal
         Me.UsuariosToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.BloqueoHabitacionesEnLaWebToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HospedadosPorDiasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.VerHabitaDispToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NuevaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ListadoHabitacionesOcupadasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FacturarSalonesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.GestionReservas2ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ReservarHabitaciones3ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ReservarPorTipoHabToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ReservasWebToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BolqueoWebToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuStrip1.SuspendLayout()
         Me.Panel1.SuspendLayout()
         Me.Panel3.SuspendLayout()
@@ -106,7 +115,7 @@ Partial Class Principal
         '
         'ReservasToolStripMenuItem
         '
-        Me.ReservasToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NuevaReservaToolStripMenuItem, Me.GestiónDeReservasToolStripMenuItem, Me.ReservaRestauranteToolStripMenuItem, Me.GraficoDeOcupaciónPorMesesToolStripMenuItem, Me.LiberarHabitacionesToolStripMenuItem, Me.CierreDiarioToolStripMenuItem, Me.CuadranteOcupaciónToolStripMenuItem1, Me.BlogToolStripMenuItem, Me.SalonesToolStripMenuItem})
+        Me.ReservasToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NuevaReservaToolStripMenuItem, Me.GestiónDeReservasToolStripMenuItem, Me.ReservaRestauranteToolStripMenuItem, Me.GraficoDeOcupaciónPorMesesToolStripMenuItem, Me.VerHabitaDispToolStripMenuItem, Me.LiberarHabitacionesToolStripMenuItem, Me.CierreDiarioToolStripMenuItem, Me.CuadranteOcupaciónToolStripMenuItem1, Me.BlogToolStripMenuItem, Me.SalonesToolStripMenuItem})
         Me.ReservasToolStripMenuItem.ForeColor = System.Drawing.Color.Black
         Me.ReservasToolStripMenuItem.Name = "ReservasToolStripMenuItem"
         Me.ReservasToolStripMenuItem.Size = New System.Drawing.Size(87, 20)
@@ -187,7 +196,7 @@ Partial Class Principal
         '
         'ControlToolStripMenuItem
         '
-        Me.ControlToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AccesoToolStripMenuItem, Me.ControlDíaToolStripMenuItem, Me.ControlCierresToolStripMenuItem, Me.CuadrantesToolStripMenuItem, Me.ExtrasToolStripMenuItem, Me.HabitacionesToolStripMenuItem, Me.HospedadosPorDiasToolStripMenuItem, Me.ClientesToolStripMenuItem, Me.MantenimientoToolStripMenuItem, Me.MenusToolStripMenuItem, Me.TotalDisponibilidadToolStripMenuItem})
+        Me.ControlToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AccesoToolStripMenuItem, Me.ControlDíaToolStripMenuItem, Me.ControlCierresToolStripMenuItem, Me.CuadrantesToolStripMenuItem, Me.ExtrasToolStripMenuItem, Me.HabitacionesToolStripMenuItem, Me.NuevaToolStripMenuItem, Me.HospedadosPorDiasToolStripMenuItem, Me.ClientesToolStripMenuItem, Me.MantenimientoToolStripMenuItem, Me.MenusToolStripMenuItem, Me.TotalDisponibilidadToolStripMenuItem})
         Me.ControlToolStripMenuItem.Name = "ControlToolStripMenuItem"
         Me.ControlToolStripMenuItem.Size = New System.Drawing.Size(69, 20)
         Me.ControlToolStripMenuItem.Text = "Control"
@@ -350,7 +359,7 @@ Partial Class Principal
         '
         'ListadosToolStripMenuItem
         '
-        Me.ListadosToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ListadoPuertaToolStripMenuItem, Me.CrearFicheroGuardiaCivilToolStripMenuItem, Me.PaseManualToolStripMenuItem})
+        Me.ListadosToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ListadoPuertaToolStripMenuItem, Me.ListadoHabitacionesOcupadasToolStripMenuItem, Me.CrearFicheroGuardiaCivilToolStripMenuItem, Me.PaseManualToolStripMenuItem})
         Me.ListadosToolStripMenuItem.Name = "ListadosToolStripMenuItem"
         Me.ListadosToolStripMenuItem.Size = New System.Drawing.Size(79, 20)
         Me.ListadosToolStripMenuItem.Text = "Listados"
@@ -375,7 +384,7 @@ Partial Class Principal
         '
         'FacturasToolStripMenuItem
         '
-        Me.FacturasToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ControlFacturasToolStripMenuItem, Me.ControlFacturasGestoriaToolStripMenuItem, Me.ControlFacturasRectificativasToolStripMenuItem, Me.FacturarToolStripMenuItem, Me.FacturaManualToolStripMenuItem1, Me.FACTURToolStripMenuItem})
+        Me.FacturasToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ControlFacturasToolStripMenuItem, Me.ControlFacturasGestoriaToolStripMenuItem, Me.ControlFacturasRectificativasToolStripMenuItem, Me.FacturarToolStripMenuItem, Me.FacturarSalonesToolStripMenuItem, Me.FacturaManualToolStripMenuItem1, Me.FACTURToolStripMenuItem})
         Me.FacturasToolStripMenuItem.Name = "FacturasToolStripMenuItem"
         Me.FacturasToolStripMenuItem.Size = New System.Drawing.Size(80, 20)
         Me.FacturasToolStripMenuItem.Text = "Facturas"
@@ -422,7 +431,7 @@ Partial Class Principal
         '
         'DesarolloToolStripMenuItem
         '
-        Me.DesarolloToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FechasToolStripMenuItem})
+        Me.DesarolloToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FechasToolStripMenuItem, Me.GestionReservas2ToolStripMenuItem, Me.ReservarHabitaciones3ToolStripMenuItem, Me.ReservarPorTipoHabToolStripMenuItem, Me.ReservasWebToolStripMenuItem})
         Me.DesarolloToolStripMenuItem.Name = "DesarolloToolStripMenuItem"
         Me.DesarolloToolStripMenuItem.Size = New System.Drawing.Size(86, 20)
         Me.DesarolloToolStripMenuItem.Text = "desarollo"
@@ -570,7 +579,7 @@ Partial Class Principal
         '
         'CofiguraciónToolStripMenuItem
         '
-        Me.CofiguraciónToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CambiarPreciosToolStripMenuItem, Me.HabitacionesToolStripMenuItem2, Me.LimiteRestauranteToolStripMenuItem, Me.ListadoGuardiaCivilToolStripMenuItem, Me.MenusToolStripMenuItem1, Me.UsuariosToolStripMenuItem1, Me.BloqueoHabitacionesEnLaWebToolStripMenuItem})
+        Me.CofiguraciónToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CambiarPreciosToolStripMenuItem, Me.HabitacionesToolStripMenuItem2, Me.LimiteRestauranteToolStripMenuItem, Me.ListadoGuardiaCivilToolStripMenuItem, Me.MenusToolStripMenuItem1, Me.UsuariosToolStripMenuItem1, Me.BloqueoHabitacionesEnLaWebToolStripMenuItem, Me.BolqueoWebToolStripMenuItem})
         Me.CofiguraciónToolStripMenuItem.Image = My.Resources.Resources.unnamed
         Me.CofiguraciónToolStripMenuItem.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.CofiguraciónToolStripMenuItem.Name = "CofiguraciónToolStripMenuItem"
@@ -639,6 +648,60 @@ Partial Class Principal
         Me.HospedadosPorDiasToolStripMenuItem.Name = "HospedadosPorDiasToolStripMenuItem"
         Me.HospedadosPorDiasToolStripMenuItem.Size = New System.Drawing.Size(227, 22)
         Me.HospedadosPorDiasToolStripMenuItem.Text = "Hospedados por dias"
+        '
+        'VerHabitaDispToolStripMenuItem
+        '
+        Me.VerHabitaDispToolStripMenuItem.Name = "VerHabitaDispToolStripMenuItem"
+        Me.VerHabitaDispToolStripMenuItem.Size = New System.Drawing.Size(301, 22)
+        Me.VerHabitaDispToolStripMenuItem.Text = "Ver habitaciones disponibles"
+        '
+        'NuevaToolStripMenuItem
+        '
+        Me.NuevaToolStripMenuItem.Name = "NuevaToolStripMenuItem"
+        Me.NuevaToolStripMenuItem.Size = New System.Drawing.Size(227, 22)
+        Me.NuevaToolStripMenuItem.Text = "Estado habitaciones"
+        '
+        'ListadoHabitacionesOcupadasToolStripMenuItem
+        '
+        Me.ListadoHabitacionesOcupadasToolStripMenuItem.Name = "ListadoHabitacionesOcupadasToolStripMenuItem"
+        Me.ListadoHabitacionesOcupadasToolStripMenuItem.Size = New System.Drawing.Size(258, 22)
+        Me.ListadoHabitacionesOcupadasToolStripMenuItem.Text = "Habitaciones ocupadas"
+        '
+        'FacturarSalonesToolStripMenuItem
+        '
+        Me.FacturarSalonesToolStripMenuItem.Name = "FacturarSalonesToolStripMenuItem"
+        Me.FacturarSalonesToolStripMenuItem.Size = New System.Drawing.Size(287, 22)
+        Me.FacturarSalonesToolStripMenuItem.Text = "Facturar salones"
+        '
+        'GestionReservas2ToolStripMenuItem
+        '
+        Me.GestionReservas2ToolStripMenuItem.Name = "GestionReservas2ToolStripMenuItem"
+        Me.GestionReservas2ToolStripMenuItem.Size = New System.Drawing.Size(260, 22)
+        Me.GestionReservas2ToolStripMenuItem.Text = "Gestión reservas2"
+        '
+        'ReservarHabitaciones3ToolStripMenuItem
+        '
+        Me.ReservarHabitaciones3ToolStripMenuItem.Name = "ReservarHabitaciones3ToolStripMenuItem"
+        Me.ReservarHabitaciones3ToolStripMenuItem.Size = New System.Drawing.Size(260, 22)
+        Me.ReservarHabitaciones3ToolStripMenuItem.Text = "Reservar habitaciones"
+        '
+        'ReservarPorTipoHabToolStripMenuItem
+        '
+        Me.ReservarPorTipoHabToolStripMenuItem.Name = "ReservarPorTipoHabToolStripMenuItem"
+        Me.ReservarPorTipoHabToolStripMenuItem.Size = New System.Drawing.Size(260, 22)
+        Me.ReservarPorTipoHabToolStripMenuItem.Text = "Reservar por tipo habitación"
+        '
+        'ReservasWebToolStripMenuItem
+        '
+        Me.ReservasWebToolStripMenuItem.Name = "ReservasWebToolStripMenuItem"
+        Me.ReservasWebToolStripMenuItem.Size = New System.Drawing.Size(260, 22)
+        Me.ReservasWebToolStripMenuItem.Text = "Reservas web"
+        '
+        'BolqueoWebToolStripMenuItem
+        '
+        Me.BolqueoWebToolStripMenuItem.Name = "BolqueoWebToolStripMenuItem"
+        Me.BolqueoWebToolStripMenuItem.Size = New System.Drawing.Size(300, 22)
+        Me.BolqueoWebToolStripMenuItem.Text = "Bloqueo web"
         '
         'Principal
         '

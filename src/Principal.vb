@@ -40,6 +40,15 @@ Partial Public Class Principal
     Friend WithEvents BloqueoHabitacionesEnLaWebToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents TotalDisponibilidadToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents HospedadosPorDiasToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents VerHabitaDispToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NuevaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ListadoHabitacionesOcupadasToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FacturarSalonesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GestionReservas2ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ReservarHabitaciones3ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ReservarPorTipoHabToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ReservasWebToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BolqueoWebToolStripMenuItem As ToolStripMenuItem
 
     ''' <summary>
     ''' Dim at class level makes these Private to this form, unlike the Friend controls above.
