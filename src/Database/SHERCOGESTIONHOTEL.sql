@@ -439,6 +439,35 @@ CREATE TABLE dbo.LOGINWEB (
 );
 GO
 
+-- Maintenance tasks of Control › Mantenimiento (ControlBloqueadas). MAESTADO: 0 new, 1 in progress,
+-- 2 resolved; MABLOQUEA 1 when the task blocked its room (HABITACIONES.HABLOQUEADA).
+CREATE TABLE dbo.MANTENIMIENTO (
+    MAID INT IDENTITY(1,1) PRIMARY KEY,
+    MAFECHA datetime,
+    MAEMPLEADO int,
+    MAESTANCIA int,
+    MAHABITACION nvarchar(10),
+    MAASIGNADO int,
+    MAACCION nvarchar(50),
+    MADETALLE nvarchar(max),
+    MAIMAGEN nvarchar(200),
+    MABLOQUEA int,
+    MAESTADO int,
+    MAFECHARESUELTA datetime
+);
+GO
+
+-- Follow-ups of a maintenance task.
+CREATE TABLE dbo.MANTENIMIENTOSEG (
+    MSID INT IDENTITY(1,1) PRIMARY KEY,
+    MSIDTAREA int,
+    MSFECHA datetime,
+    MSEMPLEADO int,
+    MSTEXTO nvarchar(max),
+    MSIMAGEN nvarchar(200)
+);
+GO
+
 CREATE TABLE dbo.MUNICIPIOS (
     MPCODPROV int,
     MPCODMUCIP int,
