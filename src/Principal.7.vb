@@ -41,7 +41,7 @@ Partial Public Class Principal
     ''' The steps every menu handler takes: one copy of the screen, docked in PanelContenedor, with
     ''' its button in FlowLayoutBotones; the button brings it to the front and its menu closes it.
     ''' </summary>
-    Private Sub AbrirEnPanel(formu As Form)
+    Friend Sub AbrirEnPanel(formu As Form)
         If VerFormAbierto(formu.Name) Then
             MsgBox("Ya esta abierto este formulario", MsgBoxStyle.Information)
             Exit Sub
