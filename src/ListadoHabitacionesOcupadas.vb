@@ -5,11 +5,21 @@
 Public Class ListadoHabitacionesOcupadas
 
     Private Sub ListadoHabitacionesOcupadas_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' The month names are the ones PictureBox2_Click matches.
+        ComboBox7mes.Items.Clear()
+        ComboBox7mes.Items.AddRange({"ENERO", "FEBRERO", "MARZO", "ABRIL", "MAYO", "JUNIO", "JULIO", "AGOSTO", "SEPTIEMBRE", "OCTUBRE", "NOVIEMBRE", "DICIEMBRE"})
+        ComboBox7mes.SelectedIndex = Date.Today.Month - 1
+        ComboBox5ano.Items.Clear()
+        For ano = Date.Today.Year - 3 To Date.Today.Year + 1
+            ComboBox5ano.Items.Add(CStr(ano))
+        Next
+        ComboBox5ano.Text = CStr(Date.Today.Year)
     End Sub
 
     ''' <summary>
-    ''' Builds a filter fragment from the year and month boxes. For "MARZO", Q1 becomes "3" and "
-    ''' AND MONTH(fechainicio) = '3'" is appended after the year clause.
+    ''' Lists the rooms whose guests entered in the chosen month and year. The filter fragment comes
+    ''' from the year and month boxes: for "MARZO", Q1 becomes "3" and " AND MONTH(fechainicio) =
+    ''' '3'" is appended after the year clause.
     ''' </summary>
     Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles PictureBox2.Click
         Dim sq1 As String, Q1 As Object
@@ -122,14 +132,41 @@ Public Class ListadoHabitacionesOcupadas
                 End If
         End Select
 
+        ' fechainicio is the day the guests entered the room (DETALLEOCUPACION.DOFECHA).
+        Dim conexion As New SqlClient.SqlConnection(CadenaConexionPrivaviaH)
+        conexion.Open()
+        If conexion.State <> ConnectionState.Open Then
+            MsgBox("No se ha podido conectar al servidor", vbCritical)
+            Exit Sub
+        End If
+        Dim cmd As New SqlClient.SqlCommand("SELECT habitacion,reserva,fechainicio,dias,huespedes FROM
+        (SELECT DONUMHABIACION AS habitacion,DOIDRESERVA AS reserva,DOFECHA AS fechainicio,MAX(DODIAS) AS dias,COUNT(*) AS huespedes
+        FROM DETALLEOCUPACION GROUP BY DONUMHABIACION,DOIDRESERVA,DOFECHA) AS ocupadas
+        WHERE 1 = 1 " & sq1 & " ORDER BY fechainicio,habitacion", conexion)
+        Dim dt As New DataTable
+        Try
+            Dim da As New SqlClient.SqlDataAdapter(cmd)
+            da.Fill(dt)
+        Catch ex As Exception
+            MsgBox("No se ha podido recuperar las habitaciones ocupadas" & vbLf & ex.Message, vbCritical)
+            Exit Sub
+        Finally
+            conexion.Close()
+        End Try
+        DataGridViewconhab.DataSource = dt
+        DataGridViewconhab.Columns("habitacion").HeaderText = "Habitación"
+        DataGridViewconhab.Columns("reserva").HeaderText = "Reserva"
+        DataGridViewconhab.Columns("fechainicio").HeaderText = "Entrada"
+        DataGridViewconhab.Columns("dias").HeaderText = "Días"
+        DataGridViewconhab.Columns("huespedes").HeaderText = "Huéspedes"
     End Sub
 
     Private Sub PictureBox4_Click(sender As Object, e As EventArgs) Handles PictureBox4.Click
         'Buscamos el control con el nombre del formulario y lo destruimos
         For Each ctrl As Control In Principal.FlowLayoutBotones.Controls
-            ' The button is found by its Text matching this form's name, and every button that
+            ' The button is found by its Text matching this form's caption, and every button that
             ' matches is disposed.
-            If ctrl.Text = "ListadoHabitacionesOcupadas" Then
+            If ctrl.Text = "Listado Habitaciones Ocupadas" Then
                 ctrl.Dispose()
             End If
         Next
