@@ -81,9 +81,9 @@ Partial Public Class Principal
         Next
     End Sub
 
-    Private Sub NuevaToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        Dim NuevoForm = New ReservarHabitaciones3
-        If VerFormAbierto("ReservarHabitaciones3") = True Then
+    Private Sub NuevaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NuevaToolStripMenuItem.Click
+        Dim NuevoForm = New Panta1Habitaciones
+        If VerFormAbierto("Panta1Habitaciones") = True Then
             MsgBox("Ya esta abierto este formulario", MsgBoxStyle.Information)
         Else
             Cursor = Cursors.WaitCursor
@@ -97,11 +97,11 @@ Partial Public Class Principal
             'Vamos a poner el botonera con submenu.....
 
             'Botonera
-            NomForm = ReservarHabitaciones3.Text
+            NomForm = NuevoForm.Text
             BotonArriba = New Button
             BotonArriba.AutoSize = True
             BotonArriba.Text = NomForm
-            BotonArriba.Name = "ReservarHabitaciones3"
+            BotonArriba.Name = "Panta1Habitaciones"
             BotonArriba.Parent = FlowLayoutBotones
             BotonArriba.Dock = DockStyle.Left
             BotonArriba.Font = New Font("Comic Sans MS", 12)
@@ -109,7 +109,7 @@ Partial Public Class Principal
             menuboton = New ContextMenuStrip
             menuboton.Items.Add("Cerrar formulario")
             BotonArriba.ContextMenuStrip = menuboton
-            ' As above, this must equal the button Name "ReservarHabitaciones3" for cierrame to
+            ' As above, this must equal the button Name "Panta1Habitaciones" for cierrame to
             ' find the button.
             menuboton.Name = NuevoForm.Name
             FlowLayoutBotones.Controls.Add(BotonArriba)
