@@ -16,6 +16,7 @@ Partial Public Class Facturar
     End Sub
 
     Private Sub Facturar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-
+        ' Lines dragged from the pending grid are dropped on the draft.
+        DataGridVParaFacturar.AllowDrop = True
     End Sub
 End Class

@@ -91,6 +91,13 @@ Partial Public Class Facturar
     End Sub
 
     Private Sub PrintDocumentprefac_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocumentprefac.PrintPage
+        PrintDocumentprefac_PrintPage(sender, e, DataGridVParaFacturar, TextBoxnumres, TextBoxhabcd)
+    End Sub
+
+    ''' <summary>
+    ''' The pre-invoice ticket of the draft grid; FacturarSalones prints its own draft through it too.
+    ''' </summary>
+    Friend Shared Sub PrintDocumentprefac_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal DataGridVParaFacturar As DataGridView, ByVal TextBoxnumres As TextBox, ByVal TextBoxhabcd As TextBox)
         Dim start1 As Single = Convert.ToSingle(1)
         Dim fuentelista1 As New Drawing.Font("Arial", 8, FontStyle.Bold)
         Dim Yposicion As Single = Convert.ToSingle(20)
@@ -282,7 +289,7 @@ Partial Public Class Facturar
         Var2base = 0
         Var2iva = 0
 
-        Me.Cursor = Cursors.Default
+        DataGridVParaFacturar.FindForm().Cursor = Cursors.Default
     End Sub
 
     Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles PictureBox2.Click

@@ -18,18 +18,20 @@ Partial Public Class Facturar
         End If
     End Sub
 
-    Private Sub DataGridVParaFacturar_DragEnter(sender As Object, e As DragEventArgs)
+    Private Sub DataGridVParaFacturar_DragEnter(sender As Object, e As DragEventArgs) Handles DataGridVParaFacturar.DragEnter
         If e.Data.GetDataPresent(GetType(DataGridViewRow)) Then     'si el objeto origen es de tipo fila
             ' If Effect stays None, the drop is refused, so only dragged grid rows are accepted.
             e.Effect = DragDropEffects.Move
         End If
     End Sub
 
-    Private Sub DataGridVParaFacturar_DragDrop(sender As Object, e As DragEventArgs)
+    Private Sub DataGridVParaFacturar_DragDrop(sender As Object, e As DragEventArgs) Handles DataGridVParaFacturar.DragDrop
         Dim filaObjeto As DataGridViewRow = CType(e.Data.GetData(GetType(DataGridViewRow)), DataGridViewRow)    'objeto fila
-        ' Values are copied by column position, so this grid needs at least as many columns as the
-        ' pending grid, in the same order. The dragged row itself stays in the pending grid.
-        DataGridVParaFacturar.Rows.Add(filaObjeto.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value).ToArray)     'añade la fila en la nueva posición
+        ' Both grids are bound to the query results, so the dropped line goes onto the draft as the
+        ' button does: marked pre-invoiced, taken off the pending grid, and the draft reloaded.
+        DataGridPendFact.ClearSelection()
+        filaObjeto.Selected = True
+        PictureBoxañañ_Click(sender, e)
     End Sub
 
 End Class
