@@ -310,4 +310,11 @@ Partial Public Class ControlFacturasGestoria
 
     End Sub
 
+    ''' <summary>
+    ''' Puts the caret at the start so typing fills the mask from its first position.
+    ''' </summary>
+    Private Sub MaskedTextBoxbuscf_Click(sender As Object, e As EventArgs) Handles MaskedTextBoxinibuscf.Click, MaskedTextBoxfinbuscf.Click
+        CType(sender, MaskedTextBox).SelectionStart = 0
+    End Sub
+
 End Class
