@@ -102,7 +102,7 @@ Partial Public Class ModificarReserva
             End Try
         End If
         If Mid(fecha2, 1, 10) <> Mid(fechainicialfin, 1, 10) Then
-            If Mid(fecha2, 1, 10) > Mid(fechainicialfin, 1, 10) Then
+            If fecha2 > fechainicialfin Then
                 Dim cadena13 As Object
                 cadena13 = "SELECT distinct DRESHABITACION FROM [SHERCOGESTIONHOTEL].[dbo].[DETALLERESERVAS]
                 where DRESIDRESERVA = @resid"
@@ -408,7 +408,7 @@ Partial Public Class ModificarReserva
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
-            If Mid(DateTimePickerNRFINMR.Value, 1, 10) < fechafinant Then
+            If fech2fin < CDate(fechafinant) Then
                 Dim cadena7rs As Object
                 cadena7rs = "delete from DETALLERESERVAS where DRESIDRESERVA = @resid and dresfecha >= '" & Mid(DateTimePickerNRFINMR.Value, 1, 10) & "'"
                 Dim cmd7rs As New SqlCommand(cadena7rs, Cn)
