@@ -40,6 +40,19 @@ Public Module Dialogos
         Return True
     End Function
 
+    ''' <summary>Clicks a picture button through its Click event, as the user does.</summary>
+    Public Sub Pulsar(boton As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(boton, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>An empty folder for the files a screen writes.</summary>
+    Public Function CarpetaVacia(nombre As String) As String
+        Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), "selbevel-" & nombre)
+        If IO.Directory.Exists(ruta) Then IO.Directory.Delete(ruta, True)
+        IO.Directory.CreateDirectory(ruta)
+        Return ruta
+    End Function
+
     Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse Vistos.Contains(f) OrElse Not f.Visible Then Continue For

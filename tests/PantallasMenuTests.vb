@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The menu screens of invoices, door and police lists (issue 12), each driven through its own
 ''' buttons. Every test keeps to its own names and dates, so the shared database does not matter.
@@ -14,19 +12,6 @@ Public Class PantallasMenuTests
     Public Sub Cerrar()
         CerrarTodo()
     End Sub
-
-    ''' <summary>Clicks a picture button through its Click event, as the user does.</summary>
-    Private Shared Sub Pulsar(boton As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(boton, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>An empty folder for the files a screen writes.</summary>
-    Private Shared Function CarpetaVacia(nombre As String) As String
-        Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), "selbevel-" & nombre)
-        If IO.Directory.Exists(ruta) Then IO.Directory.Delete(ruta, True)
-        IO.Directory.CreateDirectory(ruta)
-        Return ruta
-    End Function
 
     Private Shared Function Reserva(nombre As String, apellido As String, desde As String, hasta As String) As Integer
         Dim cliente = Valor("insert into CLIENTESRESERVA (USNOMBRE,USAPELLIDO1) values (@p0,@p1); select SCOPE_IDENTITY()", nombre, apellido)
