@@ -31,10 +31,12 @@ Public Class ControlBloqueadas
         ComboBoxmest.DisplayMember = "TENOMBRE"
         ComboBoxmest.ValueMember = "TEID"
         ComboBoxmest.DataSource = dtest
+        ComboBoxmest.SelectedIndex = -1
         ComboBoxmest.Text = "Selecciona estancia"
         ComboBoxmasig.DisplayMember = "EMNOMBRE"
         ComboBoxmasig.ValueMember = "EMID"
         ComboBoxmasig.DataSource = dtemp
+        ComboBoxmasig.SelectedIndex = -1
         ComboBoxmasig.Text = "Selecciona asignado"
         ComboBoxmacc.Items.AddRange({"Reparar", "Revisar", "Sustituir", "Limpiar", "Pintar"})
     End Sub
@@ -63,6 +65,7 @@ Public Class ControlBloqueadas
         ComboBoxmhab.DisplayMember = "HANUMEROHAB"
         ComboBoxmhab.ValueMember = "HANUMEROHAB"
         ComboBoxmhab.DataSource = dt
+        ComboBoxmhab.SelectedIndex = -1
         ComboBoxmhab.Text = "Selec Habitación"
     End Sub
 

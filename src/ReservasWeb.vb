@@ -141,6 +141,8 @@ Public Class ReservasWeb
                 dataAdapterDeDetalle.Fill(dataSetDetalles, "DETALLERESERVAS")
 
                 For Each row As DataGridViewRow In DataGridView1.Rows
+                    ' The grid's empty row for a new entry has no booking behind it.
+                    If row.IsNewRow Then Continue For
                     ' The id has to be read here, before the cell is overwritten with the room
                     ' list.
                     Dim productoID As Integer = CInt(row.Cells("RESID").Value)
