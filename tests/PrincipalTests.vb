@@ -168,6 +168,24 @@ Public Class PrincipalTests
         Assert.That(m.DataGridViewmtar.Rows.Count, [Is].EqualTo(1))
     End Sub
 
+    <Test>
+    Public Sub CerrarLaVentanaPrincipalCierraSusPantallas()
+        Dim p = Entrar("admin", "admin")
+        Dim pendientes = "select count(*) from RESERVAS where RESOBSERVACION = 'Reservada##sistema 1' and RESFECHAINI is null"
+        Dim antes = CInt(Valor(pendientes))
+        Responder()
+        p.NuevaReservaToolStripMenuItem.PerformClick()
+        Assert.That(Valor(pendientes), [Is].EqualTo(antes + 1), Todo())
+        Dim pantalla = p.PanelContenedor.Controls.OfType(Of Form).Single()
+
+        p.Close()
+
+        ' The unsaved reservation is dropped by the screen's own closing.
+        Assert.That(pantalla.IsDisposed And p.IsDisposed)
+        Assert.That(Valor(pendientes), [Is].EqualTo(0))
+        Assert.That(Application.OpenForms.Count, [Is].EqualTo(0))
+    End Sub
+
     Private Shared Sub Pulsar(boton As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(boton, {EventArgs.Empty})
     End Sub
