@@ -402,12 +402,11 @@ Partial Class ReservaRest
         Me.Label6.AutoSize = True
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.Color.Black
-        Me.Label6.Location = New System.Drawing.Point(13, 139)
+        Me.Label6.Location = New System.Drawing.Point(15, 62)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(71, 16)
         Me.Label6.TabIndex = 103
         Me.Label6.Text = "Comedor"
-        Me.Label6.Visible = False
         '
         'Label5
         '
@@ -446,11 +445,10 @@ Partial Class ReservaRest
         Me.ComboBoxComrt.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle))
         Me.ComboBoxComrt.FormattingEnabled = True
         Me.ComboBoxComrt.Items.AddRange(New Object() {"Desayuno", "Comida", "Cena"})
-        Me.ComboBoxComrt.Location = New System.Drawing.Point(16, 159)
+        Me.ComboBoxComrt.Location = New System.Drawing.Point(90, 59)
         Me.ComboBoxComrt.Name = "ComboBoxComrt"
         Me.ComboBoxComrt.Size = New System.Drawing.Size(174, 24)
         Me.ComboBoxComrt.TabIndex = 7
-        Me.ComboBoxComrt.Visible = False
         '
         'DateTimePickerNRINIrt
         '

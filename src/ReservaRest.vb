@@ -527,7 +527,7 @@ Public Class ReservaRest
             TextBoxemailrt.Text = ""
             conex.Close()
             Me.Cursor = Cursors.Default
-            Dispose()
+            ' Closed, not disposed first: the closing disposes the form and gives the other windows back.
             Close()
 
         End If
@@ -805,7 +805,6 @@ Public Class ReservaRest
                 ctrl.Dispose()
             End If
         Next
-        Dispose()
         Close()
     End Sub
 
