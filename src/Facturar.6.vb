@@ -6,6 +6,13 @@ Partial Public Class Facturar
     Inherits Form
 
     Private Sub PictureBoxcamdatfac_Click(sender As Object, e As EventArgs) Handles PictureBoxcamdatfac.Click
+        PictureBoxcamdatfac_Click(DataGridVParaFacturar, Labelfacnom, Labelfacnif, Labelfacdir, Labelfacdir2, Labelfacprov)
+    End Sub
+
+    ''' <summary>
+    ''' The billing data of the draft's guests, through datosfactura2; FacturarSalones asks it here too.
+    ''' </summary>
+    Friend Shared Sub PictureBoxcamdatfac_Click(ByVal DataGridVParaFacturar As DataGridView, ByVal Labelfacnom As Label, ByVal Labelfacnif As Label, ByVal Labelfacdir As Label, ByVal Labelfacdir2 As Label, ByVal Labelfacprov As Label)
         Dim numreserva1 As String = ""
         Dim habittot As String = ""
         Dim numreservatot As String = ""

@@ -20,18 +20,20 @@ Partial Public Class FacturarSalones
             End If
         End If
     End Sub
-    Private Sub DataGridVParaFacturar_DragEnter(sender As Object, e As DragEventArgs)
+    Private Sub DataGridVParaFacturar_DragEnter(sender As Object, e As DragEventArgs) Handles DataGridVParaFacturar.DragEnter
         ' Only a dragged DataGridViewRow is accepted; any other payload leaves the effect at None.
         If e.Data.GetDataPresent(GetType(DataGridViewRow)) Then
             e.Effect = DragDropEffects.Move
         End If
     End Sub
 
-    Private Sub DataGridVParaFacturar_DragDrop(sender As Object, e As DragEventArgs)
+    Private Sub DataGridVParaFacturar_DragDrop(sender As Object, e As DragEventArgs) Handles DataGridVParaFacturar.DragDrop
         Dim r As DataGridViewRow = CType(e.Data.GetData(GetType(DataGridViewRow)), DataGridViewRow)
-        ' Copies cell values by position, so the target grid's columns must line up with the
-        ' source order. The source row stays in the pending grid.
-        DataGridVParaFacturar.Rows.Add(r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value).ToArray())
+        ' Both grids are bound to the query results, so the dropped line goes onto the draft as the
+        ' button does: marked pre-invoiced and the grids reloaded.
+        DataGridPendFact.ClearSelection()
+        r.Selected = True
+        PictureBoxañañ_Click(sender, e)
     End Sub
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
 

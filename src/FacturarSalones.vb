@@ -29,6 +29,8 @@ Partial Public Class FacturarSalones
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Lines dragged from the pending grid are dropped on the draft.
+        DataGridVParaFacturar.AllowDrop = True
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
