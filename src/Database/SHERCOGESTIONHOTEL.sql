@@ -775,7 +775,7 @@ INSERT INTO dbo.TIPOTRAZA (TTZID, TTZACCION) VALUES
     (17, N'Añadido extra'),
     (18, N'Eliminado extra'),
     (19, N'Modificación de habitaciones'),
-    (20, N'Acción 20'),
+    (20, N'Factura'),
     (21, N'Acción 21'),
     (22, N'Acción 22'),
     (23, N'Check-out sin factura'),
