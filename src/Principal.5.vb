@@ -602,7 +602,7 @@ Partial Public Class Principal
     ''' Same steps for BloquearPagWeb. Its name differs from BloquearWebvb, so the two screens can
     ''' be open at the same time.
     ''' </summary>
-    Private Sub BolqueoWebToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BolqueoWebToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BolqueoWebToolStripMenuItem.Click
 
         Dim formu As New BloquearPagWeb
 
@@ -740,5 +740,10 @@ Partial Public Class Principal
         AddHandler menuboton.Click, AddressOf cierrame
 
         Me.Cursor = Cursors.Default
+    End Sub
+
+    ' Pulsar el botón de arriba trae su formulario al frente del panel.
+    Private Sub BotonArriba_Click(formu As Form)
+        formu.BringToFront()
     End Sub
 End Class

@@ -313,9 +313,9 @@ CREATE TABLE dbo.EXTRASRESERVA (
     ARFECHAACCION date,
     AROBSERVACION nvarchar(max),
     ARIVA int,
-    ARPREFACTURADA int,
+    ARPREFACTURADA int DEFAULT 0,
     ARCHECKOUT nvarchar(1),
-    ARLISTADO int,
+    ARLISTADO int DEFAULT 0,
     ARTIPOSERVICIO nvarchar(50)
 );
 GO
@@ -387,8 +387,8 @@ CREATE TABLE dbo.FECHASCONPRECIO (
     FPPRECIO decimal(18,2),
     FPTIPOHAB int,
     FPTIPOCAMA int,
-    FPBLOQUEADA int,
-    FPBLOQUEADAWEB int
+    FPBLOQUEADA int DEFAULT 0,
+    FPBLOQUEADAWEB int DEFAULT 0
 );
 GO
 
@@ -436,6 +436,35 @@ CREATE TABLE dbo.LOGINWEB (
     LOHABITACION nvarchar(10),
     LOCODIGO nvarchar(50),
     LOACCESO int
+);
+GO
+
+-- Maintenance tasks of Control › Mantenimiento (ControlBloqueadas). MAESTADO: 0 new, 1 in progress,
+-- 2 resolved; MABLOQUEA 1 when the task blocked its room (HABITACIONES.HABLOQUEADA).
+CREATE TABLE dbo.MANTENIMIENTO (
+    MAID INT IDENTITY(1,1) PRIMARY KEY,
+    MAFECHA datetime,
+    MAEMPLEADO int,
+    MAESTANCIA int,
+    MAHABITACION nvarchar(10),
+    MAASIGNADO int,
+    MAACCION nvarchar(50),
+    MADETALLE nvarchar(max),
+    MAIMAGEN nvarchar(200),
+    MABLOQUEA int,
+    MAESTADO int,
+    MAFECHARESUELTA datetime
+);
+GO
+
+-- Follow-ups of a maintenance task.
+CREATE TABLE dbo.MANTENIMIENTOSEG (
+    MSID INT IDENTITY(1,1) PRIMARY KEY,
+    MSIDTAREA int,
+    MSFECHA datetime,
+    MSEMPLEADO int,
+    MSTEXTO nvarchar(max),
+    MSIMAGEN nvarchar(200)
 );
 GO
 
