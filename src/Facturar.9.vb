@@ -110,7 +110,7 @@ Partial Public Class Facturar
             Return ""
         End If
         If pagos.Sum() <> total Or pagos.Min() < 0 Then
-            MsgBox("Las formas de pago suman " & pagos.Where(Function(p) p > 0).Sum().ToString("N2") & " € y la factura es de " & total.ToString("N2") & " €", MsgBoxStyle.Critical)
+            MsgBox("Las formas de pago suman " & pagos.Where(Function(p) p > 0).Sum().ToString("N2") & " € y la factura " & total.ToString("N2") & " €", MsgBoxStyle.Critical)
             Return ""
         End If
 
@@ -306,44 +306,47 @@ Partial Public Class Facturar
     Private Shared Sub EscribirPDFFactura(PDF As String, pagina As PdfPageEventHelper, conceptos As List(Of String),
                                           cantidades As List(Of Decimal), precios As List(Of Decimal))
         Dim pdfDoc As New Document(PageSize.A4)
-        Dim pdfWrite As PdfWriter = PdfWriter.GetInstance(pdfDoc, New FileStream(PDF, FileMode.Create, FileAccess.Write, FileShare.None))
-        pdfDoc.AddTitle("Facturas")
-        pdfDoc.AddAuthor("Gruposherco")
-        pdfDoc.AddCreationDate()
-        pdfDoc.AddSubject("Facturas")
-        pdfDoc.SetMargins(28.5, 28.5, 220, 190)
-        pdfWrite.PageEvent = pagina
-        pdfDoc.Open()
-        pdfWrite.PageEvent = New CClassPDFPagebajo2
+        ' Closed here too, so the file is free for the viewer as soon as the document is written.
+        Using fichero As New FileStream(PDF, FileMode.Create, FileAccess.Write, FileShare.None)
+            Dim pdfWrite As PdfWriter = PdfWriter.GetInstance(pdfDoc, fichero)
+            pdfDoc.AddTitle("Facturas")
+            pdfDoc.AddAuthor("Gruposherco")
+            pdfDoc.AddCreationDate()
+            pdfDoc.AddSubject("Facturas")
+            pdfDoc.SetMargins(28.5, 28.5, 220, 190)
+            pdfWrite.PageEvent = pagina
+            pdfDoc.Open()
+            pdfWrite.PageEvent = New CClassPDFPagebajo2
 
-        Dim callimp As iTextSharp.text.Font = FontFactory.GetFont("Helvetica-Bold", 9, 0, BaseColor.BLACK)
-        Dim cabecera As iTextSharp.text.Font = FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.BLACK)
-        Dim MiTablaConceptos As New PdfPTable(4)
-        MiTablaConceptos.WidthPercentage = 100
-        MiTablaConceptos.SetWidths(New Single() {10, 65, 10, 15})
-        ' The heading row repeats at the top of every page the table runs onto.
-        MiTablaConceptos.HeaderRows = 1
-        Dim titulos() As String = {"Cantidad", "Concepto", "Precio", "Total"}
-        Dim alineados() As Integer = {Element.ALIGN_CENTER, Element.ALIGN_LEFT, Element.ALIGN_RIGHT, Element.ALIGN_RIGHT}
-        For c As Integer = 0 To 3
-            Dim celda As New PdfPCell(New Phrase(titulos(c), cabecera))
-            celda.HorizontalAlignment = alineados(c)
-            celda.VerticalAlignment = Element.ALIGN_TOP
-            celda.BackgroundColor = BaseColor.LightGray
-            celda.Border = 0
-            MiTablaConceptos.AddCell(celda)
-        Next
-        For i As Integer = 0 To conceptos.Count - 1
-            Dim textos() As String = {cantidades(i).ToString("0.##"), conceptos(i), precios(i).ToString("N2") & " €", (cantidades(i) * precios(i)).ToString("N2") & " €"}
+            Dim callimp As iTextSharp.text.Font = FontFactory.GetFont("Helvetica-Bold", 9, 0, BaseColor.BLACK)
+            Dim cabecera As iTextSharp.text.Font = FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.BLACK)
+            Dim MiTablaConceptos As New PdfPTable(4)
+            MiTablaConceptos.WidthPercentage = 100
+            MiTablaConceptos.SetWidths(New Single() {10, 65, 10, 15})
+            ' The heading row repeats at the top of every page the table runs onto.
+            MiTablaConceptos.HeaderRows = 1
+            Dim titulos() As String = {"Cantidad", "Concepto", "Precio", "Total"}
+            Dim alineados() As Integer = {Element.ALIGN_CENTER, Element.ALIGN_LEFT, Element.ALIGN_RIGHT, Element.ALIGN_RIGHT}
             For c As Integer = 0 To 3
-                Dim celda As New PdfPCell(New Phrase(textos(c), callimp))
+                Dim celda As New PdfPCell(New Phrase(titulos(c), cabecera))
                 celda.HorizontalAlignment = alineados(c)
+                celda.VerticalAlignment = Element.ALIGN_TOP
+                celda.BackgroundColor = BaseColor.LightGray
                 celda.Border = 0
                 MiTablaConceptos.AddCell(celda)
             Next
-        Next
-        pdfDoc.Add(MiTablaConceptos)
-        pdfDoc.Close()
+            For i As Integer = 0 To conceptos.Count - 1
+                Dim textos() As String = {cantidades(i).ToString("0.##"), conceptos(i), precios(i).ToString("N2") & " €", (cantidades(i) * precios(i)).ToString("N2") & " €"}
+                For c As Integer = 0 To 3
+                    Dim celda As New PdfPCell(New Phrase(textos(c), callimp))
+                    celda.HorizontalAlignment = alineados(c)
+                    celda.Border = 0
+                    MiTablaConceptos.AddCell(celda)
+                Next
+            Next
+            pdfDoc.Add(MiTablaConceptos)
+            pdfDoc.Close()
+        End Using
     End Sub
 
 End Class
