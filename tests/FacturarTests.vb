@@ -22,17 +22,6 @@ Public Class FacturarTests
         CerrarTodo()
     End Sub
 
-    Private Shared Sub Pulsar(boton As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(boton, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function CarpetaVacia(nombre As String) As String
-        Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), "selbevel-" & nombre)
-        If IO.Directory.Exists(ruta) Then IO.Directory.Delete(ruta, True)
-        IO.Directory.CreateDirectory(ruta)
-        Return ruta
-    End Function
-
     Private Shared Sub Seleccionar(rejilla As DataGridView)
         For Each fila As DataGridViewRow In rejilla.Rows
             fila.Selected = True
@@ -46,7 +35,7 @@ Public Class FacturarTests
     End Function
 
     ''' <summary>
-''' A reservation with a guest in each given room, its nights at the given price (VAT included),
+    ''' A reservation with a guest in each given room, its nights at the given price (VAT included),
     ''' none invoiced yet; the guest's second surname is R and the reservation. Returns the reservation
     ''' and the guest.
     ''' </summary>
