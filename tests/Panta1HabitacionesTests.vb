@@ -77,12 +77,15 @@ Public Class Panta1HabitacionesTests
                 vistas.Add(rejilla.Rows(0).Cells("HANOMBRE").Value & "|" & rejilla.Rows(0).Cells("TEHESTADO").Value)
                 f.Close()
             End Sub
-        Responder(leer, leer)
         Dim plano As New Panta1Habitaciones()
         Try
+            Responder()
             plano.Show()
             Application.DoEvents()
+            Responder(leer)
             Boton(plano, "Buttonh143").PerformClick()
+            Assert.That(Todo(), [Is].Empty)
+            Responder(leer)
             Boton(plano, "Buttonh141").PerformClick()
             Assert.That(Todo(), [Is].Empty)
             Assert.That(vistas, [Is].EqualTo({"Prueba 143|Sucia", "Prueba 141|Limpia"}))
