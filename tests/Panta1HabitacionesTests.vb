@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Drawing
 
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
@@ -9,23 +8,12 @@ Public Class Panta1HabitacionesTests
         {"141", "Prueba 141", 1, 1}, {"143", "Prueba 143", 2, 1}, {"145", "Prueba 145", 5, 1},
         {"241", "Prueba 241", 2, 2}, {"B7", "Prueba B7", 1, 2}}
 
-    Private Sub Ejecutar(sql As String, ParamArray valores() As Object)
-        Using con As New SqlConnection(CadenaConexionPrivaviaH)
-            Dim cmd As New SqlCommand(sql, con)
-            For i = 0 To valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, valores(i))
-            Next
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     <SetUp>
     Public Sub CrearHabitaciones()
-        Ejecutar("INSERT INTO TIPOESTADO (TEHID, TEHESTADO) SELECT @p0, @p1 WHERE NOT EXISTS (SELECT 1 FROM TIPOESTADO WHERE TEHID = @p0)", 5, "Bloqueada")
+        Tabla("INSERT INTO TIPOESTADO (TEHID, TEHESTADO) SELECT @p0, @p1 WHERE NOT EXISTS (SELECT 1 FROM TIPOESTADO WHERE TEHID = @p0)", 5, "Bloqueada")
         For i = 0 To Habitaciones.GetUpperBound(0)
-            Ejecutar("DELETE FROM HABITACIONES WHERE HANUMEROHAB = @p0", Habitaciones(i, 0))
-            Ejecutar("INSERT INTO HABITACIONES (HANUMEROHAB, HANOMBRE, HATIPOHABITACION, HATIPOESTACIA, HAIDCALEFACCION, HAESTADO, HAIDCAMA,
+            Tabla("DELETE FROM HABITACIONES WHERE HANUMEROHAB = @p0", Habitaciones(i, 0))
+            Tabla("INSERT INTO HABITACIONES (HANUMEROHAB, HANOMBRE, HATIPOHABITACION, HATIPOESTACIA, HAIDCALEFACCION, HAESTADO, HAIDCAMA,
                 HAPRECIO, HABANO, HALAVABO, HADUCHA, HAWC, HAREFORMADO, HACAPACIDAD, HAVISTACRUZ, HASISUPLETORIA, HASILLARUEDAS, HAPLANTA, HABLOQUEADA)
                 VALUES (@p0, @p1, 2, 1, 1, @p2, 2, 60, 'S', 'S', 'S', 'S', 'N', 2, 'N', 'N', 'N', @p3, 0)",
                 Habitaciones(i, 0), Habitaciones(i, 1), Habitaciones(i, 2), Habitaciones(i, 3))
@@ -35,7 +23,7 @@ Public Class Panta1HabitacionesTests
     <TearDown>
     Public Sub BorrarHabitaciones()
         For i = 0 To Habitaciones.GetUpperBound(0)
-            Ejecutar("DELETE FROM HABITACIONES WHERE HANUMEROHAB = @p0", Habitaciones(i, 0))
+            Tabla("DELETE FROM HABITACIONES WHERE HANUMEROHAB = @p0", Habitaciones(i, 0))
         Next
     End Sub
 
