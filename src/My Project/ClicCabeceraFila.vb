@@ -11,19 +11,21 @@ Namespace My
 
     ''' <summary>
     ''' Mono 6.8's DataGridView raises no event at all for a click on a row header, and the screens show a row's details
-    ''' from RowHeaderMouseClick (invoices, reservations, suppliers, tasks...). For such a click this filter selects the
-    ''' row and raises RowHeaderMouseClick, as Windows does.
+    ''' from RowHeaderMouseClick (invoices, reservations, suppliers, tasks...) or open it from RowHeaderMouseDoubleClick
+    ''' (reservations, restaurant bookings). For such a click this filter selects the row and raises RowHeaderMouseClick,
+    ''' and for a double click RowHeaderMouseDoubleClick, as Windows does.
     ''' </summary>
     Friend Class ClicCabeceraFila
         Implements IMessageFilter
 
         Private Const WM_LBUTTONUP As Integer = &H202
+        Private Const WM_LBUTTONDBLCLK As Integer = &H203
 
         Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
-            If m.Msg <> WM_LBUTTONUP Then Return False
+            If m.Msg <> WM_LBUTTONUP AndAlso m.Msg <> WM_LBUTTONDBLCLK Then Return False
             Dim rejilla = TryCast(Control.FromHandle(m.HWnd), DataGridView)
             If rejilla Is Nothing Then Return False
-            Dim x = CShort(m.LParam.ToInt32() And &HFFFF), y = CShort(m.LParam.ToInt32() >> 16)
+            Dim x = (m.LParam.ToInt32() << 16) >> 16, y = m.LParam.ToInt32() >> 16 ' signed: negative outside the grid while it holds the mouse
             Dim zona = rejilla.HitTest(x, y)
             If zona.Type <> DataGridViewHitTestType.RowHeader OrElse zona.RowIndex < 0 Then Return False
             If rejilla.SelectionMode = DataGridViewSelectionMode.FullRowSelect OrElse rejilla.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect Then
@@ -31,7 +33,7 @@ Namespace My
                 rejilla.Rows(zona.RowIndex).Selected = True
             End If
             Try
-                GetType(DataGridView).GetMethod("OnRowHeaderMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla,
+                GetType(DataGridView).GetMethod(If(m.Msg = WM_LBUTTONDBLCLK, "OnRowHeaderMouseDoubleClick", "OnRowHeaderMouseClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla,
                     {New DataGridViewCellMouseEventArgs(-1, zona.RowIndex, x, y, New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))})
             Catch ex As TargetInvocationException
                 System.Windows.Forms.Application.OnThreadException(ex.InnerException) ' as for any other event handler
