@@ -233,6 +233,7 @@ WHERE [USRESERVA] = @reservaanterior"
         Dim TablaALB3 As New DataTable
         BORRARALB222.CommandTimeout = 100
         Try
+            AdaptadorALB3.Fill(TablaALB3)
         Catch ex As Exception
             MsgBox("No se ha podido borrar las hobitaciones de esta reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default

@@ -13,6 +13,9 @@ Partial Public Class NuevaReserva2
         codigo = ""
         Dim anterior As Integer = 0
         Dim personal As String = ""
+        ' The right click that opens this menu leaves the price cell in edit under Mono, which then fails when the
+        ' grid is emptied below: the typed price is taken first.
+        DataGridViewNRdisp.EndEdit()
 
         ' At least one board option must be ticked. Several ticked boxes are not rejected.
         If CheckBoxnrsolo.Checked = False And CheckBoxnrdey.Checked = False And CheckBoxnrMPce.Checked = False And

@@ -13,7 +13,6 @@ Partial Public Class NuevaReserva2
             Dim filaActual = DataGridViewNRdisp.CurrentCell.RowIndex
             Dim columnaActual = DataGridViewNRdisp.CurrentCell.ColumnIndex
             Dim cellActual = DataGridViewNRdisp.Rows(filaActual).Cells(columnaActual)
-            Dim celtotalC2 = DataGridViewNRdisp.Rows(1).Cells(1)
             ' This checks the stored value, not the typed text. An empty cell is reset to 0 and
             ' the edit stays open.
             If cellActual.Value Is DBNull.Value Then
