@@ -191,13 +191,12 @@ Partial Public Class NuevaReserva2
                     End If
 
                     qt = "delete top (1) FROM SHERCOGESTIONHOTEL.dbo.DETALLERESERVAS where DRESTIPOHAB = @tipohab and DRESTIPOCAMA = @tipocama
-                    and DRESFECHA = @fecha " & llave & ""
+                    and DRESFECHA = @fecha and DRESIDRESERVA = @reserva " & llave & ""
 
                     cm = New SqlCommand(qt, cnx)
                     cm.Parameters.AddWithValue("@tipohab", varti)
                     cm.Parameters.AddWithValue("@tipocama", vartcam)
                     cm.Parameters.AddWithValue("@fecha", vardes)
-                    ' @reserva is always added, but only the A filter refers to it.
                     cm.Parameters.AddWithValue("@reserva", Labelnumres2NR.Text.Trim())
                     da2 = New SqlDataAdapter(cm)
                     dtch = New DataTable()

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Rooms and priced nights of the reservation tests (issue 15), as ConfigHabitaciones and Creafechas leave them: two
-''' doubles and one single of their own room and bed types, priced every night of March 2048 (doubles 70, 90 on
-''' Saturday and Sunday; the single 45).
+''' doubles and two singles of their own room and bed types, priced every night of March and April 2048 (doubles 70,
+''' 90 on Saturday and Sunday; singles 45). Each test keeps to its own nights.
 ''' </summary>
 Public Module Reservas15
     Public Const Doble As String = "15152", Individual As String = "16161"
@@ -14,13 +14,12 @@ Public Module Reservas15
         Tabla("insert into TIPOHABITACION (CHID,CHNOMBRE) select 16,'Estudio prueba' where not exists (select 1 from TIPOHABITACION where CHID = 16)")
         Tabla("insert into TIPOCAMA (TCID,TCNOMBRECAMA,TCCAPACIDAD) select 15,'Cama doble prueba',2 where not exists (select 1 from TIPOCAMA where TCID = 15)")
         Tabla("insert into TIPOCAMA (TCID,TCNOMBRECAMA,TCCAPACIDAD) select 16,'Cama sola prueba',1 where not exists (select 1 from TIPOCAMA where TCID = 16)")
-        For Each h In {({"1501", 15, 70}), ({"1502", 15, 70}), ({"1511", 16, 45})}
+        For Each h In {({"1501", 15, 70}), ({"1502", 15, 70}), ({"1511", 16, 45}), ({"1512", 16, 45})}
             If Valor("select count(*) from HABITACIONES where HANUMEROHAB = @p0", h(0)) > 0 Then Continue For
             Tabla("insert into HABITACIONES (HANUMEROHAB,HANOMBRE,HATIPOHABITACION,HATIPOESTACIA,HAIDCALEFACCION,HAIDCAMA,HAPRECIO,HACAPACIDAD,
                 HABANO,HALAVABO,HADUCHA,HAWC,HAREFORMADO,HAVISTACRUZ,HASISUPLETORIA,HASILLARUEDAS,HABLOQUEADA)
                 values (@p0,@p0,@p1,1,1,@p1,@p2,@p3,'N','S','S','S','N','N','N','N',0)", h(0), h(1), h(2), If(h(1) = 15, 2, 1))
-            For dia = 1 To 31
-                Dim fecha As New Date(2048, 3, dia)
+            For Each fecha In Enumerable.Range(0, 61).Select(Function(d) #3/1/2048#.AddDays(d))
                 Dim precio = If(h(1) = 15 And (fecha.DayOfWeek = DayOfWeek.Saturday Or fecha.DayOfWeek = DayOfWeek.Sunday), 90, h(2))
                 Tabla("insert into FECHASCONPRECIO (FPFECHA,FPNUMHABIT,FPPRECIO,FPTIPOHAB,FPTIPOCAMA,FPBLOQUEADA) values (@p0,@p1,@p2,@p3,@p3,0)",
                       fecha.ToString("dd/MM/yyyy"), h(0), precio, h(1))
@@ -28,12 +27,12 @@ Public Module Reservas15
         Next
     End Sub
 
-    ''' <summary>The row of the availability grid for one room type.</summary>
+    ''' <summary>The row of a grid with that code (availability: type+bed+pax; booked: type+bed).</summary>
     Public Function Fila(rejilla As DataGridView, codigo As String) As DataGridViewRow
         Return rejilla.Rows.Cast(Of DataGridViewRow)().SingleOrDefault(Function(r) CStr(r.Cells("codigo").Value) = codigo)
     End Function
 
-    ''' <summary>Selects, as the user does, the price cells of the given nights of one room type.</summary>
+    ''' <summary>Selects, as the user does, the price cells of the given nights (ddMMyyyy) of one room type.</summary>
     Public Sub Elegir(rejilla As DataGridView, codigo As String, ParamArray noches() As String)
         rejilla.ClearSelection()
         Dim f = Fila(rejilla, codigo)
@@ -44,6 +43,23 @@ Public Module Reservas15
         ' The right click on the last cell leaves it in edit, as under Mono.
         rejilla.BeginEdit(True)
     End Sub
+
+    ''' <summary>Adds cuantas rooms of one type for the given nights through the grid's menu "Añadir a la reserva".</summary>
+    Public Sub Añadir(nr As NuevaReserva2, codigo As String, cuantas As Integer, ParamArray noches() As String)
+        Elegir(nr.DataGridViewNRdisp, codigo, noches)
+        Responder(CStr(cuantas))
+        nr.ToolStripMenuItem1.PerformClick()
+    End Sub
+
+    ''' <summary>A new reservation for the stay, with half board (MP Cena).</summary>
+    Public Function Nueva(desde As Date, hasta As Date) As NuevaReserva2
+        Responder()
+        Dim nr As New NuevaReserva2()
+        nr.Show()
+        nr.DateTimePickerNRININR.Value = desde
+        nr.DateTimePickerNRFINNR.Value = hasta
+        Return nr
+    End Function
 End Module
 
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
@@ -54,6 +70,7 @@ Public Class NuevaReserva2Tests
         Preparar()
     End Sub
 
+    ''' <summary>Closing the screen, as the user does, drops its unsaved number and rooms.</summary>
     <TearDown>
     Public Sub Cerrar()
         For Each nr In Application.OpenForms.OfType(Of NuevaReserva2)().ToList()
@@ -62,18 +79,14 @@ Public Class NuevaReserva2Tests
         CerrarTodo()
     End Sub
 
-    Private Shared Function Abrir() As NuevaReserva2
-        Responder()
-        Dim nr As New NuevaReserva2()
-        nr.Show()
-        nr.DateTimePickerNRININR.Value = #3/6/2048#
-        nr.DateTimePickerNRFINNR.Value = #3/9/2048#
-        Return nr
+    Private Shared Function Lineas(numero As Integer) As String()
+        Return Tabla("select DRESTIPOHAB,DRESFECHA,DRESPRECIO,DRESHABITACION from DETALLERESERVAS where DRESIDRESERVA = @p0 order by DRESTIPOHAB,DRESFECHA,DRES2SUBRES", numero).
+            Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0) & " " & CDate(r(1)).Day & " " & CInt(r(2)) & If(IsDBNull(r(3)), "", " " & r(3)))).ToArray()
     End Function
 
     <Test>
     Public Sub AbreConSuNumeroYMuestraPreciosYDisponibilidadPorNoche()
-        Dim nr = Abrir()
+        Dim nr = Nueva(#3/6/2048#, #3/9/2048#)
         Dim numero = CInt(nr.Labelnumres2NR.Text)
         Assert.That(Valor("select RESFECHAINI from RESERVAS where RESID = @p0", numero), [Is].EqualTo(DBNull.Value), Todo())
 
@@ -82,31 +95,216 @@ Public Class NuevaReserva2Tests
         Assert.That({precios.Cells("D06032048").Value, precios.Cells("D07032048").Value, precios.Cells("D08032048").Value}, [Is].EqualTo({70, 90, 90}))
         Assert.That(nr.DataGridViewNRdisp.Columns.Contains("D09032048"), [Is].False, "la noche de salida no se cuenta")
         Assert.That(Fila(nr.DataGridViewnrdisp2, Doble).Cells("D07032048").Value, [Is].EqualTo(2))
-        Assert.That(Fila(nr.DataGridViewnrdisp2, Individual).Cells("D07032048").Value, [Is].EqualTo(1))
+        Assert.That(Fila(nr.DataGridViewnrdisp2, Individual).Cells("D07032048").Value, [Is].EqualTo(2))
     End Sub
 
     <Test>
     Public Sub AñadeDosTiposDeHabitacionConElPrecioDeCadaNoche()
-        Dim nr = Abrir()
+        Dim nr = Nueva(#3/13/2048#, #3/16/2048#)
         Dim numero = CInt(nr.Labelnumres2NR.Text)
         nr.ToolStripMenuItem1.PerformClick()
         Assert.That(Todo(), Does.Contain("Falta por poner el regimen"))
 
         nr.CheckBoxnrMPce.Checked = True
-        Elegir(nr.DataGridViewNRdisp, Doble, "06032048", "07032048", "08032048")
-        Responder("2")
-        nr.ToolStripMenuItem1.PerformClick()
-        Elegir(nr.DataGridViewNRdisp, Individual, "06032048", "07032048")
-        Responder("1")
-        nr.ToolStripMenuItem1.PerformClick()
+        Añadir(nr, Doble, 3, "13032048", "14032048", "15032048")
+        Assert.That(Todo(), Does.Contain("No hay suficientes habitaciones de este tipo libres"))
+        Añadir(nr, Doble, 2, "13032048", "14032048", "15032048")
+        Añadir(nr, Individual, 1, "13032048", "14032048")
 
-        Dim lineas = Tabla("select DRESTIPOHAB,DRESFECHA,DRESPRECIO,DRES2SUBRES,DRESPAXREAL from DETALLERESERVAS where DRESIDRESERVA = @p0 order by DRES2SUBRES,DRESFECHA", numero)
-        Assert.That(lineas.Rows.Count, [Is].EqualTo(8), Todo())
-        Assert.That(lineas.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("DRESPRECIO"))), [Is].EqualTo({70, 90, 90, 70, 90, 90, 45, 45}))
-        Assert.That(lineas.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("DRES2SUBRES"))).Distinct(), [Is].EqualTo({0, 1, 2}))
-        Dim reservadas = nr.DataGridViewreservas.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("codigo").Value & " " & CInt(r.Cells("Precio").Value) & " " & r.Cells("D06032048").Value & r.Cells("D08032048").Value)
-        Assert.That(reservadas, [Is].EquivalentTo({"1515 70 20", "1515 90 02", "1616 45 10"}), Todo())
+        Assert.That(Lineas(numero), [Is].EqualTo({"15 13 70", "15 13 70", "15 14 90", "15 14 90", "15 15 90", "15 15 90", "16 13 45", "16 14 45"}), Todo())
+        Assert.That(Tabla("select distinct DRES2SUBRES from DETALLERESERVAS where DRESIDRESERVA = @p0", numero).Rows.Count, [Is].EqualTo(3), "una subreserva por habitación")
+        Dim reservadas = nr.DataGridViewreservas.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("codigo").Value & " " & CInt(r.Cells("Precio").Value) & " " & r.Cells("D13032048").Value & r.Cells("D15032048").Value)
+        Assert.That(reservadas, [Is].EquivalentTo({"1515 70 20", "1515 90 02", "1616 45 10"}))
         Assert.That(Fila(nr.DataGridViewnrdisp2, Doble), [Is].Null, "ya no quedan dobles")
-        Assert.That(Fila(nr.DataGridViewnrdisp2, Individual).Cells("D08032048").Value, [Is].EqualTo(1))
+        Assert.That(Fila(nr.DataGridViewnrdisp2, Individual).Cells("D14032048").Value, [Is].EqualTo(1))
+    End Sub
+
+    <Test>
+    Public Sub QuitaHabitacionesSalvoLaQueYaTieneHuespedes()
+        ' Another reservation keeps a single without room the night of the 28th.
+        Dim otra = Valor("insert into RESERVAS (RESFECHAINI,RESFECHAFIN,RESOBSERVACION) values ('28/03/2048','29/03/2048','Otra quince'); select SCOPE_IDENTITY()")
+        Tabla("insert into DETALLERESERVAS (DRESIDRESERVA,DRESFECHA,DRESTIPOHAB,DRESTIPOCAMA,DRESPRECIO,DRESPAXREAL) values (@p0,'28/03/2048',16,16,45,1)", otra)
+        Dim nr = Nueva(#3/27/2048#, #3/30/2048#)
+        Dim numero = CInt(nr.Labelnumres2NR.Text)
+        nr.CheckBoxnrMPce.Checked = True
+        Añadir(nr, Doble, 2, "27032048", "28032048", "29032048")
+        Añadir(nr, Individual, 1, "27032048", "28032048")
+        ' One double already has its room and a guest.
+        Tabla("update DETALLERESERVAS set DRESHABITACION = '1501' where DRESIDRESERVA = @p0 and DRES2SUBRES = 0", numero)
+        Tabla("insert into DETALLEOCUPACION (DOIDRESERVA,DONUMHABIACION,DOIDCLIENTE) values (@p0,'1501',0)", numero)
+        Pulsar(nr.PictureBox5)
+
+        Dim resumen = nr.DataGridViewreservas2
+        Dim linea = Function(ckin As String, tipo As Integer, dia As Integer) resumen.Rows.Cast(Of DataGridViewRow).Single(
+            Function(r) r.Cells("Ckin").Value = ckin And r.Cells("DRESTIPOHAB").Value = tipo And CDate(r.Cells("DRESFECHA").Value).Day = dia)
+        resumen.ClearSelection()
+        linea("X", 15, 27).Selected = True
+        Responder()
+        nr.ToolStripMenuItem3.PerformClick()
+        Assert.That(Todo(), Does.Contain("Ya han hecho Check-in en esa habitación"))
+        resumen.ClearSelection()
+        linea("P", 15, 28).Selected = True
+        Responder(MsgBoxResult.Yes, "1")
+        nr.ToolStripMenuItem3.PerformClick()
+        Assert.That(Todo(), Does.Contain("No se puede eliminar, tiene ya huesped asignado"))
+        resumen.ClearSelection()
+        linea("P", 16, 28).Selected = True
+        Responder(MsgBoxResult.Yes, "1")
+        nr.ToolStripMenuItem3.PerformClick()
+        Assert.That(Lineas(numero), [Is].EqualTo({"15 27 70 1501", "15 27 70", "15 28 90 1501", "15 28 90", "15 29 90 1501", "15 29 90", "16 27 45"}), Todo())
+        Assert.That(Lineas(otra), [Is].EqualTo({"16 28 45"}), "la de otra reserva sigue")
+
+        ' The whole type goes from the booked grid's menu.
+        nr.DataGridViewreservas.ClearSelection()
+        Fila(nr.DataGridViewreservas, "1616").Selected = True
+        Responder(MsgBoxResult.Yes)
+        nr.ToolStripMenuItem2.PerformClick()
+        Assert.That(Lineas(numero).Any(Function(l) l.StartsWith("16")), [Is].False, Todo())
+        Pulsar(nr.PictureBox5)
+        Assert.That(Fila(nr.DataGridViewnrdisp2, Individual).Cells("D27032048").Value, [Is].EqualTo(2))
+    End Sub
+
+    <Test>
+    Public Sub BuscaElClientePorNombreTelefonoTextoYGrupo()
+        Dim nr = Nueva(#3/6/2048#, #3/7/2048#)
+        Pulsar(nr.ButtonNRBUSNOM)
+        Assert.That(Todo(), Does.Contain("Falta poner el Nombre"))
+        ' The customer already written for this number (a save refused further on leaves it).
+        Tabla("insert into CLIENTESRESERVA (USNOMBRE,USAPELLIDO1,USAPELLIDO2,USTELEFONOMOVIL,USEMAIL,USGRUPO,USRESERVA) values ('IRENE','QUINCE','SOTO','699150150','irene@example.com','CORO QUINCE',@p0)", CInt(nr.Labelnumres2NR.Text))
+
+        nr.TextBoxNRNOM.Text = "IRENE"
+        nr.TextBoxNR1APE.Text = "QUINCE"
+        Pulsar(nr.ButtonNRBUSNOM)
+        Assert.That({nr.TextBoxNR2APE.Text, nr.TextBoxNRTELEF.Text, nr.TextBoxNREMAIL.Text}, [Is].EqualTo({"SOTO", "699150150", "irene@example.com"}), Todo())
+
+        nr.TextBoxNRNOM.Text = ""
+        nr.TextBoxNRTELEF.Text = "699150150"
+        Pulsar(nr.Buttonnrbustelef)
+        Assert.That(nr.TextBoxNRNOM.Text, [Is].EqualTo("IRENE"))
+
+        nr.TextBoxNRNOM.Text = ""
+        nr.TextBoxbn.Text = "IRENE QUIN"
+        Assert.That(nr.ListBoxbn.Items.Count, [Is].EqualTo(1), Todo())
+        nr.ListBoxbn.SelectedIndex = 0
+        Pulsar(nr.ListBoxbn)
+        Assert.That({nr.TextBoxNRNOM.Text, nr.TextBoxNR1APE.Text}, [Is].EqualTo({"IRENE", "QUINCE"}))
+
+        nr.CheckBoxnrEsGrupo.Checked = True
+        nr.TextBoxnrgrupobus.Text = "CORO QUI"
+        nr.ListBoxnrgrupo.SelectedIndex = nr.ListBoxnrgrupo.FindStringExact("CORO QUINCE")
+        Pulsar(nr.ListBoxnrgrupo)
+        Assert.That(nr.TextBoxnrgrupobus.Text, [Is].EqualTo("CORO QUINCE"))
+    End Sub
+
+    <Test>
+    Public Sub CompruebaLaTarjetaYSuCaducidad()
+        Dim nr = Nueva(#3/6/2048#, #3/7/2048#)
+        nr.MaskedTextBox2.Text = "4111 1111 1111 1112"
+        nr.MaskedTextBox1.Text = "12/29"
+        Pulsar(nr.Button2)
+        Assert.That(Todo(), Does.Contain("La tarjeta de crédito no es válida."))
+        Assert.That(nr.PictureBoxtno.Visible, [Is].True)
+
+        nr.MaskedTextBox2.Text = "4111 1111 1111 1111"
+        nr.MaskedTextBox1.Text = "01/20"
+        Responder()
+        Pulsar(nr.Button2)
+        Assert.That(Todo(), Does.Contain("Fecha caducidad de la tarjeta no valida"))
+
+        nr.MaskedTextBox1.Text = "12/99"
+        Responder()
+        Pulsar(nr.Button2)
+        Assert.That(Todo(), [Is].Empty)
+        Assert.That({nr.PictureBoxtok.Visible, nr.PictureBoxtno.Visible}, [Is].EqualTo({True, False}))
+    End Sub
+
+    <Test>
+    Public Sub GuardaLaReservaConClientePagoYLasCenasDeCadaNoche()
+        Dim nr = Nueva(#3/20/2048#, #3/23/2048#)
+        Dim numero = CInt(nr.Labelnumres2NR.Text)
+        nr.CheckBoxnrMPce.Checked = True
+        Añadir(nr, Doble, 1, "20032048", "21032048", "22032048")
+        Añadir(nr, Individual, 1, "20032048", "21032048")
+        nr.TextBoxNRPAX.Text = "3"
+        nr.ComboBoxnrproced.SelectedIndex = 1
+        Responder()
+        Pulsar(nr.PictureBoxGuardaRes)
+        Assert.That(Todo(), Does.Contain("Falta poner el Nombre"))
+
+        nr.TextBoxNRNOM.Text = "Lucia"
+        nr.TextBoxNR1APE.Text = "Quince"
+        nr.TextBoxNR2APE.Text = "Vidal"
+        nr.TextBoxNRTELEF.Text = "600 150 222"
+        nr.TextBoxNREMAIL.Text = "Lucia.Quince@example.com"
+        nr.MaskedTextBox2.Text = "4111 1111 1111 1112"
+        nr.MaskedTextBox1.Text = "12/99"
+        Responder()
+        Pulsar(nr.PictureBoxGuardaRes)
+        Assert.That(Todo(), Does.Contain("La tarjeta de crédito no es válida."))
+        Assert.That(Valor("select RESFECHAINI from RESERVAS where RESID = @p0", numero), [Is].EqualTo(DBNull.Value))
+
+        nr.MaskedTextBox2.Text = "4111 1111 1111 1111"
+        nr.CheckBoxNRTarj.Checked = True
+        Responder()
+        Pulsar(nr.PictureBoxGuardaRes)
+        Assert.That(Todo(), Does.Contain("Reserva guardada con exito"))
+        Dim reserva = Tabla("select RESFECHAINI,RESFECHAFIN,RESIDTIPOCOMIDA,RESPAX,RESTIPOPAGO,RESPRECIOPENSION,RESPROCEDENCIA,RESTARJETA,USNOMBRE,USTELEFONOMOVIL,USEMAIL
+            from RESERVAS inner join CLIENTESRESERVA on USID = RESIDCLIENTE where RESID = @p0", numero).Rows(0)
+        Assert.That(reserva.ItemArray, [Is].EqualTo(New Object() {#3/20/2048#, #3/23/2048#, 7, 3, 3, 18D, 2, "4111111111111111", "LUCIA", "600150222", "lucia.quince@example.com"}))
+        Dim cenas = Tabla("select ARFECHA,ARCANTIDAD,ARPRECIO from EXTRASRESERVA where ARRESERVA = @p0 and ARTIPOPRODICTO = 363 order by ARFECHA", numero)
+        Assert.That(cenas.Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0)).Day & " " & r(1) & " " & CInt(r(2))), [Is].EqualTo({"20 3 18", "21 3 20", "22 3 20"}))
+        Assert.That(Valor("select count(*) from TRAZAS where TZRESERVA = @p0 and TZIDACCION = 1", numero), [Is].EqualTo(1))
+        Assert.That(CInt(nr.Labelnumres2NR.Text), [Is].GreaterThan(numero), "la pantalla queda con otro número")
+        Assert.That(nr.DataGridViewreservas.Rows.Count, [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub LaPuertaAbandonaLaReservaSinGuardar()
+        Responder()
+        Dim acceso As New Acceso()
+        acceso.Show()
+        acceso.TextBoxaccnom.Text = "admin"
+        acceso.TextBoxaccpass.Text = "admin"
+        acceso.Buttonaccent.PerformClick()
+        Dim p = DirectCast(Application.OpenForms("Principal"), Principal)
+        p.NuevaReservaToolStripMenuItem.PerformClick()
+        Dim nr = p.PanelContenedor.Controls.OfType(Of NuevaReserva2).Single()
+        nr.DateTimePickerNRININR.Value = #4/24/2048#
+        nr.DateTimePickerNRFINNR.Value = #4/26/2048#
+        Dim numero = CInt(nr.Labelnumres2NR.Text)
+        nr.CheckBoxnrsolo.Checked = True
+        Añadir(nr, Doble, 1, "24042048", "25042048")
+        Assert.That(Lineas(numero), Has.Length.EqualTo(2), Todo())
+
+        Pulsar(nr.PictureBox1)
+        Assert.That(nr.IsDisposed, [Is].True)
+        Assert.That(Valor("select count(*) from RESERVAS where RESID = @p0", numero), [Is].EqualTo(0))
+        Assert.That(Lineas(numero), [Is].Empty)
+        Assert.That(p.FlowLayoutBotones.Controls.OfType(Of Button).Any(Function(b) b.Text = "Nueva Reserva"), [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub AbreLaReservaDeSalonYLaDisponibilidadPorTipologia()
+        Dim nr = Nueva(#3/6/2048#, #3/7/2048#)
+        Pulsar(nr.PictureBoxNRBOTHABITA)
+        Assert.That(Todo(), Does.Contain("No se ha puesto el nombre y/o apellido"))
+
+        nr.TextBoxNRNOM.Text = "Pablo"
+        nr.TextBoxNR1APE.Text = "Salas"
+        nr.TextBoxNRTELEF.Text = "611150333"
+        Dim visto = ""
+        Responder(New Action(Of Form)(Sub(f)
+                                          visto = f.Name & " " & f.Controls.Find("Labelrsres", True)(0).Text & " " & f.Controls.Find("TextBoxrsresp", True)(0).Text
+                                          f.Close()
+                                      End Sub))
+        Pulsar(nr.PictureBoxNRBOTHABITA)
+        Assert.That(visto, [Is].EqualTo("ReservarSalon " & nr.Labelnumres2NR.Text & " Pablo, Salas"))
+
+        Responder(New Action(Of Form)(Sub(f)
+                                          visto = f.Name
+                                          f.Close()
+                                      End Sub))
+        Pulsar(nr.PictureBox2)
+        Assert.That(visto, [Is].EqualTo("VerDisponibilidadTipologia"))
     End Sub
 End Class
