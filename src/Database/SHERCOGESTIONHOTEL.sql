@@ -608,7 +608,7 @@ CREATE TABLE dbo.RESERVAS (
     RESFECHHACANCEL datetime,
     RESUSUARIOCANCEL int,
     RESOBSCANCEL nvarchar(max),
-    RESCHECKOUT nvarchar(1),
+    RESCHECKOUT nvarchar(1) DEFAULT 'N',
     RESWEB nvarchar(10),
     RESRESERVADOWEB nvarchar(10),
     RESOBSERVAREST nvarchar(max),
