@@ -11,16 +11,17 @@ Namespace My
 
     ''' <summary>
     ''' Mono 6.8's DataGridView raises no event at all for a click on a row header, and the screens show a row's details
-    ''' from RowHeaderMouseClick (invoices, reservations, suppliers, tasks...). For such a click this filter selects the
-    ''' row and raises RowHeaderMouseClick, as Windows does.
+    ''' from RowHeaderMouseClick (invoices, reservations, suppliers, tasks...) and act on a double click of it (the key of
+    ''' a room in Gestión de reservas). For such a click this filter selects the row and raises RowHeaderMouseClick, and
+    ''' for a double click RowHeaderMouseDoubleClick, as Windows does.
     ''' </summary>
     Friend Class ClicCabeceraFila
         Implements IMessageFilter
 
-        Private Const WM_LBUTTONUP As Integer = &H202
+        Private Const WM_LBUTTONUP As Integer = &H202, WM_LBUTTONDBLCLK As Integer = &H203
 
         Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
-            If m.Msg <> WM_LBUTTONUP Then Return False
+            If m.Msg <> WM_LBUTTONUP AndAlso m.Msg <> WM_LBUTTONDBLCLK Then Return False
             Dim rejilla = TryCast(Control.FromHandle(m.HWnd), DataGridView)
             If rejilla Is Nothing Then Return False
             Dim x = CShort(m.LParam.ToInt32() And &HFFFF), y = CShort(m.LParam.ToInt32() >> 16)
@@ -31,8 +32,8 @@ Namespace My
                 rejilla.Rows(zona.RowIndex).Selected = True
             End If
             Try
-                GetType(DataGridView).GetMethod("OnRowHeaderMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla,
-                    {New DataGridViewCellMouseEventArgs(-1, zona.RowIndex, x, y, New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))})
+                GetType(DataGridView).GetMethod(If(m.Msg = WM_LBUTTONUP, "OnRowHeaderMouseClick", "OnRowHeaderMouseDoubleClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla,
+                    {New DataGridViewCellMouseEventArgs(-1, zona.RowIndex, x, y, New MouseEventArgs(MouseButtons.Left, If(m.Msg = WM_LBUTTONUP, 1, 2), x, y, 0))})
             Catch ex As TargetInvocationException
                 System.Windows.Forms.Application.OnThreadException(ex.InnerException) ' as for any other event handler
             End Try
