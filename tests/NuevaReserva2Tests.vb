@@ -51,7 +51,32 @@ Public Module Reservas15
         nr.ToolStripMenuItem1.PerformClick()
     End Sub
 
-    ''' <summary>A new reservation for the stay, with half board (MP Cena).</summary>
+    ''' <summary>
+    ''' A reservation saved through Nueva reserva, as the user makes it: a double and a single every night, bed and
+    ''' breakfast, three guests, paid by card, in the name of nombre QUINCE.
+    ''' </summary>
+    Public Function Guardada(desde As Date, hasta As Date, nombre As String) As Integer
+        Dim nr = Nueva(desde, hasta)
+        nr.CheckBoxnrdey.Checked = True
+        Dim noches = Enumerable.Range(0, (hasta - desde).Days).Select(Function(d) desde.AddDays(d).ToString("ddMMyyyy")).ToArray()
+        Añadir(nr, Doble, 1, noches)
+        Añadir(nr, Individual, 1, noches)
+        nr.TextBoxNRPAX.Text = "3"
+        nr.ComboBoxnrproced.SelectedIndex = 0
+        nr.TextBoxNRNOM.Text = nombre
+        nr.TextBoxNR1APE.Text = "Quince"
+        nr.TextBoxNRTELEF.Text = "600150150"
+        nr.TextBoxNREMAIL.Text = "quince@example.com"
+        nr.CheckBoxNRTarj.Checked = True
+        Dim numero = CInt(nr.Labelnumres2NR.Text)
+        Responder()
+        Pulsar(nr.PictureBoxGuardaRes)
+        Assert.That(Todo(), Does.Contain("Reserva guardada con exito"))
+        nr.Close()
+        Return numero
+    End Function
+
+    ''' <summary>A new reservation for the stay.</summary>
     Public Function Nueva(desde As Date, hasta As Date) As NuevaReserva2
         Responder()
         Dim nr As New NuevaReserva2()
