@@ -26,6 +26,8 @@ Partial Class CambioHabitaciones
     Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ContextMenuañadir As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ContextMenueliminar2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Panel5 As System.Windows.Forms.Panel
     Friend WithEvents DataGridViewreservas2 As System.Windows.Forms.DataGridView
     Friend WithEvents DataGridViewreservas As System.Windows.Forms.DataGridView

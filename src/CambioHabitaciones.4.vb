@@ -537,4 +537,13 @@ Partial Public Class CambioHabitaciones
         End If
     End Sub
 
+    ''' <summary>
+    ''' The summary view's lines are removed from the booking through their own menu.
+    ''' </summary>
+    Private Sub DataGridViewreservas2_MouseDown(sender As Object, e As MouseEventArgs) Handles DataGridViewreservas2.MouseDown
+        If e.Button = MouseButtons.Right Then
+            ContextMenueliminar2.Show(Cursor.Position)
+        End If
+    End Sub
+
 End Class

@@ -9,7 +9,7 @@ Partial Public Class CambioHabitaciones
     ''' have no room assigned, "A" rows have a room not listed in DETALLEOCUPACION, and "X" rows
     ''' have a room that is listed there.
     ''' </summary>
-    Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
 
 
         Dim das As String = ""

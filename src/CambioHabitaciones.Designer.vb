@@ -69,6 +69,8 @@ Partial Class CambioHabitaciones
         Me.Label2 = New System.Windows.Forms.Label()
         Me.PictureBox3 = New System.Windows.Forms.PictureBox()
         Me.ContextMenuAñadir2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.ContextMenueliminar2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
         CType(Me.DataGridViewNRdisp, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel6.SuspendLayout()
         CType(Me.PictureBoxNRBOTHABITA, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -784,6 +786,18 @@ Partial Class CambioHabitaciones
         Me.ContextMenuAñadir2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem4})
         Me.ContextMenuAñadir2.Name = "ContextMenuAñadir2"
         Me.ContextMenuAñadir2.Size = New System.Drawing.Size(171, 26)
+        '
+        'ContextMenueliminar2
+        '
+        Me.ContextMenueliminar2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem3})
+        Me.ContextMenueliminar2.Name = "ContextMenueliminar2"
+        Me.ContextMenueliminar2.Size = New System.Drawing.Size(186, 26)
+        '
+        'ToolStripMenuItem3
+        '
+        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
+        Me.ToolStripMenuItem3.Size = New System.Drawing.Size(185, 22)
+        Me.ToolStripMenuItem3.Text = "Eliminar de la reserva"
         '
         'CambioHabitaciones
         '
