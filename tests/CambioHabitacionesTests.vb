@@ -1,0 +1,86 @@
+''' <summary>
+''' Control habitaciones (CambioHabitaciones), opened from Gestión de reservas on a reservation of April 2049:
+''' the free room types with their prices beside the booked ones, adding a type, removing booked lines.
+''' </summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class CambioHabitacionesTests
+
+    <SetUp>
+    Public Sub Preparar()
+        Habitaciones(#4/1/2049#, 30)
+    End Sub
+
+    <TearDown>
+    Public Sub Cerrar()
+        CerrarTodo()
+    End Sub
+
+    Private Shared Function Fila(rejilla As DataGridView, codigo As String) As DataGridViewRow
+        Return rejilla.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("codigo").Value) = codigo)
+    End Function
+
+    Private Shared Sub Elegir(rejilla As DataGridView, fila As DataGridViewRow, ParamArray columnas() As String)
+        rejilla.ClearSelection()
+        For Each c In columnas
+            fila.Cells(c).Selected = True
+        Next
+    End Sub
+
+    <Test>
+    Public Sub MuestraLoLibreYLoReservadoYAñadeUnTipoSiQuedaLibre()
+        Dim id = Reserva("Ana Cambio", #4/5/2049#, #4/8/2049#, 4, {4, 5, 4, 90})
+        Dim gestion = Estancias.Gestion("Ana Cambio")
+        Responder(Dentro(Of CambioHabitaciones)(
+            Sub(c)
+                Assert.That(c.Labelnumres2MR.Text, [Is].EqualTo(CStr(id)))
+                Dim libre = Fila(c.DataGridViewNRdisp, "04054")
+                Assert.That(libre.Cells("D05042049").Value, [Is].EqualTo(90D))
+                Assert.That(Fila(c.DataGridViewreservas, "0405").Cells("D07042049").Value, [Is].EqualTo(1))
+                ' Two more Familiar rooms for two nights: only one is free.
+                Elegir(c.DataGridViewNRdisp, libre, "D05042049", "D06042049")
+                c.ToolStripMenuItem1.PerformClick()
+                Assert.That(Todo(), Does.Contain("No hay suficientes habitaciones"))
+                Elegir(c.DataGridViewNRdisp, Fila(c.DataGridViewNRdisp, "04054"), "D05042049", "D06042049")
+                c.ToolStripMenuItem1.PerformClick()
+                Assert.That(Fila(c.DataGridViewreservas, "0405").Cells("D06042049").Value, [Is].EqualTo(2), Todo())
+            End Sub, Function(c) c.PictureBox1), "2", "1")
+        Pulsar(gestion.PictureBoxgrreasig)
+        Visto()
+        Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESTIPOHAB = 4", id), [Is].EqualTo(5))
+        Assert.That(Valor("select count(distinct DRES2SUBRES) from DETALLERESERVAS where DRESIDRESERVA = @p0", id), [Is].EqualTo(2))
+    End Sub
+
+    <Test>
+    Public Sub QuitaLasLineasSinHabitacionPeroNoSiYaHayHuespedes()
+        Dim id = Reserva("Bruno Quita", #4/12/2049#, #4/14/2049#, 7, {4, 5, 4, 90}, {3, 4, 3, 75})
+        Dim gestion = Estancias.Gestion("Bruno Quita")
+        Responder(Dentro(Of CambioHabitaciones)(
+            Sub(c)
+                c.CheckBoxvistresMR.Checked = True
+                Dim triple = c.DataGridViewreservas2.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("DRESTIPOHAB").Value) = 3)
+                Assert.That(triple.Cells("Ckin").Value, [Is].EqualTo("P"))
+                c.DataGridViewreservas2.ClearSelection()
+                triple.Selected = True
+                c.ToolStripMenuItem3.PerformClick()
+                Assert.That(c.DataGridViewreservas2.Rows.Count, [Is].EqualTo(3), Todo())
+            End Sub, Function(c) c.PictureBox1), MsgBoxResult.Yes)
+        Pulsar(gestion.PictureBoxgrreasig)
+        Visto()
+        Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESTIPOHAB = 3", id), [Is].EqualTo(1))
+
+        ' A guest already in a room of the reservation stops it.
+        Tabla("insert into DETALLEOCUPACION (DOIDCLIENTE,DOIDRESERVA,DONUMHABIACION,DOFECHA) values (1,@p0,'156','12/04/2049')", id)
+        Tabla("update DETALLERESERVAS set DRESHABITACION = '156' where DRESIDRESERVA = @p0 and DRESTIPOHAB = 4", id)
+        Responder(Dentro(Of CambioHabitaciones)(
+            Sub(c)
+                c.CheckBoxvistresMR.Checked = True
+                c.DataGridViewreservas2.ClearSelection()
+                c.DataGridViewreservas2.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Ckin").Value) = "P").Selected = True
+                c.ToolStripMenuItem3.PerformClick()
+                Assert.That(Todo(), Does.Contain("Hay gente ya asignadas"))
+            End Sub, Function(c) c.PictureBox1), MsgBoxResult.Yes)
+        Pulsar(gestion.PictureBoxgrreasig)
+        Visto()
+        Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0", id), [Is].EqualTo(3))
+    End Sub
+End Class
