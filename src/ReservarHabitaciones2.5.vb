@@ -761,7 +761,8 @@ Partial Public Class ReservarHabitaciones2
             'borramos de la cabecera superior el precio y las personas
             'controles que hay que borrar LabelresPAX;LabelresPAXrest
 
-            For Each dgvr As DataGridViewRow In DataGridViewrhhabitas.Rows
+            ' A copy of the rows is walked, as rows are removed on the way.
+            For Each dgvr As DataGridViewRow In DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow).ToList()
                 ' Before this room's rows are removed from the grid, their DRESPAXREAL values are
                 ' added back to LabelresPAXrest, so "8" plus a row of 2 gives 10. Each dated row
                 ' of the room counts.
