@@ -6,9 +6,9 @@ Imports System.Reflection
 ''' Creafechas writes it, and reservation lines as Nueva reserva adds them (one sub-reservation per room).
 ''' Rooms 156 and 157 are Familiar with a double and two single beds for 4, room 256 a Triple for 3.
 ''' </summary>
-Public Module Estancias
+Public Module Alojamientos
 
-    Public Sub Habitaciones(desde As Date, noches As Integer)
+    Public Sub CreaHabitaciones(desde As Date, noches As Integer)
         For Each h In {({"156", 4, 5, 4, 90}), ({"157", 4, 5, 4, 90}), ({"256", 3, 4, 3, 75})}
             If CInt(Valor("select count(*) from HABITACIONES where HANUMEROHAB = @p0", h(0))) = 0 Then
                 Tabla("insert into HABITACIONES (HANUMEROHAB,HANOMBRE,HABANO,HALAVABO,HADUCHA,HAWC,HAREFORMADO,HATIPOHABITACION,HATIPOESTACIA,HAIDCALEFACCION,
@@ -29,7 +29,7 @@ Public Module Estancias
     ''' A saved reservation from desde to hasta, paid at the hotel, with bed and breakfast; tipos holds
     ''' for each room booked its room type, bed type, capacity and price a night. Returns its number.
     ''' </summary>
-    Public Function Reserva(nombre As String, desde As Date, hasta As Date, pax As Integer, ParamArray tipos()() As Integer) As Integer
+    Public Function NuevaEstancia(nombre As String, desde As Date, hasta As Date, pax As Integer, ParamArray tipos()() As Integer) As Integer
         Dim cliente = Valor("insert into CLIENTESRESERVA (USNOMBRE,USAPELLIDO1,USAPELLIDO2,USTELEFONOMOVIL,USEMAIL) values (@p0,'Prueba','Estancia','600000000','prueba@example.com'); select SCOPE_IDENTITY()", nombre)
         Dim id = CInt(Valor("insert into RESERVAS (RESFECHAINI,RESFECHAFIN,RESFECHAFIN2,RESEMPLEADO,RESFECHARESERVA,RESIDCLIENTE,RESIDFORMAPAGO,RESPAX,RESMENORES,
             RESIDTIPOCOMIDA,RESPAGADO,RESESTADO,RESCHECKOUT,RESPROCEDENCIA,RESTIPOPAGO,RESPRECIOPENSION)
@@ -49,7 +49,7 @@ Public Module Estancias
     End Function
 
     ''' <summary>Gestión de reservas listing the reservations of this holder, the first one selected.</summary>
-    Public Function Gestion(nombre As String) As GestionReservas
+    Public Function BuscaEnGestion(nombre As String) As GestionReservas
         UsuarioActivo = "1"
         IDEmpleado = "1"
         Dim pantalla As New GestionReservas()
@@ -64,7 +64,7 @@ Public Module Estancias
     End Function
 
     ''' <summary>A click on a row's header, which Mono's grid never raises by itself.</summary>
-    Public Sub PulsarFila(rejilla As DataGridView, fila As Integer, Optional dobleClic As Boolean = False)
+    Public Sub PulsaCabecera(rejilla As DataGridView, fila As Integer, Optional dobleClic As Boolean = False)
         rejilla.ClearSelection()
         rejilla.Rows(fila).Selected = True
         Dim e As New DataGridViewCellMouseEventArgs(-1, fila, 0, 0, New MouseEventArgs(MouseButtons.Left, If(dobleClic, 2, 1), 0, 0, 0))
@@ -72,13 +72,34 @@ Public Module Estancias
             BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla, {e})
     End Sub
 
+    ''' <summary>Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed.</summary>
+    Public Function LibroMostrado(exportar As Action) As ClosedXML.Excel.IXLWorksheet
+        Dim registro = IO.Path.Combine(CarpetaVacia("mostrado"), "xdg-open.log")
+        Environment.SetEnvironmentVariable("XDG_OPEN_LOG", registro)
+        exportar()
+        Assert.That(Esperar(Function() IO.File.Exists(registro), 5), "no se ha mostrado el libro")
+        Return New ClosedXML.Excel.XLWorkbook(IO.File.ReadAllLines(registro).Last()).Worksheet(1)
+    End Function
+
+    ''' <summary>A grid's or a sheet's value as the user reads it: dates as days, numbers without their trailing zeros.</summary>
+    Public Function Leido(valor As Object) As String
+        If TypeOf valor Is ClosedXML.Excel.IXLCell Then
+            Dim celda = CType(valor, ClosedXML.Excel.IXLCell).Value
+            valor = If(celda.IsDateTime, celda.GetDateTime(), If(celda.IsNumber, CObj(celda.GetNumber()), celda.ToString()))
+        End If
+        Dim numero As Decimal
+        If TypeOf valor Is Date Then Return CDate(valor).ToString("dd/MM/yyyy")
+        If Decimal.TryParse(Convert.ToString(valor), numero) Then Return numero.ToString("0.##")
+        Return Convert.ToString(valor).Trim()
+    End Function
+
     Private Fallo As Exception
 
     ''' <summary>
     ''' Works a modal screen while it is open: the body's checks run there, a failing one is kept, and the
-    ''' screen is left through salir when the body has not closed it. Visto rethrows what failed.
+    ''' screen is left through salir when the body has not closed it. SinFallos rethrows what failed.
     ''' </summary>
-    Public Function Dentro(Of T As Form)(cuerpo As Action(Of T), salir As Func(Of T, Control)) As Action(Of Form)
+    Public Function EnPantalla(Of T As Form)(cuerpo As Action(Of T), salir As Func(Of T, Control)) As Action(Of Form)
         Fallo = Nothing
         ' Run from the screen's own loop, not from the tick that found it, so the dialogs it opens are answered.
         Return Sub(f) f.BeginInvoke(New Action(
@@ -93,7 +114,7 @@ Public Module Estancias
             End Sub))
     End Function
 
-    Public Sub Visto()
+    Public Sub SinFallos()
         If Fallo IsNot Nothing Then Throw New Exception(Fallo.Message, Fallo)
     End Sub
 End Module

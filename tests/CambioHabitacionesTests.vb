@@ -7,7 +7,7 @@ Public Class CambioHabitacionesTests
 
     <SetUp>
     Public Sub Preparar()
-        Habitaciones(#4/1/2049#, 30)
+        CreaHabitaciones(#4/1/2049#, 30)
     End Sub
 
     <TearDown>
@@ -28,9 +28,9 @@ Public Class CambioHabitacionesTests
 
     <Test>
     Public Sub MuestraLoLibreYLoReservadoYAñadeUnTipoSiQuedaLibre()
-        Dim id = Reserva("Ana Cambio", #4/5/2049#, #4/8/2049#, 4, {4, 5, 4, 90})
-        Dim gestion = Estancias.Gestion("Ana Cambio")
-        Responder(Dentro(Of CambioHabitaciones)(
+        Dim id = NuevaEstancia("Ana Cambio", #4/5/2049#, #4/8/2049#, 4, {4, 5, 4, 90})
+        Dim gestion = BuscaEnGestion("Ana Cambio")
+        Responder(EnPantalla(Of CambioHabitaciones)(
             Sub(c)
                 Assert.That(c.Labelnumres2MR.Text, [Is].EqualTo(CStr(id)))
                 Dim libre = Fila(c.DataGridViewNRdisp, "04054")
@@ -45,16 +45,16 @@ Public Class CambioHabitacionesTests
                 Assert.That(Fila(c.DataGridViewreservas, "0405").Cells("D06042049").Value, [Is].EqualTo(2), Todo())
             End Sub, Function(c) c.PictureBox1), "2", "1")
         Pulsar(gestion.PictureBoxgrreasig)
-        Visto()
+        SinFallos()
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESTIPOHAB = 4", id), [Is].EqualTo(5))
         Assert.That(Valor("select count(distinct DRES2SUBRES) from DETALLERESERVAS where DRESIDRESERVA = @p0", id), [Is].EqualTo(2))
     End Sub
 
     <Test>
     Public Sub QuitaLasLineasSinHabitacionPeroNoSiYaHayHuespedes()
-        Dim id = Reserva("Bruno Quita", #4/12/2049#, #4/14/2049#, 7, {4, 5, 4, 90}, {3, 4, 3, 75})
-        Dim gestion = Estancias.Gestion("Bruno Quita")
-        Responder(Dentro(Of CambioHabitaciones)(
+        Dim id = NuevaEstancia("Bruno Quita", #4/12/2049#, #4/14/2049#, 7, {4, 5, 4, 90}, {3, 4, 3, 75})
+        Dim gestion = BuscaEnGestion("Bruno Quita")
+        Responder(EnPantalla(Of CambioHabitaciones)(
             Sub(c)
                 c.CheckBoxvistresMR.Checked = True
                 Dim triple = c.DataGridViewreservas2.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("DRESTIPOHAB").Value) = 3)
@@ -65,13 +65,13 @@ Public Class CambioHabitacionesTests
                 Assert.That(c.DataGridViewreservas2.Rows.Count, [Is].EqualTo(3), Todo())
             End Sub, Function(c) c.PictureBox1), MsgBoxResult.Yes)
         Pulsar(gestion.PictureBoxgrreasig)
-        Visto()
+        SinFallos()
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESTIPOHAB = 3", id), [Is].EqualTo(1))
 
         ' A guest already in a room of the reservation stops it.
         Tabla("insert into DETALLEOCUPACION (DOIDCLIENTE,DOIDRESERVA,DONUMHABIACION,DOFECHA) values (1,@p0,'156','12/04/2049')", id)
         Tabla("update DETALLERESERVAS set DRESHABITACION = '156' where DRESIDRESERVA = @p0 and DRESTIPOHAB = 4", id)
-        Responder(Dentro(Of CambioHabitaciones)(
+        Responder(EnPantalla(Of CambioHabitaciones)(
             Sub(c)
                 c.CheckBoxvistresMR.Checked = True
                 c.DataGridViewreservas2.ClearSelection()
@@ -80,7 +80,7 @@ Public Class CambioHabitacionesTests
                 Assert.That(Todo(), Does.Contain("Hay gente ya asignadas"))
             End Sub, Function(c) c.PictureBox1), MsgBoxResult.Yes)
         Pulsar(gestion.PictureBoxgrreasig)
-        Visto()
+        SinFallos()
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0", id), [Is].EqualTo(3))
     End Sub
 End Class
