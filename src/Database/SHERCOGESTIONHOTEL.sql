@@ -192,8 +192,8 @@ CREATE TABLE dbo.DETALLEOCUPACION (
     DODIAS int,
     DOEMPLEADO int,
     DOFECHAEMP datetime,
-    DOCHECKOUT nvarchar(1),
-    DOPPREFACTURADA int
+    DOCHECKOUT nvarchar(1) DEFAULT 'N',
+    DOPPREFACTURADA int DEFAULT 0
 );
 GO
 
@@ -216,7 +216,7 @@ CREATE TABLE dbo.DETALLERESERVAS (
     DRESSUPCAMBHAB decimal(18,2),
     DRESDIASSUP int,
     DRESFECHAFIN2 date,
-    DRESLLAVEENTREGADA nvarchar(1),
+    DRESLLAVEENTREGADA nvarchar(1) DEFAULT 'N',
     DRESFECHALLAVE datetime,
     DRESPAGADO nvarchar(10),
     DRESINVITADO int,
@@ -228,7 +228,7 @@ CREATE TABLE dbo.DETALLERESERVAS (
     DRESNUMFACT int,
     DRESTIPOHAB int,
     DRESTIPOCAMA int,
-    DRESPREFACTURADA int,
+    DRESPREFACTURADA int DEFAULT 0,
     DRESSILLA nvarchar(1),
     DRUSOREDUCIDO int,
     DRES2LATE nvarchar(10),
@@ -237,7 +237,7 @@ CREATE TABLE dbo.DETALLERESERVAS (
     DRES2CANTIDAD int,
     DRES2SUBRES int,
     DRES2VERCRUZ nvarchar(1),
-    DRESOBSERVAPISOS nvarchar(max)
+    DRESOBSERVAPISOS nvarchar(max) DEFAULT ''
 );
 GO
 
@@ -573,12 +573,12 @@ CREATE TABLE dbo.RESERVAS (
     RESEMPLEADO int,
     RESFECHARESERVA date,
     RESIDCLIENTE int,
-    RESIDFORMAPAGO int,
+    RESIDFORMAPAGO int DEFAULT 1,
     RESFECHAPAGO date,
     RESTOTALPAGADOEF decimal(18,2),
     RESPAX int,
     RESOBSERVACION nvarchar(max),
-    RESPAGADO nvarchar(1),
+    RESPAGADO nvarchar(1) DEFAULT 'N',
     RESGRUPO nvarchar(100),
     RESIDTIPOCOMIDA int,
     RESPICNIC nvarchar(10),
@@ -604,11 +604,11 @@ CREATE TABLE dbo.RESERVAS (
     RESCADUCUDAD nvarchar(10),
     RESCVC nvarchar(4),
     RESFECHACORREO datetime,
-    RESESTADO int,
+    RESESTADO int DEFAULT 0,
     RESFECHHACANCEL datetime,
     RESUSUARIOCANCEL int,
     RESOBSCANCEL nvarchar(max),
-    RESCHECKOUT nvarchar(1),
+    RESCHECKOUT nvarchar(1) DEFAULT 'N',
     RESWEB nvarchar(10),
     RESRESERVADOWEB nvarchar(10),
     RESOBSERVAREST nvarchar(max),
