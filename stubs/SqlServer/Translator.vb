@@ -332,9 +332,13 @@ Public Class Translator
             If b.OrderByClause IsNot Nothing Then
                 Dim terms As New List(Of String)
                 Dim sc As New Scope(outer)
+                ' An expression over the result's columns: SQLite sorts a compound only by its columns, so it is wrapped.
+                sc.Srcs.Add(New Src With {.Cols = res.Cols})
+                Dim wrap = False
                 For Each o In b.OrderByClause.OrderByElements
-                    terms.Add(CompoundOrderTerm(o.Expression, res.Cols, sc) & SortDir(o.SortOrder))
+                    terms.Add(CompoundOrderTerm(o.Expression, res.Cols, sc, wrap) & SortDir(o.SortOrder))
                 Next
+                If wrap Then sb.Insert(0, "SELECT * FROM (").Append(")")
                 sb.Append(" ORDER BY ").Append(String.Join(", ", terms))
                 res.NeedsWrap = True
             End If
@@ -348,7 +352,7 @@ Public Class Translator
         Return If(q.NeedsWrap, "SELECT * FROM (" & q.Sql & ")", q.Sql)
     End Function
 
-    Private Function CompoundOrderTerm(e As ScalarExpression, cols As List(Of OutCol), sc As Scope) As String
+    Private Function CompoundOrderTerm(e As ScalarExpression, cols As List(Of OutCol), sc As Scope, ByRef wrap As Boolean) As String
         Dim name As String = Nothing
         If TypeOf e Is StringLiteral Then name = DirectCast(e, StringLiteral).Value
         If TypeOf e Is ColumnReferenceExpression Then name = DirectCast(e, ColumnReferenceExpression).MultiPartIdentifier.Identifiers.Last().Value
@@ -359,6 +363,7 @@ Public Class Translator
             Next
             If TypeOf e Is StringLiteral Then Return Lit(name)
         End If
+        wrap = True
         Return Expr(e, sc).S
     End Function
 
