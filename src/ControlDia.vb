@@ -9,8 +9,8 @@ Imports Microsoft.Office.Interop
 Public Class ControlDia
     ''' <summary>
     ''' Guard for CheckBoxcerrarrest_CheckedChanged. While it is 0, a change of the box only records
-    ''' the state and writes nothing to the database. The handler and the meal refresh set it to 1,
-    ''' and a date change sets it back to 0. This lets Load and the refresh tick the box from
+    ''' the state and writes nothing to the database. Load, the handler and the meal refresh set it
+    ''' to 1, and a date change sets it back to 0. This lets Load and the refresh tick the box from
     ''' CIERRESRESTAURANTE without inserting or deleting a closure.
     ''' </summary>
     Dim primerabr = 0
@@ -719,6 +719,9 @@ Public Class ControlDia
 
             End If
 
+            ' The box now shows the day's state, so the user's first tick closes or opens it.
+            primerabr = 1
+
         End If
 
     End Sub
@@ -885,6 +888,28 @@ Public Class ControlDia
                 Exit Sub
 
             End Try
+
+            ' Paid without invoice settles the room's nights too, so the reservation can pass the
+            ' check below and be marked paid.
+            If pagsinfac = 1 Then
+                Dim cmdcheckoutdrs As New SqlClient.SqlCommand(consultacheckoutdrs, ConexionHotel)
+                cmdcheckoutdrs.Parameters.AddWithValue("@reserva", reserva)
+                cmdcheckoutdrs.Parameters.AddWithValue("@habi", habi)
+                Dim dacheckoutdrs As New SqlClient.SqlDataAdapter(cmdcheckoutdrs)
+                Dim dstcheckoutdrs As New DataTable
+
+                cmdcheckoutdrs.CommandTimeout = 100
+                Try
+                    dacheckoutdrs.Fill(dstcheckoutdrs)
+
+                Catch ex As Exception
+
+                    MsgBox("No se ha podido actualizar tabla detalle reservas" & Chr(10) & ex.Message, MsgBoxStyle.Critical)
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
+
+                End Try
+            End If
 
 
             'comprobacion de crear checkour
@@ -1232,8 +1257,8 @@ Public Class ControlDia
     Private Sub CheckBoxcerrarrest_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxcerrarrest.CheckedChanged
 
         ' Only when primerabr is 1 is a change treated as the user's action. At 0 the code skips
-        ' down to the two assignments at the end, so the first change after a load or a date
-        ' change touches no table.
+        ' down to the two assignments at the end, so the first change after a date change
+        ' touches no table.
         If primerabr = 1 Then
 
             If CheckBoxcerrarrest.Checked = True Then

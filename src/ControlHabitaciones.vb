@@ -64,6 +64,10 @@ Public Class ControlHabitaciones
             .DisplayMember = "EMNOMBRE"
             .ValueMember = "EMID"
         End With
+        ' With the cleaners listed, the assignment controls can be used.
+        Label1.Visible = True
+        ComboBoxAsgTra.Visible = True
+        PictureBoxAsigTra.Visible = True
 
     End Sub
 
@@ -360,7 +364,8 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
                 Dim AHFECHAz As String = Mid(DateTimePickerconhab.Value, 1, 10)
                 Dim AHESTADOz As String = Trim(Convert.ToString(DataGridViewconhab.Rows(Fx).Cells("CONDICION").Value))
                 Dim AHCAMBIOSABz As String = Trim(Convert.ToString(DataGridViewconhab.Rows(Fx).Cells("Cambio_Sabanas").Value))
-                If Convert.ToString(DataGridViewconhab.Rows(Fx).Cells("AHOBSERVACION").Value) Is DBNull.Value Then
+                ' The list queries select no AHOBSERVACION, so the note stays empty unless the grid has one.
+                If Not DataGridViewconhab.Columns.Contains("AHOBSERVACION") Then
                 Else
                     obserasig = Trim(Convert.ToString(DataGridViewconhab.Rows(Fx).Cells("AHOBSERVACION").Value))
                 End If
