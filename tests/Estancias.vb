@@ -41,4 +41,14 @@ Public Module Estancias
         Tabla("insert into DETALLEOCUPACION (DOIDCLIENTE,DONUMHABIACION,DOIDRESERVA,DOFECHA,DODIAS,DOEMPLEADO) select @p0,@p1,@p2,RESFECHAINI,1,1 from RESERVAS where RESID = @p2", cliente, habitacion, reserva)
         Return cliente
     End Function
+
+    ''' <summary>Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed.</summary>
+    Public Function ExcelMostrado(exportar As Action) As ClosedXML.Excel.IXLWorksheet
+        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "SelbeVel-excel")
+        IO.Directory.CreateDirectory(carpeta)
+        Dim antes = IO.Directory.GetFiles(carpeta)
+        exportar()
+        Dim nuevo = IO.Directory.GetFiles(carpeta).Except(antes).Single()
+        Return New ClosedXML.Excel.XLWorkbook(nuevo).Worksheet(1)
+    End Function
 End Module
