@@ -121,6 +121,7 @@ Public Class ListadoLimitadoPuerta
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
+            DataGridViewlispta.DataSource = tablarecuperar2
             ' The head count is kept so the next entry can reuse it.
             TextBoxNRNOMlis.Text = ""
             TextBoxlislug.Text = ""

@@ -343,10 +343,11 @@ Partial Public Class Principal
 
         If detalle.Rows.Count > 0 Then
 
-            ' The reservation of the first pending row supplies the group and dates used for every
-            ' row handled in this tick.
+            For i = 0 To detalle.Rows.Count - 1
+
+            ' Each pending row's own reservation supplies the group and dates used for it.
             Dim cn As SqlCommand = New SqlCommand("select * from reservas where resid = @resid", conn)
-            cn.Parameters.AddWithValue("@resid", Convert.ToString(detalle.Rows(0)("CHRESERVA")))
+            cn.Parameters.AddWithValue("@resid", Convert.ToString(detalle.Rows(i)("CHRESERVA")))
             Dim da As SqlDataAdapter = New SqlDataAdapter(cn)
             Dim dt As DataTable = New DataTable
             cn.CommandTimeout = 100
@@ -362,8 +363,6 @@ Partial Public Class Principal
             Dim gruporeserva As String = Convert.ToString(dt.Rows(0)("resgrupo"))
             Dim RESFECHAINI As String = Convert.ToString(dt.Rows(0)("RESFECHAINI"))
             Dim RESFECHAfin As String = Convert.ToString(dt.Rows(0)("RESFECHAfin"))
-
-            For i = 0 To detalle.Rows.Count - 1
 
                 Dim CN3 As SqlCommand = New SqlCommand("select * from clientes where usdni = @dni", conn)
                 CN3.Parameters.AddWithValue("@dni", Convert.ToString(detalle.Rows(i)("CHDNI")))
