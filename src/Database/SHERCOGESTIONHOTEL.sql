@@ -941,3 +941,7 @@ GO
 INSERT INTO dbo.EMPLEADOS (EMNOMBRE, EMUSUARIO, EMPASS, EMFECHAALTA, EMNIVELACCESO, EMUSUARIOALTA, EMEMAIL, EMTELEFONO, EMOKCONDICIONES) VALUES
     (N'Administrador', N'admin', N'admin', NULL, 10, NULL, NULL, NULL, 1);
 GO
+
+-- The opening cash float: Cierre diario starts from the float of the last closing.
+INSERT INTO dbo.CIERRE (CRRFONDOCAJAHOY) VALUES (0);
+GO
