@@ -145,6 +145,11 @@ Partial Public Class ControlFacturas
             Tarjetafac = 0.0
             Transffac = 0.0
             Bizumfac = 0.0
+            ' Nor do they split by VAT rate: the totals under the table show their amounts in the 10 %
+            ' row (xiva), rather than those of the invoice printed before.
+            fibase10c = sub_t : fiiva10c = iva_t : fitotal10c = total_t
+            fibase21c = "0" : fiiva21c = "0" : fitotal21c = "0"
+            fibase00c = "0" : fiiva00c = "0" : fitotal00c = "0"
 
 
         End If

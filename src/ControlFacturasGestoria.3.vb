@@ -1084,14 +1084,14 @@ Partial Public Class ControlFacturasGestoria
 
                         numeroalbaran = numeroalbaran + 1
                         Dim referenciae As String = "Ref-" & (numeroalbaran)
-                        ' In the simplified layout the grid must have PRODUCTO, CANTIDAD,
-                        ' PRECIO and precio2 columns. The standard layout reads Concepto, Cant
-                        ' and PRECIO instead, so the grid's column set must match the invoice
-                        ' type.
-                        Dim prod As Object = filateatr.Cells("PRODUCTO").Value
-                        Dim cant As Object = filateatr.Cells("CANTIDAD").Value
+                        ' The lines grid has Cant, Precio and Concepto, as in the standard
+                        ' layout; the price with VAT is the price at 10 %, as Control Facturas
+                        ' shows it (Precio2).
+                        Dim prod As Object = filateatr.Cells("Concepto").Value
+                        Dim cant As Object = filateatr.Cells("Cant").Value
                         Dim precio As Decimal = filateatr.Cells("PRECIO").Value
-                        Dim precio2 As Decimal = filateatr.Cells("precio2").Value
+                        Dim precioiva As Decimal = Math.Round(precio * 1.1D, 2)
+                        Dim precio2 As Decimal = precioiva
 
                         preciolinea3 = cant * precio
                         ' A line whose price is "0" marks an invoice with a single overall
@@ -1104,10 +1104,10 @@ Partial Public Class ControlFacturasGestoria
                             If marcaunica = 1 Then
                             Else
                                 precio = 0
-                                precio2 = filateatr.Cells("precio2").Value
+                                precio2 = precioiva
                                 ' "1,1" is a string converted with the current culture. It
                                 ' means 1.1 only where the comma is the decimal separator.
-                                Dim precionuevo11 As Decimal = filateatr.Cells("precio2").Value / "1,1"
+                                Dim precionuevo11 As Decimal = precioiva / "1,1"
                                 preciolinea3 = 0
                                 totalbase = precionuevo11
                                 preciolinea4 = precio2
@@ -1119,7 +1119,7 @@ Partial Public Class ControlFacturasGestoria
                         Else
 
                             precio = filateatr.Cells("PRECIO").Value
-                            precio2 = filateatr.Cells("precio2").Value
+                            precio2 = precioiva
 
                             ' On normal lines, the subtotal adds up cant × PRECIO and the
                             ' total adds up cant × precio2. For example, 2 nights at 50 with

@@ -42,11 +42,11 @@ Partial Public Class Facturar
                 ' that way. Extras carry their product id.
                 If tiposp = 0 Then
                     ' When checked, only the night on the row's date is marked. Otherwise every
-                    ' night of that room in the reservation is marked at once.
+                    ' pending night of that room in the reservation is marked at once.
                     If CheckBoxsepfech.Checked Then
                         sentencia = "update DETALLERESERVAS set DRESPREFACTURADA = 1 where DRESIDRESERVA = " & idres & " and DRESHABITACION = @Habit and dresfecha = @FechaPref"
                     Else
-                        sentencia = "update DETALLERESERVAS set DRESPREFACTURADA = 1 where DRESIDRESERVA = " & idres & " and DRESHABITACION = @Habit"
+                        sentencia = "update DETALLERESERVAS set DRESPREFACTURADA = 1 where DRESIDRESERVA = " & idres & " and DRESHABITACION = @Habit and DRESPREFACTURADA = 0"
 
                     End If
 

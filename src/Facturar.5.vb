@@ -75,7 +75,7 @@ Partial Public Class Facturar
             set DRESPREFACTURADA = 0
             from DETALLERESERVAS 
             inner join HABITACIONES on DRESHABITACION = HANUMEROHAB
-            where DRESIDRESERVA = " & numreserva & " and DRESHABITACION = @habitacion "
+            where DRESIDRESERVA = " & numreserva & " and DRESHABITACION = @habitacion and DRESPREFACTURADA = 1"
             Else
                 ' An extra is matched by reservation, product, room and date. Every row for that
                 ' product on that day is unflagged together, just as the listing summed them into

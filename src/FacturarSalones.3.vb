@@ -48,12 +48,12 @@ Partial Public Class FacturarSalones
             ' ARTIPOPRODICTO is 0 for room-night rows, because the queries emit 0 for
             ' DETALLERESERVAS rows. Any other value is an extra in EXTRASRESERVA.
             If producto = 0 Then
-                ' When checked, only the night on the row's date is marked. Otherwise every night
+                ' When checked, only the night on the row's date is marked. Otherwise every pending night
                 ' of that room in the reservation is marked at once.
                 If CheckBoxsepfech.Checked = True Then
                     sqltext = "update DETALLERESERVAS set DRESPREFACTURADA = 1 where DRESIDRESERVA = @reserva and DRESHABITACION = @habit and dresfecha = @fecha"
                 Else
-                    sqltext = "update DETALLERESERVAS set DRESPREFACTURADA = 1 where DRESIDRESERVA = @reserva and DRESHABITACION = @habit"
+                    sqltext = "update DETALLERESERVAS set DRESPREFACTURADA = 1 where DRESIDRESERVA = @reserva and DRESHABITACION = @habit and DRESPREFACTURADA = 0"
                 End If
             Else
                 ' An extra is matched by reservation, room, date and product type. Every matching
