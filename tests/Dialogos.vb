@@ -45,6 +45,15 @@ Public Module Dialogos
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(boton, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Selects the row and clicks its header, as the user picks a row.</summary>
+    Public Sub CabeceraFila(rejilla As DataGridView, fila As Integer)
+        rejilla.ClearSelection()
+        rejilla.CurrentCell = rejilla.Rows(fila).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+        rejilla.Rows(fila).Selected = True
+        GetType(DataGridView).GetMethod("OnRowHeaderMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla,
+            {New DataGridViewCellMouseEventArgs(-1, fila, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+    End Sub
+
     ''' <summary>An empty folder for the files a screen writes.</summary>
     Public Function CarpetaVacia(nombre As String) As String
         Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), "selbevel-" & nombre)
