@@ -19,6 +19,11 @@ Public Class ConfigHabitaciones
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
             Exit Sub
         End If
+        ' The "Sucias" button and its date are hidden in the designer and shown only to the administrator.
+        If Nivelacceso = "10" Then
+            DateTimePickerlimp.Visible = True
+            Buttonlimp.Visible = True
+        End If
         'RECUPERO Las TIPO DE ESTANCIA PARA ELL COMBO
         Dim COMANDO = New SqlCommand("SELECT TEID,TENOMBRE FROM SHERCOGESTIONHOTEL.dbo.TIPOESTANCIA ORDER BY TENOMBRE", ConexionPrivaviaH)
         Dim adapter2 = New SqlDataAdapter(COMANDO)
