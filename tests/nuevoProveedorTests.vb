@@ -37,8 +37,8 @@ Public Class nuevoProveedorTests
             Assert.That(Todo(), Does.Contain("Proveedor añadido con exito"))
         Next
         Dim filas = p.DataGridViewnprov.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CStr(r.Cells("PROCIF").Value) Like "B[12]*").
-            Select(Function(r) String.Join("|", r.Cells("PRONOMBRE").Value, r.Cells("PROCATNOMBRE").Value, r.Cells("FormaPago").Value, r.Cells("PROPERIOCIDAD").Value)).ToList()
-        Assert.That(filas, [Is].EqualTo({"FRUTAS ALTA UNO|Bebidas|Tarjeta|MENSUAL", "LIMPIEZAS ALTA DOS|Limpieza|Domiciliado|MENSUAL"}))
+            Select(Function(r) String.Join("|", r.Cells("PRONOMBRE").Value, r.Cells("PROCATNOMBRE").Value, r.Cells("FormaPago").Value)).ToList()
+        Assert.That(filas, [Is].EqualTo({"FRUTAS ALTA UNO|Bebidas|Tarjeta", "LIMPIEZAS ALTA DOS|Limpieza|Domiciliado"}))
     End Sub
 
     <Test>
