@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Configuración › Menus: the menu types (TPVHOSPEDERIA TIPOSMENU: name, price, text printed on the
-''' menu) and the dish categories (CATEGORIAMENU) that Control › Menús offers. Rows are changed or
-''' added at the end of each grid and saved with Guardar.
+''' menu) and the dish categories (CATEGORIAMENU) that Control › Menús offers. Rows are changed, or
+''' a new one typed in the blank row at the end of each grid, and saved with Guardar.
 ''' </summary>
 Public Class ContrlMenus
     Inherits PantallaConsulta
@@ -18,10 +18,12 @@ Public Class ContrlMenus
         If tipos Is Nothing Or categorias Is Nothing Then Exit Sub
         MuestraTabla(DataGridViewdatos, tipos, "Código", "Tipo de menú", "Precio", "Texto")
         MuestraTabla(DataGridViewdatos2, categorias, "Código", "Categoría")
-        ' The codes are given on saving.
+        ' The codes are given on saving. The blank row is a row of the table: Mono's grid fails when
+        ' its own new row of a bound table is committed.
+        tipos.Rows.Add()
+        categorias.Rows.Add()
         For Each rejilla As DataGridView In {DataGridViewdatos, DataGridViewdatos2}
             rejilla.ReadOnly = False
-            rejilla.AllowUserToAddRows = True
             rejilla.Columns(0).ReadOnly = True
         Next
     End Sub
@@ -32,6 +34,9 @@ Public Class ContrlMenus
         Dim tipos As DataTable = DataGridViewdatos.DataSource
         Dim categorias As DataTable = DataGridViewdatos2.DataSource
         If tipos Is Nothing Or categorias Is Nothing Then Exit Sub
+        For Each blanca In tipos.Select("MEUNOMBRE is null and MEUPRECIO is null and metexto is null", "", DataViewRowState.Added).Concat(categorias.Select("CMNOMBRE is null", "", DataViewRowState.Added))
+            blanca.Delete()
+        Next
         If tipos.Select("isnull(MEUNOMBRE,'') = ''").Length > 0 Or categorias.Select("isnull(CMNOMBRE,'') = ''").Length > 0 Then
             MsgBox("Falta poner el nombre", MsgBoxStyle.Critical)
             Exit Sub
