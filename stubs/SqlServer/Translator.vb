@@ -54,6 +54,11 @@ Public Class Translator
     Private ReadOnly ctes As New Dictionary(Of String, Src)(StringComparer.OrdinalIgnoreCase)
     Public ReadOnly UsedVars As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
     Private tmpN As Integer
+    ''' <summary>
+    ''' True inside a JOIN's ON clause: there SQL Server sees only the tables joined so far, while SQLite sees the
+    ''' whole FROM, so an unqualified column that a later table also has is written with its source's name.
+    ''' </summary>
+    Private enOn As Boolean
 
     Public Sub New(cat As Catalog, curDb As String, varTypes As Dictionary(Of String, SqlT))
         Me.cat = cat : Me.curDb = curDb : Me.varTypes = varTypes
@@ -487,7 +492,11 @@ Public Class Translator
                     Case QualifiedJoinType.RightOuter : kind = " RIGHT JOIN "
                     Case Else : kind = " FULL JOIN "
                 End Select
-                Return a & kind & b & " ON " & Cond(j.SearchCondition, sc)
+                Dim antes = enOn
+                enOn = True
+                Dim condicion = Cond(j.SearchCondition, sc)
+                enOn = antes
+                Return a & kind & b & " ON " & condicion
             Case TypeOf tr Is UnqualifiedJoin
                 Dim j = DirectCast(tr, UnqualifiedJoin)
                 If j.UnqualifiedJoinType <> UnqualifiedJoinType.CrossJoin Then Throw Unsupported("CROSS/OUTER APPLY")
@@ -905,6 +914,7 @@ Public Class Translator
                 If qual IsNot Nothing AndAlso Not (Eq(src.Name, qual) OrElse Eq(src.Table, qual)) Then Continue For
                 For Each col In src.Cols
                     If Eq(col.Name, name) Then
+                        If qual Is Nothing AndAlso enOn AndAlso src.Name IsNot Nothing Then qual = src.Name
                         Return New X(If(qual IsNot Nothing, QN(If(Eq(src.Name, qual), src.Name, qual)) & "." & QN(col.Name), QN(col.Name)), col.T)
                     End If
                 Next
