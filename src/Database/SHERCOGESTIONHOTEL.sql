@@ -36,9 +36,9 @@ CREATE TABLE dbo.BLOCK (
     BKFECHA datetime,
     BKTEXTO nvarchar(max),
     BKUSUARIO int,
-    BKVISTO nvarchar(1),
+    BKVISTO nvarchar(1) DEFAULT 'N',
     BKFECHAVISTO datetime,
-    BKRESPUESTA nvarchar(max),
+    BKRESPUESTA nvarchar(max) DEFAULT '',
     BKUSUARIORESP int,
     BKTELEFONO nvarchar(50),
     BKPROCEDENCIA nvarchar(50)
