@@ -91,6 +91,8 @@ Public Class ReservasWeb
   FROM [SHERCOGESTIONHOTEL].[dbo].[RESERVAS] where [RESFECHAINI] = '23/4/2024'"
             Using dataAdapter As New SqlDataAdapter(queryRservas, connection)
                 Dim dataSet As New DataSet()
+                ' RESID is taken as text: each cell is replaced below by the booking's rooms, one per line.
+                dataSet.Tables.Add("RESERVAS").Columns.Add("RESID", GetType(String))
                 dataAdapter.Fill(dataSet, "RESERVAS")
                 DataGridView1.DataSource = dataSet.Tables("RESERVAS")
             End Using
