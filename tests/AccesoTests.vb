@@ -39,6 +39,33 @@ Public Class AccesoTests
     End Sub
 
     <Test>
+    Public Sub EntraSoloPorElPuestoDeAccesoAuto()
+        Dim nombre = Net.Dns.GetHostName()
+        Dim ip = Net.Dns.GetHostByName(nombre).AddressList(0).ToString()
+        Dim empleado = Valor("insert into EMPLEADOS (EMNOMBRE,EMUSUARIO,EMPASS,EMNIVELACCESO,EMOKCONDICIONES) values ('Puesto recepción','puesto20','p20',1,1); select SCOPE_IDENTITY()")
+        Try
+            Tabla("insert into ACCESOAUTO (ACIP,ACNOMPC,ACIDEMP) values (@p0,'OTROPUESTO',@p1)", ip, empleado)
+            Responder()
+            Dim acceso As New Acceso()
+            acceso.Show()
+            Application.DoEvents()
+            Assert.That(acceso.IsDisposed, [Is].False, "otro puesto: se pide usuario")
+            acceso.Dispose()
+
+            Tabla("insert into ACCESOAUTO (ACIP,ACNOMPC,ACIDEMP) values (@p0,@p1,@p2)", ip, nombre, empleado)
+            acceso = New Acceso()
+            acceso.Show()
+            Assert.That(Esperar(Function() acceso.IsDisposed), Todo())
+            Assert.That(Application.OpenForms("Principal"), [Is].Not.Null)
+            Assert.That({UsuarioActivoNombre, Nivelacceso}, [Is].EqualTo({"puesto20", "1"}))
+            Assert.That(Valor("select CAIP from CONTROLACCESO where CAUSUARIO = @p0", empleado), [Is].EqualTo(ip))
+        Finally
+            ' The other tests log in by user and password on this same machine.
+            Tabla("delete from ACCESOAUTO where ACIDEMP = @p0", empleado)
+        End Try
+    End Sub
+
+    <Test>
     Public Sub ContraseñaErroneaNoEntra()
         Responder()
         Dim acceso As New Acceso()

@@ -42,13 +42,17 @@ Public Module Estancias
         Return cliente
     End Function
 
-    ''' <summary>Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed.</summary>
-    Public Function ExcelMostrado(exportar As Action) As ClosedXML.Excel.IXLWorksheet
+    ''' <summary>
+    ''' Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed; with a mark, the
+    ''' new workbook whose sheet holds it (other runs on the machine write to the same folder).
+    ''' </summary>
+    Public Function ExcelMostrado(exportar As Action, Optional marca As String = Nothing) As ClosedXML.Excel.IXLWorksheet
         Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "SelbeVel-excel")
         IO.Directory.CreateDirectory(carpeta)
         Dim antes = IO.Directory.GetFiles(carpeta)
         exportar()
-        Dim nuevo = IO.Directory.GetFiles(carpeta).Except(antes).Single()
-        Return New ClosedXML.Excel.XLWorkbook(nuevo).Worksheet(1)
+        Dim hojas = IO.Directory.GetFiles(carpeta).Except(antes).Select(Function(f) New ClosedXML.Excel.XLWorkbook(f).Worksheet(1))
+        If marca Is Nothing Then Return hojas.Single()
+        Return hojas.Single(Function(h) h.CellsUsed().Any(Function(c) c.GetString() = marca))
     End Function
 End Module
