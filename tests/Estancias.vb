@@ -15,6 +15,14 @@ Public Module Estancias
             values (@p0,@p0,@p1,1,1,@p2,@p3,60,@p4,1,0)", numero, tipo, estado, cama, capacidad)
     End Sub
 
+    ''' <summary>A price row of the room for each night given, with its type and bed, as Creafechas writes them.</summary>
+    Public Sub Noches(numero As String, precio As Decimal, ParamArray dias() As Date)
+        For Each d In dias
+            Tabla("insert into FECHASCONPRECIO (FPFECHA,FPNUMHABIT,FPPRECIO,FPTIPOHAB,FPTIPOCAMA) select @p0,HANUMEROHAB,@p1,HATIPOHABITACION,HAIDCAMA from HABITACIONES where HANUMEROHAB = @p2",
+                  Dia(d), precio, numero)
+        Next
+    End Sub
+
     ''' <summary>A reservation of the client "nombre apellido" in the rooms given, each with its type and bed from HABITACIONES.</summary>
     Public Function Reserva(nombre As String, entrada As Date, salida As Date, llave As String, ParamArray habitaciones() As String) As Integer
         Dim partes = nombre.Split(" "c)
