@@ -36,7 +36,7 @@ Public Class nuevoProveedorTests
             Pulsar(p.PictureBoxguapro)
             Assert.That(Todo(), Does.Contain("Proveedor añadido con exito"))
         Next
-        Dim filas = p.DataGridViewnprov.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CStr(r.Cells("PROCIF").Value) Like "B[12]*").
+        Dim filas = p.DataGridViewnprov.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CStr(r.Cells("PRONOMBRE").Value) Like "* ALTA *").
             Select(Function(r) String.Join("|", r.Cells("PRONOMBRE").Value, r.Cells("PROCATNOMBRE").Value, r.Cells("FormaPago").Value)).ToList()
         Assert.That(filas, [Is].EqualTo({"FRUTAS ALTA UNO|Bebidas|Tarjeta", "LIMPIEZAS ALTA DOS|Limpieza|Domiciliado"}))
     End Sub
