@@ -1,11 +1,18 @@
 ''' <summary>
-''' Before any test: with SELBEVEL_SQL_PORT set, the program's connection strings (the globals and the LAN setting that
+''' Before any test: the administrator is the user. With SELBEVEL_SQL_PORT set, the program's connection strings (the globals and the LAN setting that
 ''' the login takes over) point at the SQL Server stand-in on that port instead of 1433, so several runs can share a machine.
 ''' </summary>
 <SetUpFixture>
 Public Class Arranque
     <OneTimeSetUp>
     Public Sub Preparar()
+        ' Every test works as the administrator that the login sets (src/Database: admin, EMID 1, level 10).
+        UsuarioActivo = "1"
+        IDEmpleado = "1"
+        UsuarioActivoNombre = "admin"
+        Nivelacceso = "10"
+        ' An exception in an event handler is recorded with the dialogs' texts (without a handler Mono ends the message loop).
+        AddHandler Application.ThreadException, Sub(s, e) Textos.Add("Excepción: " & e.Exception.ToString())
         Dim puerto = Environment.GetEnvironmentVariable("SELBEVEL_SQL_PORT")
         If String.IsNullOrEmpty(puerto) Then Return
         CadenaConexionPrivaviaH = CadenaConexionPrivaviaH.Replace("127.0.0.1,1433", "127.0.0.1," & puerto)
