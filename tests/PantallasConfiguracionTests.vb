@@ -64,10 +64,10 @@ Public Class PantallasConfiguracionTests
 
     <Test>
     Public Sub TotalesHospederiaCuentaHabitacionesYPaxOcupadosYLibres()
-        Tabla("delete from HABITACIONES where HANUMEROHAB like 'TH41%'")
-        Tabla("insert into HABITACIONES (HANUMEROHAB,HATIPOESTACIA,HAESTADO,HACAPACIDAD) values ('TH41A',1,1,2),('TH41B',1,1,3)")
-        For Each dia In {"09/03/2041", "10/03/2041", "11/03/2041"}
-            Tabla("insert into FECHAS (dia) select @p0 where not exists (select dia from FECHAS where dia = @p0)", dia)
+        Habitacion("TH41A", 1)
+        Habitacion("TH41B", 1, capacidad:=3)
+        For Each fecha In {"09/03/2041", "10/03/2041", "11/03/2041"}
+            Tabla("insert into FECHAS (dia) select @p0 where not exists (select dia from FECHAS where dia = @p0)", fecha)
         Next
         Tabla("insert into DETALLERESERVAS (DRESFECHA,DRESHABITACION,DRESPAXREAL) values ('10/03/2041','TH41A',2)")
         Dim totales As New TotalesHospederia()
@@ -91,9 +91,9 @@ Public Class PantallasConfiguracionTests
 
     <Test>
     Public Sub VerDisponibilidadDaLaOcupacionDeCadaMesDelAño()
-        For Each habitacion In {"VD41A", "VD41B"}
-            For Each dia In {"01/05/2041", "02/05/2041"}
-                Tabla("insert into FECHASCONPRECIO (FPFECHA,FPNUMHABIT) values (@p0,@p1)", dia, habitacion)
+        For Each numero In {"VD41A", "VD41B"}
+            For Each fecha In {"01/05/2041", "02/05/2041"}
+                Tabla("insert into FECHASCONPRECIO (FPFECHA,FPNUMHABIT) values (@p0,@p1)", fecha, numero)
             Next
         Next
         Tabla("insert into DETALLERESERVAS (DRESFECHA,DRESHABITACION) values ('01/05/2041','VD41A')")
