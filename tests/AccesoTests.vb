@@ -62,6 +62,7 @@ Public Class AccesoTests
         Finally
             ' The other tests log in by user and password on this same machine.
             Tabla("delete from ACCESOAUTO where ACIDEMP = @p0", empleado)
+            UsuarioActivo = "1" : IDEmpleado = "1" : UsuarioActivoNombre = "admin" : Nivelacceso = "10"
         End Try
     End Sub
 

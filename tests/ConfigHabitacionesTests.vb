@@ -9,7 +9,7 @@ Public Class ConfigHabitacionesTests
     <TearDown>
     Public Sub Cerrar()
         CerrarTodo()
-        Nivelacceso = Nothing
+        Nivelacceso = "10"
     End Sub
 
     Private Shared Sub Rellenar(c As ConfigHabitaciones, numero As String, tipo As String, cama As String, precio As String)

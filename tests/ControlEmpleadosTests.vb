@@ -12,7 +12,6 @@ Public Class ControlEmpleadosTests
 
     <Test>
     Public Sub AñadeUnUsuarioConNombreLibreQueLuegoEntra()
-        IDEmpleado = "1"
         Dim c As New ControlEmpleados()
         c.Show()
         Assert.That(c.DataGridViewEmple.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CStr(r.Cells("EMUSUARIO").Value) = "admin"))
@@ -50,5 +49,6 @@ Public Class ControlEmpleadosTests
         acceso.Buttonaccent.PerformClick()
         Assert.That(Esperar(Function() acceso.IsDisposed), Todo())
         Assert.That({UsuarioActivoNombre, Nivelacceso}, [Is].EqualTo({"tomas20", "1"}))
+        UsuarioActivo = "1" : IDEmpleado = "1" : UsuarioActivoNombre = "admin" : Nivelacceso = "10"
     End Sub
 End Class

@@ -42,7 +42,6 @@ Public Class PedidosProveedoresTests
 
     <Test>
     Public Sub AlbaranConDosLineasYSuTotalYBorrarUna()
-        IDEmpleado = "1" : UsuarioActivo = "1"
         Tabla("insert into PROVEEDORES (PRONOMBRE,PROCIF,PROIDCATEGORIA,PROFORMAPAGO) values ('HUERTAS ALBARAN 2053','B20530001',1,'3')")
         Tabla("insert into PROVEEDORES (PRONOMBRE,PROCIF,PROIDCATEGORIA,PROFORMAPAGO) values ('BODEGAS ALBARAN 2053','B20530002',2,'3')")
         NuevoProducto("TOMATE ALBARAN 2053", 2)
