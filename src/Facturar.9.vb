@@ -310,7 +310,6 @@ Partial Public Class Facturar
         Using fichero As New FileStream(PDF, FileMode.Create, FileAccess.Write, FileShare.None)
             Dim pdfWrite As PdfWriter = PdfWriter.GetInstance(pdfDoc, fichero)
             pdfDoc.AddTitle("Facturas")
-            pdfDoc.AddAuthor("Gruposherco")
             pdfDoc.AddCreationDate()
             pdfDoc.AddSubject("Facturas")
             pdfDoc.SetMargins(28.5, 28.5, 220, 190)

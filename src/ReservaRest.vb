@@ -516,7 +516,7 @@ Public Class ReservaRest
 
             '                           FIN DE COMPROBAR SI HAY COMIDA SUFICIENTE
             DateTimePickerNRINIrt.Value = Date.Now
-            ' Fields are reset before the form is disposed and closed.
+            ' Fields are reset before the form is closed.
             TextBoxpaxrt.Text = "1"
             MaskedTextBoxhorart.Text = ""
             ComboBoxnivaccrt.Text = "Comida"
