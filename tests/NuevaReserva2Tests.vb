@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Rooms and priced nights of the reservation tests (issue 15), as ConfigHabitaciones and Creafechas leave them: two
-''' doubles and two singles of their own room and bed types, priced every night of March and April 2048 (doubles 70,
+''' doubles and two singles of their own room and bed types, priced every night of March to May 2048 (doubles 70,
 ''' 90 on Saturday and Sunday; singles 45). Each test keeps to its own nights.
 ''' </summary>
 Public Module Reservas15
@@ -19,7 +19,7 @@ Public Module Reservas15
             Tabla("insert into HABITACIONES (HANUMEROHAB,HANOMBRE,HATIPOHABITACION,HATIPOESTACIA,HAIDCALEFACCION,HAIDCAMA,HAPRECIO,HACAPACIDAD,
                 HABANO,HALAVABO,HADUCHA,HAWC,HAREFORMADO,HAVISTACRUZ,HASISUPLETORIA,HASILLARUEDAS,HABLOQUEADA)
                 values (@p0,@p0,@p1,1,1,@p1,@p2,@p3,'N','S','S','S','N','N','N','N',0)", h(0), h(1), h(2), If(h(1) = 15, 2, 1))
-            For Each fecha In Enumerable.Range(0, 61).Select(Function(d) #3/1/2048#.AddDays(d))
+            For Each fecha In Enumerable.Range(0, 92).Select(Function(d) #3/1/2048#.AddDays(d))
                 Dim precio = If(h(1) = 15 And (fecha.DayOfWeek = DayOfWeek.Saturday Or fecha.DayOfWeek = DayOfWeek.Sunday), 90, h(2))
                 Tabla("insert into FECHASCONPRECIO (FPFECHA,FPNUMHABIT,FPPRECIO,FPTIPOHAB,FPTIPOCAMA,FPBLOQUEADA) values (@p0,@p1,@p2,@p3,@p3,0)",
                       fecha.ToString("dd/MM/yyyy"), h(0), precio, h(1))
