@@ -418,7 +418,7 @@ CREATE TABLE dbo.HABITACIONES (
     HAVISTACRUZ nvarchar(1),
     HASISUPLETORIA nvarchar(1),
     HASILLARUEDAS nvarchar(1),
-    HAPLANTA int,
+    HAPLANTA int DEFAULT 1,
     HABLOQUEADA int,
     HAPANEL nvarchar(50)
 );
