@@ -53,11 +53,12 @@ Public Module Reservas15
 
     ''' <summary>
     ''' A reservation saved through Nueva reserva, as the user makes it: a double and a single every night, bed and
-    ''' breakfast, three guests, paid by card, in the name of nombre QUINCE.
+    ''' breakfast unless another régimen is given, three guests, paid by card, in the name of nombre QUINCE.
     ''' </summary>
-    Public Function Guardada(desde As Date, hasta As Date, nombre As String) As Integer
+    Public Function Guardada(desde As Date, hasta As Date, nombre As String, Optional regimen As Func(Of NuevaReserva2, CheckBox) = Nothing) As Integer
         Dim nr = Nueva(desde, hasta)
-        nr.CheckBoxnrdey.Checked = True
+        Dim casilla = If(regimen, Function(n) n.CheckBoxnrdey)(nr)
+        casilla.Checked = True
         Dim noches = Enumerable.Range(0, (hasta - desde).Days).Select(Function(d) desde.AddDays(d).ToString("ddMMyyyy")).ToArray()
         Añadir(nr, Doble, 1, noches)
         Añadir(nr, Individual, 1, noches)
@@ -281,6 +282,16 @@ Public Class NuevaReserva2Tests
         Assert.That(Valor("select count(*) from TRAZAS where TZRESERVA = @p0 and TZIDACCION = 1", numero), [Is].EqualTo(1))
         Assert.That(CInt(nr.Labelnumres2NR.Text), [Is].GreaterThan(numero), "la pantalla queda con otro número")
         Assert.That(nr.DataGridViewreservas.Rows.Count, [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub CadaRegimenGuardaSusComidasPorNoche()
+        Dim completa = Guardada(#5/15/2048#, #5/17/2048#, "Kike", Function(n) n.CheckBoxnrPCco)
+        Dim sola = Guardada(#5/18/2048#, #5/20/2048#, "Luis", Function(n) n.CheckBoxnrsolo)
+        Dim comidas = Tabla("select ARTIPOPRODICTO,ARFECHA,ARCANTIDAD,ARPRECIO from EXTRASRESERVA where ARRESERVA = @p0 order by ARFECHA", completa)
+        Assert.That(comidas.Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CDate(r(1)).Day & " " & r(2) & " " & CInt(r(3))), [Is].EqualTo({"356 15 3 30", "356 16 3 34"}))
+        Assert.That(Valor("select RESIDTIPOCOMIDA from RESERVAS where RESID = @p0", completa), [Is].EqualTo(13))
+        Assert.That(Valor("select count(*) from EXTRASRESERVA where ARRESERVA = @p0", sola), [Is].EqualTo(0))
     End Sub
 
     <Test>
