@@ -36,9 +36,9 @@ CREATE TABLE dbo.BLOCK (
     BKFECHA datetime,
     BKTEXTO nvarchar(max),
     BKUSUARIO int,
-    BKVISTO nvarchar(1),
+    BKVISTO nvarchar(1) DEFAULT 'N',
     BKFECHAVISTO datetime,
-    BKRESPUESTA nvarchar(max),
+    BKRESPUESTA nvarchar(max) DEFAULT '',
     BKUSUARIORESP int,
     BKTELEFONO nvarchar(50),
     BKPROCEDENCIA nvarchar(50)
@@ -192,8 +192,8 @@ CREATE TABLE dbo.DETALLEOCUPACION (
     DODIAS int,
     DOEMPLEADO int,
     DOFECHAEMP datetime,
-    DOCHECKOUT nvarchar(1),
-    DOPPREFACTURADA int
+    DOCHECKOUT nvarchar(1) DEFAULT 'N',
+    DOPPREFACTURADA int DEFAULT 0
 );
 GO
 
@@ -216,7 +216,7 @@ CREATE TABLE dbo.DETALLERESERVAS (
     DRESSUPCAMBHAB decimal(18,2),
     DRESDIASSUP int,
     DRESFECHAFIN2 date,
-    DRESLLAVEENTREGADA nvarchar(1),
+    DRESLLAVEENTREGADA nvarchar(1) DEFAULT 'N',
     DRESFECHALLAVE datetime,
     DRESPAGADO nvarchar(10),
     DRESINVITADO int,
@@ -228,7 +228,7 @@ CREATE TABLE dbo.DETALLERESERVAS (
     DRESNUMFACT int,
     DRESTIPOHAB int,
     DRESTIPOCAMA int,
-    DRESPREFACTURADA int,
+    DRESPREFACTURADA int DEFAULT 0,
     DRESSILLA nvarchar(1),
     DRUSOREDUCIDO int,
     DRES2LATE nvarchar(10),
@@ -237,7 +237,7 @@ CREATE TABLE dbo.DETALLERESERVAS (
     DRES2CANTIDAD int,
     DRES2SUBRES int,
     DRES2VERCRUZ nvarchar(1),
-    DRESOBSERVAPISOS nvarchar(max)
+    DRESOBSERVAPISOS nvarchar(max) DEFAULT ''
 );
 GO
 
@@ -940,4 +940,8 @@ GO
 
 INSERT INTO dbo.EMPLEADOS (EMNOMBRE, EMUSUARIO, EMPASS, EMFECHAALTA, EMNIVELACCESO, EMUSUARIOALTA, EMEMAIL, EMTELEFONO, EMOKCONDICIONES) VALUES
     (N'Administrador', N'admin', N'admin', NULL, 10, NULL, NULL, NULL, 1);
+GO
+
+-- The opening cash float: Cierre diario starts from the float of the last closing.
+INSERT INTO dbo.CIERRE (CRRFONDOCAJAHOY) VALUES (0);
 GO
