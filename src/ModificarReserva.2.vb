@@ -674,7 +674,7 @@ Partial Public Class ModificarReserva
             End Try
         End If
 
-        If MaskedTextBox2.Text.Trim <> LasVariables.mrtarjeta Then
+        If Replace(MaskedTextBox2.Text, " ", "") <> LasVariables.mrtarjeta Then
             Dim nrtarjeta1 As String = Replace(MaskedTextBox2.Text, " ", "")
             Dim nrcaducidad1 As String = Replace(MaskedTextBox1.Text, "/", "")
             Dim cadena As Object
