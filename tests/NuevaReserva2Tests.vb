@@ -122,6 +122,12 @@ Public Class NuevaReserva2Tests
         Assert.That(nr.DataGridViewNRdisp.Columns.Contains("D09032048"), [Is].False, "la noche de salida no se cuenta")
         Assert.That(Fila(nr.DataGridViewnrdisp2, Doble).Cells("D07032048").Value, [Is].EqualTo(2))
         Assert.That(Fila(nr.DataGridViewnrdisp2, Individual).Cells("D07032048").Value, [Is].EqualTo(2))
+
+        ' Refreshing for a day already past is refused.
+        nr.DateTimePickerNRININR.Value = Date.Today.AddDays(-1)
+        Responder()
+        Pulsar(nr.PictureBox5)
+        Assert.That(Todo(), Does.Contain("Fecha no valida"))
     End Sub
 
     <Test>
