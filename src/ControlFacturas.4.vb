@@ -261,12 +261,14 @@ Partial Public Class ControlFacturas
             End If
 
             Dim pdfWrite As PdfWriter
+            Dim fichero As FileStream
             Dim cb As PdfContentByte
             Dim bf As BaseFont
             Try
                 ' FileShare.None keeps the file locked to this writer until Close; a folder that
                 ' cannot be written ends here without a PDF.
-                pdfWrite = PdfWriter.GetInstance(pdfDoc, New FileStream(PDF, FileMode.Create, FileAccess.Write, FileShare.None))
+                fichero = New FileStream(PDF, FileMode.Create, FileAccess.Write, FileShare.None)
+                pdfWrite = PdfWriter.GetInstance(pdfDoc, fichero)
             Catch ex As Exception
                 MsgBox("Aqui no se puede guardar")
                 Exit Sub
@@ -502,9 +504,10 @@ Partial Public Class ControlFacturas
             pdfWrite.PageEvent = doc2
             Me.Cursor = Cursors.Default
             pdfDoc.Add(MiTablaConceptos)
-            ' Close finishes the PDF and releases the file lock, so it must come before the viewer
-            ' opens the file.
+            ' Close finishes the PDF; the writer leaves its stream open, and closing that frees the
+            ' file for the viewer.
             pdfDoc.Close()
+            fichero.Close()
             ' Opens the file with the program Windows associates with PDF.
             System.Diagnostics.Process.Start(PDF)
 
@@ -583,10 +586,12 @@ Partial Public Class ControlFacturas
             End If
 
             Dim pdfWrite As PdfWriter
+            Dim fichero As FileStream
             Dim cb As PdfContentByte
             Dim bf As BaseFont
             Try
-                pdfWrite = PdfWriter.GetInstance(pdfDoc, New FileStream(PDF, FileMode.Create, FileAccess.Write, FileShare.None))
+                fichero = New FileStream(PDF, FileMode.Create, FileAccess.Write, FileShare.None)
+                pdfWrite = PdfWriter.GetInstance(pdfDoc, fichero)
             Catch ex As Exception
                 MsgBox("Aqui no se puede guardar")
                 Exit Sub
@@ -836,6 +841,8 @@ Partial Public Class ControlFacturas
             Me.Cursor = Cursors.Default
             pdfDoc.Add(MiTablaConceptos)
             pdfDoc.Close()
+            ' The writer leaves its stream open; closing it frees the file.
+            fichero.Close()
             System.Diagnostics.Process.Start(PDF)
         End If
         con1.Close()

@@ -215,10 +215,12 @@ Partial Public Class ControlFacturasGestoria
                     End Try
                 End If
                 Dim escritorpdf1 As PdfWriter
+                Dim fichero As FileStream
                 'metodo estático
                 Try
                     'declaramos el obejto escritor pdf
-                    escritorpdf1 = PdfWriter.GetInstance(doc1, New FileStream(nombrefichdoc, FileMode.Create, FileAccess.Write, FileShare.None))
+                    fichero = New FileStream(nombrefichdoc, FileMode.Create, FileAccess.Write, FileShare.None)
+                    escritorpdf1 = PdfWriter.GetInstance(doc1, fichero)
                 Catch ex As Exception
                     MsgBox("Aqui no se puede guardar")
                     Exit Sub
@@ -536,6 +538,8 @@ Partial Public Class ControlFacturasGestoria
 
                 doc1.Add(TablFinal1)
                 doc1.Close()
+                ' The writer leaves its stream open; closing it frees the file.
+                fichero.Close()
                 ' This must come after doc1.Close. Before that, the file is still locked and
                 ' not fully written. The PDF opens in whatever program Windows associates with
                 ' .pdf.
@@ -653,10 +657,12 @@ Partial Public Class ControlFacturasGestoria
                         End If
 
                         Dim escritorpdf1 As PdfWriter
+                        Dim fichero As FileStream
                         'metodo estático
                         Try
                             'declaramos el obejto escritor pdf
-                            escritorpdf1 = PdfWriter.GetInstance(doc1, New FileStream(nombrefichdoc, FileMode.Create, FileAccess.Write, FileShare.None))
+                            fichero = New FileStream(nombrefichdoc, FileMode.Create, FileAccess.Write, FileShare.None)
+                            escritorpdf1 = PdfWriter.GetInstance(doc1, fichero)
                         Catch ex As Exception
                             MsgBox("Aqui no se puede guardar")
                             Exit Sub
@@ -947,6 +953,8 @@ Partial Public Class ControlFacturasGestoria
                         Me.Cursor = Cursors.Default
                         doc1.Add(TablFinal1)
                         doc1.Close()
+                        ' The writer leaves its stream open; closing it frees the file.
+                        fichero.Close()
                         ' Each receipt's PDF is opened as soon as it is closed, so an invoice
                         ' split into three receipts opens three viewer windows in turn.
                         Process.Start(nombrefichdoc)
@@ -1002,10 +1010,12 @@ Partial Public Class ControlFacturasGestoria
                     End If
 
                     Dim escritorpdf1 As PdfWriter
+                    Dim fichero As FileStream
                     'metodo estático
                     Try
                         'declaramos el obejto escritor pdf
-                        escritorpdf1 = PdfWriter.GetInstance(doc1, New FileStream(nombrefichdoc, FileMode.Create, FileAccess.Write, FileShare.None))
+                        fichero = New FileStream(nombrefichdoc, FileMode.Create, FileAccess.Write, FileShare.None)
+                        escritorpdf1 = PdfWriter.GetInstance(doc1, fichero)
                     Catch ex As Exception
                         MsgBox("Aqui no se puede guardar")
                         Exit Sub
@@ -1365,6 +1375,8 @@ Partial Public Class ControlFacturasGestoria
 
                     doc1.Add(TablFinal1)
                     doc1.Close()
+                    ' The writer leaves its stream open; closing it frees the file.
+                    fichero.Close()
                     Process.Start(nombrefichdoc)
 
                 End If

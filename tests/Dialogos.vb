@@ -45,12 +45,34 @@ Public Module Dialogos
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(boton, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Selects the row and clicks its header, as the user picks an invoice in a list.</summary>
+    Public Sub PulsarCabecera(rejilla As DataGridView, fila As Integer)
+        rejilla.ClearSelection()
+        rejilla.Rows(fila).Selected = True
+        GetType(DataGridView).GetMethod("OnRowHeaderMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla,
+            {New DataGridViewCellMouseEventArgs(-1, fila, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+    End Sub
+
     ''' <summary>An empty folder for the files a screen writes.</summary>
     Public Function CarpetaVacia(nombre As String) As String
         Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), "selbevel-" & nombre)
         If IO.Directory.Exists(ruta) Then IO.Directory.Delete(ruta, True)
         IO.Directory.CreateDirectory(ruta)
         Return ruta
+    End Function
+
+    ''' <summary>The text of a PDF's first page as its content stream holds it.</summary>
+    Public Function TextoPDF(fichero As String) As String
+        Dim lector As New iTextSharp.text.pdf.PdfReader(fichero)
+        Return Text.Encoding.GetEncoding(1252).GetString(lector.GetPageContent(1))
+    End Function
+
+    ''' <summary>The first sheet of the newest workbook that the Excel stand-in showed since the given time.</summary>
+    Public Function HojaExcel(desde As DateTime) As Object
+        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "SelbeVel-excel")
+        Dim libro = New IO.DirectoryInfo(carpeta).GetFiles("Libro*.xlsx").Where(Function(f) f.LastWriteTime >= desde.AddSeconds(-1)).OrderBy(Function(f) f.LastWriteTime).LastOrDefault()
+        If libro Is Nothing Then Return Nothing
+        Return New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(libro.FullName).Worksheets(1)
     End Function
 
     Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick

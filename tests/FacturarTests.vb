@@ -28,12 +28,6 @@ Public Class FacturarTests
         Next
     End Sub
 
-    ''' <summary>The text of the PDF's first page as its content stream holds it.</summary>
-    Private Shared Function TextoPDF(fichero As String) As String
-        Dim lector As New iTextSharp.text.pdf.PdfReader(fichero)
-        Return Text.Encoding.GetEncoding(1252).GetString(lector.GetPageContent(1))
-    End Function
-
     ''' <summary>
     ''' A reservation with a guest in each given room, its nights at the given price (VAT included),
     ''' none invoiced yet; the guest's second surname is R and the reservation. Returns the reservation
@@ -194,5 +188,66 @@ Public Class FacturarTests
         Dim pdf = IO.Directory.GetFiles(carpeta, "*FacturaSimplificada" & numero & "_*.pdf")
         Assert.That(pdf, Has.Length.EqualTo(1))
         Assert.That(TextoPDF(pdf(0)), Does.Contain("Factura Simplificada").And.Contain("Triple").And.Contain("132,00"))
+    End Sub
+
+    <Test>
+    Public Sub PorHabitacionesArrastraYDevuelveSinVolverAFacturarLasNochesFacturadas()
+        ' Two stays; the first night of room 821 went on an earlier invoice (3).
+        Dim uno = Estancia("Irene", "44444444A", "821", 2, "05/03/2032", 110, "821", 2, "06/03/2032", 110)(0)
+        Estancia("Jaime", "55555555B", "822", 1, "05/03/2032", 55)
+        Tabla("update DETALLERESERVAS set DRESPREFACTURADA = 3 where DRESIDRESERVA = @p0 and DRESFECHA = '05/03/2032'", uno)
+
+        Dim factura As New Facturar()
+        factura.Show()
+        factura.TextBoxhabcd.Text = "821,822"
+        Responder()
+        Pulsar(factura.PictureBox1)
+        Assert.That(factura.DataGridPendFact.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("DONUMHABIACION").Value & " " & r.Cells("CANTIDAD").Value), [Is].EquivalentTo({"821 1", "822 1"}), Todo())
+
+        ' The pending night of 821 dragged onto the draft: the invoiced one stays invoiced.
+        Dim fila = factura.DataGridPendFact.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("DONUMHABIACION").Value) = "821")
+        GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(factura.DataGridVParaFacturar,
+            {New DragEventArgs(New DataObject(fila), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
+        Assert.That(factura.DataGridVParaFacturar.Rows.Count, [Is].EqualTo(1), Todo())
+        Assert.That(CDec(factura.Labeltotfacf.Text), [Is].EqualTo(110D))
+        Assert.That(factura.DataGridPendFact.Rows.Count, [Is].EqualTo(1))
+
+        ' Taken back: pending again, and the invoiced night still invoiced.
+        factura.DataGridVParaFacturar.Rows(0).Selected = True
+        Pulsar(factura.PictureBoxañel)
+        Assert.That(factura.DataGridVParaFacturar.Rows.Count, [Is].EqualTo(0), Todo())
+        Assert.That(factura.DataGridPendFact.Rows.Count, [Is].EqualTo(2))
+        Assert.That(Tabla("select DRESPREFACTURADA from DETALLERESERVAS where DRESIDRESERVA = @p0 order by DRESFECHA", uno).Rows.Cast(Of DataRow).Select(Function(r) r(0)), [Is].EqualTo({3, 0}))
+    End Sub
+
+    <Test>
+    Public Sub LaPrefacturaSaleEnLaImpresoraConLasLineasDelBorrador()
+        Dim reserva = Estancia("Olga", "66666666K", "831", 3, "07/03/2032", 66)(0)
+        Tabla("insert into EXTRASRESERVA (ARRESERVA,ARHABITACION,ARTIPOPRODICTO,ARCANTIDAD,ARPRECIO,ARFECHA,ARIVA,ARPREFACTURADA) values (@p0,'831',401,2,12.10,'07/03/2032',21,0)", reserva)
+        Dim factura As New Facturar()
+        factura.Show()
+        factura.TextBoxnumres.Text = reserva.ToString()
+        Responder()
+        Pulsar(factura.PictureBox1)
+        Seleccionar(factura.DataGridPendFact)
+        Pulsar(factura.PictureBoxañañ)
+        Assert.That(factura.DataGridVParaFacturar.Rows.Count, [Is].EqualTo(2), Todo())
+
+        ' POS-80B is a queue that writes each job as a PDF in this folder (stubs/hosts-setup.sh).
+        Dim antes = DateTime.Now.AddSeconds(-1)
+        Pulsar(factura.PictureBox6)
+        Dim texto As String = Nothing
+        Assert.That(Esperar(Function()
+                                For Each pdf In New IO.DirectoryInfo("/tmp/selbevel-pdf").GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= antes)
+                                    Dim gs = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- """ & pdf.FullName & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                                    Dim salida = gs.StandardOutput.ReadToEnd()
+                                    gs.WaitForExit()
+                                    If salida.Contains("831-Triple") Then texto = salida
+                                Next
+                                Return texto IsNot Nothing
+                            End Function, 60), "no PDF of the pre-invoice in /tmp/selbevel-pdf")
+        For Each parte In {"831-Triple", "66,00", "831-Cena (2032-03-07)", "12,10", "24,20", "TOTAL", "90,2"}
+            Assert.That(texto, Does.Contain(parte))
+        Next
     End Sub
 End Class

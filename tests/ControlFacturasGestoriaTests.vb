@@ -1,0 +1,65 @@
+''' <summary>
+''' Facturas › Control facturas gestoria (issue 19): the accountant's list of today's invoices, their lines,
+''' Excel, the reprints and the corrective invoice, through the screen's own buttons.
+''' </summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class ControlFacturasGestoriaTests
+
+    Private ReadOnly Aceptar As Action(Of Form) = Sub(f) f.DialogResult = DialogResult.OK
+
+    <SetUp>
+    Public Sub Empleado()
+        UsuarioActivo = "1"
+        IDEmpleado = "1"
+    End Sub
+
+    <TearDown>
+    Public Sub Cerrar()
+        CerrarTodo()
+    End Sub
+
+    <Test>
+    Public Sub ListaExportaReimprimeNormalYSimplificadaYRectifica()
+        Dim cli = ClienteConReserva("Rosa", "Gestoria", "10000005G")
+        Dim normal = NuevaFactura(cli(1), cli(0), 0, {110D, 0D, 0D, 0D}, "Doble", 1, 100D)
+        Dim simple = NuevaFactura(cli(1), cli(0), 1, {0D, 66D, 0D, 0D}, "Triple", 1, 60D)
+        Dim gestoria As New ControlFacturasGestoria()
+        gestoria.Show()
+        gestoria.TextBoxNomBuscf.Text = "Rosa Gestoria"
+        Responder()
+        Pulsar(gestoria.PictureBox1)
+        Dim numeros = gestoria.DataGridViconfac.Rows.Cast(Of DataGridViewRow).Select(Function(r) Trim(r.Cells("Nº Factura").Value)).ToList()
+        Assert.That(numeros, [Is].EquivalentTo({"F" & normal, "F" & simple}), Todo())
+
+        Dim antes = DateTime.Now
+        Pulsar(gestoria.PictureBox1CCLI)
+        Dim hoja = HojaExcel(antes)
+        Assert.That(hoja, [Is].Not.Null)
+        Assert.That({Trim(hoja.Cells(8, 1).Value), Trim(hoja.Cells(9, 1).Value)}, [Is].EquivalentTo(numeros))
+
+        Dim carpeta = CarpetaVacia("gestoria")
+        gestoria.FolderBrowserDialogch.SelectedPath = carpeta
+        For Each numero In {normal, simple}
+            PulsarCabecera(gestoria.DataGridViconfac, numeros.IndexOf("F" & numero))
+            Assert.That(gestoria.DataGridViewdetfac.Rows.Count, [Is].EqualTo(1))
+            Responder(Aceptar)
+            Pulsar(gestoria.PictureBoxAsigTra)
+        Next
+        Dim pdf = IO.Directory.GetFiles(carpeta, "*Factura" & normal & "_*.pdf")
+        Assert.That(pdf, Has.Length.EqualTo(1), Todo())
+        Assert.That(TextoPDF(pdf(0)), Does.Contain("Rosa Gestoria").And.Contain("Doble").And.Contain("110,00"))
+        pdf = IO.Directory.GetFiles(carpeta, "*FacturaSimplificada" & simple & "_*.pdf")
+        Assert.That(pdf, Has.Length.EqualTo(1))
+        Assert.That(TextoPDF(pdf(0)), Does.Contain("Triple").And.Contain("66,00"))
+
+        PulsarCabecera(gestoria.DataGridViconfac, numeros.IndexOf("F" & simple))
+        Responder(CType(Sub(f As Form) f.BeginInvoke(New MethodInvoker(Sub()
+                            Dim rect = CType(f, FacturaRectificativa)
+                            rect.TextBoxfrporque.Text = "Pagada con otra tarjeta"
+                            Pulsar(rect.PictureBoxfrgen)
+                        End Sub)), Action(Of Form)), MsgBoxResult.Yes)
+        Pulsar(gestoria.PictureBoxgenfacref)
+        Assert.That(Todo(), Does.Contain("Creada la factura rectificativa"))
+        Assert.That(Valor("select FACRTOTAL from FACTURASRECTIFICATIVAS where FACRNUMFAC = @p0", simple), [Is].EqualTo(-66D))
+    End Sub
+End Class
