@@ -233,19 +233,20 @@ Public Class FacturarTests
         Pulsar(factura.PictureBoxañañ)
         Assert.That(factura.DataGridVParaFacturar.Rows.Count, [Is].EqualTo(2), Todo())
 
-        ' POS-80B is a queue that writes each job as a PDF in this folder (stubs/hosts-setup.sh).
+        ' POS-80B is a queue that writes each job as a PDF in PDF_DIR (stubs/hosts-setup.sh).
+        Dim carpeta = If(Environment.GetEnvironmentVariable("PDF_DIR"), "/tmp/selbevel-pdf")
         Dim antes = DateTime.Now.AddSeconds(-1)
         Pulsar(factura.PictureBox6)
         Dim texto As String = Nothing
         Assert.That(Esperar(Function()
-                                For Each pdf In New IO.DirectoryInfo("/tmp/selbevel-pdf").GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= antes)
+                                For Each pdf In New IO.DirectoryInfo(carpeta).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= antes)
                                     Dim gs = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- """ & pdf.FullName & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
                                     Dim salida = gs.StandardOutput.ReadToEnd()
                                     gs.WaitForExit()
                                     If salida.Contains("831-Triple") Then texto = salida
                                 Next
                                 Return texto IsNot Nothing
-                            End Function, 60), "no PDF of the pre-invoice in /tmp/selbevel-pdf")
+                            End Function, 60), "no PDF of the pre-invoice in " & carpeta)
         For Each parte In {"831-Triple", "66,00", "831-Cena (2032-03-07)", "12,10", "24,20", "TOTAL", "90,2"}
             Assert.That(texto, Does.Contain(parte))
         Next
