@@ -89,10 +89,7 @@ Public Class CierreDiarioTests
         Dim fila = control.DataGridViconcierre.Rows(0)
         Assert.That({fila.Cells(1).Value, fila.Cells(3).Value, fila.Cells(5).Value, fila.Cells(8).Value, fila.Cells(10).Value}, [Is].EqualTo({"Administrador", 120D, 124.2D, 55D, 200D}))
 
-        Dim antes = DateTime.Now
-        Pulsar(control.PictureBox1CCLI)
-        Dim hoja = HojaExcel(antes)
-        Assert.That(hoja, [Is].Not.Null)
-        Assert.That({hoja.Cells(5, 4).Value, hoja.Cells(7, 1).Value, hoja.Cells(8, 2).Value, hoja.Cells(8, 6).Value}, [Is].EqualTo({"Control cierres", "Fecha cierre", "Administrador", 124.2D}))
+        Dim hoja = LibroMostrado(Sub() Pulsar(control.PictureBox1CCLI))
+        Assert.That({Leido(hoja.Cell(5, 4)), Leido(hoja.Cell(7, 1)), Leido(hoja.Cell(8, 2)), Leido(hoja.Cell(8, 6))}, [Is].EqualTo({"Control cierres", "Fecha cierre", "Administrador", "124,2"}))
     End Sub
 End Class

@@ -31,16 +31,13 @@ Public Class ControlFacturasGestoriaTests
         Dim numeros = gestoria.DataGridViconfac.Rows.Cast(Of DataGridViewRow).Select(Function(r) Trim(r.Cells("Nº Factura").Value)).ToList()
         Assert.That(numeros, [Is].EquivalentTo({"F" & normal, "F" & simple}), Todo())
 
-        Dim antes = DateTime.Now
-        Pulsar(gestoria.PictureBox1CCLI)
-        Dim hoja = HojaExcel(antes)
-        Assert.That(hoja, [Is].Not.Null)
-        Assert.That({Trim(hoja.Cells(8, 1).Value), Trim(hoja.Cells(9, 1).Value)}, [Is].EquivalentTo(numeros))
+        Dim hoja = LibroMostrado(Sub() Pulsar(gestoria.PictureBox1CCLI))
+        Assert.That({Leido(hoja.Cell(8, 1)), Leido(hoja.Cell(9, 1))}, [Is].EquivalentTo(numeros))
 
         Dim carpeta = CarpetaVacia("gestoria")
         gestoria.FolderBrowserDialogch.SelectedPath = carpeta
         For Each numero In {normal, simple}
-            PulsarCabecera(gestoria.DataGridViconfac, numeros.IndexOf("F" & numero))
+            CabeceraFila(gestoria.DataGridViconfac, numeros.IndexOf("F" & numero))
             Assert.That(gestoria.DataGridViewdetfac.Rows.Count, [Is].EqualTo(1))
             Responder(Aceptar)
             Pulsar(gestoria.PictureBoxAsigTra)
@@ -52,7 +49,7 @@ Public Class ControlFacturasGestoriaTests
         Assert.That(pdf, Has.Length.EqualTo(1))
         Assert.That(TextoPDF(pdf(0)), Does.Contain("Triple").And.Contain("66,00"))
 
-        PulsarCabecera(gestoria.DataGridViconfac, numeros.IndexOf("F" & simple))
+        CabeceraFila(gestoria.DataGridViconfac, numeros.IndexOf("F" & simple))
         Responder(CType(Sub(f As Form) f.BeginInvoke(New MethodInvoker(Sub()
                             Dim rect = CType(f, FacturaRectificativa)
                             rect.TextBoxfrporque.Text = "Pagada con otra tarjeta"

@@ -46,17 +46,14 @@ Public Class ControlFacturasTests
         Dim control = Buscar("Nora Lista")
         Assert.That(control.DataGridViconfac.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Nº Factura").Value) & " " & CDec(r.Cells("Total").Value).ToString("0.00") & " " & CStr(r.Cells("Tipo_Factura").Value)),
                     [Is].EquivalentTo({"F" & normal & " 244,20 Normal", "F" & simple & " 55,00 Simplificada", rect & " -55,00 Simplificada"}), Todo())
-        PulsarCabecera(control.DataGridViconfac, Fila(control, "F" & normal))
+        CabeceraFila(control.DataGridViconfac, Fila(control, "F" & normal))
         Assert.That(control.DataGridViewdetfac.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Concepto").Value)), [Is].EquivalentTo({"Doble", "Cena"}))
-        PulsarCabecera(control.DataGridViconfac, Fila(control, rect))
+        CabeceraFila(control.DataGridViconfac, Fila(control, rect))
         Assert.That(control.DataGridViewdetfac.Rows(0).Cells("Concepto").Value, [Is].EqualTo("Anula la simplificada"))
 
-        Dim antes = DateTime.Now
-        Pulsar(control.PictureBox1CCLI)
-        Dim hoja = HojaExcel(antes)
-        Assert.That(hoja, [Is].Not.Null)
-        Assert.That(hoja.Cells(7, 1).Value, [Is].EqualTo("Nº Factura"))
-        Assert.That(Enumerable.Range(8, 3).Select(Function(f) CStr(hoja.Cells(f, 1).Value)), [Is].EquivalentTo({"F" & normal, "F" & simple, rect}))
+        Dim hoja = LibroMostrado(Sub() Pulsar(control.PictureBox1CCLI))
+        Assert.That(Leido(hoja.Cell(7, 1)), [Is].EqualTo("Nº Factura"))
+        Assert.That(Enumerable.Range(8, 3).Select(Function(f) Leido(hoja.Cell(f, 1))), [Is].EquivalentTo({"F" & normal, "F" & simple, rect}))
     End Sub
 
     <Test>
@@ -76,7 +73,7 @@ Public Class ControlFacturasTests
         Pulsar(control.PictureBoxAsigTra)
         Assert.That(Todo(), Does.Contain("Selecciona una y solo una factura"))
 
-        PulsarCabecera(control.DataGridViconfac, Fila(control, "F" & simple))
+        CabeceraFila(control.DataGridViconfac, Fila(control, "F" & simple))
         Responder(Aceptar)
         Pulsar(control.PictureBoxAsigTra)
         Dim pdf = IO.Directory.GetFiles(carpeta, "*FacturaSimplificada" & simple & "_*.pdf")
@@ -84,7 +81,7 @@ Public Class ControlFacturasTests
         Assert.That(TextoPDF(pdf(0)), Does.Contain("Factura Simplificada").And.Contain("Individual").And.Contain("55,00"))
 
         ' The corrective invoice after another one: its own totals under the table, not those printed before.
-        PulsarCabecera(control.DataGridViconfac, Fila(control, "R" & rect))
+        CabeceraFila(control.DataGridViconfac, Fila(control, "R" & rect))
         Responder(Aceptar)
         Pulsar(control.PictureBoxAsigTra)
         Assert.That(Todo(), Does.Contain("Factura impresa con exito"))
@@ -104,7 +101,7 @@ Public Class ControlFacturasTests
         Dim control = Buscar("Cambia")
 
         ' J98: the corrective invoice of the second one, after a try without the reason.
-        PulsarCabecera(control.DataGridViconfac, Fila(control, "F" & anulada))
+        CabeceraFila(control.DataGridViconfac, Fila(control, "F" & anulada))
         Responder(CType(Sub(f As Form) f.BeginInvoke(New MethodInvoker(Sub()
                             Dim rect = CType(f, FacturaRectificativa)
                             Pulsar(rect.PictureBoxfrgen)
@@ -119,7 +116,7 @@ Public Class ControlFacturasTests
 
         ' J99: the first invoice goes to the other client.
         control = Buscar("Pablo Cambia")
-        PulsarCabecera(control.DataGridViconfac, Fila(control, "F" & factura))
+        CabeceraFila(control.DataGridViconfac, Fila(control, "F" & factura))
         Responder(MsgBoxResult.Yes, CType(Sub(f As Form) f.BeginInvoke(New MethodInvoker(Sub()
                                               Dim datos = CType(f, DatosFacturaCD)
                                               datos.TextBoxcdbus.Text = "10000004Q"

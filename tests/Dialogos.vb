@@ -45,9 +45,10 @@ Public Module Dialogos
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(boton, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Selects the row and clicks its header, as the user picks an invoice in a list.</summary>
-    Public Sub PulsarCabecera(rejilla As DataGridView, fila As Integer)
+    ''' <summary>Selects the row and clicks its header, as the user picks a row.</summary>
+    Public Sub CabeceraFila(rejilla As DataGridView, fila As Integer)
         rejilla.ClearSelection()
+        rejilla.CurrentCell = rejilla.Rows(fila).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
         rejilla.Rows(fila).Selected = True
         GetType(DataGridView).GetMethod("OnRowHeaderMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla,
             {New DataGridViewCellMouseEventArgs(-1, fila, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
@@ -65,14 +66,6 @@ Public Module Dialogos
     Public Function TextoPDF(fichero As String) As String
         Dim lector As New iTextSharp.text.pdf.PdfReader(fichero)
         Return Text.Encoding.GetEncoding(1252).GetString(lector.GetPageContent(1))
-    End Function
-
-    ''' <summary>The first sheet of the newest workbook that the Excel stand-in showed since the given time.</summary>
-    Public Function HojaExcel(desde As DateTime) As Object
-        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "SelbeVel-excel")
-        Dim libro = New IO.DirectoryInfo(carpeta).GetFiles("Libro*.xlsx").Where(Function(f) f.LastWriteTime >= desde.AddSeconds(-1)).OrderBy(Function(f) f.LastWriteTime).LastOrDefault()
-        If libro Is Nothing Then Return Nothing
-        Return New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(libro.FullName).Worksheets(1)
     End Function
 
     Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
