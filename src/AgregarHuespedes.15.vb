@@ -266,8 +266,8 @@ Partial Public Class AgregarHuespedes
                 Cursor = Cursors.Default
                 Exit Sub
             Else
-                ' Replaces the typed name with the stored spelling, trimmed.
-                ComboBoxahmun.Text = Convert.ToString(dataTableahmun.Rows(0).Item("MPMUNICIPIO")).Trim
+                ' The stored spelling, trimmed, is what is saved.
+                Municipio = Convert.ToString(dataTableahmun.Rows(0).Item("MPMUNICIPIO")).Trim
             End If
         Else
             Municipio = TextBoxahloc.Text.Trim
