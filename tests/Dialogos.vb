@@ -54,6 +54,8 @@ Public Module Dialogos
     End Function
 
     Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
+        ' A dialog that shows the same form again (a FolderBrowserDialog used twice) is answered again.
+        Vistos.RemoveWhere(Function(v) Not v.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse Vistos.Contains(f) OrElse Not f.Visible Then Continue For
             Dim respuesta As Object = If(Cola.Count > 0, Cola.Peek(), Nothing)
