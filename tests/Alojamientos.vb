@@ -77,7 +77,7 @@ Public Module Alojamientos
         Dim registro = IO.Path.Combine(CarpetaVacia("mostrado"), "xdg-open.log")
         Environment.SetEnvironmentVariable("XDG_OPEN_LOG", registro)
         exportar()
-        Assert.That(Esperar(Function() IO.File.Exists(registro), 5), "no se ha mostrado el libro")
+        Assert.That(Esperar(Function() IO.File.Exists(registro), 5), "no se ha mostrado el libro: " & Todo())
         Return New ClosedXML.Excel.XLWorkbook(IO.File.ReadAllLines(registro).Last()).Worksheet(1)
     End Function
 
