@@ -184,8 +184,8 @@ Public Class AgregarHuespedesTests
         Assert.That(ayuda, [Is].EqualTo("Ver IDESP"))
     End Sub
 
-    ''' <summary>The Spanish travellers' template: a title block, headers in row 8, one guest a row from row 9.</summary>
-    Private Shared Sub Plantilla(carpeta As String, ParamArray viajeros()() As Object)
+    ''' <summary>A travellers' template: a title block, headers in row 8, one guest a row from row 9.</summary>
+    Private Shared Sub Plantilla(fichero As String, ParamArray viajeros()() As Object)
         Using libro As New XLWorkbook()
             Dim hoja = libro.AddWorksheet("Hoja1")
             hoja.Cell(2, 6).Value = "FAMILIA PLANTILLA"
@@ -201,7 +201,7 @@ Public Class AgregarHuespedesTests
             Next
             ' The template's table is drawn further down than the rows filled in.
             hoja.Range(8, 1, 30, 19).Style.Border.OutsideBorder = XLBorderStyleValues.Thin
-            libro.SaveAs(IO.Path.Combine(carpeta, "Plantilla viajeros españa.xlsx"))
+            libro.SaveAs(fichero)
         End Using
     End Sub
 
@@ -212,7 +212,8 @@ Public Class AgregarHuespedesTests
             New Object() {id, habitacion, nombre, "Plantilla", Nothing, "DNI", dni, "M", "ESP", "600999888", Nothing, #3/4/1975#,
                           "Calle Real 2", "41001", "Sevilla", "Sevilla", "XYZ123456", Nothing, Nothing}
         Dim carpeta = CarpetaVacia("plantilla")
-        Plantilla(carpeta, viajero(156, "Olga", "44444444A"), viajero(156, "Pablo", "77777777B"), viajero(157, "Quique", "55555555A"))
+        Dim fichero = IO.Path.Combine(carpeta, "Plantilla viajeros españa.xlsx")
+        Plantilla(fichero, viajero(156, "Olga", "44444444A"), viajero(156, "Pablo", "77777777B"), viajero(157, "Quique", "55555555A"))
         Dim errores As IXLWorksheet = Nothing
         EnHuespedes("Olga Plantilla",
             Sub(a)
@@ -221,7 +222,7 @@ Public Class AgregarHuespedesTests
                 Assert.That(Todo(), Does.Contain("En la linea 11 el DNI/NIE 55555555A no es correcto"))
                 Assert.That(a.DataGridViewahhabconhuesp.Rows.Count, [Is].EqualTo(0))
                 ' Corrected and imported again.
-                Plantilla(carpeta, viajero(156, "Olga", "44444444A"), viajero(156, "Pablo", "77777777B"), viajero(157, "Quique", "55555555K"))
+                Plantilla(fichero, viajero(156, "Olga", "44444444A"), viajero(156, "Pablo", "77777777B"), viajero(157, "Quique", "55555555K"))
                 Pulsar(a.Button2)
                 Assert.That(Todo(), Does.Contain("3 Huespedes importados"))
             End Sub, Aceptar, Aceptar)
@@ -232,5 +233,27 @@ Public Class AgregarHuespedesTests
             where DOIDRESERVA = @p0 order by USNOMBRE", id)
         Assert.That(huespedes.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)),
                     [Is].EqualTo({"OLGA|44444444A|FAMILIA PLANTILLA|41091|156|2", "PABLO|77777777B|FAMILIA PLANTILLA|41091|156|2", "QUIQUE|55555555K|FAMILIA PLANTILLA|41091|157|2"}))
+    End Sub
+
+    <Test>
+    Public Sub ImportaLaPlantillaDeViajerosExtranjeros()
+        Dim id = Estancia("Rene Extranjero", #5/20/2049#, "256")
+        Dim viajero = Function(nombre As String, pasaporte As String, sexo As String) _
+            New Object() {id, 256, nombre, "Dupont", Nothing, "PAS", pasaporte, sexo, "Francia", "+33600111222", Nothing, #6/7/1988#,
+                          "Rue de Lyon 3", "75012", "Paris", "Paris", Nothing, Nothing, Nothing, Nothing, "Francia"}
+        Dim carpeta = CarpetaVacia("extranjeros")
+        Dim fichero = IO.Path.Combine(carpeta, "Plantilla viajeros extranjeros.xlsx")
+        Plantilla(fichero, viajero("Rene", "FR1234567", "H"), viajero("Sophie", "FR7654321", "X"))
+        EnHuespedes("Rene Extranjero",
+            Sub(a)
+                a.FolderBrowserDialogasg.SelectedPath = carpeta
+                Pulsar(a.Button4)
+                Assert.That(Todo(), Does.Contain("En la linea 10 el sexo X no es correcto"))
+                Plantilla(fichero, viajero("Rene", "FR1234567", "H"), viajero("Sophie", "FR7654321", "M"))
+                Pulsar(a.Button4)
+                Assert.That(Nombres(a.DataGridViewahhabconhuesp), [Is].EqualTo({"RENE DUPONT", "SOPHIE DUPONT"}), Todo())
+            End Sub, Aceptar, Aceptar)
+        Assert.That(Tabla("select concat(USDNI, '|', USPAIS, '|', USTIPODOC, '|', USSEXO) from CLIENTES where USRESERVA = @p0 order by USNOMBRE", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0)),
+                    [Is].EqualTo({"FR1234567|FRA|4|0", "FR7654321|FRA|4|1"}))
     End Sub
 End Class
