@@ -145,8 +145,8 @@ FinEncender:
         Else
 
             'COLUMNA DE PAX EN EL INTERIOR DEL GRID DE HABITACIONES ASIGNADAS.
-            For Each fila As DataGridViewRow In DataGridViewrhhabitas.Rows
-                ' Every row for this room is removed, not just the first.
+            For Each fila As DataGridViewRow In DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow).ToList()
+                ' Every row for this room is removed, not just the first: a copy of the rows is walked.
                 If fila.Cells("DRESHABITACION").Value = VerHabitaNum Then
                     LabelresPAXrest.Text += fila.Cells("DRESPAXREAL").Value
 

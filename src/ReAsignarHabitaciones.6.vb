@@ -175,7 +175,8 @@ Partial Public Class ReAsignarHabitaciones
 
             ' Unticking takes the room's row out of the summary, so its guests drop out of the
             ' recount below.
-            For Each eachRow21b As DataGridViewRow In DataGridViewrhhabitas.Rows
+            ' A copy of the rows is walked, as rows are removed on the way.
+            For Each eachRow21b As DataGridViewRow In DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow).ToList()
                 'Buscamos la fila con el número de habitación desmarcada para quitarla del resumen
 
                 If eachRow21b.Cells("DRESHABITACION").Value = LasVariables.VerHabitaNum Then
