@@ -90,6 +90,8 @@ Partial Public Class AgregarHuespedes
         ' visibility.
         If rows.Length > 0 Then
             Dim codigoPais As String = rows(0)("PALFA3").ToString().Trim()
+            ' The new guest is saved with the code of the country chosen.
+            PaisAlfa = codigoPais
             ' Only Spain (ESP) uses the province and town lists; every other country gets
             ' free-text boxes.
             If String.Equals(codigoPais, "ESP", StringComparison.OrdinalIgnoreCase) Then
