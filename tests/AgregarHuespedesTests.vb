@@ -109,6 +109,31 @@ Public Class AgregarHuespedesTests
     End Sub
 
     <Test>
+    Public Sub UnViajeroExtranjeroDadoDeAltaAManoGuardaSuPais()
+        Dim id = Estancia("Walter Pais", #5/23/2049#, "157")
+        EnHuespedes("Walter Pais",
+            Sub(a)
+                Pulsar(a.PictureBoxahnuevohu)
+                a.ComboBoxahtipodni.SelectedItem = "Pasaporte"
+                a.ComboBoxahpais.SelectedIndex = a.ComboBoxahpais.FindStringExact("Alemania")
+                a.TextBoxahdni2.Text = "C01X00T47"
+                a.TextBoxIDESP.Text = "C01X00T47"
+                a.TextBoxahnom.Text = "Walter"
+                a.TextBoxahape1.Text = "Pais"
+                a.TextBoxahtelef.Text = "+49301234567"
+                a.MaskedTextBoxahnac.Text = "12101970"
+                a.ComboBoxahsexo.SelectedItem = "Hombre"
+                a.TextBoxahloc.Text = "Berlin"
+                a.TextBoxahprov.Text = "Berlin"
+                a.TextBoxahcp.Text = "10115"
+                a.TextBoxahcalle.Text = "Unter den Linden 1"
+                Pulsar(a.PictureBoxahguarda)
+                Assert.That(Nombres(a.DataGridViewghhuesp), [Is].EqualTo({"WALTER PAIS"}), Todo())
+            End Sub)
+        Assert.That(Tabla("select USPAIS,USTIPODOC,USMUNICIPIO from CLIENTES where USRESERVA = @p0", id).Rows(0).ItemArray, [Is].EqualTo(New Object() {"DEU", 4, "BERLIN"}))
+    End Sub
+
+    <Test>
     Public Sub CorrigeLosDatosDeUnHuesped()
         Dim id = Estancia("Jaime Corrige", #5/8/2049#, "156")
         Huesped(id, "JAIME", "87654321X", "156")
