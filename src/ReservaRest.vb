@@ -516,7 +516,7 @@ Public Class ReservaRest
 
             '                           FIN DE COMPROBAR SI HAY COMIDA SUFICIENTE
             DateTimePickerNRINIrt.Value = Date.Now
-            ' Fields are reset before the form is disposed and closed.
+            ' Fields are reset before the form is closed.
             TextBoxpaxrt.Text = "1"
             MaskedTextBoxhorart.Text = ""
             ComboBoxnivaccrt.Text = "Comida"
@@ -527,7 +527,7 @@ Public Class ReservaRest
             TextBoxemailrt.Text = ""
             conex.Close()
             Me.Cursor = Cursors.Default
-            Dispose()
+            ' Closed, not disposed first: the closing disposes the form and gives the other windows back.
             Close()
 
         End If
@@ -805,7 +805,6 @@ Public Class ReservaRest
                 ctrl.Dispose()
             End If
         Next
-        Dispose()
         Close()
     End Sub
 
