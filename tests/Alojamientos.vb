@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Rooms, bookable nights and reservations for the tests of the room and guest screens (issue 16), made as
 ''' the program makes them: rooms as ConfigHabitaciones saves them, a price row per room and night as
@@ -62,15 +60,6 @@ Public Module Alojamientos
         pantalla.DataGridViewgrreservas.Rows(0).Selected = True
         Return pantalla
     End Function
-
-    ''' <summary>A click on a row's header, which Mono's grid never raises by itself.</summary>
-    Public Sub PulsaCabecera(rejilla As DataGridView, fila As Integer, Optional dobleClic As Boolean = False)
-        rejilla.ClearSelection()
-        rejilla.Rows(fila).Selected = True
-        Dim e As New DataGridViewCellMouseEventArgs(-1, fila, 0, 0, New MouseEventArgs(MouseButtons.Left, If(dobleClic, 2, 1), 0, 0, 0))
-        GetType(DataGridView).GetMethod(If(dobleClic, "OnRowHeaderMouseDoubleClick", "OnRowHeaderMouseClick"),
-            BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla, {e})
-    End Sub
 
     ''' <summary>Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed.</summary>
     Public Function LibroMostrado(exportar As Action) As ClosedXML.Excel.IXLWorksheet

@@ -47,7 +47,7 @@ Public Class ReservarHabitaciones2Tests
         Dim id = NuevaEstancia("Dario Plano", #4/16/2049#, #4/18/2049#, 7, {4, 5, 4, 90}, {3, 4, 3, 75})
         EnElPlano("Dario Plano",
             Sub(r)
-                PulsaCabecera(r.DataGridViewtotales1, Tipo(r, "0405"))
+                CabeceraFila(r.DataGridViewtotales1, Tipo(r, "0405"))
                 Assert.That({r.Buttonh156.BackColor, r.Buttonh157.BackColor}, [Is].EqualTo({Color.LimeGreen, Color.LimeGreen}))
                 Pulsar(r.CheckBoxh156)
                 Assert.That(r.Buttonh156.BackColor, [Is].EqualTo(Color.Yellow))
@@ -55,7 +55,7 @@ Public Class ReservarHabitaciones2Tests
                 Assert.That(Todo(), Does.Contain("HAS SELECCIONADO MAS HABITACIONES DE LAS QUE HAS RESERVADO"))
                 Assert.That(r.CheckBoxh157.Checked, [Is].False)
                 ' The only Triple is taken by another reservation those nights.
-                PulsaCabecera(r.DataGridViewtotales1, Tipo(r, "0304"))
+                CabeceraFila(r.DataGridViewtotales1, Tipo(r, "0304"))
                 Assert.That(r.CheckBoxh256.Enabled, [Is].False)
                 Assert.That(r.Buttonh256.BackColor, [Is].Not.EqualTo(Color.LimeGreen))
             End Sub)
@@ -75,7 +75,7 @@ Public Class ReservarHabitaciones2Tests
             Sub(r)
                 Assert.That(r.CheckBoxh156.Checked, [Is].True)
                 Pulsar(r.CheckBoxh156)
-                PulsaCabecera(r.DataGridViewtotales1, Tipo(r, "0405"))
+                CabeceraFila(r.DataGridViewtotales1, Tipo(r, "0405"))
                 Pulsar(r.CheckBoxh157)
                 Assert.That(Todo(), Does.Contain("Huspedes cambiados con éxito"))
             End Sub, MsgBoxResult.Yes)

@@ -25,7 +25,7 @@ Public Class ReservarHabitaciones3Tests
         principal.ReservarHabitaciones3ToolStripMenuItem.PerformClick()
         Dim plano = principal.PanelContenedor.Controls.OfType(Of ReservarHabitaciones3)().Single()
         Dim familiar = plano.DataGridViewtotales3.Rows.Cast(Of DataGridViewRow)().Single(Function(f) CStr(f.Cells("codigo").Value) = "04054")
-        PulsaCabecera(plano.DataGridViewtotales3, familiar.Index)
+        CabeceraFila(plano.DataGridViewtotales3, familiar.Index)
         Dim libres = plano.DataGridViewhabdisp3.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CStr(f.Cells("HANUMEROHAB").Value)).ToList()
         Assert.That(libres, Has.Member("156").And.Member("157"), Todo())
 
