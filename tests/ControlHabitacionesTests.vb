@@ -47,6 +47,7 @@ Public Class ControlHabitacionesTests
         Huesped(id, "1711", "Asigna Limpieza", "17110000D")
         IDEmpleado = "1"
         Dim control = Listar()
+        Assert.That(control.ComboBoxAsgTra.Visible And control.PictureBoxAsigTra.Visible, "a la vista")
         control.ComboBoxAsgTra.SelectedIndex = -1
         Pulsar(control.PictureBoxAsigTra)
         Assert.That(Todo(), Does.Contain("Sellecciona un trabajador@"))

@@ -42,13 +42,29 @@ Public Module Estancias
         Return cliente
     End Function
 
+    ''' <summary>The calendar days (FECHAS) and the price rows of the rooms (FECHASCONPRECIO) for a month, as desarollo › fechas makes them.</summary>
+    Public Sub DiasConPrecio(año As Integer, mes As Integer, ParamArray habitaciones() As String)
+        Dim fecha As New Date(año, mes, 1)
+        Do While fecha.Month = mes
+            Tabla("insert into FECHAS (dia,semana) select @p0,@p1 where not exists (select dia from FECHAS where dia = @p0)", Dia(fecha), Weekday(fecha, FirstDayOfWeek.Monday))
+            For Each h In habitaciones
+                Tabla("insert into FECHASCONPRECIO (FPFECHA,FPNUMHABIT,FPPRECIO,FPTIPOHAB,FPTIPOCAMA) select @p0,HANUMEROHAB,HAPRECIO,HATIPOHABITACION,HAIDCAMA from HABITACIONES where HANUMEROHAB = @p1", Dia(fecha), h)
+            Next
+            fecha = fecha.AddDays(1)
+        Loop
+    End Sub
+
+    ''' <summary>Runs a click and returns what the program opened with the desktop's viewer (the xdg-open stand-in's log).</summary>
+    Public Function Abierto(accion As Action) As String
+        Dim registro = IO.Path.Combine(CarpetaVacia("abierto"), "xdg-open.log")
+        Environment.SetEnvironmentVariable("XDG_OPEN_LOG", registro)
+        accion()
+        Esperar(Function() IO.File.Exists(registro), 5)
+        Return If(IO.File.Exists(registro), IO.File.ReadAllLines(registro).Last(), "")
+    End Function
+
     ''' <summary>Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed.</summary>
     Public Function ExcelMostrado(exportar As Action) As ClosedXML.Excel.IXLWorksheet
-        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "SelbeVel-excel")
-        IO.Directory.CreateDirectory(carpeta)
-        Dim antes = IO.Directory.GetFiles(carpeta)
-        exportar()
-        Dim nuevo = IO.Directory.GetFiles(carpeta).Except(antes).Single()
-        Return New ClosedXML.Excel.XLWorkbook(nuevo).Worksheet(1)
+        Return New ClosedXML.Excel.XLWorkbook(Abierto(exportar)).Worksheet(1)
     End Function
 End Module

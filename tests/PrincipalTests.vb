@@ -110,6 +110,25 @@ Public Class PrincipalTests
     End Sub
 
     <Test>
+    Public Sub CadaCheckInDeLaWebTomaLasFechasDeSuReserva()
+        Tabla("delete from CHECKIN")
+        Dim reservas As New List(Of Integer)
+        For Each r In {("10/09/2050", "12/09/2050", "uno", "17610000A"), ("20/09/2050", "27/09/2050", "dos", "17620000B")}
+            Tabla("delete from CLIENTES where USDNI = @p0", r.Item4)
+            reservas.Add(CInt(Valor("insert into RESERVAS (RESFECHAINI,RESFECHAFIN,RESGRUPO,RESPAX,RESESTADO) values (@p0,@p1,@p2,1,0); select SCOPE_IDENTITY()", r.Item1, r.Item2, r.Item3)))
+            Tabla("insert into CHECKIN (CHNOMBRE,CHAPELLIDO1,CHAPELLIDO2,CHDNI,CHTIPODOC,CHFECHANACIMIENTO,CHVALIDADO,CHRESERVA,CHHABITACION,CHPAIS,CHEMPLEADO)
+                values ('Web',@p2,'Prueba',@p0,1,'01/02/1990',0,@p1,'1761','ESP',7)", r.Item4, reservas.Last(), r.Item3)
+        Next
+        Dim p = Entrar("admin", "admin")
+
+        Pasa(p.Timerchk)
+
+        Dim ocupa = Tabla("select DOIDRESERVA,DOFECHA,DODIAS,USGRUPO from DETALLEOCUPACION inner join CLIENTES on USID = DOIDCLIENTE where USDNI in ('17610000A','17620000B') order by DOIDRESERVA")
+        Assert.That(ocupa.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r(0), Format(r(1), "dd/MM/yyyy"), r(2), r(3))),
+                    [Is].EqualTo({reservas(0) & "|10/09/2050|2|uno", reservas(1) & "|20/09/2050|7|dos"}), Todo())
+    End Sub
+
+    <Test>
     Public Sub AvisaUnaVezCuandoHayVersionNueva()
         If Valor("select count(*) from EMPLEADOS where EMUSUARIO = 'recepcion'") = 0 Then
             Tabla("insert into EMPLEADOS (EMNOMBRE,EMUSUARIO,EMPASS,EMNIVELACCESO,EMOKCONDICIONES) values ('Recepción','recepcion','r1',1,1)")
