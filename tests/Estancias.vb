@@ -15,6 +15,14 @@ Public Module Estancias
             values (@p0,@p0,@p1,1,1,@p2,@p3,60,@p4,1,0)", numero, tipo, estado, cama, capacidad)
     End Sub
 
+    ''' <summary>A price row of the room for each night given, with its type and bed, as Creafechas writes them.</summary>
+    Public Sub Noches(numero As String, precio As Decimal, ParamArray dias() As Date)
+        For Each d In dias
+            Tabla("insert into FECHASCONPRECIO (FPFECHA,FPNUMHABIT,FPPRECIO,FPTIPOHAB,FPTIPOCAMA) select @p0,HANUMEROHAB,@p1,HATIPOHABITACION,HAIDCAMA from HABITACIONES where HANUMEROHAB = @p2",
+                  Dia(d), precio, numero)
+        Next
+    End Sub
+
     ''' <summary>A reservation of the client "nombre apellido" in the rooms given, each with its type and bed from HABITACIONES.</summary>
     Public Function Reserva(nombre As String, entrada As Date, salida As Date, llave As String, ParamArray habitaciones() As String) As Integer
         Dim partes = nombre.Split(" "c)
@@ -56,15 +64,18 @@ Public Module Estancias
 
     ''' <summary>Runs a click and returns what the program opened with the desktop's viewer (the xdg-open stand-in's log).</summary>
     Public Function Abierto(accion As Action) As String
-        Dim registro = IO.Path.Combine(CarpetaVacia("abierto"), "xdg-open.log")
+        Dim registro = IO.Path.Combine(CarpetaVacia("abierto" & Process.GetCurrentProcess().Id), "xdg-open.log")
         Environment.SetEnvironmentVariable("XDG_OPEN_LOG", registro)
         accion()
         Esperar(Function() IO.File.Exists(registro), 5)
         Return If(IO.File.Exists(registro), IO.File.ReadAllLines(registro).Last(), "")
     End Function
 
-    ''' <summary>Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed.</summary>
-    Public Function ExcelMostrado(exportar As Action) As ClosedXML.Excel.IXLWorksheet
+    ''' <summary>
+    ''' Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed: the one the
+    ''' program opened, so other runs writing to the same folder do not matter and no mark is needed.
+    ''' </summary>
+    Public Function ExcelMostrado(exportar As Action, Optional marca As String = Nothing) As ClosedXML.Excel.IXLWorksheet
         Return New ClosedXML.Excel.XLWorkbook(Abierto(exportar)).Worksheet(1)
     End Function
 End Module

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Rooms and priced nights of the reservation tests (issue 15), as ConfigHabitaciones and Creafechas leave them: two
-''' doubles and two singles of their own room and bed types, priced every night of March and April 2048 (doubles 70,
+''' doubles and two singles of their own room and bed types, priced every night of March to May 2048 (doubles 70,
 ''' 90 on Saturday and Sunday; singles 45). Each test keeps to its own nights.
 ''' </summary>
 Public Module Reservas15
@@ -19,7 +19,7 @@ Public Module Reservas15
             Tabla("insert into HABITACIONES (HANUMEROHAB,HANOMBRE,HATIPOHABITACION,HATIPOESTACIA,HAIDCALEFACCION,HAIDCAMA,HAPRECIO,HACAPACIDAD,
                 HABANO,HALAVABO,HADUCHA,HAWC,HAREFORMADO,HAVISTACRUZ,HASISUPLETORIA,HASILLARUEDAS,HABLOQUEADA)
                 values (@p0,@p0,@p1,1,1,@p1,@p2,@p3,'N','S','S','S','N','N','N','N',0)", h(0), h(1), h(2), If(h(1) = 15, 2, 1))
-            For Each fecha In Enumerable.Range(0, 61).Select(Function(d) #3/1/2048#.AddDays(d))
+            For Each fecha In Enumerable.Range(0, 92).Select(Function(d) #3/1/2048#.AddDays(d))
                 Dim precio = If(h(1) = 15 And (fecha.DayOfWeek = DayOfWeek.Saturday Or fecha.DayOfWeek = DayOfWeek.Sunday), 90, h(2))
                 Tabla("insert into FECHASCONPRECIO (FPFECHA,FPNUMHABIT,FPPRECIO,FPTIPOHAB,FPTIPOCAMA,FPBLOQUEADA) values (@p0,@p1,@p2,@p3,@p3,0)",
                       fecha.ToString("dd/MM/yyyy"), h(0), precio, h(1))
@@ -53,11 +53,12 @@ Public Module Reservas15
 
     ''' <summary>
     ''' A reservation saved through Nueva reserva, as the user makes it: a double and a single every night, bed and
-    ''' breakfast, three guests, paid by card, in the name of nombre QUINCE.
+    ''' breakfast unless another régimen is given, three guests, paid by card, in the name of nombre QUINCE.
     ''' </summary>
-    Public Function Guardada(desde As Date, hasta As Date, nombre As String) As Integer
+    Public Function Guardada(desde As Date, hasta As Date, nombre As String, Optional regimen As Func(Of NuevaReserva2, CheckBox) = Nothing) As Integer
         Dim nr = Nueva(desde, hasta)
-        nr.CheckBoxnrdey.Checked = True
+        Dim casilla = If(regimen, Function(n) n.CheckBoxnrdey)(nr)
+        casilla.Checked = True
         Dim noches = Enumerable.Range(0, (hasta - desde).Days).Select(Function(d) desde.AddDays(d).ToString("ddMMyyyy")).ToArray()
         Añadir(nr, Doble, 1, noches)
         Añadir(nr, Individual, 1, noches)
@@ -121,6 +122,12 @@ Public Class NuevaReserva2Tests
         Assert.That(nr.DataGridViewNRdisp.Columns.Contains("D09032048"), [Is].False, "la noche de salida no se cuenta")
         Assert.That(Fila(nr.DataGridViewnrdisp2, Doble).Cells("D07032048").Value, [Is].EqualTo(2))
         Assert.That(Fila(nr.DataGridViewnrdisp2, Individual).Cells("D07032048").Value, [Is].EqualTo(2))
+
+        ' Refreshing for a day already past is refused.
+        nr.DateTimePickerNRININR.Value = Date.Today.AddDays(-1)
+        Responder()
+        Pulsar(nr.PictureBox5)
+        Assert.That(Todo(), Does.Contain("Fecha no valida"))
     End Sub
 
     <Test>
@@ -281,6 +288,16 @@ Public Class NuevaReserva2Tests
         Assert.That(Valor("select count(*) from TRAZAS where TZRESERVA = @p0 and TZIDACCION = 1", numero), [Is].EqualTo(1))
         Assert.That(CInt(nr.Labelnumres2NR.Text), [Is].GreaterThan(numero), "la pantalla queda con otro número")
         Assert.That(nr.DataGridViewreservas.Rows.Count, [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub CadaRegimenGuardaSusComidasPorNoche()
+        Dim completa = Guardada(#5/15/2048#, #5/17/2048#, "Kike", Function(n) n.CheckBoxnrPCco)
+        Dim sola = Guardada(#5/18/2048#, #5/20/2048#, "Luis", Function(n) n.CheckBoxnrsolo)
+        Dim comidas = Tabla("select ARTIPOPRODICTO,ARFECHA,ARCANTIDAD,ARPRECIO from EXTRASRESERVA where ARRESERVA = @p0 order by ARFECHA", completa)
+        Assert.That(comidas.Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CDate(r(1)).Day & " " & r(2) & " " & CInt(r(3))), [Is].EqualTo({"356 15 3 30", "356 16 3 34"}))
+        Assert.That(Valor("select RESIDTIPOCOMIDA from RESERVAS where RESID = @p0", completa), [Is].EqualTo(13))
+        Assert.That(Valor("select count(*) from EXTRASRESERVA where ARRESERVA = @p0", sola), [Is].EqualTo(0))
     End Sub
 
     <Test>

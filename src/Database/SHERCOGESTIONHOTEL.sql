@@ -36,9 +36,9 @@ CREATE TABLE dbo.BLOCK (
     BKFECHA datetime,
     BKTEXTO nvarchar(max),
     BKUSUARIO int,
-    BKVISTO nvarchar(1),
+    BKVISTO nvarchar(1) DEFAULT 'N',
     BKFECHAVISTO datetime,
-    BKRESPUESTA nvarchar(max),
+    BKRESPUESTA nvarchar(max) DEFAULT '',
     BKUSUARIORESP int,
     BKTELEFONO nvarchar(50),
     BKPROCEDENCIA nvarchar(50)
@@ -418,7 +418,7 @@ CREATE TABLE dbo.HABITACIONES (
     HAVISTACRUZ nvarchar(1),
     HASISUPLETORIA nvarchar(1),
     HASILLARUEDAS nvarchar(1),
-    HAPLANTA int,
+    HAPLANTA int DEFAULT 1,
     HABLOQUEADA int,
     HAPANEL nvarchar(50)
 );
