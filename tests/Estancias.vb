@@ -50,17 +50,32 @@ Public Module Estancias
         Return cliente
     End Function
 
+    ''' <summary>The calendar days (FECHAS) and the price rows of the rooms (FECHASCONPRECIO) for a month, as desarollo › fechas makes them.</summary>
+    Public Sub DiasConPrecio(año As Integer, mes As Integer, ParamArray habitaciones() As String)
+        Dim fecha As New Date(año, mes, 1)
+        Do While fecha.Month = mes
+            Tabla("insert into FECHAS (dia,semana) select @p0,@p1 where not exists (select dia from FECHAS where dia = @p0)", Dia(fecha), Weekday(fecha, FirstDayOfWeek.Monday))
+            For Each h In habitaciones
+                Tabla("insert into FECHASCONPRECIO (FPFECHA,FPNUMHABIT,FPPRECIO,FPTIPOHAB,FPTIPOCAMA) select @p0,HANUMEROHAB,HAPRECIO,HATIPOHABITACION,HAIDCAMA from HABITACIONES where HANUMEROHAB = @p1", Dia(fecha), h)
+            Next
+            fecha = fecha.AddDays(1)
+        Loop
+    End Sub
+
+    ''' <summary>Runs a click and returns what the program opened with the desktop's viewer (the xdg-open stand-in's log).</summary>
+    Public Function Abierto(accion As Action) As String
+        Dim registro = IO.Path.Combine(CarpetaVacia("abierto" & Process.GetCurrentProcess().Id), "xdg-open.log")
+        Environment.SetEnvironmentVariable("XDG_OPEN_LOG", registro)
+        accion()
+        Esperar(Function() IO.File.Exists(registro), 5)
+        Return If(IO.File.Exists(registro), IO.File.ReadAllLines(registro).Last(), "")
+    End Function
+
     ''' <summary>
-    ''' Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed; with a mark, the
-    ''' new workbook whose sheet holds it (other runs on the machine write to the same folder).
+    ''' Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed: the one the
+    ''' program opened, so other runs writing to the same folder do not matter and no mark is needed.
     ''' </summary>
     Public Function ExcelMostrado(exportar As Action, Optional marca As String = Nothing) As ClosedXML.Excel.IXLWorksheet
-        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "SelbeVel-excel")
-        IO.Directory.CreateDirectory(carpeta)
-        Dim antes = IO.Directory.GetFiles(carpeta)
-        exportar()
-        Dim hojas = IO.Directory.GetFiles(carpeta).Except(antes).Select(Function(f) New ClosedXML.Excel.XLWorkbook(f).Worksheet(1))
-        If marca Is Nothing Then Return hojas.Single()
-        Return hojas.Single(Function(h) h.CellsUsed().Any(Function(c) c.GetString() = marca))
+        Return New ClosedXML.Excel.XLWorkbook(Abierto(exportar)).Worksheet(1)
     End Function
 End Module
