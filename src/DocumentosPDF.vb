@@ -34,4 +34,35 @@ Public Module DocumentosPDF
         Return celda
     End Function
 
+    ''' <summary>
+    ''' Writes an invoice's lines on doc: the page class pagina draws header, customer, payment and
+    ''' footer on each page, CClassPDFPagebajo2 the totals by VAT rate under the table. Each of filas
+    ''' holds the texts of Cantidad, Concepto, Precio and Total; cabeceraFija repeats the heading
+    ''' row at the top of every page the table runs onto.
+    ''' </summary>
+    Public Sub EscribirLineasPDF(doc As Document, writer As PdfWriter, pagina As PdfPageEventHelper, filas As IEnumerable(Of String()), Optional cabeceraFija As Boolean = False)
+        doc.SetMargins(28.5, 28.5, 220, 190)
+        writer.PageEvent = pagina
+        doc.Open()
+        writer.PageEvent = New CClassPDFPagebajo2
+        Dim cabecera As Font = FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.Black)
+        Dim callimp As Font = FontFactory.GetFont("Helvetica-Bold", 9, 0, BaseColor.Black)
+        Dim alineados() As Integer = {Element.ALIGN_CENTER, Element.ALIGN_LEFT, Element.ALIGN_RIGHT, Element.ALIGN_RIGHT}
+        Dim tabla As New PdfPTable(4)
+        tabla.WidthPercentage = 100
+        tabla.SetWidths(New Single() {10, 65, 10, 15})
+        If cabeceraFija Then tabla.HeaderRows = 1
+        Dim titulos() As String = {"Cantidad", "Concepto", "Precio", "Total"}
+        For c As Integer = 0 To 3
+            tabla.AddCell(CeldaPDF(titulos(c), cabecera, alineados(c), True))
+        Next
+        For Each textos As String() In filas
+            For c As Integer = 0 To 3
+                tabla.AddCell(CeldaPDF(textos(c), callimp, alineados(c)))
+            Next
+        Next
+        doc.Add(tabla)
+        doc.Close()
+    End Sub
+
 End Module

@@ -216,35 +216,14 @@ Public Class FacturaManual
         Dim doc As New Document(PageSize.A4)
         Dim writer As PdfWriter = CrearPDF(FolderBrowserDialogfm, doc, If(simplificada, "FacturaSimplificada", "Factura") & NumFacPDF & "_" & Format(Now, "ddMMyyyyHHmmss"), ruta)
         If writer Is Nothing Then Exit Sub
-        doc.SetMargins(28.5, 28.5, 220, 190)
-        If simplificada Then
-            writer.PageEvent = New CClassPDFPagefacfS2
-        Else
-            writer.PageEvent = New CClassPDFPagefacf2
-        End If
-        doc.Open()
-        Dim cabecera As iTextSharp.text.Font = FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.Black)
-        Dim callimp As iTextSharp.text.Font = FontFactory.GetFont("Helvetica-Bold", 9, 0, BaseColor.Black)
-        Dim tabla As New PdfPTable(4)
-        tabla.WidthPercentage = 100
-        tabla.SetWidths(New Single() {10, 65, 10, 15})
-        tabla.AddCell(CeldaPDF("Cantidad", cabecera, Element.ALIGN_CENTER, True))
-        tabla.AddCell(CeldaPDF("Concepto", cabecera, Element.ALIGN_LEFT, True))
-        tabla.AddCell(CeldaPDF("Precio", cabecera, Element.ALIGN_RIGHT, True))
-        tabla.AddCell(CeldaPDF("Total", cabecera, Element.ALIGN_RIGHT, True))
+        Dim filas As New List(Of String())
         For Each fila As DataGridViewRow In DataGridViewfmlin.Rows
             If fila.IsNewRow Then Continue For
             Dim cantidad As Decimal = CDec(fila.Cells("Cant").Value)
             Dim precio As Decimal = CDec(fila.Cells("Precio").Value)
-            tabla.AddCell(CeldaPDF(cantidad, callimp, Element.ALIGN_CENTER))
-            tabla.AddCell(CeldaPDF(Trim(Convert.ToString(fila.Cells("Concepto").Value)), callimp, Element.ALIGN_LEFT))
-            tabla.AddCell(CeldaPDF(precio & " €", callimp, Element.ALIGN_RIGHT))
-            tabla.AddCell(CeldaPDF((cantidad * precio).ToString("N2") & " €", callimp, Element.ALIGN_RIGHT))
+            filas.Add({CStr(cantidad), Trim(Convert.ToString(fila.Cells("Concepto").Value)), precio & " €", (cantidad * precio).ToString("N2") & " €"})
         Next
-        ' Added after Open, as in Control Facturas: it draws the totals by VAT rate on each page.
-        writer.PageEvent = New CClassPDFPagebajo2
-        doc.Add(tabla)
-        doc.Close()
+        EscribirLineasPDF(doc, writer, If(simplificada, CType(New CClassPDFPagefacfS2, PdfPageEventHelper), New CClassPDFPagefacf2), filas)
         Process.Start(ruta)
     End Sub
 

@@ -44,41 +44,9 @@ Public Class FacturaManualRect
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
             Exit Sub
         End If
-        Dim cmdnum As New SqlCommand("SELECT isnull(max(FACRNUM),0) + 1 as numero FROM SHERCOGESTIONHOTEL.dbo.FACTURASRECTIFICATIVAS", conex)
-        Dim danum As New SqlDataAdapter(cmdnum)
-        Dim dtnum As New DataTable
-        Try
-            danum.Fill(dtnum)
-        Catch ex As Exception
-            MsgBox("No se ha podido obtener el nº de factura rectificativa" & vbLf & ex.Message, MsgBoxStyle.Critical)
-            Exit Sub
-        End Try
-        Dim numero As String = Convert.ToString(dtnum.Rows(0)("numero"))
-
-        Dim cmd As New SqlCommand("insert into SHERCOGESTIONHOTEL.dbo.FACTURASRECTIFICATIVAS
-        (FACRNUM,FACRNUMFAC,FACRIDRESERVA,FACRIDCLIENTE,FACRFECHA,FACRSUBTOTAL,FACRIVA,FACRTOTAL,FACRSIMPIFICADA,FACRFECHAACCION,FACREMPLEADO,FACRPORQUE,FACRCONCEPTO)
-        values (@num,0,0,@cliente,@fecha,@subtotal,@iva,@total,@simplificada,@fechaaccion,@empleado,@porque,@concepto)", conex)
-        cmd.Parameters.AddWithValue("@num", numero)
-        cmd.Parameters.AddWithValue("@cliente", Cliente("USID"))
-        cmd.Parameters.Add("@fecha", SqlDbType.Date).Value = Date.Today
-        cmd.Parameters.AddWithValue("@subtotal", subtotal)
-        cmd.Parameters.AddWithValue("@iva", iva)
-        cmd.Parameters.AddWithValue("@total", subtotal + iva)
-        cmd.Parameters.AddWithValue("@simplificada", If(CheckBoxfrsimp.Checked, 3, 2))
-        cmd.Parameters.AddWithValue("@fechaaccion", Date.Now)
-        cmd.Parameters.AddWithValue("@empleado", Convert.ToString(IDEmpleado))
-        cmd.Parameters.AddWithValue("@porque", TextBoxfrporque.Text.Trim)
-        cmd.Parameters.AddWithValue("@concepto", TextBoxfrconcepto.Text.Trim)
-        Dim da As New SqlDataAdapter(cmd)
-        Dim dt As New DataTable
-        Try
-            ' Fill only runs the insert.
-            da.Fill(dt)
-        Catch ex As Exception
-            MsgBox("No se ha podido crear la factura rectificativa" & vbLf & ex.Message, MsgBoxStyle.Critical)
-            Exit Sub
-        End Try
-        conex.Close()
+        Dim numero As String = FacturaRectificativa.CrearRectificativa(conex, 0, 0, Cliente("USID"), Date.Today, subtotal, iva, subtotal + iva,
+            If(CheckBoxfrsimp.Checked, 3, 2), Date.Now, TextBoxfrporque.Text.Trim, TextBoxfrconcepto.Text.Trim)
+        If numero = "" Then Exit Sub
         MsgBox("Creada la factura rectificativa nº " & numero)
         Cliente = Nothing
         Labelfrcli.Text = ""

@@ -92,7 +92,23 @@ Public Class FacturaRectificativa
             Exit Sub
         End If
 
-        ' The corrective invoices have their own numbering.
+        Dim numrec As String = CrearRectificativa(conex, FacturaOriginal("FACNUM"), FacturaOriginal("FACIDRESERVA"), FacturaOriginal("FACIDCLIENTE"),
+            Date.Today.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), -CDec(FacturaOriginal("FACSUBTOTAL")), -CDec(FacturaOriginal("FACIVA")),
+            -CDec(FacturaOriginal("FACTOTAL")), FacturaOriginal("FACSIMPIFICADA"), CStr(Date.Now), TextBoxfrporque.Text.Trim, TextBoxfrconcepto.Text.Trim)
+        If numrec = "" Then Exit Sub
+
+        MsgBox("Creada la factura rectificativa nº " & numrec)
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Numbers (the corrective invoices have their own numbering) and writes a row of
+    ''' FACTURASRECTIFICATIVAS on the open conex; FacturaManualRect writes its manual ones here too.
+    ''' Returns the new number, or "" after saying why it could not be written.
+    ''' </summary>
+    Friend Shared Function CrearRectificativa(conex As SqlConnection, numfac As Object, reserva As Object, cliente As Object, fecha As Object,
+                                              subtotal As Decimal, iva As Decimal, total As Decimal, simplificada As Object, fechaaccion As Object,
+                                              porque As String, concepto As String) As String
         Dim cmdnum As New SqlCommand("SELECT isnull(max(FACRNUM),0) + 1 as numero FROM SHERCOGESTIONHOTEL.dbo.FACTURASRECTIFICATIVAS", conex)
         Dim danum As New SqlDataAdapter(cmdnum)
         Dim dtnum As New DataTable
@@ -101,7 +117,7 @@ Public Class FacturaRectificativa
             danum.Fill(dtnum)
         Catch ex As Exception
             MsgBox("No se ha podido obtener el nº de factura rectificativa" & vbLf & ex.Message, MsgBoxStyle.Critical)
-            Exit Sub
+            Return ""
         End Try
         Dim numrec As String = Convert.ToString(dtnum.Rows(0)("numero"))
 
@@ -109,18 +125,18 @@ Public Class FacturaRectificativa
         (FACRNUM,FACRNUMFAC,FACRIDRESERVA,FACRIDCLIENTE,FACRFECHA,FACRSUBTOTAL,FACRIVA,FACRTOTAL,FACRSIMPIFICADA,FACRFECHAACCION,FACREMPLEADO,FACRPORQUE,FACRCONCEPTO)
         values (@num,@numfac,@reserva,@cliente,@fecha,@subtotal,@iva,@total,@simplificada,@fechaaccion,@empleado,@porque,@concepto)", conex)
         cmdins.Parameters.AddWithValue("@num", numrec)
-        cmdins.Parameters.AddWithValue("@numfac", FacturaOriginal("FACNUM"))
-        cmdins.Parameters.AddWithValue("@reserva", FacturaOriginal("FACIDRESERVA"))
-        cmdins.Parameters.AddWithValue("@cliente", FacturaOriginal("FACIDCLIENTE"))
-        cmdins.Parameters.AddWithValue("@fecha", Date.Today.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture))
-        cmdins.Parameters.AddWithValue("@subtotal", -CDec(FacturaOriginal("FACSUBTOTAL")))
-        cmdins.Parameters.AddWithValue("@iva", -CDec(FacturaOriginal("FACIVA")))
-        cmdins.Parameters.AddWithValue("@total", -CDec(FacturaOriginal("FACTOTAL")))
-        cmdins.Parameters.AddWithValue("@simplificada", FacturaOriginal("FACSIMPIFICADA"))
-        cmdins.Parameters.AddWithValue("@fechaaccion", CStr(Date.Now))
+        cmdins.Parameters.AddWithValue("@numfac", numfac)
+        cmdins.Parameters.AddWithValue("@reserva", reserva)
+        cmdins.Parameters.AddWithValue("@cliente", cliente)
+        cmdins.Parameters.AddWithValue("@fecha", fecha)
+        cmdins.Parameters.AddWithValue("@subtotal", subtotal)
+        cmdins.Parameters.AddWithValue("@iva", iva)
+        cmdins.Parameters.AddWithValue("@total", total)
+        cmdins.Parameters.AddWithValue("@simplificada", simplificada)
+        cmdins.Parameters.AddWithValue("@fechaaccion", fechaaccion)
         cmdins.Parameters.AddWithValue("@empleado", Convert.ToString(IDEmpleado))
-        cmdins.Parameters.AddWithValue("@porque", TextBoxfrporque.Text.Trim)
-        cmdins.Parameters.AddWithValue("@concepto", TextBoxfrconcepto.Text.Trim)
+        cmdins.Parameters.AddWithValue("@porque", porque)
+        cmdins.Parameters.AddWithValue("@concepto", concepto)
         Dim dains As New SqlDataAdapter(cmdins)
         Dim dtins As New DataTable
         cmdins.CommandTimeout = 100
@@ -129,13 +145,11 @@ Public Class FacturaRectificativa
             dains.Fill(dtins)
         Catch ex As Exception
             MsgBox("No se ha podido crear la factura rectificativa" & vbLf & ex.Message, MsgBoxStyle.Critical)
-            Exit Sub
+            Return ""
         End Try
         conex.Close()
-
-        MsgBox("Creada la factura rectificativa nº " & numrec)
-        Me.Close()
-    End Sub
+        Return numrec
+    End Function
 
     Private Sub PictureBoxfrsal_Click(sender As Object, e As EventArgs) Handles PictureBoxfrsal.Click
         Me.Close()

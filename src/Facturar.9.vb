@@ -312,39 +312,7 @@ Partial Public Class Facturar
             pdfDoc.AddTitle("Facturas")
             pdfDoc.AddCreationDate()
             pdfDoc.AddSubject("Facturas")
-            pdfDoc.SetMargins(28.5, 28.5, 220, 190)
-            pdfWrite.PageEvent = pagina
-            pdfDoc.Open()
-            pdfWrite.PageEvent = New CClassPDFPagebajo2
-
-            Dim callimp As iTextSharp.text.Font = FontFactory.GetFont("Helvetica-Bold", 9, 0, BaseColor.BLACK)
-            Dim cabecera As iTextSharp.text.Font = FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.BLACK)
-            Dim MiTablaConceptos As New PdfPTable(4)
-            MiTablaConceptos.WidthPercentage = 100
-            MiTablaConceptos.SetWidths(New Single() {10, 65, 10, 15})
-            ' The heading row repeats at the top of every page the table runs onto.
-            MiTablaConceptos.HeaderRows = 1
-            Dim titulos() As String = {"Cantidad", "Concepto", "Precio", "Total"}
-            Dim alineados() As Integer = {Element.ALIGN_CENTER, Element.ALIGN_LEFT, Element.ALIGN_RIGHT, Element.ALIGN_RIGHT}
-            For c As Integer = 0 To 3
-                Dim celda As New PdfPCell(New Phrase(titulos(c), cabecera))
-                celda.HorizontalAlignment = alineados(c)
-                celda.VerticalAlignment = Element.ALIGN_TOP
-                celda.BackgroundColor = BaseColor.LightGray
-                celda.Border = 0
-                MiTablaConceptos.AddCell(celda)
-            Next
-            For i As Integer = 0 To conceptos.Count - 1
-                Dim textos() As String = {cantidades(i).ToString("0.##"), conceptos(i), precios(i).ToString("N2") & " €", (cantidades(i) * precios(i)).ToString("N2") & " €"}
-                For c As Integer = 0 To 3
-                    Dim celda As New PdfPCell(New Phrase(textos(c), callimp))
-                    celda.HorizontalAlignment = alineados(c)
-                    celda.Border = 0
-                    MiTablaConceptos.AddCell(celda)
-                Next
-            Next
-            pdfDoc.Add(MiTablaConceptos)
-            pdfDoc.Close()
+            EscribirLineasPDF(pdfDoc, pdfWrite, pagina, Enumerable.Range(0, conceptos.Count).Select(Function(i) New String() {cantidades(i).ToString("0.##"), conceptos(i), precios(i).ToString("N2") & " €", (cantidades(i) * precios(i)).ToString("N2") & " €"}), True)
         End Using
     End Sub
 
