@@ -243,7 +243,7 @@ Public Class AgregarHuespedesTests
         EnHuespedes("Olga Plantilla",
             Sub(a)
                 a.FolderBrowserDialogasg.SelectedPath = carpeta
-                errores = LibroMostrado(Sub() Pulsar(a.Button2))
+                errores = ExcelMostrado(Sub() Pulsar(a.Button2))
                 Assert.That(Todo(), Does.Contain("En la linea 11 el DNI/NIE 55555555A no es correcto"))
                 Assert.That(a.DataGridViewahhabconhuesp.Rows.Count, [Is].EqualTo(0))
                 ' Corrected and imported again.

@@ -61,15 +61,6 @@ Public Module Alojamientos
         Return pantalla
     End Function
 
-    ''' <summary>Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed.</summary>
-    Public Function LibroMostrado(exportar As Action) As ClosedXML.Excel.IXLWorksheet
-        Dim registro = IO.Path.Combine(CarpetaVacia("mostrado"), "xdg-open.log")
-        Environment.SetEnvironmentVariable("XDG_OPEN_LOG", registro)
-        exportar()
-        Assert.That(Esperar(Function() IO.File.Exists(registro), 5), "no se ha mostrado el libro: " & Todo())
-        Return New ClosedXML.Excel.XLWorkbook(IO.File.ReadAllLines(registro).Last()).Worksheet(1)
-    End Function
-
     ''' <summary>A grid's or a sheet's value as the user reads it: dates as days, numbers without their trailing zeros.</summary>
     Public Function Leido(valor As Object) As String
         If TypeOf valor Is ClosedXML.Excel.IXLCell Then

@@ -39,7 +39,7 @@ Public Class BlogTests
         Pulsar(b.PictureBox1)
         Assert.That(Tareas(b), [Is].SupersetOf({"Revisar caldera 2053", "Pintar pasillo 2053", "Podar setos 2053"}))
 
-        Dim hoja = ExcelMostrado(Sub() Pulsar(b.PictureBox1CCLI), "Pintar pasillo 2053")
+        Dim hoja = ExcelMostrado(Sub() Pulsar(b.PictureBox1CCLI))
         Assert.That({hoja.Cell(4, 4).GetString(), hoja.Cell(7, 3).GetString()}, [Is].EqualTo({"Comentarios", "Comentario"}))
         Assert.That(hoja.Column(3).CellsUsed().Select(Function(c) c.GetString()).Where(Function(t) t.EndsWith(" 2053")), [Is].EqualTo(Tareas(b)))
     End Sub

@@ -89,7 +89,7 @@ Public Class CierreDiarioTests
         Dim fila = control.DataGridViconcierre.Rows(0)
         Assert.That({fila.Cells(1).Value, fila.Cells(3).Value, fila.Cells(5).Value, fila.Cells(8).Value, fila.Cells(10).Value}, [Is].EqualTo({"Administrador", 120D, 124.2D, 55D, 200D}))
 
-        Dim hoja = LibroMostrado(Sub() Pulsar(control.PictureBox1CCLI))
+        Dim hoja = ExcelMostrado(Sub() Pulsar(control.PictureBox1CCLI))
         Assert.That({Leido(hoja.Cell(5, 4)), Leido(hoja.Cell(7, 1)), Leido(hoja.Cell(8, 2)), Leido(hoja.Cell(8, 6))}, [Is].EqualTo({"Control cierres", "Fecha cierre", "Administrador", "124,2"}))
     End Sub
 End Class

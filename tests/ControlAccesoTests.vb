@@ -24,7 +24,7 @@ Public Class ControlAccesoTests
         Assert.That(c.DataGridViconcierre.Rows.Cast(Of DataGridViewRow)().Select(Function(r) $"{r.Cells("EMNOMBRE").Value} {r.Cells("EMNIVELACCESO").Value} {r.Cells("CAFECHA").Value:dd/MM HH:mm}"),
                     [Is].EqualTo({"Administrador 10 02/02 09:15", "Acceso Veinte 2 03/02 23:50"}))
 
-        Dim hoja = ExcelMostrado(Sub() Pulsar(c.PictureBox1CCLI), "Acceso Veinte")
+        Dim hoja = ExcelMostrado(Sub() Pulsar(c.PictureBox1CCLI))
         Assert.That({hoja.Cell(3, 4).GetString(), hoja.Cell(7, 1).GetString(), hoja.Cell(8, 1).GetString(), hoja.Cell(9, 1).GetString(), hoja.Cell(9, 5).GetString()},
                     [Is].EqualTo({"Control acceso", "Nombre", "Administrador", "Acceso Veinte", "192.0.2.20"}))
     End Sub

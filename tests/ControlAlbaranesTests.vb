@@ -49,7 +49,7 @@ Public Class ControlAlbaranesTests
         Dim notas = c.DataGridViconalb.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("|", r.Cells("PDALBARAN").Value, r.Cells("PRONOMBRE").Value, r.Cells("total").Value)).ToList()
         Assert.That(notas, [Is].EqualTo({"ALB-C1-2053|CARNICAS CONTROL 2053|23,00", "ALB-C2-2053|LACTEOS CONTROL 2053|3,00"}))
 
-        Dim hoja = ExcelMostrado(Sub() Pulsar(c.PictureBox1CCLI), "ALB-C1-2053")
+        Dim hoja = ExcelMostrado(Sub() Pulsar(c.PictureBox1CCLI))
         Assert.That({hoja.Cell(7, 1).GetString(), hoja.Cell(7, 3).GetString(), hoja.Cell(4, 4).GetString()}, [Is].EqualTo({"Albaran", "Total", "Listado albaranes"}))
         Assert.That({hoja.Cell(8, 1).GetString(), hoja.Cell(8, 2).GetString(), hoja.Cell(9, 3).GetString()}, [Is].EqualTo({"ALB-C1-2053", "CARNICAS CONTROL 2053", "3"}))
     End Sub

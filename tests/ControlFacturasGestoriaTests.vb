@@ -31,7 +31,7 @@ Public Class ControlFacturasGestoriaTests
         Dim numeros = gestoria.DataGridViconfac.Rows.Cast(Of DataGridViewRow).Select(Function(r) Trim(r.Cells("Nº Factura").Value)).ToList()
         Assert.That(numeros, [Is].EquivalentTo({"F" & normal, "F" & simple}), Todo())
 
-        Dim hoja = LibroMostrado(Sub() Pulsar(gestoria.PictureBox1CCLI))
+        Dim hoja = ExcelMostrado(Sub() Pulsar(gestoria.PictureBox1CCLI))
         Assert.That({Leido(hoja.Cell(8, 1)), Leido(hoja.Cell(9, 1))}, [Is].EquivalentTo(numeros))
 
         Dim carpeta = CarpetaVacia("gestoria")

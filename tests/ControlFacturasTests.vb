@@ -51,7 +51,7 @@ Public Class ControlFacturasTests
         CabeceraFila(control.DataGridViconfac, Fila(control, rect))
         Assert.That(control.DataGridViewdetfac.Rows(0).Cells("Concepto").Value, [Is].EqualTo("Anula la simplificada"))
 
-        Dim hoja = LibroMostrado(Sub() Pulsar(control.PictureBox1CCLI))
+        Dim hoja = ExcelMostrado(Sub() Pulsar(control.PictureBox1CCLI))
         Assert.That(Leido(hoja.Cell(7, 1)), [Is].EqualTo("Nº Factura"))
         Assert.That(Enumerable.Range(8, 3).Select(Function(f) Leido(hoja.Cell(f, 1))), [Is].EquivalentTo({"F" & normal, "F" & simple, rect}))
     End Sub

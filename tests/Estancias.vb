@@ -73,9 +73,9 @@ Public Module Estancias
 
     ''' <summary>
     ''' Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed: the one the
-    ''' program opened, so other runs writing to the same folder do not matter and no mark is needed.
+    ''' program opened, so other runs writing to the same folder do not matter.
     ''' </summary>
-    Public Function ExcelMostrado(exportar As Action, Optional marca As String = Nothing) As ClosedXML.Excel.IXLWorksheet
+    Public Function ExcelMostrado(exportar As Action) As ClosedXML.Excel.IXLWorksheet
         Return New ClosedXML.Excel.XLWorkbook(Abierto(exportar)).Worksheet(1)
     End Function
 End Module

@@ -145,7 +145,7 @@ Public Class ReservarHabitaciones2Tests
         Dim ficha As String = Nothing
         EnElPlano("Hugo Excel",
             Sub(r)
-                Dim hoja = LibroMostrado(Sub() Pulsar(r.PictureBox1CCLI))
+                Dim hoja = ExcelMostrado(Sub() Pulsar(r.PictureBox1CCLI))
                 Dim columnas = r.DataGridViewrhhabitas.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).OrderBy(Function(c) c.Index).ToList()
                 Assert.That(columnas.Select(Function(c, i) hoja.Cell(7, i + 1).GetString()), [Is].EqualTo(columnas.Select(Function(c) c.HeaderText)))
                 Assert.That(r.DataGridViewrhhabitas.Rows.Count, [Is].EqualTo(4))
