@@ -686,6 +686,8 @@ SiguienteHabitacion:
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
+        ' The hotel's capacity in PAX, which nothing else sets.
+        CapacidadActual = CInt(New SqlCommand("select isnull(sum(HACAPACIDAD), 0) from HABITACIONES", ConexionHotel).ExecuteScalar())
         ' CapacidadActual is written into the SQL text, so its string form must be a plain number.
         ' Dipsponibles is CapacidadActual minus the summed HACAPACIDAD of every matching detail
         ' row. For example, with CapacidadActual 60 and matches of capacity 4, 2 and 2, ocupadas

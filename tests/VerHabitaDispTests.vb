@@ -28,6 +28,7 @@ Public Class VerHabitaDispTests
         Assert.That(Todo(), [Is].Empty)
         Assert.That({plano.Buttonh156.BackColor, plano.Buttonh157.BackColor}, [Is].EqualTo({Color.LimeGreen, Color.Red}))
         Assert.That(plano.LabelPaxocuphd.Text, [Is].EqualTo("8"))
+        Assert.That(plano.LabelresPAXhd.Text, [Is].EqualTo(CStr(CInt(Valor("select sum(HACAPACIDAD) from HABITACIONES")) - 8)))
 
         plano.CheckBoxresignoraref.Checked = False
         Pulsar(plano.PictureBox2)
