@@ -62,7 +62,15 @@ Public Module Dialogos
         Return ruta
     End Function
 
+    ''' <summary>The text of a PDF's first page as its content stream holds it.</summary>
+    Public Function TextoPDF(fichero As String) As String
+        Dim lector As New iTextSharp.text.pdf.PdfReader(fichero)
+        Return Text.Encoding.GetEncoding(1252).GetString(lector.GetPageContent(1))
+    End Function
+
     Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
+        ' A dialog that shows the same form again (a FolderBrowserDialog used twice) is answered again.
+        Vistos.RemoveWhere(Function(v) Not v.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse Vistos.Contains(f) OrElse Not f.Visible Then Continue For
             Dim respuesta As Object = If(Cola.Count > 0, Cola.Peek(), Nothing)

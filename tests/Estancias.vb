@@ -15,6 +15,14 @@ Public Module Estancias
             values (@p0,@p0,@p1,1,1,@p2,@p3,60,@p4,1,0)", numero, tipo, estado, cama, capacidad)
     End Sub
 
+    ''' <summary>A price row of the room for each night given, with its type and bed, as Creafechas writes them.</summary>
+    Public Sub Noches(numero As String, precio As Decimal, ParamArray dias() As Date)
+        For Each d In dias
+            Tabla("insert into FECHASCONPRECIO (FPFECHA,FPNUMHABIT,FPPRECIO,FPTIPOHAB,FPTIPOCAMA) select @p0,HANUMEROHAB,@p1,HATIPOHABITACION,HAIDCAMA from HABITACIONES where HANUMEROHAB = @p2",
+                  Dia(d), precio, numero)
+        Next
+    End Sub
+
     ''' <summary>A reservation of the client "nombre apellido" in the rooms given, each with its type and bed from HABITACIONES.</summary>
     Public Function Reserva(nombre As String, entrada As Date, salida As Date, llave As String, ParamArray habitaciones() As String) As Integer
         Dim partes = nombre.Split(" "c)
@@ -42,13 +50,32 @@ Public Module Estancias
         Return cliente
     End Function
 
-    ''' <summary>Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed.</summary>
+    ''' <summary>The calendar days (FECHAS) and the price rows of the rooms (FECHASCONPRECIO) for a month, as desarollo › fechas makes them.</summary>
+    Public Sub DiasConPrecio(año As Integer, mes As Integer, ParamArray habitaciones() As String)
+        Dim fecha As New Date(año, mes, 1)
+        Do While fecha.Month = mes
+            Tabla("insert into FECHAS (dia,semana) select @p0,@p1 where not exists (select dia from FECHAS where dia = @p0)", Dia(fecha), Weekday(fecha, FirstDayOfWeek.Monday))
+            For Each h In habitaciones
+                Tabla("insert into FECHASCONPRECIO (FPFECHA,FPNUMHABIT,FPPRECIO,FPTIPOHAB,FPTIPOCAMA) select @p0,HANUMEROHAB,HAPRECIO,HATIPOHABITACION,HAIDCAMA from HABITACIONES where HANUMEROHAB = @p1", Dia(fecha), h)
+            Next
+            fecha = fecha.AddDays(1)
+        Loop
+    End Sub
+
+    ''' <summary>Runs a click and returns what the program opened with the desktop's viewer (the xdg-open stand-in's log).</summary>
+    Public Function Abierto(accion As Action) As String
+        Dim registro = IO.Path.Combine(CarpetaVacia("abierto" & Process.GetCurrentProcess().Id), "xdg-open.log")
+        Environment.SetEnvironmentVariable("XDG_OPEN_LOG", registro)
+        accion()
+        Esperar(Function() IO.File.Exists(registro), 5)
+        Return If(IO.File.Exists(registro), IO.File.ReadAllLines(registro).Last(), "")
+    End Function
+
+    ''' <summary>
+    ''' Runs a screen's export and returns the first sheet of the workbook the Excel stand-in showed: the one the
+    ''' program opened, so other runs writing to the same folder do not matter.
+    ''' </summary>
     Public Function ExcelMostrado(exportar As Action) As ClosedXML.Excel.IXLWorksheet
-        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "SelbeVel-excel")
-        IO.Directory.CreateDirectory(carpeta)
-        Dim antes = IO.Directory.GetFiles(carpeta)
-        exportar()
-        Dim nuevo = IO.Directory.GetFiles(carpeta).Except(antes).Single()
-        Return New ClosedXML.Excel.XLWorkbook(nuevo).Worksheet(1)
+        Return New ClosedXML.Excel.XLWorkbook(Abierto(exportar)).Worksheet(1)
     End Function
 End Module
