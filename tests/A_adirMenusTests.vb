@@ -99,7 +99,7 @@ Public Class AñadirMenusTests
         pantalla.FolderBrowserDialogmenu.SelectedPath = carpeta
         Responder(New Action(Of Form)(Sub(f) f.DialogResult = DialogResult.OK))
         Pulsar(pantalla.PictureBox5)
-        Dim texto = GestionReservasRestTests.TextoPdf(IO.Directory.GetFiles(carpeta, "Menu 24032051-*.pdf").Single())
+        Dim texto = TextoPDF(IO.Directory.GetFiles(carpeta, "Menu 24032051-*.pdf").Single())
         Assert.That(texto, Does.Contain("Lentejas").And.Contain("Flan").And.Contain("Importe: 15,00").And.Contain("MEN").And.Contain("Filete empanado").And.Contain("Importe: 9,00").And.Not.Contain("Cordero"))
     End Sub
 End Class

@@ -45,13 +45,13 @@ Public Module Dialogos
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(boton, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Selects the row and clicks its header, as the user picks a row.</summary>
-    Public Sub CabeceraFila(rejilla As DataGridView, fila As Integer)
+    ''' <summary>Selects the row and clicks (or double-clicks) its header, as the user picks a row.</summary>
+    Public Sub CabeceraFila(rejilla As DataGridView, fila As Integer, Optional doble As Boolean = False)
         rejilla.ClearSelection()
         rejilla.CurrentCell = rejilla.Rows(fila).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
         rejilla.Rows(fila).Selected = True
-        GetType(DataGridView).GetMethod("OnRowHeaderMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla,
-            {New DataGridViewCellMouseEventArgs(-1, fila, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+        GetType(DataGridView).GetMethod(If(doble, "OnRowHeaderMouseDoubleClick", "OnRowHeaderMouseClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla,
+            {New DataGridViewCellMouseEventArgs(-1, fila, 0, 0, New MouseEventArgs(MouseButtons.Left, If(doble, 2, 1), 0, 0, 0))})
     End Sub
 
     ''' <summary>An empty folder for the files a screen writes.</summary>
@@ -62,8 +62,13 @@ Public Module Dialogos
         Return ruta
     End Function
 
-    ''' <summary>The text of a PDF's first page as its content stream holds it.</summary>
+    ''' <summary>
+    ''' The text of a PDF's first page as its content stream holds it. The PDF library leaves a screen's FileStream
+    ''' (opened FileShare.None) to its finalizer, and Mono refuses to open the file again in this process before it runs.
+    ''' </summary>
     Public Function TextoPDF(fichero As String) As String
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Dim lector As New iTextSharp.text.pdf.PdfReader(fichero)
         Return Text.Encoding.GetEncoding(1252).GetString(lector.GetPageContent(1))
     End Function

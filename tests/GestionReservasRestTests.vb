@@ -30,16 +30,6 @@ Public Class GestionReservasRestTests
         Return reserva
     End Function
 
-    ''' <summary>
-    ''' The first page's content as text. The PDF library leaves the screen's FileStream (opened FileShare.None) to
-    ''' its finalizer, and Mono refuses to open the file again in this process until it has run.
-    ''' </summary>
-    Friend Shared Function TextoPdf(fichero As String) As String
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
-        Return Text.Encoding.GetEncoding(1252).GetString(New iTextSharp.text.pdf.PdfReader(fichero).GetPageContent(1))
-    End Function
-
     Private Shared Function Lista(fecha As Date) As GestionReservasRest
         Dim pantalla As New GestionReservasRest()
         pantalla.Show()
@@ -127,7 +117,7 @@ Public Class GestionReservasRestTests
                 m.ComboBoxmrrcom.SelectedIndex = m.ComboBoxmrrcom.FindStringExact("Terraza")
                 Pulsar(m.PictureBoxmrrgua)
             End Sub, Function(m) m.PictureBoxmrrsal))
-        PulsaCabecera(pantalla.DataGridViewgrrt, Columna(pantalla.DataGridViewgrrt, "RESRID").IndexOf(CStr(id)), dobleClic:=True)
+        CabeceraFila(pantalla.DataGridViewgrrt, Columna(pantalla.DataGridViewgrrt, "RESRID").IndexOf(CStr(id)), doble:=True)
         SinFallos()
         Assert.That(mostrado, [Is].EqualTo(id & "|PABLO MIERCOLES|Cena|Salón comedor|21:00|2"))
         Assert.That(Todo(), Does.Contain("Reserva modificada con éxito"))
@@ -154,7 +144,7 @@ Public Class GestionReservasRestTests
                               t.Close()
                           End Try
                       End Sub))))
-        PulsaCabecera(pantalla.DataGridViewgrrt, 0, dobleClic:=True)
+        CabeceraFila(pantalla.DataGridViewgrrt, 0, doble:=True)
         SinFallos()
         Assert.That(historial, [Is].EqualTo({CStr(id), "Creación de reserva de restaurante|Creada reserva de restaurante con el cliente: OLGA JUEVES|Comedor principal",
                                              "Modificación de reserva|Modificada reserva de restaurante: pax 4 -> 6;|Comedor principal"}), Todo())
@@ -169,7 +159,7 @@ Public Class GestionReservasRestTests
         Responder(New Action(Of Form)(Sub(f) f.DialogResult = DialogResult.OK))
         Pulsar(pantalla.PictureBoxrtpdf)
         Assert.That(Todo(), Does.Contain("Documento creado con éxito"))
-        Dim texto = TextoPdf(IO.Directory.GetFiles(carpeta, "Reservas*.pdf").Single())
+        Dim texto = TextoPDF(IO.Directory.GetFiles(carpeta, "Reservas*.pdf").Single())
         Assert.That(texto, Does.Contain("SARA VIERNES").And.Contain("Salón comedor").And.Contain("Fecha 10/03/2051"))
     End Sub
 End Class

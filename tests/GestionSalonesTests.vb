@@ -76,7 +76,7 @@ Public Class GestionSalonesTests
         Salon(2, "COMUNION ABRIL", "05/04/2051", "13:00", "18:00")
         Salon(1, "JUNTA ABRIL", "05/04/2051", "10:00", "12:00")
         Dim pantalla = Gestion(#4/5/2051#)
-        Dim hoja = LibroMostrado(Sub() Pulsar(pantalla.PictureBox7))
+        Dim hoja = ExcelMostrado(Sub() Pulsar(pantalla.PictureBox7))
         Assert.That(Leido(hoja.Cell(4, 4)), [Is].EqualTo("Listado Salones"))
         Assert.That({Leido(hoja.Cell(7, 1)), Leido(hoja.Cell(7, 2)), Leido(hoja.Cell(7, 6))}, [Is].EqualTo({"Salón", "Nombre", "Entrada"}))
         Assert.That({Leido(hoja.Cell(8, 2)), Leido(hoja.Cell(8, 6)), Leido(hoja.Cell(9, 2)), Leido(hoja.Cell(9, 5))}, [Is].EqualTo({"JUNTA ABRIL", "10:00", "COMUNION ABRIL", "05/04/2051"}))
