@@ -543,7 +543,6 @@ Public Class AñadirExtras
             End If
         Next
 
-        Me.Dispose()
         Me.Close()
     End Sub
     Private Sub DateTimePickerañfech_ValueChanged(sender As Object, e As EventArgs) Handles DateTimePickerañfech.ValueChanged

@@ -47,7 +47,6 @@ Partial Public Class AgregarHuespedes
                 ctrniv2.Dispose()
             End If
         Next
-        Me.Dispose()
         Me.Close()
 
     End Sub

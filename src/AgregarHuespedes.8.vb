@@ -32,7 +32,6 @@ Partial Public Class AgregarHuespedes
         ComboBoxahpais.BackColor = Color.White
     End Sub
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBoxahsalir.Click
-        MyBase.Dispose()
         Me.Close()
     End Sub
     Private Sub AgregarHuespedes_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing

@@ -524,8 +524,8 @@ Partial Public Class CambioHabitaciones
 
             End If
         Next
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
 

@@ -831,7 +831,6 @@ Partial Public Class ModificarReserva
         Catch ex As Exception
         End Try
         Cn.Close()
-        Me.Dispose()
         Me.Close()
 
     End Sub

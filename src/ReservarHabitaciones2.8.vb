@@ -224,7 +224,6 @@ Partial Public Class ReservarHabitaciones2
                 it.Dispose()
             End If
         Next
-        Me.Dispose()
         Me.Close()
 
     End Sub
