@@ -33,6 +33,8 @@ Partial Public Class GestionReservasRest
             ' Modal, so selected rows open one after another.
             ModificarResRest.ShowDialog()
         Next
+        ' The list shows the bookings as saved, so the next change starts from them.
+        PictureBox1_Click(sender, e)
 
     End Sub
 

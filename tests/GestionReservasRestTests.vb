@@ -115,6 +115,8 @@ Public Class GestionReservasRestTests
                 m.DateTimePickermrr.Value = #3/8/2051#
                 m.TextBoxmrrpax.Text = "3"
                 m.ComboBoxmrrcom.SelectedIndex = m.ComboBoxmrrcom.FindStringExact("Terraza")
+                m.ComboBoxmrrserv.SelectedIndex = m.ComboBoxmrrserv.FindStringExact("Desayuno")
+                m.MaskedTextBoxmrrhora.Text = "09:00"
                 Pulsar(m.PictureBoxmrrgua)
             End Sub, Function(m) m.PictureBoxmrrsal))
         CabeceraFila(pantalla.DataGridViewgrrt, Columna(pantalla.DataGridViewgrrt, "RESRID").IndexOf(CStr(id)), doble:=True)
@@ -122,8 +124,20 @@ Public Class GestionReservasRestTests
         Assert.That(mostrado, [Is].EqualTo(id & "|PABLO MIERCOLES|Cena|Salón comedor|21:00|2"))
         Assert.That(Todo(), Does.Contain("Reserva modificada con éxito"))
         Assert.That(Tabla("select RESRPAX,RESRTIDCOMEDOR,RESRFECHARES from RESERVASREST where RESRID = @p0", id).Rows(0).ItemArray, [Is].EqualTo({3, 2, #3/8/2051#}))
-        Assert.That(Valor("select TZOBSERVACION from TRAZAS where TZRESERVA = @p0 and TZIDACCION = 5 and TZDONDE = 1", id), Does.Contain("pax 2 -> 3").And.Contain("comedor Salón comedor -> Terraza"))
+        Assert.That(Valor("select TZOBSERVACION from TRAZAS where TZRESERVA = @p0 and TZIDACCION = 5 and TZDONDE = 1", id), Does.Contain("pax 2 -> 3").And.Contain("comedor Salón comedor -> Terraza").And.Contain("servicio Cena -> Desayuno"))
         Assert.That(pantalla.Enabled, [Is].True)
+
+        ' A second change (only the pax) starts from the booking as saved, so the first change is kept.
+        Responder(EnPantalla(Of ModificarResRest)(
+            Sub(m)
+                mostrado = String.Join("|", m.ComboBoxmrrserv.Text, m.MaskedTextBoxmrrhora.Text, m.TextBoxmrrpax.Text)
+                m.TextBoxmrrpax.Text = "4"
+                Pulsar(m.PictureBoxmrrgua)
+            End Sub, Function(m) m.PictureBoxmrrsal))
+        CabeceraFila(pantalla.DataGridViewgrrt, Columna(pantalla.DataGridViewgrrt, "RESRID").IndexOf(CStr(id)), doble:=True)
+        SinFallos()
+        Assert.That(mostrado, [Is].EqualTo("Desayuno|09:00|3"))
+        Assert.That(Tabla("select RESRPAX,RESRTIDCOMEDOR,RESRTIPOCOMIDA,RESRHORA from RESERVASREST where RESRID = @p0", id).Rows(0).ItemArray, [Is].EqualTo({4, 2, 1, "09:00"}))
     End Sub
 
     <Test>
