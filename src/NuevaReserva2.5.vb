@@ -275,6 +275,7 @@ Partial Public Class NuevaReserva2
                     MsgBox("Falta poner el nombre del grupo")
                     Exit Sub
                 End If
+                esgrupo = "S"
             End If
             Dim codigpension As String = "1"
             Dim picnic As String = "N"

@@ -277,12 +277,14 @@ Public Class NuevaReserva2Tests
 
         nr.MaskedTextBox2.Text = "4111 1111 1111 1111"
         nr.CheckBoxNRTarj.Checked = True
+        nr.CheckBoxnrEsGrupo.Checked = True
+        nr.TextBoxnrgrupobus.Text = "Coro Quince"
         Responder()
         Pulsar(nr.PictureBoxGuardaRes)
         Assert.That(Todo(), Does.Contain("Reserva guardada con exito"))
-        Dim reserva = Tabla("select RESFECHAINI,RESFECHAFIN,RESIDTIPOCOMIDA,RESPAX,RESTIPOPAGO,RESPRECIOPENSION,RESPROCEDENCIA,RESTARJETA,USNOMBRE,USTELEFONOMOVIL,USEMAIL
+        Dim reserva = Tabla("select RESFECHAINI,RESFECHAFIN,RESIDTIPOCOMIDA,RESPAX,RESTIPOPAGO,RESPRECIOPENSION,RESPROCEDENCIA,RESTARJETA,USNOMBRE,USTELEFONOMOVIL,USEMAIL,RESGRUPO,RESESGRUPO
             from RESERVAS inner join CLIENTESRESERVA on USID = RESIDCLIENTE where RESID = @p0", numero).Rows(0)
-        Assert.That(reserva.ItemArray, [Is].EqualTo(New Object() {#3/20/2048#, #3/23/2048#, 7, 3, 3, 18D, 2, "4111111111111111", "LUCIA", "600150222", "lucia.quince@example.com"}))
+        Assert.That(reserva.ItemArray, [Is].EqualTo(New Object() {#3/20/2048#, #3/23/2048#, 7, 3, 3, 18D, 2, "4111111111111111", "LUCIA", "600150222", "lucia.quince@example.com", "CORO QUINCE", "S"}))
         Dim cenas = Tabla("select ARFECHA,ARCANTIDAD,ARPRECIO from EXTRASRESERVA where ARRESERVA = @p0 and ARTIPOPRODICTO = 363 order by ARFECHA", numero)
         Assert.That(cenas.Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0)).Day & " " & r(1) & " " & CInt(r(2))), [Is].EqualTo({"20 3 18", "21 3 20", "22 3 20"}))
         Assert.That(Valor("select count(*) from TRAZAS where TZRESERVA = @p0 and TZIDACCION = 1", numero), [Is].EqualTo(1))
