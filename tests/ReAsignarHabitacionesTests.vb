@@ -24,11 +24,21 @@ Public Class ReAsignarHabitacionesTests
         Responder()
         principal.GestionReservas2ToolStripMenuItem.PerformClick()
         Dim gestion = principal.PanelContenedor.Controls.OfType(Of GestionReservas2)().Single()
-        gestion.TextBoxNomBus.Text = "Ursula Web"
+        ' Vera's lines are as Nueva reserva writes them, without a discount: the plan opens on her room.
+        gestion.TextBoxNomBus.Text = "Vera Ocupa"
         Pulsar(gestion.PictureBoxgract)
         gestion.DataGridViewgrreservas.Rows(0).Selected = True
         Pulsar(gestion.PictureBoxgrreasig)
         Dim plano = principal.PanelContenedor.Controls.OfType(Of ReAsignarHabitaciones)().Single()
+        Assert.That(plano.CheckBoxh256.Checked, [Is].True, Todo())
+        Assert.That(plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CStr(f.Cells("DRESHABITACION").Value)), [Is].EqualTo({"256", "256"}))
+        Responder(MsgBoxResult.Yes)
+        Pulsar(plano.PictureBox4)
+        gestion.TextBoxNomBus.Text = "Ursula Web"
+        Pulsar(gestion.PictureBoxgract)
+        gestion.DataGridViewgrreservas.Rows(0).Selected = True
+        Pulsar(gestion.PictureBoxgrreasig)
+        plano = principal.PanelContenedor.Controls.OfType(Of ReAsignarHabitaciones)().Single()
         Assert.That(plano.Labelresid.Text, [Is].EqualTo(CStr(id)), Todo())
         ' The Triple is another reservation's those nights.
         Assert.That(plano.CheckBoxh256.Enabled, [Is].False)
