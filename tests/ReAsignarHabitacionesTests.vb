@@ -24,7 +24,7 @@ Public Class ReAsignarHabitacionesTests
         Responder()
         principal.GestionReservas2ToolStripMenuItem.PerformClick()
         Dim gestion = principal.PanelContenedor.Controls.OfType(Of GestionReservas2)().Single()
-        ' Vera's lines are as Nueva reserva writes them, without a discount: the plan opens on her room.
+        ' Vera's lines are as Nueva reserva writes them (no discount, heater or supplements): the plan opens on her room and saves it.
         gestion.TextBoxNomBus.Text = "Vera Ocupa"
         Pulsar(gestion.PictureBoxgract)
         gestion.DataGridViewgrreservas.Rows(0).Selected = True
@@ -32,8 +32,11 @@ Public Class ReAsignarHabitacionesTests
         Dim plano = principal.PanelContenedor.Controls.OfType(Of ReAsignarHabitaciones)().Single()
         Assert.That(plano.CheckBoxh256.Checked, [Is].True, Todo())
         Assert.That(plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CStr(f.Cells("DRESHABITACION").Value)), [Is].EqualTo({"256", "256"}))
-        Responder(MsgBoxResult.Yes)
-        Pulsar(plano.PictureBox4)
+        ' Saved as it stands: her stored room is written again from the plan.
+        Responder()
+        Pulsar(plano.PictureBox2)
+        Assert.That(Todo(), Does.StartWith("Manda otra vez el correo para el check-in"))
+        Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '256' and DRESDESCUENTO = 0", otra), [Is].EqualTo(2))
         gestion.TextBoxNomBus.Text = "Ursula Web"
         Pulsar(gestion.PictureBoxgract)
         gestion.DataGridViewgrreservas.Rows(0).Selected = True
