@@ -156,7 +156,7 @@ FinEncender:
                         LabelresPAXrest.BackColor = Color.LightGray
                     End If
 
-                    DataGridViewrhhabitas.Rows.Remove(fila)
+                    CType(fila.DataBoundItem, DataRowView).Delete()
                 End If
 
             Next

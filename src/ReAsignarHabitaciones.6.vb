@@ -180,7 +180,7 @@ Partial Public Class ReAsignarHabitaciones
                 'Buscamos la fila con el número de habitación desmarcada para quitarla del resumen
 
                 If eachRow21b.Cells("DRESHABITACION").Value = LasVariables.VerHabitaNum Then
-                    DataGridViewrhhabitas.Rows.Remove(eachRow21b)
+                    CType(eachRow21b.DataBoundItem, DataRowView).Delete()
                 End If
             Next
 

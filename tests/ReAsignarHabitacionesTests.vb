@@ -32,7 +32,14 @@ Public Class ReAsignarHabitacionesTests
         Dim plano = principal.PanelContenedor.Controls.OfType(Of ReAsignarHabitaciones)().Single()
         Assert.That(plano.CheckBoxh256.Checked, [Is].True, Todo())
         Assert.That(plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CStr(f.Cells("DRESHABITACION").Value)), [Is].EqualTo({"256", "256"}))
-        ' Saved as it stands: her stored room is written again from the plan.
+        ' Unticking her room takes out both its nights and leaves the room ticked after them.
+        Pulsar(plano.CheckBoxh156)
+        Pulsar(plano.CheckBoxh256)
+        Assert.That(plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CStr(f.Cells("DRESHABITACION").Value)), [Is].EqualTo({"156"}))
+        Pulsar(plano.CheckBoxh256)
+        Pulsar(plano.CheckBoxh156)
+        Assert.That(plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CStr(f.Cells("DRESHABITACION").Value)), [Is].EqualTo({"256"}))
+        ' Saved: her stored room is written again from the plan.
         Responder()
         Pulsar(plano.PictureBox2)
         Assert.That(Todo(), Does.StartWith("Manda otra vez el correo para el check-in"))
