@@ -24,11 +24,31 @@ Public Class ReAsignarHabitacionesTests
         Responder()
         principal.GestionReservas2ToolStripMenuItem.PerformClick()
         Dim gestion = principal.PanelContenedor.Controls.OfType(Of GestionReservas2)().Single()
-        gestion.TextBoxNomBus.Text = "Ursula Web"
+        ' Vera's lines are as Nueva reserva writes them (no discount, heater or supplements): the plan opens on her room and saves it.
+        gestion.TextBoxNomBus.Text = "Vera Ocupa"
         Pulsar(gestion.PictureBoxgract)
         gestion.DataGridViewgrreservas.Rows(0).Selected = True
         Pulsar(gestion.PictureBoxgrreasig)
         Dim plano = principal.PanelContenedor.Controls.OfType(Of ReAsignarHabitaciones)().Single()
+        Assert.That(plano.CheckBoxh256.Checked, [Is].True, Todo())
+        Assert.That(plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CStr(f.Cells("DRESHABITACION").Value)), [Is].EqualTo({"256", "256"}))
+        ' Unticking her room takes out both its nights and leaves the room ticked after them.
+        Pulsar(plano.CheckBoxh156)
+        Pulsar(plano.CheckBoxh256)
+        Assert.That(plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CStr(f.Cells("DRESHABITACION").Value)), [Is].EqualTo({"156"}))
+        Pulsar(plano.CheckBoxh256)
+        Pulsar(plano.CheckBoxh156)
+        Assert.That(plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CStr(f.Cells("DRESHABITACION").Value)), [Is].EqualTo({"256"}))
+        ' Saved: her stored room is written again from the plan.
+        Responder()
+        Pulsar(plano.PictureBox2)
+        Assert.That(Todo(), Does.StartWith("Manda otra vez el correo para el check-in"))
+        Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '256' and DRESDESCUENTO = 0", otra), [Is].EqualTo(2))
+        gestion.TextBoxNomBus.Text = "Ursula Web"
+        Pulsar(gestion.PictureBoxgract)
+        gestion.DataGridViewgrreservas.Rows(0).Selected = True
+        Pulsar(gestion.PictureBoxgrreasig)
+        plano = principal.PanelContenedor.Controls.OfType(Of ReAsignarHabitaciones)().Single()
         Assert.That(plano.Labelresid.Text, [Is].EqualTo(CStr(id)), Todo())
         ' The Triple is another reservation's those nights.
         Assert.That(plano.CheckBoxh256.Enabled, [Is].False)
