@@ -148,20 +148,18 @@ Partial Public Class Facturar
             Return ""
         End If
 
-        ' The billing customer: the client with the NIF of the billing data, or else, for a normal
-        ' invoice, the first guest of the reservation; a simplified invoice without data has none.
-        Dim idCliente As Object = Nothing
+        ' The billing customer: the client whose data, as datosfactura2 shows them, are the billing
+        ' data; when none is, they are stored as a new client with the invoice (below). A simplified
+        ' invoice without data has none (0).
+        Dim idCliente As Object = 0
         If Trim(Dato1) <> "" Then
-            Dim cmdcli As New SqlCommand("SELECT TOP 1 USID FROM SHERCOGESTIONHOTEL.dbo.CLIENTES WHERE USDNI = @nif ORDER BY USID DESC", conex)
+            Dim cmdcli As New SqlCommand("SELECT USID,USDNI,USNOMBRE,USAPELLIDO1,USAPELLIDO2,USEMPRESA,USDIRECCION,USCP,USMUNICIPIO,USPROVINCIA FROM SHERCOGESTIONHOTEL.dbo.CLIENTES WHERE USDNI = @nif ORDER BY USID DESC", conex)
             cmdcli.Parameters.AddWithValue("@nif", Trim(Dato1))
-            idCliente = cmdcli.ExecuteScalar()
+            Dim dtcli As New DataTable
+            Dim dacli As New SqlDataAdapter(cmdcli)
+            dacli.Fill(dtcli)
+            idCliente = dtcli.Rows.Cast(Of DataRow).Where(Function(cli) datosfactura2.DatosCliente(cli).SequenceEqual({Trim(Dato1), Trim(Dato2), Trim(Dato3), Trim(Dato4), Trim(Dato5)})).Select(Function(cli) cli("USID")).FirstOrDefault()
         End If
-        If idCliente Is Nothing And simplificada <> "S" Then
-            Dim cmdhue As New SqlCommand("SELECT TOP 1 DOIDCLIENTE FROM SHERCOGESTIONHOTEL.dbo.DETALLEOCUPACION WHERE DOIDRESERVA = @reserva AND DOIDCLIENTE > 0 ORDER BY DOIDCLIENTE", conex)
-            cmdhue.Parameters.AddWithValue("@reserva", reservas(0))
-            idCliente = cmdhue.ExecuteScalar()
-        End If
-        If idCliente Is Nothing Then idCliente = 0
 
         Dim numfac As String = ""
         Dim PDF As String = ""
@@ -169,6 +167,19 @@ Partial Public Class Facturar
         Try
             Dim cmdnum As New SqlCommand("SELECT ISNULL(MAX(FACNUM),0) + 1 FROM SHERCOGESTIONHOTEL.dbo.FACTURAS", conex, tran)
             numfac = Convert.ToString(cmdnum.ExecuteScalar())
+
+            ' Billing data no client has: a new client, named as the company so that the list and the
+            ' reprint name it; existing clients are left as they are for their earlier invoices.
+            If idCliente Is Nothing Then
+                Dim cmdnuevo As New SqlCommand("insert into SHERCOGESTIONHOTEL.dbo.CLIENTES (USDNI,USEMPRESA,USDIRECCION,USCP,USMUNICIPIO,USPROVINCIA)
+                values (@nif,@nombre,@direccion,'',@municipio,@provincia); select SCOPE_IDENTITY()", conex, tran)
+                cmdnuevo.Parameters.AddWithValue("@nif", Trim(Dato1))
+                cmdnuevo.Parameters.AddWithValue("@nombre", Trim(Dato2))
+                cmdnuevo.Parameters.AddWithValue("@direccion", Trim(Dato3))
+                cmdnuevo.Parameters.AddWithValue("@municipio", Trim(Dato4))
+                cmdnuevo.Parameters.AddWithValue("@provincia", Trim(Dato5))
+                idCliente = CInt(cmdnuevo.ExecuteScalar())
+            End If
 
             Dim cmdfac As New SqlCommand("insert into SHERCOGESTIONHOTEL.dbo.FACTURAS (FACNUM,FACIDRESERVA,FACIDCLIENTE,FACFECHA,FACSUBTOTAL,FACIVA,FACTOTAL,FACSIMPIFICADA,
             FACEFECTIVO,FACTARJETA,FACTRANSFERENCIA,FACBIZUM,FACPAGADA,FACFECHAACCION,FACEMPLEADO,FACCAMBIADODATOS,FACQUIENCAMBIADATOS,FACOBSERVACION,

@@ -52,20 +52,28 @@ Public Class datosfactura2
     End Sub
 
     ''' <summary>
-    ''' Copies a guest into the boxes. A company name, when there is one, is billed instead of the
-    ''' person, as in the invoice print.
+    ''' Copies a guest into the boxes.
     ''' </summary>
     Private Sub PonDatos(fila As DataRow)
-        TextBoxdfnif.Text = Trim(Convert.ToString(fila("USDNI")))
-        If Trim(Convert.ToString(fila("USEMPRESA"))) <> "" Then
-            TextBoxdfnom.Text = Trim(Convert.ToString(fila("USEMPRESA")))
-        Else
-            TextBoxdfnom.Text = Trim(Trim(Convert.ToString(fila("USNOMBRE"))) & " " & Trim(Convert.ToString(fila("USAPELLIDO1"))) & " " & Trim(Convert.ToString(fila("USAPELLIDO2"))))
-        End If
-        TextBoxdfdir.Text = Trim(Convert.ToString(fila("USDIRECCION")))
-        TextBoxdfdir2.Text = Trim(Trim(Convert.ToString(fila("USCP"))) & " " & Trim(Convert.ToString(fila("USMUNICIPIO"))))
-        TextBoxdfprov.Text = Trim(Convert.ToString(fila("USPROVINCIA")))
+        Dim datos() As String = DatosCliente(fila)
+        TextBoxdfnif.Text = datos(0)
+        TextBoxdfnom.Text = datos(1)
+        TextBoxdfdir.Text = datos(2)
+        TextBoxdfdir2.Text = datos(3)
+        TextBoxdfprov.Text = datos(4)
     End Sub
+
+    ''' <summary>
+    ''' The billing data of a CLIENTES row as the boxes show them (Dato1..Dato5): NIF, name, address,
+    ''' postcode and town, province. A company name, when there is one, is billed instead of the
+    ''' person, as in the invoice print. GenerarFactura reuses a client only when these are its data.
+    ''' </summary>
+    Friend Shared Function DatosCliente(fila As DataRow) As String()
+        Dim nombre As String = Trim(Convert.ToString(fila("USEMPRESA")))
+        If nombre = "" Then nombre = Trim(Trim(Convert.ToString(fila("USNOMBRE"))) & " " & Trim(Convert.ToString(fila("USAPELLIDO1"))) & " " & Trim(Convert.ToString(fila("USAPELLIDO2"))))
+        Return {Trim(Convert.ToString(fila("USDNI"))), nombre, Trim(Convert.ToString(fila("USDIRECCION"))),
+                Trim(Trim(Convert.ToString(fila("USCP"))) & " " & Trim(Convert.ToString(fila("USMUNICIPIO")))), Trim(Convert.ToString(fila("USPROVINCIA")))}
+    End Function
 
     Private Sub DataGridViewdf_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewdf.CellClick
         If e.RowIndex < 0 Then Exit Sub

@@ -80,10 +80,15 @@ Public Class FacturarTests
         Responder()
         Pulsar(factura.PictureBox7)
         Assert.That(Todo(), Does.Contain("Faltan los datos de facturación"))
-        ' The billing data: the guest that datosfactura2 offers.
-        Responder(CType(Sub(f As Form) Pulsar(CType(f, datosfactura2).PictureBoxdfacep), Action(Of Form)))
+        ' The billing data: a company typed over the guest that datosfactura2 offers, with a NIF no client has.
+        Dim empresa = "Ferretería Lucía R" & reserva, nif = "B" & (10000000 + reserva)
+        Responder(CType(Sub(f As Form)
+                            Dim datosf = CType(f, datosfactura2)
+                            datosf.TextBoxdfnif.Text = nif : datosf.TextBoxdfnom.Text = empresa : datosf.TextBoxdfdir.Text = "Polígono Sur 4"
+                            Pulsar(datosf.PictureBoxdfacep)
+                        End Sub, Action(Of Form)))
         Pulsar(factura.PictureBoxcamdatfac)
-        Assert.That(factura.Labelfacnif.Text, [Is].EqualTo("22222222J"), Todo())
+        Assert.That(factura.Labelfacnif.Text, [Is].EqualTo(nif), Todo())
 
         factura.CheckBoxgrefectivo.Checked = True
         factura.TextBoxgrpagefec.Text = "100"
@@ -102,7 +107,9 @@ Public Class FacturarTests
         Assert.That(Todo(), Does.Contain("Factura nº " & numero & " generada"))
         Dim fila = Tabla("select * from FACTURAS where FACNUM = @p0", numero).Rows(0)
         Assert.That(fila("FACIDRESERVA"), [Is].EqualTo(reserva))
-        Assert.That(fila("FACIDCLIENTE"), [Is].EqualTo(datos(1)))
+        ' The invoice's customer is the billing data, stored as a new client.
+        Assert.That(Tabla("select USDNI, USEMPRESA, USDIRECCION, USCP, USMUNICIPIO from CLIENTES where USID = @p0", fila("FACIDCLIENTE")).Rows(0).ItemArray,
+                    [Is].EqualTo({nif, empresa, "Polígono Sur 4", "", "28001 Madrid"}))
         Assert.That(fila("FACSIMPIFICADA"), [Is].EqualTo(0))
         Assert.That({fila("FACSUBTOTAL"), fila("FACIVA"), fila("FACTOTAL")}, [Is].EqualTo({270D, 29.2D, 299.2D}))
         Assert.That({fila("FACSUBTOTAL10"), fila("FACIVA10"), fila("FACTOTAL10")}, [Is].EqualTo({250D, 25D, 275D}))
@@ -119,14 +126,14 @@ Public Class FacturarTests
         Dim pdf = IO.Directory.GetFiles(carpeta, "*Factura" & numero & "_*.pdf")
         Assert.That(pdf, Has.Length.EqualTo(1))
         Dim texto = TextoPDF(pdf(0))
-        For Each parte In {"Factura n", CStr(numero), "Lucía Factura R" & reserva, "22222222J", "Doble", "Comida", "250,00", "4,20", "299,20"}
+        For Each parte In {"Factura n", CStr(numero), empresa, nif, "Polígono Sur 4", "Doble", "Comida", "250,00", "4,20", "299,20"}
             Assert.That(texto, Does.Contain(parte))
         Next
 
         Dim control As New ControlFacturas()
         control.Show()
         control.CheckBoxigfech.Checked = True
-        control.TextBoxNomBuscf.Text = "Lucía Factura R" & reserva
+        control.TextBoxNomBuscf.Text = empresa
         Pulsar(control.PictureBox1)
         Assert.That(control.DataGridViconfac.Rows.Count, [Is].EqualTo(1), Todo())
         Dim listada = control.DataGridViconfac.Rows(0)
@@ -141,7 +148,9 @@ Public Class FacturarTests
         Responder(Aceptar)
         Pulsar(control.PictureBoxAsigTra)
         Assert.That(Todo(), Does.Contain("Factura impresa con exito"))
-        Assert.That(IO.Directory.GetFiles(copia, "*Factura" & numero & "_*.pdf"), Has.Length.EqualTo(1))
+        Dim reimpresa = IO.Directory.GetFiles(copia, "*Factura" & numero & "_*.pdf")
+        Assert.That(reimpresa, Has.Length.EqualTo(1))
+        Assert.That(TextoPDF(reimpresa(0)), Does.Contain(empresa).And.Contain(nif).And.Contain("Polígono Sur 4").And.Contain("28001 Madrid Madrid"))
 
         cierre = New CierreDiario()
         cierre.Show()
@@ -153,6 +162,8 @@ Public Class FacturarTests
     Public Sub FacturarSalonesHaceLaFacturaSimplificadaConPagoPartido()
         Dim datos = Estancia("Salvador", "33333333P", "811", 3, "10/03/2032", 66, "811", 3, "11/03/2032", 66)
         Dim reserva = datos(0)
+        ' A salon booked with the stay, as ReservarSalon charges it (product 359 on room 0).
+        Tabla("insert into EXTRASRESERVA (ARRESERVA,ARHABITACION,ARTIPOPRODICTO,ARCANTIDAD,ARPRECIO,ARFECHA,AREMPLEADO,ARIVA,ARPREFACTURADA) values (@p0,'0',359,1,68,'10/03/2032',1,10,0)", reserva)
 
         Dim salones As New FacturarSalones()
         salones.Show()
@@ -161,19 +172,19 @@ Public Class FacturarTests
         Pulsar(salones.PictureBox1)
         Seleccionar(salones.DataGridPendFact)
         Pulsar(salones.PictureBoxañañ)
-        Assert.That(salones.DataGridVParaFacturar.Rows.Count, [Is].EqualTo(2), Todo())
+        Assert.That(salones.DataGridVParaFacturar.Rows.Count, [Is].EqualTo(3), Todo())
         ' Taken back off the draft, and on again.
         Seleccionar(salones.DataGridVParaFacturar)
         Pulsar(salones.PictureBoxañel)
         Assert.That(salones.DataGridVParaFacturar.Rows.Count, [Is].EqualTo(0), Todo())
-        Assert.That(salones.DataGridPendFact.Rows.Count, [Is].EqualTo(1))
+        Assert.That(salones.DataGridPendFact.Rows.Count, [Is].EqualTo(2))
         Seleccionar(salones.DataGridPendFact)
         Pulsar(salones.PictureBoxañañ)
 
         salones.CheckBoxgrsimplificada.Checked = True
         salones.CheckBoxgrtarjeta.Checked = False
         salones.CheckBoxpagbizum.Checked = True
-        salones.TextBoxgrpagefec.Text = "32"
+        salones.TextBoxgrpagefec.Text = "100"
         Dim carpeta = CarpetaVacia("facturarsalones")
         salones.FolderBrowserDialogfacS.SelectedPath = carpeta
         Responder(MsgBoxResult.Yes, Aceptar)
@@ -183,11 +194,11 @@ Public Class FacturarTests
         Dim fila = Tabla("select * from FACTURAS where FACNUM = @p0", numero).Rows(0)
         Assert.That(fila("FACIDRESERVA"), [Is].EqualTo(reserva))
         Assert.That(fila("FACSIMPIFICADA"), [Is].EqualTo(1))
-        Assert.That({fila("FACTOTAL"), fila("FACEFECTIVO"), fila("FACBIZUM"), fila("FACTARJETA")}, [Is].EqualTo({132D, 32D, 100D, 0D}))
+        Assert.That({fila("FACTOTAL"), fila("FACEFECTIVO"), fila("FACBIZUM"), fila("FACTARJETA")}, [Is].EqualTo({200D, 100D, 100D, 0D}))
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESPREFACTURADA = 3", reserva), [Is].EqualTo(2))
         Dim pdf = IO.Directory.GetFiles(carpeta, "*FacturaSimplificada" & numero & "_*.pdf")
         Assert.That(pdf, Has.Length.EqualTo(1))
-        Assert.That(TextoPDF(pdf(0)), Does.Contain("Factura Simplificada").And.Contain("Triple").And.Contain("132,00"))
+        Assert.That(TextoPDF(pdf(0)), Does.Contain("Factura Simplificada").And.Contain("Triple").And.Contain("Salón").And.Contain("200,00").And.Not.Contain("Cuna"))
     End Sub
 
     <Test>

@@ -56,7 +56,7 @@ GO
 INSERT INTO dbo.Productos (IDProducto, Nombre, Precio, IVA, EnUso, IDCategoria, FinDeSemana) VALUES
     (339, N'Desayuno incluido', 6.0, 10, 1, 10, 7.0),
     (356, N'Comida incluida', 30.0, 10, 1, 10, 34.0),
-    (359, N'Cuna', 0.0, 10, 1, 10, 0.0),
+    (359, N'Salón', 0.0, 10, 1, 10, 0.0),
     (363, N'Cena incluida', 18.0, 10, 1, 10, 20.0),
     (400, N'Comida', 15.0, 10, 1, 10, 18.0),
     (401, N'Cena', 15.0, 10, 1, 10, 18.0),
