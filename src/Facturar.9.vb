@@ -168,11 +168,12 @@ Partial Public Class Facturar
             Dim cmdnum As New SqlCommand("SELECT ISNULL(MAX(FACNUM),0) + 1 FROM SHERCOGESTIONHOTEL.dbo.FACTURAS", conex, tran)
             numfac = Convert.ToString(cmdnum.ExecuteScalar())
 
-            ' Billing data no client has: a new client, named as the company so that the list and the
-            ' reprint name it; existing clients are left as they are for their earlier invoices.
+            ' Billing data no client has: a new client, named as the company and as the person so that
+            ' the lists and the reprints of Control Facturas and of the gestoría name it; existing
+            ' clients are left as they are for their earlier invoices.
             If idCliente Is Nothing Then
-                Dim cmdnuevo As New SqlCommand("insert into SHERCOGESTIONHOTEL.dbo.CLIENTES (USDNI,USEMPRESA,USDIRECCION,USCP,USMUNICIPIO,USPROVINCIA)
-                values (@nif,@nombre,@direccion,'',@municipio,@provincia); select SCOPE_IDENTITY()", conex, tran)
+                Dim cmdnuevo As New SqlCommand("insert into SHERCOGESTIONHOTEL.dbo.CLIENTES (USDNI,USEMPRESA,USNOMBRE,USAPELLIDO1,USAPELLIDO2,USDIRECCION,USCP,USMUNICIPIO,USPROVINCIA)
+                values (@nif,@nombre,@nombre,'','',@direccion,'',@municipio,@provincia); select SCOPE_IDENTITY()", conex, tran)
                 cmdnuevo.Parameters.AddWithValue("@nif", Trim(Dato1))
                 cmdnuevo.Parameters.AddWithValue("@nombre", Trim(Dato2))
                 cmdnuevo.Parameters.AddWithValue("@direccion", Trim(Dato3))
