@@ -34,6 +34,7 @@ Public Class AñadirExtras
         Catch ex As Exception
             MsgBox("No se ha podido obtener los productos" & vbLf & ex.Message, vbCritical)
             Cursor = Cursors.Default
+            Conecta.Close()
             Exit Sub
         End Try
         ' Column indexes follow the SELECT order codigo, Nombre, Precio, Cant, Observación, IVA.
@@ -87,6 +88,7 @@ Public Class AñadirExtras
         Catch ex As Exception
             MsgBox("No se ha podido obtener los huéspedes con habitación por reserva" & vbLf & ex.Message, vbCritical)
             Cursor = Cursors.Default
+            Conecta.Close()
             Exit Sub
         End Try
         Try
@@ -125,6 +127,7 @@ Public Class AñadirExtras
         Catch ex As Exception
             MsgBox("No se ha podido obtener las categorias disponibles", vbCritical)
             Cursor = Cursors.Default
+            Conecta.Close()
             Exit Sub
         End Try
         For i As Integer = 0 To ds4.Rows.Count - 1
@@ -312,15 +315,18 @@ Public Class AñadirExtras
                     Dim imagen As MsgBoxResult = MsgBox("La fecha no esta dentro de la reserva, seguro que quieres poner esa fecha?", vbYesNo, "¿Con esta fecha?")
                     If imagen = vbNo Then
                         MsgBox("Operación Cancelada", vbOKOnly)
+                        Conecta.Close()
                         Exit Sub
                     End If
                 End If
                 '------------------------------------------------
                 Dim fila7 As Integer = 0
                 If DataGridViewgrahab.SelectedRows.Count = 0 Then cambiarhabitacion = "0"
-                For Each fila3 As DataGridViewRow In DataGridViewgrahab.SelectedRows()
-                    cambiarhabitacion = Trim(fila3.Cells("DONUMHABIACION").Value)
-                Next
+                If CheckBoxnrprecerrMR.Checked = False Then
+                    For Each fila3 As DataGridViewRow In DataGridViewgrahab.SelectedRows()
+                        cambiarhabitacion = Trim(fila3.Cells("DONUMHABIACION").Value)
+                    Next
+                End If
                 For Each fila As DataGridViewRow In DataGridViewaprod.Rows
                     If (Trim(fila.Cells("Cant").Value)) > 0 And (Trim(fila.Cells("Cant").Value)) < 1000 Then
                         Dim codigo = Trim(fila.Cells("codigo").Value)
@@ -382,6 +388,7 @@ Public Class AñadirExtras
                         Catch ex As Exception
                             MsgBox("No se ha podido añadir la traza" & vbLf & ex.Message, vbCritical)
                             Cursor = Cursors.Default
+                            Conecta.Close()
                             Exit Sub
                         End Try
                     End If
@@ -506,6 +513,7 @@ Public Class AñadirExtras
                 Catch ex As Exception
                     MsgBox("No se ha podido añadir la traza" & vbLf & ex.Message, vbCritical)
                     Cursor = Cursors.Default
+                    Conecta.Close()
                     Exit Sub
                 End Try
             Next
@@ -574,8 +582,9 @@ Public Class AñadirExtras
         '--------PRODUCTOS--------
         numcli77 = New SqlClient.SqlCommand("SELECT IDProducto as codigo,Nombre" & cadfin & ", 0 as Cant, '' as Observación,IVA           
         FROM [TPVHOSPEDERIA].[dbo].[Productos]
-        where EnUso = 1 and IDCategoria = '10'
+        where EnUso = 1 and IDCategoria = @categoria
         order by Nombre", Conecta)
+        numcli77.Parameters.AddWithValue("@categoria", catselec)
         adaptacli77 = New SqlClient.SqlDataAdapter(numcli77)
         ds777 = New DataTable
         numcli77.CommandTimeout = 100
@@ -584,6 +593,7 @@ Public Class AñadirExtras
         Catch ex As Exception
             MsgBox("No se ha podido obtener los productos" & vbLf & ex.Message, vbCritical)
             Cursor = Cursors.Default
+            Conecta.Close()
             Exit Sub
         End Try
         DataGridViewaprod.DataSource = ds777

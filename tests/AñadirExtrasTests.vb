@@ -36,6 +36,8 @@ Public Class AñadirExtrasTests
 
                 Pulsar(x.FlowLayoutPanelprod.Controls("21"))
                 Assert.That(Producto(x, "Desayuno extra").Cells("Precio").Value, [Is].EqualTo(6D))
+                x.DateTimePickerañfech.Value = #5/23/2049#
+                Assert.That(Producto(x, "Desayuno extra"), [Is].Not.Null, "la fecha deja la categoría elegida")
 
                 x.DataGridViewprodaña.ClearSelection()
                 Pulsar(x.PictureBoxañel)
