@@ -110,6 +110,7 @@ Public Class AñadirMenus
         Catch ex As Exception
             MsgBox("No se ha podido obtener los tipos de menu" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
         ' DataSource is cleared before Items.Clear because a data-bound ComboBox does not allow
@@ -136,6 +137,7 @@ Public Class AñadirMenus
         Catch ex As Exception
             MsgBox("No se ha podido obtener los tipos de menu" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
         Me.ComboBoxtpomenuimp.DataSource = Nothing
@@ -158,6 +160,7 @@ Public Class AñadirMenus
         Catch ex As Exception
             MsgBox("No se ha podido obtener los tipos de menu" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
         Me.ComboBoxmenuinf.DataSource = Nothing
@@ -182,6 +185,7 @@ Public Class AñadirMenus
         Catch ex As Exception
             MsgBox("No se ha podido obtener los tipos de menu" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
         Me.ComboBoxcatpla.DataSource = Nothing
@@ -315,6 +319,7 @@ Public Class AñadirMenus
         Catch ex As Exception
             MsgBox("No se ha podido añadir el plato" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
 
@@ -337,6 +342,7 @@ Public Class AñadirMenus
         Catch ex As Exception
             MsgBox("No se ha podido añadir la traza" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
 
@@ -476,6 +482,7 @@ Public Class AñadirMenus
             Catch ex As Exception
                 MsgBox("No se ha podido eliminar el plato del menu" & vbLf & ex.Message, MsgBoxStyle.Critical)
                 Me.Cursor = Cursors.Default
+                cn.Close()
                 Exit Sub
             End Try
 
@@ -494,6 +501,7 @@ Public Class AñadirMenus
             Catch ex As Exception
                 MsgBox("No se ha podido añadir la traza" & vbLf & ex.Message, MsgBoxStyle.Critical)
                 Me.Cursor = Cursors.Default
+                cn.Close()
                 Exit Sub
             End Try
         Next
@@ -566,13 +574,13 @@ Public Class AñadirMenus
 
         Dim Consulta53 = Me.ComboBoxtpomenuimp.SelectedValue
         Dim consulta40 As String
-        ' Rows match either by their own type or by MUIDINFANTIL. This pulls in infant dishes
+        ' Rows match either by their own type or, for infant rows, by MUIDINFANTIL. This pulls in infant dishes
         ' attached to the chosen menu type. The Infantil/other split is made later by MEUNOMBRE.
         consulta40 = "SELECT MUID,MUFECHA,MEUNOMBRE,CMNOMBRE,MUNOMBRE,MUEMPLEADO,MUACCION,MEUPRECIO,MEUID,MUIDINFANTIL,metexto
         FROM TPVHOSPEDERIA.dbo.MENUS
         inner join TPVHOSPEDERIA.dbo.TIPOSMENU on MUTIPOMENU = MEUID
         inner join TPVHOSPEDERIA.dbo.CATEGORIAMENU on MUCATEGORIA = CMID
-        WHERE MUFECHA = @fecha AND (MUTIPOMENU = @tipo OR MUIDINFANTIL = @tipo)
+        WHERE MUFECHA = @fecha AND (MUTIPOMENU = @tipo OR (MUTIPOMENU = 3 AND MUIDINFANTIL = @tipo))
         ORDER BY MUCATEGORIA"
         Dim comando40 As New SqlCommand(consulta40, cn)
         comando40.Parameters.AddWithValue("@fecha", Mid(DateTimePickerimp.Value, 1, 10))
@@ -585,6 +593,7 @@ Public Class AñadirMenus
         Catch ex As Exception
             MsgBox("No se ha podido obtener los platos del menu" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
 
@@ -621,6 +630,7 @@ Public Class AñadirMenus
         Dim DialogResult = FolderBrowserDialogmenu.ShowDialog()
 
         If DialogResult = DialogResult.Cancel Then
+            cn.Close()
             Exit Sub
         End If
 

@@ -86,6 +86,7 @@ Public Class AñadirMenusTests
         Plato("24/03/2051", 1, 3, "Flan")
         Plato("24/03/2051", 3, 2, "Filete empanado", infantil:=1)
         Plato("24/03/2051", 2, 2, "Cordero")
+        Plato("24/03/2051", 2, 1, "Paella", infantil:=1)
         Dim pantalla As New AñadirMenus()
         pantalla.Show()
         Elegir(pantalla.ComboBoxtpomenuimp, "Menú del día")
@@ -100,6 +101,6 @@ Public Class AñadirMenusTests
         Responder(New Action(Of Form)(Sub(f) f.DialogResult = DialogResult.OK))
         Pulsar(pantalla.PictureBox5)
         Dim texto = TextoPDF(IO.Directory.GetFiles(carpeta, "Menu 24032051-*.pdf").Single())
-        Assert.That(texto, Does.Contain("Lentejas").And.Contain("Flan").And.Contain("Importe: 15,00").And.Contain("MEN").And.Contain("Filete empanado").And.Contain("Importe: 9,00").And.Not.Contain("Cordero"))
+        Assert.That(texto, Does.Contain("Lentejas").And.Contain("Flan").And.Contain("Importe: 15,00").And.Contain("MEN").And.Contain("Filete empanado").And.Contain("Importe: 9,00").And.Not.Contain("Cordero").And.Not.Contain("Paella"))
     End Sub
 End Class
