@@ -77,7 +77,17 @@ Public Class Acceso
             Dim Datasete23 As New DataTable
 
 
-            MyData23.Fill(Datasete23)
+            Try
+                MyData23.Fill(Datasete23)
+            Catch ex As Exception
+                MsgBox("Error al buscar el autoacceso" + vbLf + ex.Message, MsgBoxStyle.Critical)
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End Try
+            If Datasete23.Rows.Count = 0 Then
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End If
 
             Nivelacceso = Convert.ToString(Datasete23.Rows(0)("EMNIVELACCESO"))
             IDEmpleado = Convert.ToString(Datasete23.Rows(0)("EMID"))
@@ -239,6 +249,7 @@ Public Class Acceso
                 End Using
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
+                Throw
             End Try
 
             Return empleado

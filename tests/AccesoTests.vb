@@ -67,6 +67,28 @@ Public Class AccesoTests
     End Sub
 
     <Test>
+    Public Sub PuestoDeAccesoAutoDeUnEmpleadoBorradoPideUsuario()
+        Dim nombre = Net.Dns.GetHostName()
+        Dim ip = Net.Dns.GetHostByName(nombre).AddressList(0).ToString()
+        Try
+            Tabla("insert into ACCESOAUTO (ACIP,ACNOMPC,ACIDEMP) values (@p0,@p1,987654)", ip, nombre)
+            Responder()
+            Dim acceso As New Acceso()
+            acceso.Show()
+            Application.DoEvents()
+            Assert.That(acceso.IsDisposed, [Is].False, "se pide usuario")
+            Assert.That(Todo(), [Is].Empty, "sin fallo al cargar")
+            acceso.TextBoxaccnom.Text = "admin"
+            acceso.TextBoxaccpass.Text = "admin"
+            acceso.Buttonaccent.PerformClick()
+            Assert.That(Esperar(Function() acceso.IsDisposed), Todo())
+            Assert.That(Application.OpenForms("Principal"), [Is].Not.Null)
+        Finally
+            Tabla("delete from ACCESOAUTO where ACIDEMP = 987654")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub ContraseñaErroneaNoEntra()
         Responder()
         Dim acceso As New Acceso()
