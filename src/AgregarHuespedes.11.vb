@@ -27,6 +27,9 @@ Partial Public Class AgregarHuespedes
             hojaDeTrabajo = objExcel.Workbooks.Open(archivoExcel)
         Catch ex As Exception
             MsgBox("No se ha podido encontrar la plantilla", MsgBoxStyle.Critical)
+            objExcel.Quit()
+            If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
+            objExcel = Nothing
             Exit Sub
         End Try
 
@@ -82,7 +85,7 @@ Partial Public Class AgregarHuespedes
 
         ' Array para almacenar las celdas erroneas
         Dim stringerrores As String = ""
-        ' Holds indexes 0 to 1000, so contestoerr can address at most 1001 messages.
+        ' Starts with indexes 0 to 1000 and is grown as rows are checked.
         Dim arregloerrores(1000) As String
         Dim contestoerr As Integer = 0
         Me.DataGridViewexcelres.DataSource = listaErrores
@@ -119,7 +122,9 @@ Partial Public Class AgregarHuespedes
 
         ' numero_Habitacion is 1 only when column 18 holds "S" in any case. When it is 1, the
         ' missing-document, document-type and missing-IDESP checks are skipped for that row.
-        For fila As Integer = 9 To contadorfilas - 2 Step 1
+        For fila As Integer = 9 To contadorfilas - totalfilas Step 1
+            ' Each row adds at most 18 messages, so keep room for them before checking it.
+            ReDim Preserve arregloerrores(Math.Max(UBound(arregloerrores), contestoerr + 20))
             ' Cells are read from the sheet named "Hoja1", while the empty-row scan uses the first
             ' sheet (Hoja1 = Sheets(1)). Both must be the same sheet for the row range to match
             ' the data being checked.
@@ -257,7 +262,7 @@ Partial Public Class AgregarHuespedes
                         End If
                     End If
 
-                    If objExcel.Worksheets.Item("hoja1").cells(fila, 13).value Is DBNull.Value Then 'DIRECCION
+                    If objExcel.Worksheets.Item("hoja1").cells(fila, 13).value Is Nothing Then 'DIRECCION
                         stringerrores = stringerrores & "En la linea " & fila & " la direccion " & objExcel.Worksheets.Item("hoja1").cells(fila, 13).value & " no es correcta" & vbLf
                         arregloerrores(contestoerr) = "En la linea " & fila & " la direccion " & objExcel.Worksheets.Item("hoja1").cells(fila, 13).value & " no es correcta"
                         Dim obj As New TError
@@ -268,7 +273,7 @@ Partial Public Class AgregarHuespedes
                         contestoerr = contestoerr + 1
                     End If
 
-                    If objExcel.Worksheets.Item("hoja1").cells(fila, 14).value Is DBNull.Value Then 'CP.
+                    If objExcel.Worksheets.Item("hoja1").cells(fila, 14).value Is Nothing Then 'CP.
                         stringerrores = stringerrores & "En la linea " & fila & " el codigo postal " & objExcel.Worksheets.Item("hoja1").cells(fila, 14).value & " no es correcto" & vbLf
                         arregloerrores(contestoerr) = "En la linea " & fila & " el codigo postal " & objExcel.Worksheets.Item("hoja1").cells(fila, 14).value & " no es correcto"
                         Dim obj As New TError
@@ -279,7 +284,7 @@ Partial Public Class AgregarHuespedes
                         contestoerr = contestoerr + 1
                     End If
 
-                    If objExcel.Worksheets.Item("hoja1").cells(fila, 15).value Is DBNull.Value Then 'LOCALIDAD
+                    If objExcel.Worksheets.Item("hoja1").cells(fila, 15).value Is Nothing Then 'LOCALIDAD
                         stringerrores = stringerrores & "En la linea " & fila & " la localidad " & objExcel.Worksheets.Item("hoja1").cells(fila, 15).value & " no es correcta" & vbLf
                         arregloerrores(contestoerr) = "En la linea " & fila & " la localidad " & objExcel.Worksheets.Item("hoja1").cells(fila, 15).value & " no es correcta"
                         Dim obj As New TError
@@ -343,8 +348,8 @@ Partial Public Class AgregarHuespedes
 
                     ' The error is raised only when both the phone and the email are missing.
                     ' Either one alone is enough.
-                    Dim comtr As Boolean = (objExcel.Worksheets.Item("hoja1").cells(fila, 10).value Is DBNull.Value) 'TELEFONO MOBIL Y EMAIL
-                    If comtr And objExcel.Worksheets.Item("hoja1").cells(fila, 11).value Is DBNull.Value Then 'EMAIL
+                    Dim comtr As Boolean = (objExcel.Worksheets.Item("hoja1").cells(fila, 10).value Is Nothing) 'TELEFONO MOBIL Y EMAIL
+                    If comtr And objExcel.Worksheets.Item("hoja1").cells(fila, 11).value Is Nothing Then 'EMAIL
                         stringerrores = stringerrores & "En la linea " & fila & " no tiene teléfono o Email" & vbLf
                         arregloerrores(contestoerr) = "En la linea " & fila & " no tiene teléfono o Email"
                         Dim obj As New TError
@@ -474,6 +479,7 @@ Partial Public Class AgregarHuespedes
         ' message box and an error workbook built from the grid instead.
         If stringerrores <> "" Then
             MsgBox("Se han encontrado los siguientes errores:" & vbLf & vbLf & stringerrores, MsgBoxStyle.Critical)
+            conn.Close()
             Me.Cursor = Cursors.Default
             hojaDeTrabajo.Close(False)
             objExcel.Quit()
@@ -700,6 +706,16 @@ Partial Public Class AgregarHuespedes
                 codigomunicipio = Convert.ToString(setmun.Rows(0)("Codigomunp")).Trim
             Catch ex As Exception
                 MsgBox("Municipio no encontrado " & Nlocalidad, MsgBoxStyle.Critical)
+                Me.Cursor = Cursors.Default
+                hojaDeTrabajo.Close(False)
+                objExcel.Quit()
+                If System.Runtime.InteropServices.Marshal.IsComObject(hojaDeTrabajo) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
+                If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
+                hojaDeTrabajo = Nothing
+                objExcel = Nothing
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+                conn.Close()
                 Exit Sub
             End Try
 
@@ -744,7 +760,7 @@ Partial Public Class AgregarHuespedes
             'Parentesco
             Dim codigoparentesco As String = ""
             ' A blank kinship cell gives the code "00". Otherwise the name must match PANOMBRE
-            ' exactly.
+            ' exactly, and a name with no match also gives "00".
             Dim Nparentesco As String = objExcel.Worksheets.Item("Hoja1").cells(cont, 19).value
             If Nparentesco Is Nothing Then
                 codigoparentesco = "00"
@@ -769,15 +785,20 @@ Partial Public Class AgregarHuespedes
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 End Try
-                codigoparentesco = Convert.ToString(setpar.Rows(0)("PACODIGO")).Trim
+                If setpar.Rows.Count > 0 Then
+                    codigoparentesco = Convert.ToString(setpar.Rows(0)("PACODIGO")).Trim
+                Else
+                    codigoparentesco = "00"
+                End If
                 connparentesco.Close()
             End If
 
-            ' Only "H" maps to 0 and "M" to 1, and any other value keeps the default 0. For
-            ' document types, DNI maps to 2, NIE to 3 and PAS to 4, and anything else keeps 2.
+            ' After trimming and upper-casing, only "H" maps to 0 and "M" to 1, and any other
+            ' value keeps the default 0. For document types, DNI maps to 2, NIE to 3 and PAS or
+            ' Pasaporte to 4, and anything else keeps 2.
             Dim tipodocumento As String = "2"
             Dim codigosexo As String = "0"
-            Select Case Nsexo
+            Select Case If(Nsexo, "").Trim.ToUpper
                 Case "H"
                     codigosexo = 0
                 Case "M"
@@ -788,7 +809,7 @@ Partial Public Class AgregarHuespedes
                     tipodocumento = 2
                 Case "NIE"
                     tipodocumento = 3
-                Case "PAS"
+                Case "PAS", "Pasaporte"
                     tipodocumento = 4
             End Select
 
@@ -841,10 +862,10 @@ Partial Public Class AgregarHuespedes
             'comprobar que el cliente no este registrado
             Dim nombretablaHabitaciones As String = " SELECT * FROM clientes where USDNI = @usdni and usreserva = @usreserva"
             ' Rows flagged "S" in column 18 are looked up by full name within the booking instead
-            ' of by DNI. The name comes from the form's three text boxes joined with no
+            ' of by DNI. The name comes from the row's name and surnames joined with no
             ' separators, which is how the SQL side concatenates the rtrim'd columns.
             If smenor = "1" Then
-                nombrecompletomenor = TextBoxahnom.Text.ToUpper & TextBoxahape1.Text.ToUpper & TextBoxahape2.Text.ToUpper
+                nombrecompletomenor = Nnombre.Trim & Napellido1.Trim & Napellido2.Trim
                 nombretablaHabitaciones = " SELECT * FROM clientes where rtrim(USNOMBRE) + rtrim(USAPELLIDO1) + rtrim(USAPELLIDO2) = @nombre and usreserva = @usreserva"
             End If
 
@@ -911,10 +932,11 @@ Partial Public Class AgregarHuespedes
                     conn.Close()
                     Exit Sub
                 End Try
-                ' The new usid is read back by DNI and booking, because the INSERT does not return
-                ' it.
-                Dim command0010 As SqlCommand = New SqlCommand(" SELECT * FROM clientes where USDNI = @usdni and usreserva = @usreserva", conn)
+                ' The new usid is read back with the same lookup used above and the booking,
+                ' because the INSERT does not return it.
+                Dim command0010 As SqlCommand = New SqlCommand(nombretablaHabitaciones, conn)
                 command0010.Parameters.AddWithValue("@usdni", Ndni.Trim)
+                command0010.Parameters.AddWithValue("@nombre", nombrecompletomenor.Trim)
                 command0010.Parameters.AddWithValue("@usreserva", Labelahidres.Text.Trim)
                 Dim adap0010 As SqlDataAdapter = New SqlDataAdapter(command0010)
                 Dim set0010 As DataTable = New DataTable()

@@ -230,6 +230,15 @@ Public Class AgregarHuespedesTests
         End Using
     End Sub
 
+    ''' <summary>The template without the table drawn below the guests, so the sheet's used range ends at the last one.</summary>
+    Private Shared Sub PlantillaJusta(fichero As String, ParamArray viajeros()() As Object)
+        Plantilla(fichero, viajeros)
+        Using libro As New XLWorkbook(fichero)
+            libro.Worksheet(1).Range(9 + viajeros.Length, 1, 40, 19).Clear()
+            libro.Save()
+        End Using
+    End Sub
+
     <Test>
     Public Sub ImportaLaPlantillaDeViajerosEspañolesYListaLasFilasConErrores()
         Dim id = Estancia("Olga Plantilla", #5/17/2049#, "156", "157")
@@ -261,6 +270,21 @@ Public Class AgregarHuespedesTests
     End Sub
 
     <Test>
+    Public Sub ListaLosMasDeMilErroresDeUnaPlantillaGrande()
+        Dim id = Estancia("Paco Grande", #5/2/2049#, "157")
+        Dim carpeta = CarpetaVacia("plantilla-grande")
+        Dim fichero = IO.Path.Combine(carpeta, "Plantilla viajeros españa.xlsx")
+        ' 90 rows with only the reservation and the room give 12 errors each.
+        Plantilla(fichero, Enumerable.Repeat(New Object() {id, 157}, 90).ToArray())
+        EnHuespedes("Paco Grande",
+            Sub(a)
+                a.FolderBrowserDialogasg.SelectedPath = carpeta
+                Pulsar(a.Button2)
+                Assert.That(Todo(), Does.Contain("En la linea 98 falta el 1º apellido"))
+            End Sub, Aceptar)
+    End Sub
+
+    <Test>
     Public Sub ImportaLaPlantillaDeViajerosExtranjeros()
         Dim id = Estancia("Rene Extranjero", #5/20/2049#, "256")
         Dim viajero = Function(nombre As String, pasaporte As String, sexo As String) _
@@ -281,4 +305,27 @@ Public Class AgregarHuespedesTests
         Assert.That(Tabla("select concat(USDNI, '|', USPAIS, '|', USTIPODOC, '|', USSEXO) from CLIENTES where USRESERVA = @p0 order by USNOMBRE", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0)),
                     [Is].EqualTo({"FR1234567|FRA|4|0", "FR7654321|FRA|4|1"}))
     End Sub
+
+    <Test>
+    Public Sub ImportaHastaLaUltimaFilaYGuardaSexoDocumentoYParentescoComoLosAceptaLaValidacion()
+        Dim id = Estancia("Tere Justa", #5/26/2049#, "156")
+        Dim viajero = Function(nombre As String, tipo As String, dni As String, sexo As String, parentesco As String) _
+            New Object() {id, 156, nombre, "Justa", Nothing, tipo, dni, sexo, "ESP", "600999888", Nothing, #3/4/1975#,
+                          "Calle Real 2", "41001", "Sevilla", "Sevilla", "XYZ123456", Nothing, parentesco}
+        Dim carpeta = CarpetaVacia("plantilla-justa")
+        Dim fichero = IO.Path.Combine(carpeta, "Plantilla viajeros españa.xlsx")
+        PlantillaJusta(fichero, viajero("Tere", "DNI", "44444444A", "m", Nothing), viajero("Ugo", "Pasaporte", "YA1234567", "H", "Vecino"), viajero("Vera", "DNI", "55555555A", "M", Nothing))
+        EnHuespedes("Tere Justa",
+            Sub(a)
+                a.FolderBrowserDialogasg.SelectedPath = carpeta
+                Pulsar(a.Button2)
+                Assert.That(Todo(), Does.Contain("En la linea 11 el DNI/NIE 55555555A no es correcto"))
+                PlantillaJusta(fichero, viajero("Tere", "DNI", "44444444A", "m", Nothing), viajero("Ugo", "Pasaporte", "YA1234567", "H", "Vecino"), viajero("Vera", "DNI", "55555555K", "M", Nothing))
+                Pulsar(a.Button2)
+                Assert.That(Todo(), Does.Contain("3 Huespedes importados"))
+            End Sub, Aceptar, Aceptar)
+        Assert.That(Tabla("select concat(USNOMBRE, '|', USSEXO, '|', USTIPODOC, '|', USPARENTESCO) from CLIENTES where USRESERVA = @p0 order by USNOMBRE", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0)),
+                    [Is].EqualTo({"TERE|1|2|00", "UGO|0|4|00", "VERA|1|2|00"}))
+    End Sub
+
 End Class
