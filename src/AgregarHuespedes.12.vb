@@ -94,6 +94,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido meter los municipios" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            Conmuni.Close()
             Return
         End Try
 
