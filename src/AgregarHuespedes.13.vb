@@ -33,6 +33,8 @@ Partial Public Class AgregarHuespedes
             oBook = oApp.Workbooks.Open(Archivoexcelplantext)
         Catch ex As Exception
             MsgBox("No se ha podido encontrar la plantilla de extranjeros", vbCritical)
+            oApp.Quit()
+            If Marshal.IsComObject(oApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oApp)
             Exit Sub
         End Try
         oApp.Visible = False
@@ -96,9 +98,11 @@ Partial Public Class AgregarHuespedes
         ' A row marked "S" in column 18 sets hab to 1. That waives the missing DNI/NIE and
         ' document-type errors for the row. The mark is compared in upper case, so "s" counts too.
         Dim SUPLE As String 'S
-        ' Validation runs from row 9 to two rows above where the empty-row scan stopped, which is
-        ' the last filled row before the blank pair.
-        For TT = 9 To conta - 2
+        ' Validation runs from row 9 to where the empty-row scan stopped, less the empty rows
+        ' counted at that point, which is the last filled row.
+        For TT = 9 To conta - VACIO
+            ' Each row adds at most 18 messages, so keep room for them before checking it.
+            ReDim Preserve listadeerrores(Math.Max(UBound(listadeerrores), contlista + 20))
             Dim nohab As String
             ' Cells are read through the sheet named Hoja1, while the empty-row scan used the
             ' first sheet, so the template needs both to be the same sheet. Excel sheet names are
@@ -120,7 +124,7 @@ Partial Public Class AgregarHuespedes
             If reserva Is Nothing Then
                 errores = errores & "En la linea " & TT & " no tiene nº de reserva" & vbLf
 
-                ' listadeerrores has 1001 slots (0 to 1000), so contlista must stay below 1001.
+                ' listadeerrores is grown at the start of each row, so contlista stays within it.
                 ' Each message goes to the message-box text, to the array and to listaErrores.
                 listadeerrores(contlista) = "En la linea " & TT & " no tiene nº de reserva"
                 Dim terror As New TError
@@ -348,6 +352,22 @@ Partial Public Class AgregarHuespedes
                         DataGridViewexcelres.DataSource = Nothing
                         DataGridViewexcelres.DataSource = listaErrores
                         contlista = contlista + 1
+                    Else
+                        Dim cmdpaisv As New SqlCommand("SELECT [PALFA3] FROM [SHERCOGESTIONHOTEL].[dbo].[PAISESALFA] WHERE [PNOMBRE] = @pais", conex)
+                        cmdpaisv.Parameters.AddWithValue("@pais", CStr(oApp.Worksheets("hoja1").cells(TT, 9).value))
+                        Dim tblpaisv As New DataTable
+                        Dim adipaisv As New SqlDataAdapter(cmdpaisv)
+                        adipaisv.Fill(tblpaisv)
+                        If tblpaisv.Rows.Count = 0 Then
+                            errores = errores & "En la linea " & TT & " el pais " & oApp.Worksheets("hoja1").cells(TT, 9).value & " no es correcto" & vbLf
+                            listadeerrores(contlista) = "En la linea " & TT & " el pais " & oApp.Worksheets("hoja1").cells(TT, 9).value & " no es correcto"
+                            Dim terror As New TError
+                            terror.TipError = listadeerrores(contlista)
+                            listaErrores.Add(terror)
+                            DataGridViewexcelres.DataSource = Nothing
+                            DataGridViewexcelres.DataSource = listaErrores
+                            contlista = contlista + 1
+                        End If
                     End If
                     If oApp.Worksheets("hoja1").cells(TT, 3).value = "" Then
                         errores = errores & "En la linea " & TT & " falta el nombre" & vbLf
@@ -368,6 +388,24 @@ Partial Public Class AgregarHuespedes
                         DataGridViewexcelres.DataSource = Nothing
                         DataGridViewexcelres.DataSource = listaErrores
                         contlista = contlista + 1
+                    End If
+                    Dim parentv As String = oApp.Worksheets("hoja1").cells(TT, 19).value
+                    If parentv IsNot Nothing Then
+                        Dim cmdparv As New SqlCommand("SELECT [PACODIGO] FROM [SHERCOGESTIONHOTEL].[dbo].[TIPOPARENTESCO] WHERE [PANOMBRE] = @parentesco", conex)
+                        cmdparv.Parameters.AddWithValue("@parentesco", parentv)
+                        Dim tblparv As New DataTable
+                        Dim adiparv As New SqlDataAdapter(cmdparv)
+                        adiparv.Fill(tblparv)
+                        If tblparv.Rows.Count = 0 Then
+                            errores = errores & "En la linea " & TT & " el parentesco " & parentv & " no es correcto" & vbLf
+                            listadeerrores(contlista) = "En la linea " & TT & " el parentesco " & parentv & " no es correcto"
+                            Dim terror As New TError
+                            terror.TipError = listadeerrores(contlista)
+                            listaErrores.Add(terror)
+                            DataGridViewexcelres.DataSource = Nothing
+                            DataGridViewexcelres.DataSource = listaErrores
+                            contlista = contlista + 1
+                        End If
                     End If
                 Catch ex As Exception
                     errores = errores & "En la linea " & TT & " falta algun dato" & vbLf
@@ -390,7 +428,7 @@ Partial Public Class AgregarHuespedes
                 If dnihues Is Nothing Then
                     dnihues = ""
                 End If
-                Dim cliente As String = nomb.Trim & " " & ape1.Trim & " " & ape2.Trim
+                Dim cliente As String = If(nomb, "").Trim & " " & If(ape1, "").Trim & " " & ape2.Trim
                 ' sexo here holds column 18, the same "S" mark as SUPLE, not the sex in column 8.
                 ' It becomes "" when that mark is empty.
                 Dim sexo As String = oApp.Worksheets("Hoja1").cells(TT, 18).value
@@ -433,6 +471,7 @@ Partial Public Class AgregarHuespedes
         ' shown, then exported to a new workbook.
         If errores <> "" Then
             MsgBox("Se han encontrado los siguientes errores:" & vbLf & vbLf & errores, vbCritical)
+            conex.Close()
             Me.Cursor = Cursors.Default
             ' Close(False) discards any change to the template. Releasing both COM references and
             ' forcing a collection lets the hidden Excel process exit.
@@ -658,6 +697,7 @@ Partial Public Class AgregarHuespedes
                 If conexpa.State = ConnectionState.Open Then
                 Else
                     MsgBox("No se ha podido conectar al servidor", vbCritical)
+                    CerrarExcel(oBook, oApp, conexpa, conex)
                     Exit Sub
                 End If
                 Dim codpais As String = ""
@@ -675,6 +715,7 @@ Partial Public Class AgregarHuespedes
                 Catch ex As Exception
                     MsgBox("No se ha podido meter los paises" & vbLf & ex.Message, vbCritical)
                     Me.Cursor = Cursors.Default
+                    CerrarExcel(oBook, oApp, conexpa, conex)
                     Exit Sub
                 End Try
                 codpais = Convert.ToString(tablap.Rows(0).Item("PALFA3")).Trim
@@ -737,6 +778,7 @@ Partial Public Class AgregarHuespedes
                     If conexpa2.State = ConnectionState.Open Then
                     Else
                         MsgBox("No se ha podido conectar al servidor", vbCritical)
+                        CerrarExcel(oBook, oApp, conexpa2, conex)
                         Exit Sub
                     End If
                     Dim cmdSqlp2 As New SqlCommand("SELECT [PACODIGO],[PANOMBRE] FROM [SHERCOGESTIONHOTEL].[dbo].[TIPOPARENTESCO] WHERE [PANOMBRE] = @parentesco", conexpa2)
@@ -749,6 +791,7 @@ Partial Public Class AgregarHuespedes
                     Catch ex As Exception
                         MsgBox("No se ha podido meter los parentecos" & vbLf & ex.Message, vbCritical)
                         Me.Cursor = Cursors.Default
+                        CerrarExcel(oBook, oApp, conexpa2, conex)
                         Exit Sub
                     End Try
                     grado = Convert.ToString(tablap2.Rows(0).Item("PACODIGO")).Trim
@@ -759,13 +802,13 @@ Partial Public Class AgregarHuespedes
                 ' The document type codes are DNI 2, NIE 3 and PAS 4. Any other value keeps the
                 ' default 2.
                 Dim ordenhues As String = "2" 'es el 2 que es 2 agregado
-                ' Only an exact "H" or "M" sets the sex code. Anything else, including a
-                ' lower-case letter accepted by the check above, keeps 0.
+                ' "H" or "M" sets the sex code, ignoring case and surrounding spaces. Anything
+                ' else keeps 0.
                 Dim tipodeSexo As String = "0"
-                If sexo = "H" Then
+                If If(sexo, "").Trim.ToUpper = "H" Then
                     tipodeSexo = 0
                 End If
-                If sexo = "M" Then
+                If If(sexo, "").Trim.ToUpper = "M" Then
                     tipodeSexo = 1
                 End If
 
@@ -826,10 +869,10 @@ Partial Public Class AgregarHuespedes
                 Dim dias As String = Mid(fecha1, 1, 10)
                 Dim cmd As New SqlCommand(" SELECT * FROM clientes where USDNI = @dni and usreserva = @reserva", conex)
                 ' Rows marked "S" are matched by name instead of DNI, and that name comes from the
-                ' form's text boxes, not the sheet. The stored columns are right-trimmed and
+                ' row's own name cells. The stored columns are right-trimmed and
                 ' joined without spaces, so "AAA" + "BBB" + "" gives "AAABBB".
                 If SUPLEAG = "1" Then
-                    Dim solonombre As String = TextBoxahnom.Text.ToUpper & TextBoxahape1.Text.ToUpper & TextBoxahape2.Text.ToUpper
+                    Dim solonombre As String = NOMAG.Trim & APAG1.Trim & APAG2.Trim
                     cmd = New SqlCommand(" SELECT * FROM clientes where rtrim(USNOMBRE) + rtrim(USAPELLIDO1) + rtrim(USAPELLIDO2) = @nombre and usreserva = @reserva", conex)
                     cmd.Parameters.AddWithValue("@nombre", solonombre.Trim)
                 End If
@@ -890,10 +933,11 @@ Partial Public Class AgregarHuespedes
                         conex.Close()
                         Exit Sub
                     End Try
-                    ' usid is read back by DNI and reservation, so that pair must identify the row
-                    ' just inserted.
-                    Dim cmd3 As New SqlCommand(" SELECT * FROM clientes where USDNI = @dni and usreserva = @reserva", conex)
+                    ' usid is read back by DNI, reservation and name, so that set must identify the
+                    ' row just inserted.
+                    Dim cmd3 As New SqlCommand(" SELECT * FROM clientes where USDNI = @dni and usreserva = @reserva and rtrim(USNOMBRE) + rtrim(USAPELLIDO1) + rtrim(USAPELLIDO2) = @nombre", conex)
                     cmd3.Parameters.AddWithValue("@dni", NIFAG.Trim)
+                    cmd3.Parameters.AddWithValue("@nombre", NOMAG.Trim & APAG1.Trim & APAG2.Trim)
                     cmd3.Parameters.AddWithValue("@reserva", Labelahidres.Text.Trim)
                     Dim adi3 As New SqlDataAdapter(cmd3)
                     Dim tbl3 As New DataTable
@@ -1221,6 +1265,18 @@ Partial Public Class AgregarHuespedes
             DataGridViewahhabconhuesp.Height = hei
         End If
 
+    End Sub
+
+    Private Sub CerrarExcel(oBook As Excel.Workbook, oApp As Excel.Application, ParamArray conexiones() As SqlConnection)
+        Me.Cursor = Cursors.Default
+        oBook.Close(False)
+        oApp.Quit()
+        'quitamos el oBook de la memoria
+        If Marshal.IsComObject(oBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oBook)
+        If Marshal.IsComObject(oApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oApp)
+        For Each conexion As SqlConnection In conexiones
+            conexion.Close()
+        Next
     End Sub
 
 End Class

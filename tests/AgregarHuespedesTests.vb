@@ -328,4 +328,28 @@ Public Class AgregarHuespedesTests
                     [Is].EqualTo({"TERE|1|2|00", "UGO|0|4|00", "VERA|1|2|00"}))
     End Sub
 
+    <Test>
+    Public Sub ImportaExtranjerosHastaLaUltimaFilaConSusMenoresYComprobandoPaisYParentesco()
+        Dim id = Estancia("Rene Justo", #5/29/2049#, "256")
+        ' A guest without a passport is a minor, marked S.
+        Dim viajero = Function(nombre As String, pasaporte As String, sexo As String, pais As String, parentesco As String) _
+            New Object() {id, 256, nombre, "Justo", Nothing, If(pasaporte Is Nothing, Nothing, "PAS"), pasaporte, sexo, pais, "+33600111222", Nothing, #6/7/1988#,
+                          "Rue de Lyon 3", "75012", "Paris", "Paris", Nothing, If(pasaporte Is Nothing, "S", Nothing), parentesco, Nothing, "Francia"}
+        Dim carpeta = CarpetaVacia("extranjeros-justa")
+        Dim fichero = IO.Path.Combine(carpeta, "Plantilla viajeros extranjeros.xlsx")
+        PlantillaJusta(fichero, viajero("Rene", "FR1234567", "H", "Francia", Nothing), viajero("Sophie", "FR7654321", "m", "Francia", "Vecino"),
+                       viajero("Lea", Nothing, "M", "Francia", "Hijo/a"), viajero("Max", Nothing, "H", "Francia", "Hijo/a"), viajero("Theo", "FR1112223", "H", "Narnia", Nothing))
+        EnHuespedes("Rene Justo",
+            Sub(a)
+                a.FolderBrowserDialogasg.SelectedPath = carpeta
+                Pulsar(a.Button4)
+                Assert.That(Todo(), Does.Contain("En la linea 10 el parentesco Vecino no es correcto").And.Contain("En la linea 13 el pais Narnia no es correcto"))
+                PlantillaJusta(fichero, viajero("Rene", "FR1234567", "H", "Francia", Nothing), viajero("Sophie", "FR7654321", "m", "Francia", "Cónyuge"),
+                               viajero("Lea", Nothing, "M", "Francia", "Hijo/a"), viajero("Max", Nothing, "H", "Francia", "Hijo/a"), viajero("Theo", "FR1112223", "H", "Francia", Nothing))
+                Pulsar(a.Button4)
+            End Sub, Aceptar, Aceptar)
+        Assert.That(Tabla("select concat(USNOMBRE, '|', USSEXO, '|', USPARENTESCO, '|', DONUMHABIACION) from CLIENTES left join DETALLEOCUPACION on DOIDCLIENTE = USID
+            where USRESERVA = @p0 order by USNOMBRE", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0)),
+                    [Is].EqualTo({"LEA|1|HJ|256", "MAX|0|HJ|256", "RENE|0|00|256", "SOPHIE|1|CY|256", "THEO|0|00|256"}))
+    End Sub
 End Class
