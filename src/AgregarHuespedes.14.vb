@@ -4,9 +4,10 @@ Partial Public Class AgregarHuespedes
     Inherits System.Windows.Forms.Form
 
     Private Sub PictureBox5_Click_1(sender As Object, e As EventArgs) Handles PictureBoxbtnelim.Click
-        ' Moving focus off the grid ends any checkbox edit in progress, so the count below reads
+        ' Ending any checkbox edit in progress on the grid commits it, so the count below reads
         ' the committed value.
         PictureBoxahasig.Select()
+        DataGridViewahhabconhuesp.EndEdit()
         Dim registro As Integer = 0
         Dim vacios As String = ""
         Dim valor1 As String = "0"
@@ -56,17 +57,20 @@ Partial Public Class AgregarHuespedes
             If resp = MsgBoxResult.No Then
                 MsgBox("Operacion cancelada", MsgBoxStyle.Critical)
                 Me.Cursor = Cursors.Default
+                cnn.Close()
                 Exit Sub
             End If
 
-            ' Each selected guest gets three separate statements, not one transaction. If one
-            ' fails, the guests already handled stay deleted and the rest are never processed.
+            ' Each selected guest's three statements run in one transaction. If one fails, that
+            ' guest is rolled back, the guests already handled stay deleted and the rest are never processed.
             For Each row As DataGridViewRow In DataGridViewahhabconhuesp.Rows
                 Dim check1 As Boolean = row.Cells("Selho").Value
                 If check1 = True Then
                     ' The room assignment is deleted first, so if this delete fails the guest
                     ' record is left untouched.
+                    Dim trans As SqlTransaction = cnn.BeginTransaction()
                     comando1 = New SqlCommand("delete from DETALLEOCUPACION where DOID = @doid", cnn)
+                    comando1.Transaction = trans
                     comando1.Parameters.AddWithValue("@doid", Convert.ToString(row.Cells("DOID").Value))
                     adaptador1 = New SqlDataAdapter(comando1)
                     tabla1 = New DataTable
@@ -77,10 +81,13 @@ Partial Public Class AgregarHuespedes
                     Catch ex As Exception
                         MsgBox("No se ha podido borrar la asignación" & vbLf & ex.Message, MsgBoxStyle.Critical)
                         Me.Cursor = Cursors.Default
+                        trans.Rollback()
+                        cnn.Close()
                         Exit Sub
                     End Try
 
                     comando1 = New SqlCommand("delete from clientes where USID = @usid", cnn)
+                    comando1.Transaction = trans
                     comando1.Parameters.AddWithValue("@usid", Convert.ToString(row.Cells("usid").Value))
                     adaptador1 = New SqlDataAdapter(comando1)
                     tabla1 = New DataTable
@@ -90,12 +97,15 @@ Partial Public Class AgregarHuespedes
                     Catch ex As Exception
                         MsgBox("No se ha podido borrar de clientes" & vbLf & ex.Message, MsgBoxStyle.Critical)
                         Me.Cursor = Cursors.Default
+                        trans.Rollback()
+                        cnn.Close()
                         Exit Sub
                     End Try
 
                     comando1 = New SqlCommand("insert into trazas (TZFECHA,TZEMPLEADO,TZRESERVA,TZIDACCION,TZOBSERVACION)
                             values (@fecha,@empleado,@reserva,46,
                             @observacion)", cnn)
+                    comando1.Transaction = trans
                     comando1.Parameters.AddWithValue("@fecha", DateTime.Now)
                     comando1.Parameters.AddWithValue("@empleado", Convert.ToString(UsuarioActivo))
                     comando1.Parameters.AddWithValue("@reserva", Labelahidres.Text.Trim)
@@ -110,8 +120,11 @@ Partial Public Class AgregarHuespedes
                     Catch ex As Exception
                         MsgBox("No se ha podido añadir la traza" & vbLf & ex.Message, MsgBoxStyle.Critical)
                         Me.Cursor = Cursors.Default
+                        trans.Rollback()
+                        cnn.Close()
                         Exit Sub
                     End Try
+                    trans.Commit()
                 End If
             Next
 
@@ -140,6 +153,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido obtener los datos de las habitaciones asignadas a esta reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cnn.Close()
             Exit Sub
         End Try
 
@@ -173,6 +187,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones asignadas a esta reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cnn.Close()
             Exit Sub
         End Try
 
@@ -201,6 +216,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido obtener los huéspedes con habitación SQL" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cnn.Close()
             Exit Sub
         End Try
 
@@ -235,6 +251,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido obtener los huéspedes con habitación" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cnn.Close()
             Exit Sub
         End Try
 
