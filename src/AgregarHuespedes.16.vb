@@ -12,7 +12,10 @@ Partial Public Class AgregarHuespedes
     Private Sub RellenaCli(GCNIF As String, GCRes As String)
 
         Dim GCConexion As New SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-        GCConexion.Open()
+        Try
+            GCConexion.Open()
+        Catch ex As Exception
+        End Try
 
         If GCConexion.State = ConnectionState.Open Then
 
@@ -39,6 +42,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido obtener los huéspedes con habitación SQL" & vbLf & ex.Message, vbCritical)
             Me.Cursor = Cursors.Default
+            GCConexion.Close()
             Exit Sub
         End Try
 
@@ -46,6 +50,7 @@ Partial Public Class AgregarHuespedes
 
             MsgBox("No se ha podido obtener los datos de este hospedado", vbCritical)
             Me.Cursor = Cursors.Default
+            GCConexion.Close()
             Exit Sub
         End If
 
@@ -83,7 +88,7 @@ Partial Public Class AgregarHuespedes
 
 
         ' USMENOR bit
-        If Convert.ToString(DTCliGC.Rows(0).Item("USMENOR")).Trim = "0" Then
+        If Convert.ToString(DTCliGC.Rows(0).Item("USMENOR")).Trim = "0" OrElse String.Equals(Convert.ToString(DTCliGC.Rows(0).Item("USMENOR")).Trim, "False", StringComparison.OrdinalIgnoreCase) Then
             CheckBoxMenor.Checked = False
         Else
             CheckBoxMenor.Checked = True
@@ -124,6 +129,7 @@ Partial Public Class AgregarHuespedes
 
             MsgBox("Pais no encontrado", vbCritical)
             Me.Cursor = Cursors.Default
+            ComboBoxahpais.Text = ""
         Else
             ComboBoxahpais.Text = Convert.ToString(DTpais.Rows(0).Item("PNOMBRE")).Trim
 
