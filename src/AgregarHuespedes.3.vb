@@ -165,9 +165,9 @@ Partial Public Class AgregarHuespedes
                 ' other leading letter jumps to the end and returns Nothing.
                 If Not IsNumeric(Mid(strA, 1, 1)) Then
                     Select Case Mid(strA, 1, 1)
-                        Case "X" : strA = Replace(strA, "X", "0")
-                        Case "Y" : strA = Replace(strA, "Y", "1")
-                        Case "Z" : strA = Replace(strA, "Z", "2")
+                        Case "X" : strA = Replace(strA, "X", "0", 1, 1)
+                        Case "Y" : strA = Replace(strA, "Y", "1", 1, 1)
+                        Case "Z" : strA = Replace(strA, "Z", "2", 1, 1)
                         Case Else : GoTo tretre
                     End Select
                 End If

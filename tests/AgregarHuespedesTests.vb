@@ -109,6 +109,30 @@ Public Class AgregarHuespedesTests
     End Sub
 
     <Test>
+    Public Sub RegistraUnNIECuyaLetraDeControlEsLaDeSuPrefijo()
+        Dim id = Estancia("Xenia Nie", #5/2/2049#, "156")
+        EnHuespedes("Xenia Nie",
+            Sub(a)
+                Pulsar(a.PictureBoxahnuevohu)
+                a.ComboBoxahtipodni.SelectedItem = "NIE"
+                a.TextBoxahdni2.Text = "X1234558X"
+                a.TextBoxIDESP.Text = "E12345678"
+                a.TextBoxahnom.Text = "Xenia"
+                a.TextBoxahape1.Text = "Nie"
+                a.TextBoxahtelef.Text = "600123124"
+                a.MaskedTextBoxahnac.Text = "03041985"
+                a.ComboBoxahsexo.SelectedItem = "Mujer"
+                a.ComboBoxahprov.SelectedValue = "28"
+                a.ComboBoxahmun.SelectedIndex = 0
+                a.TextBoxahcp.Text = "28001"
+                a.TextBoxahcalle.Text = "Calle Mayor 3"
+                Pulsar(a.PictureBoxahguarda)
+                Assert.That(Nombres(a.DataGridViewghhuesp), [Is].EqualTo({"XENIA NIE"}), Todo())
+            End Sub)
+        Assert.That(Valor("select USTIPODOC from CLIENTES where USDNI = 'X1234558X' and USRESERVA = @p0", id), [Is].EqualTo(3))
+    End Sub
+
+    <Test>
     Public Sub UnViajeroExtranjeroDadoDeAltaAManoGuardaSuPais()
         Dim id = Estancia("Walter Pais", #5/23/2049#, "157")
         EnHuespedes("Walter Pais",
