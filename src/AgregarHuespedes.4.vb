@@ -23,7 +23,7 @@ Partial Public Class AgregarHuespedes
 
         ' Son 9 caracteres de longitud 
         ' 1 letra + 7 números + 1 letra ó número
-        If Len(valor) < 9 OrElse Not IsNumeric(Mid(valor, 2, 7)) Then
+        If Len(valor) < 9 OrElse Not (Mid(valor, 2, 7) Like "#######") Then
             Return False
         End If
 
@@ -56,6 +56,7 @@ Partial Public Class AgregarHuespedes
             ' A letter control maps the number to a capital by adding 64, so 1 is A and 4 is D.
             Case "K", "P", "Q", "S"
                 'control alfabético
+                If val0 = 0 Then val0 = 10
                 val0 = val0 + 64
                 c3 = Chr(val0)
             ' For X the expected character is the 8th character of what CompruebaNIF returns for
@@ -131,6 +132,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido obtener el listado" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conshercoh.Close()
             Exit Sub
         End Try
 
@@ -167,6 +169,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido obtener los datos de los huéspedes" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conshercoh.Close()
             Exit Sub
         End Try
 
@@ -189,6 +192,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido obtener los datos de las habitaciones asignadas a esta reserva" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conshercoh.Close()
             Exit Sub
         End Try
 
@@ -217,6 +221,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones asignadas a esta reserva" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conshercoh.Close()
             Exit Sub
         End Try
 
@@ -246,6 +251,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido obtener los huéspedes con habitación SQL" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conshercoh.Close()
             Exit Sub
         End Try
 
@@ -280,6 +286,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido obtener los huéspedes con habitación" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conshercoh.Close()
             Exit Sub
         End Try
 
@@ -298,6 +305,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido meter los parentescos" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conshercoh.Close()
             Exit Sub
         End Try
 
@@ -325,6 +333,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido meter las provincias" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conshercoh.Close()
             Exit Sub
         End Try
 
@@ -517,6 +526,7 @@ Partial Public Class AgregarHuespedes
         Catch ex As Exception
             MsgBox("No se ha podido obtener el NIF" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conshercoh.Close()
             Exit Sub
         End Try
         ' If there is no match, the name, group and tax ID boxes are emptied. On a match, the
@@ -526,6 +536,7 @@ Partial Public Class AgregarHuespedes
             TextBoxahnombus.Text = ""
             TextBoxahgrupo.Text = ""
             TextBoxahdni1.Text = ""
+            conshercoh.Close()
         Else
             TextBoxahnombus.Text = Convert.ToString(dt62syf.Rows(0)("nombre")).Trim()
             TextBoxahgrupo.Text = ""
