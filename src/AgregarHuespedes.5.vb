@@ -7,7 +7,10 @@ Partial Public Class AgregarHuespedes
 
         Dim cnndel As New SqlConnection(LasVariables.CadenaConexionPrivaviaH)
 
-        cnndel.Open()
+        Try
+            cnndel.Open()
+        Catch ex As Exception
+        End Try
         If cnndel.State = ConnectionState.Open Then
 
         Else
@@ -36,6 +39,7 @@ Partial Public Class AgregarHuespedes
 
         Catch ex As Exception
             MsgBox("No se ha podido obtener el NIF" & vbLf & ex.Message, vbCritical)
+            cnndel.Close()
             Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -43,6 +47,7 @@ Partial Public Class AgregarHuespedes
         ' All twelve fields are cleared so data from an earlier lookup isn't left behind. The ID
         ' box keeps its text so it can be corrected.
         If ds.Rows.Count = 0 Then
+            cnndel.Close()
             MsgBox("No hay ningun cliente con ese NIF/CIF", vbCritical)
             TextBoxahnom.Text = ""
             TextBoxahape1.Text = ""
