@@ -3,9 +3,11 @@ Partial Public Class AgregarHuespedes
     Inherits System.Windows.Forms.Form
 
     Private Sub PictureBoxahasig_Click(sender As Object, e As EventArgs) Handles PictureBoxahasig.Click
-        ' Moving focus off the grids ends any checkbox edit still in progress, so the ticks are
+        ' Ending any checkbox edit still in progress on the grids commits it, so the ticks are
         ' read with their current values.
         PictureBoxahasig.Select()
+        DataGridViewahhabdisp.EndEdit()
+        DataGridViewghhuesp.EndEdit()
         Dim cuentaha As Integer = 0
         Dim ventah As String = ""
         For Each fila As DataGridViewRow In DataGridViewahhabdisp.Rows
@@ -49,9 +51,10 @@ Partial Public Class AgregarHuespedes
 
 
 
-        ' This one connection serves every command below and is closed only when the method runs
-        ' to the end.
+        ' This one connection serves every command below and is closed whenever the method leaves,
+        ' by any path.
         Dim CADENASQL As New SqlClient.SqlConnection(CadenaConexionPrivaviaH)
+        Try
         CADENASQL.Open()
         If CADENASQL.State = ConnectionState.Open Then
 
@@ -140,14 +143,14 @@ Partial Public Class AgregarHuespedes
                         SQLAPI.Parameters.AddWithValue("@idcliente", Convert.ToString(huehabita.Cells.Item("USID").Value))
                         SQLAPI.Parameters.AddWithValue("@habitacion", Convert.ToString(fila.Cells.Item("DRESHABITACION").Value))
                         SQLAPI.Parameters.AddWithValue("@idres", Labelahidres.Text.Trim)
-                        ' The start date goes to the server as the label text, not as the parsed
-                        ' Date above, so the server has to understand that text format.
-                        SQLAPI.Parameters.AddWithValue("@desde", Labelahdesde.Text.Trim)
+                        ' The start date goes to the server as the parsed Date above, not as the
+                        ' label text.
+                        SQLAPI.Parameters.AddWithValue("@desde", ahisdesde)
                         SQLAPI.Parameters.AddWithValue("@dias", CStr(ahidifdias))
                         SQLAPI.Parameters.AddWithValue("@empleado", Convert.ToString(IDEmpleado))
-                        ' CStr(Date.Now) sends a culture-formatted string that the server converts
-                        ' to the column type.
-                        SQLAPI.Parameters.AddWithValue("@fechaemp", CStr(Date.Now))
+                        ' Date.Now is sent as a Date value, so the server does not parse any
+                        ' culture-formatted text.
+                        SQLAPI.Parameters.AddWithValue("@fechaemp", Date.Now)
                         Dim ADAAPI As New SqlClient.SqlDataAdapter(SQLAPI)
                         Dim DTAPI As New DataTable
                         SQLAPI.CommandTimeout = 100
@@ -192,7 +195,7 @@ Partial Public Class AgregarHuespedes
                         Else
                             LabelahPAXSinAg.BackColor = Color.LightGray
                         End If
-
+                        Exit For
                     End If
                 Next
             End If
@@ -218,6 +221,7 @@ Partial Public Class AgregarHuespedes
             SqlClientesgr.Parameters.AddWithValue("@idreserva", Convert.ToString(ahidreserva))
             Dim ADAClientesgr As New SqlClient.SqlDataAdapter(SqlClientesgr)
             SqlClientesgr.CommandTimeout = 100
+            dt62syf.Clear()
             Try
                 ADAClientesgr.Fill(dt62syf)
             Catch ex As Exception
@@ -438,6 +442,9 @@ Partial Public Class AgregarHuespedes
         Next
         CADENASQL.Close()
         DataGridViewahhabconhuesp.Height = alturaho
+        Finally
+            CADENASQL.Dispose()
+        End Try
     End Sub
 
 
