@@ -4,9 +4,10 @@ Partial Public Class AgregarHuespedes
     Inherits Form
 
     Private Sub PictureBoxahdesag_Click(sender As Object, e As EventArgs) Handles PictureBoxahdesag.Click
-        ' Moving focus off the grid ends any pending cell edit, so a checkbox that was just ticked
+        ' Ending any pending cell edit on the grid commits it, so a checkbox that was just ticked
         ' reads as checked in the loops below.
         PictureBoxahasig.Select()
+        DataGridViewahhabconhuesp.EndEdit()
         Dim contador As Integer = 0
         Dim ahabdires As String = ""
         Dim ahabact As String = "0"
@@ -41,7 +42,7 @@ Partial Public Class AgregarHuespedes
             Exit Sub
         End If
 
-        Dim Conex As New SqlConnection(CadenaConexionPrivaviaH)
+        Using Conex As New SqlConnection(CadenaConexionPrivaviaH)
         Conex.Open()
         If Conex.State = ConnectionState.Open Then
         Else
@@ -204,7 +205,7 @@ Partial Public Class AgregarHuespedes
                                         precionu = InputBox("Escribe el nuevo precio")
                                         ' The decimal comma becomes a dot before the value is sent
                                         ' as a string parameter, so "45,50" is sent as "45.50".
-                                        preciosac = Replace(precionu, ",", ".")
+                                        If precionu.Trim <> "" Then preciosac = Replace(precionu, ",", ".")
                                     End If
 
                                 End If
@@ -457,7 +458,7 @@ Partial Public Class AgregarHuespedes
         If DataGridViewahhabdisp.Rows.Count > 0 Then
             DataGridViewahhabdisp.Rows(0).Selected = False
         End If
-        Conex.Close()
+        End Using
     End Sub
 
 End Class

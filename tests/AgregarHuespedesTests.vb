@@ -203,6 +203,20 @@ Public Class AgregarHuespedesTests
     End Sub
 
     <Test>
+    Public Sub CambiaDeHabitacionSinEscribirPrecioYConservaElDeLaHabitacion()
+        Dim id = Estancia("Nico Mueve", #5/20/2049#, "156", "157")
+        Dim nico = Huesped(id, "NICO", "77777777B", "156")
+        EnHuespedes("Nico Mueve",
+            Sub(a)
+                Marca(a.DataGridViewahhabconhuesp, "Selho", 0)
+                Pulsar(a.PictureBoxahdesag)
+            End Sub, MsgBoxResult.Yes, MsgBoxResult.Yes, "157", MsgBoxResult.Yes, "")
+        Assert.That(Todo(), Does.Not.Contain("No se ha podido"))
+        Assert.That(Valor("select DONUMHABIACION from DETALLEOCUPACION where DOIDCLIENTE = @p0", nico), [Is].EqualTo("157"))
+        Assert.That(Tabla("select distinct DRESPRECIO from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '157'", id).Rows(0)(0), [Is].EqualTo(90D), Todo())
+    End Sub
+
+    <Test>
     Public Sub FiltraLosHuespedesBuscaElGrupoYEnseñaDondeMirarElSoporte()
         Dim id = Estancia("Luis Filtra", #5/14/2049#, "156")
         Huesped(id, "LUIS", "44444444A", grupo:="PEREGRINOS DE LEON")
