@@ -40,11 +40,11 @@ Partial Public Class AgregarHuespedes
     Private Sub TextBoxahnombus_TextChanged(sender As Object, e As EventArgs) Handles TextBoxahnombus.TextChanged
         ' Quotes are doubled so a name with an apostrophe does not break the filter expression;
         ' this filter replaces any group filter.
-        dt62syf.DefaultView.RowFilter = " nombre LIKE '%" & TextBoxahnombus.Text.Replace("'", "''") & "%'"
+        dt62syf.DefaultView.RowFilter = " nombre LIKE '%" & EscapaLike(TextBoxahnombus.Text) & "%'"
     End Sub
     Private Sub TextBoxahgrupobus_TextChanged(sender As Object, e As EventArgs) Handles TextBoxahgrupobus.TextChanged
         ' This replaces any name filter, so only one filter is active at a time.
-        dt62syf.DefaultView.RowFilter = " USGRUPO LIKE '%" & TextBoxahgrupobus.Text.Replace("'", "''") & "%'"
+        dt62syf.DefaultView.RowFilter = " USGRUPO LIKE '%" & EscapaLike(TextBoxahgrupobus.Text) & "%'"
     End Sub
     Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles PictureBox2.Click
         Panelahp2.Visible = False
@@ -76,7 +76,7 @@ Partial Public Class AgregarHuespedes
         If dtLimpia IsNot Nothing Then
             dtLimpia.Rows.Clear()
         End If
-        Dim conexionsync As New SqlClient.SqlConnection(CadenaConexionPrivaviaH)
+        Using conexionsync As New SqlClient.SqlConnection(CadenaConexionPrivaviaH)
         conexionsync.Open()
         If conexionsync.State = ConnectionState.Open Then
         Else
@@ -167,5 +167,20 @@ Partial Public Class AgregarHuespedes
         PictureBoxahasig.Visible = True
         ListBoxahgrupo2.Visible = False
         conexionsync.Close()
+        End Using
     End Sub
+    Private Function EscapaLike(texto As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In texto
+            Select Case c
+                Case "'"c
+                    sb.Append("''")
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(c).Append("]")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
 End Class
