@@ -112,7 +112,7 @@ Partial Public Class AgregarHuespedes
             ElseIf ComboBoxahpais.Text.Trim = "" Then
                 MsgBox("Falta poner el pais de residencia")
                 Exit Sub
-            ElseIf TextBoxahloc.Text.Trim = "" And ComboBoxahpais.Text.Trim <> "España" Then
+            ElseIf TextBoxahloc.Text.Trim = "" And ComboBoxahpais.Text.Trim.ToUpper <> "ESPAÑA" Then
                 MsgBox("Falta poner la localidad")
                 Exit Sub
             ElseIf TextBoxahcp.Text.Trim = "" Then
@@ -121,7 +121,7 @@ Partial Public Class AgregarHuespedes
             ElseIf TextBoxahcalle.Text.Trim = "" Then
                 MsgBox("Falta poner la dirección")
                 Exit Sub
-            ElseIf TextBoxahprov.Text.Trim = "" And ComboBoxahpais.Text.Trim <> "España" Then
+            ElseIf TextBoxahprov.Text.Trim = "" And ComboBoxahpais.Text.Trim.ToUpper <> "ESPAÑA" Then
                 MsgBox("Falta poner la provincia")
                 Exit Sub
             Else
@@ -145,7 +145,7 @@ Partial Public Class AgregarHuespedes
                 'chequear que no haya otro huésped con ese DNI , en nuestra base de datos, si lo hay, sale mensaje 
 
                 'agregar cliente si no está en BD
-                Dim con = New SqlConnection(CadenaConexionPrivaviaH)
+                Using con As New SqlConnection(CadenaConexionPrivaviaH)
                 con.Open()
                 If con.State = ConnectionState.Open Then
 
@@ -185,7 +185,7 @@ Partial Public Class AgregarHuespedes
 
                 'si es de nuestro pais, el id del municipio, sino, lo escrito
                 Dim ciuselect As String = ""
-                If ComboBoxahpais.Text.Trim = "España" Then
+                If ComboBoxahpais.Text.Trim.ToUpper = "ESPAÑA" Then
                     ciuselect = ComboBoxahmun.Text.Trim
                 Else
                     ciuselect = TextBoxahloc.Text.Trim
@@ -193,7 +193,7 @@ Partial Public Class AgregarHuespedes
 
                 'lo mismo para la provincia
                 Dim provSelect As String = ""
-                If ComboBoxahpais.Text.Trim = "España" Then
+                If ComboBoxahpais.Text.Trim.ToUpper = "ESPAÑA" Then
                     provSelect = ComboBoxahprov.Text.Trim
                 Else
                     provSelect = TextBoxahprov.Text.Trim
@@ -290,7 +290,7 @@ Partial Public Class AgregarHuespedes
         ,USTELEFONOMOVIL,USEMAIL,USOBSERVACION,USTIPODOC
         FROM SHERCOGESTIONHOTEL.dbo.CLIENTES
         WHERE usdni  = @dni and usreserva = @reserva
-        and usid not in (select DOIDRESERVA from DETALLEOCUPACION where DOIDRESERVA = @reserva  and USESHUESPED=1 
+        and usid not in (select DOIDCLIENTE from DETALLEOCUPACION where DOIDRESERVA = @reserva  and USESHUESPED=1 
         and DOIDCLIENTE <> 8 )
         ", con)
                     micmd62syf.Parameters.AddWithValue("@dni", TextBoxahdni2.Text.Trim)
@@ -416,6 +416,7 @@ Partial Public Class AgregarHuespedes
 
 
                 con.Close()
+                End Using
 
             End If
 
@@ -425,7 +426,7 @@ Partial Public Class AgregarHuespedes
 
     Private Sub TextBoxahdni1_TextChanged(sender As Object, e As EventArgs) Handles TextBoxahdni1.TextChanged
         ' An empty box gives LIKE '%%', which shows every guest row.
-        dt62syf.DefaultView.RowFilter = " USDNI LIKE '%" & TextBoxahdni1.Text & "%'"
+        dt62syf.DefaultView.RowFilter = " USDNI LIKE '%" & EscapaLike(TextBoxahdni1.Text) & "%'"
     End Sub
 
 

@@ -247,6 +247,21 @@ Public Class AgregarHuespedesTests
         Assert.That(ayuda, [Is].EqualTo("Ver IDESP"))
     End Sub
 
+    <Test>
+    Public Sub FiltraPorTextoConCorchetes()
+        Dim id = Estancia("Olivia Filtra", #5/26/2049#, "157")
+        Huesped(id, "OLIVIA", "88888888Y", grupo:="GRUPO [A]")
+        EnHuespedes("Olivia Filtra",
+            Sub(a)
+                a.TextBoxahnombus.Text = "[oli"
+                Assert.That(Nombres(a.DataGridViewghhuesp), [Is].Empty)
+                a.TextBoxahgrupobus.Text = "PO [A"
+                Assert.That(Nombres(a.DataGridViewghhuesp), [Is].EqualTo({"OLIVIA PRUEBA"}))
+                a.TextBoxahdni1.Text = "[8"
+                Assert.That(Nombres(a.DataGridViewghhuesp), [Is].Empty)
+            End Sub)
+    End Sub
+
     ''' <summary>A travellers' template: a title block, headers in row 8, one guest a row from row 9.</summary>
     Private Shared Sub Plantilla(fichero As String, ParamArray viajeros()() As Object)
         Using libro As New XLWorkbook()
