@@ -68,6 +68,7 @@ Public Class Blog
             sda.Fill(dbDataSet)
         Catch ex As Exception
             MsgBox("No se ha podido obtener los comentarios" & vbLf & ex.Message, vbCritical)
+            miconexion.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -201,7 +202,7 @@ Public Class Blog
         If t < 1 Then t = 1
 
         'Añadimos Titulo
-        With shXL.Cells(3, 4)
+        With shXL.Cells(4, 4)
             .Font.Bold = True
             .Font.Size = 24
             .WrapText = False
@@ -264,6 +265,7 @@ Public Class Blog
             sda.Fill(dbDataSet)
         Catch ex As Exception
             MsgBox("No se ha podido insertar el comentario" & vbLf & ex.Message, vbCritical)
+            miconexion.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -305,6 +307,7 @@ Public Class Blog
             sda2.Fill(dbDataSet2)
         Catch ex As Exception
             MsgBox("No se ha podido obtener los comentarios" & vbLf & ex.Message, vbCritical)
+            miconexion.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -407,10 +410,9 @@ Public Class Blog
         ' Each entry reads "<Date.Now>-<UsuarioActivoNombre>: <text>". The date is formatted in
         ' the current culture, and entries are joined with vbLf, oldest first.
         respuesta = Date.Now & "-" & "" & UsuarioActivoNombre & ": " & TextBoxResp2.Text.Trim
-        ' The history written back is this box's text, not re-read from the table, so it must hold
-        ' the selected row's answer; only a row-header click fills it. If it still shows another
-        ' row's answer, that text is saved into this row.
-        respuestaanterior = TextBoxResp.Text.Trim
+        ' The history written back is the selected row's answer as shown in the grid, not re-read
+        ' from the table.
+        respuestaanterior = Trim(Convert.ToString(DataGridVblog.SelectedRows(0).Cells("BKRESPUESTA").Value))
         If respuestaanterior <> "" Then
             respuestaanterior = respuestaanterior & vbLf & respuesta
         Else
@@ -438,6 +440,7 @@ Public Class Blog
             sda.Fill(dbDataSet)
         Catch ex As Exception
             MsgBox("No se ha podido insertar el comentario" & vbLf & ex.Message, vbCritical)
+            miconexion.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -459,6 +462,7 @@ Public Class Blog
             sdatraza.Fill(dbDataSettraza)
         Catch ex As Exception
             MsgBox("No se ha podido añadir la traza" & vbLf & ex.Message, vbCritical)
+            miconexion.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -499,6 +503,7 @@ Public Class Blog
             sda2.Fill(dbDataSet2)
         Catch ex As Exception
             MsgBox("No se ha podido obtener los comentarios" & vbLf & ex.Message, vbCritical)
+            miconexion.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try

@@ -41,6 +41,7 @@ Public Class BlogTests
 
         Dim hoja = ExcelMostrado(Sub() Pulsar(b.PictureBox1CCLI))
         Assert.That({hoja.Cell(4, 4).GetString(), hoja.Cell(7, 3).GetString()}, [Is].EqualTo({"Comentarios", "Comentario"}))
+        Assert.That({hoja.Cell(4, 4).Style.Font.Bold, hoja.Cell(4, 4).Style.Font.FontSize}, [Is].EqualTo({True, 24}), "el título lleva su formato")
         Assert.That(hoja.Column(3).CellsUsed().Select(Function(c) c.GetString()).Where(Function(t) t.EndsWith(" 2053")), [Is].EqualTo(Tareas(b)))
     End Sub
 
@@ -88,5 +89,20 @@ Public Class BlogTests
         Responder()
         Pulsar(b.PictureBox5)
         Assert.That(Todo(), Does.Contain("Esta tarea ya ha sido cerrada"))
+    End Sub
+
+    <Test>
+    Public Sub ContestaUnaFilaElegidaConElTecladoYGuardaLasRespuestasAnteriores()
+        IDEmpleado = "1" : UsuarioActivo = "1" : UsuarioActivoNombre = "admin"
+        Dim id = CInt(Valor("insert into BLOCK (BKFECHA,BKTEXTO,BKUSUARIO,BKVISTO,BKRESPUESTA) values ('16/02/2053 8:00:00','Revisar extintores 2053',1,'N','16/02/2053-admin: Pedido presupuesto'); select SCOPE_IDENTITY()"))
+        Dim b = Abrir(#2/16/2053#, #2/16/2053#)
+        Pulsar(b.PictureBox1)
+        b.DataGridVblog.ClearSelection()
+        b.DataGridVblog.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("BKID").Value) = id).Selected = True
+        b.TextBoxResp2.Text = "Aceptado"
+        Responder(MsgBoxResult.No)
+        Pulsar(b.PictureBox5)
+        Dim respuestas = CStr(Valor("select BKRESPUESTA from BLOCK where BKID = @p0", id)).Split(ChrW(10))
+        Assert.That(respuestas.Select(Function(l) l.Substring(l.IndexOf("-admin: ") + 8)), [Is].EqualTo({"Pedido presupuesto", "Aceptado"}), Todo())
     End Sub
 End Class
