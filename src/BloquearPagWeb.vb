@@ -51,6 +51,7 @@ Public Class BloquearPagWeb
             adaptadorA.Fill(dtTABLADATABLOQ)
         Catch ex As Exception
             MsgBox("NO SE HA PODIDO RECUPERAR LAS HABITACIONES DE LA WEB", MsgBoxStyle.Critical)
+            dbConnectionA.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -132,6 +133,7 @@ Public Class BloquearPagWeb
             adaptador.Fill(dtTABLADATA)
         Catch ex As Exception
             MsgBox("NO SE HA PODIDO RECUPERAR LAS HABITACIONES DE LA WEB", MsgBoxStyle.Critical)
+            dbConnection.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -178,6 +180,7 @@ Public Class BloquearPagWeb
             adaptador.Fill(dtTABLADATA)
         Catch ex As Exception
             MsgBox("NO SE HA PODIDO RECUPERAR LAS HABITACIONES DE LA WEB", MsgBoxStyle.Critical)
+            dbConnection.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
