@@ -107,9 +107,9 @@ Public Class BloquearWebvb
         order by Tipo_habitación"
 
         Dim comandoPrincipal As New SqlCommand(consulPrincipal, connectionshercoh)
-        ' Both bounds are sent as text, so SQL Server parses them under its own date settings.
-        comandoPrincipal.Parameters.AddWithValue("@desde", Mid(Me.DateTimePickerwdesde.Value, 1, 10))
-        comandoPrincipal.Parameters.AddWithValue("@hasta", CStr(wdesdef))
+        ' Both bounds are sent as dates, so SQL Server's own date settings do not matter.
+        comandoPrincipal.Parameters.AddWithValue("@desde", Me.DateTimePickerwdesde.Value.Date)
+        comandoPrincipal.Parameters.AddWithValue("@hasta", wdesdef)
         Dim adaptadorPrincipal As New SqlDataAdapter(comandoPrincipal)
         Dim dtprincipal As New DataTable
         Try
@@ -117,6 +117,7 @@ Public Class BloquearWebvb
         Catch ex As Exception
             MsgBox("Error al recuperar los dias con menu y carta", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            connectionshercoh.Close()
             Exit Sub
         End Try
         DataGridViewverbloqueo.DataSource = dtprincipal
@@ -145,7 +146,7 @@ Public Class BloquearWebvb
             Next
         Next
 
-        For x = 3 To numerocolum - 1
+        For x = 2 To numerocolum - 1
             DataGridViewverbloqueo.Columns(x).Width = 35
             DataGridViewverbloqueo.Columns(x).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Next
@@ -202,9 +203,9 @@ Public Class BloquearWebvb
                         Dim dtprincipal As New DataTable
                         Try
                             comandoPrincipal.Parameters.AddWithValue("@precio", wprecio)
-                            ' The date goes to the server as dd/MM/yyyy text rebuilt from the
-                            ' column name.
-                            comandoPrincipal.Parameters.AddWithValue("@fecha", wfechaconsulta)
+                            ' The date is rebuilt from the column name as dd/MM/yyyy and sent
+                            ' to the server as a date value.
+                            comandoPrincipal.Parameters.AddWithValue("@fecha", Date.ParseExact(wfechaconsulta, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture))
                             comandoPrincipal.Parameters.AddWithValue("@tipohab", wTHCOD)
                             comandoPrincipal.Parameters.AddWithValue("@tipocama", wCTCOD)
 
@@ -215,6 +216,7 @@ Public Class BloquearWebvb
                         Catch ex As Exception
                             MsgBox("NO SE HA PODIDO RECUPERAR LAS HABITACIONES DISPONIBLES POR PRECIO", MsgBoxStyle.Critical)
                             Cursor = Cursors.Default
+                            connectionshercoh.Close()
                             Exit Sub
                         End Try
                     End If
@@ -300,8 +302,8 @@ Public Class BloquearWebvb
         order by Tipo_habitación"
 
         Dim comandoPrincipal1 As New SqlCommand(consulPrincipal1, connectionshercoh)
-        comandoPrincipal1.Parameters.AddWithValue("@desde", Mid(Me.DateTimePickerwdesde.Value, 1, 10))
-        comandoPrincipal1.Parameters.AddWithValue("@hasta", CStr(wdesdef1))
+        comandoPrincipal1.Parameters.AddWithValue("@desde", Me.DateTimePickerwdesde.Value.Date)
+        comandoPrincipal1.Parameters.AddWithValue("@hasta", wdesdef1)
         Dim adaptadorPrincipal1 As New SqlDataAdapter(comandoPrincipal1)
         Dim dtprincipal1 As New DataTable
         Try
@@ -309,6 +311,7 @@ Public Class BloquearWebvb
         Catch ex As Exception
             MsgBox("NO SE HA PODIDO RECUPERAR LAS HABITACIONES DISPONIBLES POR PRECIO", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            connectionshercoh.Close()
             Exit Sub
         End Try
         DataGridViewverbloqueo.DataSource = dtprincipal1
@@ -334,7 +337,7 @@ Public Class BloquearWebvb
             Next
         Next
 
-        For x = 3 To numerocolum1 - 1
+        For x = 2 To numerocolum1 - 1
             DataGridViewverbloqueo.Columns(x).Width = 35
             DataGridViewverbloqueo.Columns(x).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Next
