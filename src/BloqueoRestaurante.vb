@@ -27,11 +27,9 @@ Public Class BloqueoRestaurante
         where (dia >= @desde and dia <= @hasta)
         order by  CAST(dia as date) "
         Dim comsele As SqlCommand = New SqlCommand(sesentencia, conexion)
-        ' The picker value is converted to text in the workstation's date format and cut to its
-        ' first 10 characters, dropping the time part. SQL Server must read that text as a date
-        ' for the range filter to work.
-        comsele.Parameters.AddWithValue("@desde", Mid(DateTimePickerwdesder.Value, 1, 10))
-        comsele.Parameters.AddWithValue("@hasta", Mid(DateTimePickerwhastar.Value, 1, 10))
+        ' Only the date part of the picker value is sent, as a date, dropping the time part.
+        comsele.Parameters.AddWithValue("@desde", DateTimePickerwdesder.Value.Date)
+        comsele.Parameters.AddWithValue("@hasta", DateTimePickerwhastar.Value.Date)
         Dim adaptadorelimina As SqlDataAdapter = New SqlDataAdapter(comsele)
         Dim selecelimina As DataTable = New DataTable
         Try
@@ -39,6 +37,7 @@ Public Class BloqueoRestaurante
         Catch ex As Exception
             MsgBox("NO SE HA PODIDO RECUPERAR LOS LIMITES POR FECHA", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conexion.Close()
             Exit Sub
         End Try
         DataGridViewverbloqueoWr.DataSource = selecelimina
@@ -112,7 +111,7 @@ Public Class BloqueoRestaurante
             ' blank cell is never sent as NULL.
             comind.Parameters.AddWithValue("@limite", "" & row.Cells("limite").Value)
             comind.Parameters.AddWithValue("@menus", "" & row.Cells("Menus").Value)
-            comind.Parameters.AddWithValue("@dia", Mid(row.Cells("dia").Value, 1, 10))
+            comind.Parameters.AddWithValue("@dia", If(TypeOf row.Cells("dia").Value Is Date, CObj(CDate(row.Cells("dia").Value).Date), Mid(row.Cells("dia").Value, 1, 10)))
             Dim adaptador As SqlDataAdapter = New SqlDataAdapter(comind)
             Dim actualizar As DataTable = New DataTable
             Try
@@ -122,6 +121,7 @@ Public Class BloqueoRestaurante
             Catch ex As Exception
                 MsgBox("NO SE HA PODIDO ACTUALIZAR EL LIMITE POR DIA", MsgBoxStyle.Critical)
                 Me.Cursor = Cursors.Default
+                conexion.Close()
                 Exit Sub
             End Try
             Application.DoEvents()
@@ -131,8 +131,8 @@ Public Class BloqueoRestaurante
         where (dia >= @desde and dia <= @hasta)
         order by  CAST(dia as date) "
         Dim comsele As SqlCommand = New SqlCommand(sesentencia1, conexion)
-        comsele.Parameters.AddWithValue("@desde", Mid(DateTimePickerwdesder.Value, 1, 10))
-        comsele.Parameters.AddWithValue("@hasta", Mid(DateTimePickerwhastar.Value, 1, 10))
+        comsele.Parameters.AddWithValue("@desde", DateTimePickerwdesder.Value.Date)
+        comsele.Parameters.AddWithValue("@hasta", DateTimePickerwhastar.Value.Date)
         Dim adaptadorelimina As SqlDataAdapter = New SqlDataAdapter(comsele)
         Dim selecelimina As DataTable = New DataTable
         Try
@@ -140,6 +140,7 @@ Public Class BloqueoRestaurante
         Catch ex As Exception
             MsgBox("NO SE HA PODIDO RECUPERAR LOS LIMITES POR FECHA", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conexion.Close()
             Exit Sub
         End Try
         ' Reloading after the save makes the grid show what is actually stored rather than what
