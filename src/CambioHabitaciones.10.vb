@@ -100,6 +100,7 @@ Partial Public Class CambioHabitaciones
         Next
 
         Dim l_sqlconexion As New SqlConnection(LasVariables.CadenaConexionPrivaviaH)
+        Try
         l_sqlconexion.Open()
 
         If l_sqlconexion.State = ConnectionState.Open Then
@@ -472,6 +473,10 @@ union all
         DataGridViewreservas2.Columns(7).Visible = False
         l_sqlconexion.Close()
         Me.Cursor = Cursors.Default
+        Finally
+            l_sqlconexion.Close()
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
 End Class
