@@ -178,6 +178,7 @@ Partial Public Class CambioHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            CONEXIONshercoh.Close()
             Exit Sub
         End Try
 
@@ -289,6 +290,7 @@ Partial Public Class CambioHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            CONEXIONshercoh.Close()
             Exit Sub
         End Try
 
@@ -401,6 +403,7 @@ Partial Public Class CambioHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido recuperar LA HABITACIONES RESERVADAS", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            CONEXIONshercoh.Close()
             Exit Sub
         End Try
 
@@ -494,6 +497,7 @@ Partial Public Class CambioHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            CONEXIONshercoh.Close()
             Exit Sub
         End Try
 
