@@ -115,6 +115,8 @@ Partial Public Class CambioHabitaciones
             MsgBox("No se ha podido obtener las habitaciones reservadas" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
             Exit Sub
+        Finally
+            myconnection.Close()
         End Try
 
         DataGridViewreservas.DataSource = data
@@ -124,9 +126,9 @@ Partial Public Class CambioHabitaciones
         DataGridViewreservas.Columns(1).Width = 50
         DataGridViewreservas.Columns(2).HeaderText = "Dto"
         DataGridViewreservas.Columns(2).Width = 30
-        DataGridViewreservas.Columns(3).HeaderText = "Precio"
+        DataGridViewreservas.Columns(3).HeaderText = "CU"
         DataGridViewreservas.Columns(3).Width = 60
-        DataGridViewreservas.Columns(4).HeaderText = "Día"
+        DataGridViewreservas.Columns(4).HeaderText = "CZ"
         DataGridViewreservas.Columns(4).Width = 75
         For Each dtrow2 As DataGridViewRow In DataGridViewreservas.Rows
             ' Zero flags are blanked so only extras that are set show up, highlighted in yellow.
@@ -328,6 +330,8 @@ Partial Public Class CambioHabitaciones
             MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
             Exit Sub
+        Finally
+            myconnection.Close()
         End Try
         myconnection.Close()
 
