@@ -189,6 +189,7 @@ Partial Public Class CambioHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            sqlconH3.Close()
             Exit Sub
         End Try
 
@@ -298,6 +299,7 @@ Partial Public Class CambioHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            sqlconH3.Close()
             Exit Sub
         End Try
 
@@ -490,7 +492,7 @@ Partial Public Class CambioHabitaciones
                 ' Maps 1 to "A", 2 to "B" and so on, so with the example above a K, P, Q or S
                 ' value needs the control letter A.
                 suma += 64
-                control2 = Chr(suma)
+                control2 = If(suma = 64, "J", Chr(suma))
             Case "X"
                 ' regular has 7 digits, so CompruebaNIF returns those 7 digits plus a letter.
                 ' Character 8 is that letter.
