@@ -125,7 +125,7 @@ Partial Public Class CambioHabitaciones
         Dim supcr As Double = 0
         Dim gretira As String = "0"
         If CheckBoxviscrzMR.Checked = True Then
-            If TextBoxcantcruz.Text.Trim < "0" And TextBoxcantcruz.Text.Trim > "99" Then
+            If Not IsNumeric(TextBoxcantcruz.Text.Trim) OrElse CDbl(TextBoxcantcruz.Text.Trim) < 0 OrElse CDbl(TextBoxcantcruz.Text.Trim) > 99 Then
                 MsgBox("El suplemento de la cruz no es valido")
                 Exit Sub
             End If
@@ -150,7 +150,7 @@ Partial Public Class CambioHabitaciones
         If CheckBoxusoredMR.Checked = True Then
             gusored = ComboBoxUSORED.Text
         End If
-        Dim conex As New SqlConnection(CadenaConexionPrivaviaH)
+        Using conex As New SqlConnection(CadenaConexionPrivaviaH)
         conex.Open()
         ' State 1 is ConnectionState.Open.
         If conex.State = 1 Then
@@ -239,6 +239,8 @@ Partial Public Class CambioHabitaciones
                             MsgBox("No se ha puesto quien lo autoriza. Operación cancelada")
                             Exit Sub
                         End If
+                    End If
+                    If precio = 0 And CheckBoxinvitacionMR.Checked = True Then
                         gretira = "1"
                     End If
 
@@ -778,6 +780,7 @@ union all
         Catch a As Exception
         End Try
         conex.Close()
+        End Using
 
     End Sub
 

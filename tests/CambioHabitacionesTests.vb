@@ -83,4 +83,20 @@ Public Class CambioHabitacionesTests
         SinFallos()
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0", id), [Is].EqualTo(3))
     End Sub
+
+    <Test>
+    Public Sub UnaNocheGratisConInvitacionQuedaInvitada()
+        Tabla("update FECHASCONPRECIO set FPPRECIO = 0 where FPNUMHABIT = '256' and FPFECHA = '10/04/2049'")
+        Dim id = NuevaEstancia("Ines Invitada", #4/9/2049#, #4/11/2049#, 4, {4, 5, 4, 90})
+        Dim gestion = BuscaEnGestion("Ines Invitada")
+        Responder(EnPantalla(Of CambioHabitaciones)(
+            Sub(c)
+                c.CheckBoxinvitacionMR.Checked = True
+                Elegir(c.DataGridViewNRdisp, Fila(c.DataGridViewNRdisp, "03043"), "D10042049")
+                c.ToolStripMenuItem1.PerformClick()
+            End Sub, Function(c) c.PictureBox1), "Director", "1")
+        Pulsar(gestion.PictureBoxgrreasig)
+        SinFallos()
+        Assert.That(Tabla("select DRESINVITADO,DRESQUIENINVITA from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESTIPOHAB = 3", id).Rows(0).ItemArray, [Is].EqualTo({1, "Director"}), Todo())
+    End Sub
 End Class
