@@ -242,6 +242,7 @@ Partial Public Class CambioHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de habitación con el filtro", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            sq3conn.Close()
             Exit Sub
         End Try
 
@@ -373,6 +374,7 @@ Partial Public Class CambioHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de habitación con filtro", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            sq3conn.Close()
             Exit Sub
         End Try
 
