@@ -47,7 +47,11 @@ Partial Public Class CambioHabitaciones
         Dim ctf As Integer = 0
         ' Only "A" rows ask for a count, which must be between 1 and Total.
         If checkin = "A" Then
-            cuantas = InputBox("¿Cuantas quieres eliminar?")
+            Try
+                cuantas = InputBox("¿Cuantas quieres eliminar?")
+            Catch ex As Exception
+                cuantas = 0
+            End Try
             ctf = cuantas
             If ctf <= 0 Or ctf > DRESTIPOHAB Then
                 MsgBox("Cantidad no valida. Operación cancelada")
@@ -60,7 +64,7 @@ Partial Public Class CambioHabitaciones
         End If
 
         ' One connection is shared by every query below, and each early exit closes it.
-        Dim conn As New SqlConnection(CadenaConexionPrivaviaH)
+        Using conn As New SqlConnection(CadenaConexionPrivaviaH)
         conn.Open()
         If conn.State = ConnectionState.Open Then
         Else
@@ -102,13 +106,13 @@ Partial Public Class CambioHabitaciones
             Dim l As Object
             TIPOHABANT = row1.Cells("DRESTIPOHAB").Value
             l = row1.Cells("DRESTIPOCAMA").Value
-            ' Keeps the first ten characters of the cell text. It is sent as text, so SQL Server's
-            ' own date conversion decides which day it matches.
-            Dim entrada As String = Mid(row1.Cells("DRESFECHA").Value, 1, 10)
+            ' Keeps the date part of the cell value. It is sent as a date parameter, so no text
+            ' conversion decides which day it matches.
+            Dim entrada As Date = Convert.ToDateTime(row1.Cells("DRESFECHA").Value).Date
             Dim pre = row1.Cells("total").Value
             ' On the "A" path each pass deletes every line of one assigned room on that date, so
-            ' ctf passes remove up to ctf rooms. The lookup is filtered only by reservation and
-            ' date, not by room or bed type.
+            ' ctf passes remove up to ctf rooms. The lookup is filtered by reservation, date,
+            ' room type and bed type.
             For p = 1 To ctf
                 If checkin = "P" Then
                     Dim consulta2 = "delete FROM SHERCOGESTIONHOTEL.dbo.DETALLERESERVAS where DRESIDRESERVA = @idreserva and DRESTIPOHAB = @tipohab and DRESTIPOCAMA = @tipocama
@@ -133,11 +137,13 @@ Partial Public Class CambioHabitaciones
                     End Try
                 Else
 
-                    Dim consulta2 = "select top 1 DRESHABITACION FROM SHERCOGESTIONHOTEL.dbo.DETALLERESERVAS where DRESIDRESERVA = @idreserva and DRESHABITACION is not null and DRESFECHA = @fecha"
+                    Dim consulta2 = "select top 1 DRESHABITACION FROM SHERCOGESTIONHOTEL.dbo.DETALLERESERVAS where DRESIDRESERVA = @idreserva and DRESHABITACION is not null and DRESFECHA = @fecha and DRESTIPOHAB = @tipohab and DRESTIPOCAMA = @tipocama"
 
                     Dim da2 As SqlCommand = New SqlCommand(consulta2, conn)
                     da2.Parameters.AddWithValue("@idreserva", Convert.ToString(ca3idreserva))
                     da2.Parameters.AddWithValue("@fecha", entrada)
+                    da2.Parameters.AddWithValue("@tipohab", Convert.ToString(TIPOHABANT))
+                    da2.Parameters.AddWithValue("@tipocama", Convert.ToString(l))
                     Dim ds2 As SqlDataAdapter = New SqlDataAdapter(da2)
                     Dim dt2 As DataTable = New DataTable()
                     da2.CommandTimeout = 100
@@ -151,6 +157,7 @@ Partial Public Class CambioHabitaciones
                     End Try
                     ' The room number is converted to Integer, so only a number is concatenated
                     ' into the next statement.
+                    If dt2.Rows.Count = 0 Then Exit For
                     Dim ctfDestino As Integer = Convert.ToInt32(dt2.Rows(0)("DRESHABITACION"))
                     Dim consulta2x = "delete FROM SHERCOGESTIONHOTEL.dbo.DETALLERESERVAS where DRESIDRESERVA = @idreserva and DRESHABITACION = '" & ctfDestino & "' and DRESFECHA = @fecha"
 
@@ -372,6 +379,7 @@ union all
         DataGridViewreservas2.Columns(7).Visible = False
 
         conn.Close()
+        End Using
 
     End Sub
 

@@ -85,6 +85,29 @@ Public Class CambioHabitacionesTests
     End Sub
 
     <Test>
+    Public Sub QuitaUnaHabitacionAsignadaDeSuTipoYSinCantidadNoHaceNada()
+        Dim id = NuevaEstancia("Carla Asignada", #4/2/2049#, #4/3/2049#, 7, {4, 5, 4, 90}, {3, 4, 3, 75})
+        Tabla("update DETALLERESERVAS set DRESHABITACION = case DRESTIPOHAB when 4 then '156' else '256' end where DRESIDRESERVA = @p0", id)
+        Dim gestion = BuscaEnGestion("Carla Asignada")
+        Responder(EnPantalla(Of CambioHabitaciones)(
+            Sub(c)
+                c.CheckBoxvistresMR.Checked = True
+                Dim triple = c.DataGridViewreservas2.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("DRESTIPOHAB").Value) = 3)
+                Assert.That(triple.Cells("Ckin").Value, [Is].EqualTo("A"))
+                c.DataGridViewreservas2.ClearSelection()
+                triple.Selected = True
+                ' Cancelling the quantity removes nothing.
+                c.ToolStripMenuItem3.PerformClick()
+                Assert.That(Todo(), Does.Contain("Cantidad no valida"))
+                c.DataGridViewreservas2.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("DRESTIPOHAB").Value) = 3).Selected = True
+                c.ToolStripMenuItem3.PerformClick()
+            End Sub, Function(c) c.PictureBox1), MsgBoxResult.Yes, MsgBoxResult.Ok, MsgBoxResult.Yes, "1")
+        Pulsar(gestion.PictureBoxgrreasig)
+        SinFallos()
+        Assert.That(Tabla("select DRESHABITACION from DETALLERESERVAS where DRESIDRESERVA = @p0", id).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))), [Is].EqualTo({"156"}))
+    End Sub
+
+    <Test>
     Public Sub UnaNocheGratisConInvitacionQuedaInvitada()
         Tabla("update FECHASCONPRECIO set FPPRECIO = 0 where FPNUMHABIT = '256' and FPFECHA = '10/04/2049'")
         Dim id = NuevaEstancia("Ines Invitada", #4/9/2049#, #4/11/2049#, 4, {4, 5, 4, 90})
