@@ -6,7 +6,10 @@ Imports System.Data.SqlClient
 Public Class CierreDiario
     Private Sub CierreDiario_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim ConexionC As New SqlConnection(CadenaConexionPrivaviaH)
-        ConexionC.Open()
+        Try
+            ConexionC.Open()
+        Catch ex As Exception
+        End Try
         If ConexionC.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -22,11 +25,16 @@ Public Class CierreDiario
         Catch ex As Exception
             MsgBox("No se ha podido obtener el ultimo fondo de caja" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            ConexionC.Close()
             Exit Sub
         End Try
         ' The highest crrid row's CRRFONDOCAJAHOY, saved by the previous closing, becomes today's
-        ' fund from yesterday. If cierre has no rows, the table is empty and Rows(0) throws.
-        TextBoxFONDOAYER.Text = Trim(Convert.ToString(DT_FONDOAYERC.Rows(0).Item("CRRFONDOCAJAHOY")))
+        ' fund from yesterday. If cierre has no rows, there is no fund carried over.
+        If DT_FONDOAYERC.Rows.Count > 0 Then
+            TextBoxFONDOAYER.Text = Trim(Convert.ToString(DT_FONDOAYERC.Rows(0).Item("CRRFONDOCAJAHOY")))
+        Else
+            TextBoxFONDOAYER.Text = "0"
+        End If
         Dim Fecha = Mid(Date.Now, 1, 10)
         'Buscar las cantidades antes de cerrar 
         Dim CANTIDADESC As New SqlCommand("SELECT DISTINCT --FACFECHAPAGO,     
@@ -44,6 +52,7 @@ Public Class CierreDiario
         Catch ex As Exception
             MsgBox("No se ha podido obtener los huéspedes con habitación por reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            ConexionC.Close()
             Exit Sub
         End Try
         ' An aggregate without GROUP BY always returns exactly one row. ISNULL turns an empty set
@@ -66,6 +75,7 @@ Public Class CierreDiario
         TextBoxFONDOHOY.Text = Replace(TextBoxFONDOHOY.Text, ".", ",")
         TextBoxEFREAL.Text = Replace(TextBoxEFREAL.Text, ".", ",")
 
+        If Not CamposContadosValidos(TextBoxEFREAL, TextBoxTJREAL, TextBoxBIREAL) Then Exit Sub
         ' Subtracting two strings converts both to Double. Empty or non-numeric text throws here.
         TextBoxDIFEFE.Text = TextBoxEFREAL.Text - TextBoxEFPROG.Text
         ' The colour test compares text, so a floating residue counts as a difference. For
@@ -132,6 +142,7 @@ Public Class CierreDiario
         TextBoxBIREAL.Text = Replace(TextBoxBIREAL.Text, ".", ",")
         TextBoxFONDOHOY.Text = Replace(TextBoxFONDOHOY.Text, ".", ",")
         TextBoxEFREAL.Text = Replace(TextBoxEFREAL.Text, ".", ",")
+        If Not CamposContadosValidos(TextBoxEFREAL, TextBoxTJREAL, TextBoxBIREAL, TextBoxFONDOHOY) Then Exit Sub
 
         TextBoxDIFEFE.Text = TextBoxEFREAL.Text - TextBoxEFPROG.Text
         If TextBoxDIFEFE.Text <> "0" Then
@@ -190,7 +201,10 @@ Public Class CierreDiario
             'PROCEDO AL CIERRE 
             'Conexion de la BBDD 
             Dim ConexionSh As New SqlConnection(CadenaConexionPrivaviaH)
-            ConexionSh.Open()
+            Try
+                ConexionSh.Open()
+            Catch ex As Exception
+            End Try
             If ConexionSh.State = ConnectionState.Open Then
             Else
                 MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -237,8 +251,8 @@ Public Class CierreDiario
             Dim FOA As Decimal = String.Format("{0:N2}", TextBoxFONDOAYER.Text)
 
             ' Steps run in this order: insert the closing, close the invoices, write the trace.
-            ' There is no transaction, so an error in a later step leaves the earlier ones
-            ' applied.
+            ' They run in one transaction, so an error in a later step undoes the earlier
+            ' ones.
             Dim ConsultaC_ As New SqlCommand("insert into cierre (CRRFECHACIERRE,CRREMPLEADO,CRRFECHAACCION,CRREFECTIVOPROG,CRREFECTIVOREAL,CRRTARJETAPROG,CRRTARJETAREAL
         ,CRRTRANSFERENCIA,CRRBUZUMPROG,CRRBIZUMREAL,CRRFONDOCAJAHOY,CRRFONDPCAJAAYER )
         values (@fecha,'" & IDEmpleado & "','" & Date.Now & "',@param1,@param2,@param3,@param4,@param5,@param6,@param7,@param8,@param9)", ConexionSh)
@@ -247,6 +261,8 @@ Public Class CierreDiario
             Dim DA_Consulta_ As New SqlDataAdapter(ConsultaC_)
             Dim DT_Consulta_ As New DataTable
             ConsultaC_.CommandTimeout = 100
+            Dim TransC As SqlTransaction = ConexionSh.BeginTransaction()
+            ConsultaC_.Transaction = TransC
             Try
 
                 ConsultaC_.Parameters.AddWithValue("@fecha", If(FECHA, String.Empty))
@@ -266,6 +282,7 @@ Public Class CierreDiario
             Catch ex As Exception
                 MsgBox("No se ha podido obtener los huéspedes con habitación por reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
                 Cursor = Cursors.Default
+                ConexionSh.Close()
                 Exit Sub
             End Try
             'PASO DOS PASAR FACTURAS CERRADA = 0 a cerradas = 1
@@ -275,11 +292,13 @@ Public Class CierreDiario
             Dim DA_Consulta2_ As New SqlDataAdapter(ConsultaC2_)
             Dim DT_Consulta2_ As New DataTable
             ConsultaC2_.CommandTimeout = 100
+            ConsultaC2_.Transaction = TransC
             Try
                 DA_Consulta2_.Fill(DT_Consulta2_)
             Catch ex As Exception
                 MsgBox("No se ha podido actualizar las facturas para cerrarlas" & vbLf & ex.Message, MsgBoxStyle.Critical)
                 Cursor = Cursors.Default
+                ConexionSh.Close()
                 Exit Sub
             End Try
             'paso 3 trazarr 
@@ -292,14 +311,17 @@ Public Class CierreDiario
             Dim DA_Consulta3_ As New SqlDataAdapter(ConsultaC3_)
             Dim DT_Consulta3_ As New DataTable
             ConsultaC3_.CommandTimeout = 100
+            ConsultaC3_.Transaction = TransC
             Try
                 DA_Consulta3_.Fill(DT_Consulta3_)
             Catch ex As Exception
                 MsgBox("No se ha podido añadir la traza" & vbLf & ex.Message, MsgBoxStyle.Critical)
                 Cursor = Cursors.Default
+                ConexionSh.Close()
                 Exit Sub
             End Try
 
+            TransC.Commit()
             ConexionSh.Close()
             MsgBox("Cierre efectuado con exito", MsgBoxStyle.OkOnly)
             ' The main form's button is found by its text, so changing that caption stops it from
@@ -325,6 +347,7 @@ Public Class CierreDiario
         TextBoxBIREAL.Text = Replace(TextBoxBIREAL.Text, ".", ",")
         TextBoxFONDOHOY.Text = Replace(TextBoxFONDOHOY.Text, ".", ",")
         TextBoxEFREAL.Text = Replace(TextBoxEFREAL.Text, ".", ",")
+        If Not CamposContadosValidos(TextBoxEFREAL, TextBoxTJREAL, TextBoxBIREAL) Then Exit Sub
 
         TextBoxDIFEFE.Text = TextBoxEFREAL.Text - TextBoxEFPROG.Text
         If TextBoxDIFEFE.Text <> "0" Then
@@ -389,4 +412,15 @@ Public Class CierreDiario
         Me.Close()
 
     End Sub
+
+    Private Function CamposContadosValidos(ParamArray campos() As TextBox) As Boolean
+        For Each t As TextBox In campos
+            If Not IsNumeric(t.Text) Then
+                MessageBox.Show("Introduzca un importe válido")
+                t.Focus()
+                Return False
+            End If
+        Next
+        Return True
+    End Function
 End Class

@@ -92,4 +92,27 @@ Public Class CierreDiarioTests
         Dim hoja = ExcelMostrado(Sub() Pulsar(control.PictureBox1CCLI))
         Assert.That({Leido(hoja.Cell(5, 4)), Leido(hoja.Cell(7, 1)), Leido(hoja.Cell(8, 2)), Leido(hoja.Cell(8, 6))}, [Is].EqualTo({"Control cierres", "Fecha cierre", "Administrador", "124,2"}))
     End Sub
+
+    <Test>
+    Public Sub ElPrimerCierreEmpiezaSinFondoYPideImportesValidos()
+        Dim fondo = Valor("select CRRFONDOCAJAHOY from CIERRE where CRRID = (select max(CRRID) from CIERRE)")
+        Tabla("delete from CIERRE")
+        Try
+            Dim cierre As New CierreDiario()
+            Responder()
+            cierre.Show()
+            Assert.That(Todo(), Does.Not.Contain("Excepción"))
+            Assert.That(cierre.TextBoxFONDOAYER.Text, [Is].EqualTo("0"))
+
+            ' The cash counted is left empty.
+            cierre.TextBoxEFREAL.Text = ""
+            Responder()
+            Pulsar(cierre.PictureBox1)
+            Pulsar(cierre.PictureBox2)
+            Assert.That(Todo(), Does.Contain("Introduzca un importe válido"))
+            Assert.That(Valor("select count(*) from CIERRE"), [Is].EqualTo(0))
+        Finally
+            Tabla("insert into CIERRE (CRRFONDOCAJAHOY) values (@p0)", If(fondo, 0D))
+        End Try
+    End Sub
 End Class
