@@ -280,10 +280,14 @@ Public Class ConfigHabitaciones
             adapter2.Fill(tabla2)
         Catch ex As Exception
             MsgBox("No se ha podido comprobar si esta repetido el nº de habitación", MsgBoxStyle.Critical)
+            Cursor = Cursors.Default
+            ConexionPrivaviaH.Close()
             Exit Sub
         End Try
         If tabla2.Rows.Count > 0 Then
             MsgBox("Ya hay una habitación con ese numero", MsgBoxStyle.Critical)
+            Cursor = Cursors.Default
+            ConexionPrivaviaH.Close()
             Exit Sub
         End If
         'llevo a cabo la insercion
@@ -323,6 +327,8 @@ Public Class ConfigHabitaciones
         ' independent.
         If ducha = "S" And banno = "S" Then
             MsgBox("No puede tener ducha y baño a la vez. uno u otro", MsgBoxStyle.Critical)
+            Cursor = Cursors.Default
+            ConexionPrivaviaH.Close()
             Exit Sub
         End If
         Dim idcama = ComboBoxHTC.SelectedValue
@@ -340,12 +346,16 @@ Public Class ConfigHabitaciones
             adapter6.Fill(tabla6)
         Catch ex As Exception
             MsgBox("No se ha podido recuperar la capacidad de la habitación", MsgBoxStyle.Critical)
+            Cursor = Cursors.Default
+            ConexionPrivaviaH.Close()
             Exit Sub
         End Try
         ' An empty result means the selected bed id has no TIPOCAMA row. The insert stops here
         ' before anything is written.
         If tabla6.Rows.Count = 0 Then
             MsgBox("No se ha podido encontrar la capacidad de la habitación", MsgBoxStyle.Critical)
+            Cursor = Cursors.Default
+            ConexionPrivaviaH.Close()
             Exit Sub
         End If
 
@@ -392,6 +402,7 @@ Public Class ConfigHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido insertar la nueva habitación" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            ConexionPrivaviaH.Close()
             Exit Sub
         End Try
 
@@ -409,6 +420,7 @@ Public Class ConfigHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido insertar el nuevo usuario" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            ConexionPrivaviaH.Close()
             Exit Sub
         End Try
 
@@ -423,6 +435,7 @@ Public Class ConfigHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido insertar el nuevo usuario" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            ConexionPrivaviaH.Close()
             Exit Sub
         End Try
         ' grabo los datos de la habitacion para cada fecha
@@ -446,6 +459,7 @@ Public Class ConfigHabitaciones
             adapter4.Fill(tabla4)
         Catch ex As Exception
             MsgBox("No se ha podido recuperar el listado de las habitaciones", MsgBoxStyle.Critical)
+            ConexionPrivaviaH.Close()
             Exit Sub
         End Try
         DataGridViewHABITA.DefaultCellStyle.WrapMode = DataGridViewTriState.True
@@ -686,6 +700,24 @@ Public Class ConfigHabitaciones
             MsgBox("No hay habitacion con ese número para modificar", MsgBoxStyle.Critical)
             Exit Sub
         End If
+        'si cambia el nº, comprobamos que no lo tenga otra habitacion
+        Dim comando9 = New SqlCommand("SELECT * FROM HABITACIONES where HANUMEROHAB = @numhab and HANUMEROHAB <> @numhabant", ConexionPrivaviaH)
+        comando9.Parameters.AddWithValue("@numhab", TextBoxNUMHAB.Text.Trim)
+        comando9.Parameters.AddWithValue("@numhabant", Convert.ToString(tabla3.Rows(0)("HANUMEROHAB")).Trim)
+        Dim adapter9 = New SqlDataAdapter(comando9)
+        Dim tabla9 = New DataTable
+        Try
+            adapter9.Fill(tabla9)
+        Catch ex As Exception
+            MsgBox("No se ha podido comprobar si esta repetido el nº de habitación", MsgBoxStyle.Critical)
+            ConexionPrivaviaH.Close()
+            Exit Sub
+        End Try
+        If tabla9.Rows.Count > 0 Then
+            MsgBox("Ya hay una habitación con ese numero", MsgBoxStyle.Critical)
+            ConexionPrivaviaH.Close()
+            Exit Sub
+        End If
 
         'modificamos la habitacion
         Dim comando4 = New SqlCommand("update HABITACIONES set HANUMEROHAB = @numhab,HANOMBRE = @nombre,
@@ -726,14 +758,15 @@ Public Class ConfigHabitaciones
             MsgBox("No se ha podido modificar la habitación" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Exit Sub
         End Try
-        ' Future price rows are matched by the number now in the textbox and get the new type and
-        ' bed. FPPRECIO is left as it was, so a price change here reaches only HABITACIONES. Rows
-        ' dated before today keep their old values.
-        Dim comando8 = New SqlCommand("update FECHASCONPRECIO set FPTIPOHAB = @idhabitacion,FPTIPOCAMA = @idcama where FPNUMHABIT = @numhab
+        ' Future price rows are matched by the number the room had before this update and get the
+        ' new number, type and bed. FPPRECIO is left as it was, so a price change here reaches only
+        ' HABITACIONES. Rows dated before today keep their old values.
+        Dim comando8 = New SqlCommand("update FECHASCONPRECIO set FPNUMHABIT = @numhab,FPTIPOHAB = @idhabitacion,FPTIPOCAMA = @idcama where FPNUMHABIT = @numhabant
              and FPFECHA >= @hoy", ConexionPrivaviaH)
         comando8.Parameters.AddWithValue("@idhabitacion", Convert.ToString(idhabitacion))
         comando8.Parameters.AddWithValue("@idcama", Convert.ToString(idcama))
         comando8.Parameters.AddWithValue("@numhab", TextBoxNUMHAB.Text.Trim)
+        comando8.Parameters.AddWithValue("@numhabant", Convert.ToString(tabla3.Rows(0)("HANUMEROHAB")).Trim)
         ' Same culture-dependent "today" text as on insert.
         comando8.Parameters.AddWithValue("@hoy", Mid(Date.Now, 1, 10))
         Dim adapter8 = New SqlDataAdapter(comando8)
@@ -811,6 +844,14 @@ Public Class ConfigHabitaciones
         DataGridViewHABITA.Columns(19).Width = 80
         DataGridViewHABITA.Columns(20).HeaderText = "Habenf"
         DataGridViewHABITA.Columns(20).Width = 80
+        DataGridViewHABITA.Columns(21).HeaderText = "Cruz"
+        DataGridViewHABITA.Columns(21).Width = 40
+        DataGridViewHABITA.Columns(22).HeaderText = "Silla"
+        DataGridViewHABITA.Columns(22).Width = 40
+        DataGridViewHABITA.Columns(23).HeaderText = "Sup"
+        DataGridViewHABITA.Columns(23).Width = 40
+        DataGridViewHABITA.Columns(24).HeaderText = "Blq"
+        DataGridViewHABITA.Columns(24).Width = 30
 
         DataGridViewHABITA.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         DataGridViewHABITA.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -825,7 +866,8 @@ Public Class ConfigHabitaciones
         DataGridViewHABITA.Columns(21).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         DataGridViewHABITA.Columns(22).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         DataGridViewHABITA.Columns(23).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        For i As Integer = 0 To 23 ' Número de columnas a modificar
+        DataGridViewHABITA.Columns(24).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        For i As Integer = 0 To 24 ' Número de columnas a modificar
             DataGridViewHABITA.Columns(i).HeaderCell.Style.BackColor = Color.LightGray
         Next
 
@@ -942,10 +984,12 @@ Public Class ConfigHabitaciones
             adapter2.Fill(tabla2)
         Catch ex As Exception
             MsgBox("No se ha podido recuperar la capacidad de la habitación", MsgBoxStyle.Critical)
+            ConexionPrivaviaH.Close()
             Exit Sub
         End Try
         If tabla2.Rows.Count = 0 Then
             MsgBox("No tiene capacidad el tipo de cama", MsgBoxStyle.Critical)
+            ConexionPrivaviaH.Close()
             Exit Sub
         End If
         TextBoxCFPAX.Text = Convert.ToString(tabla2.Rows(0)("TCCAPACIDAD"))
@@ -993,11 +1037,12 @@ Public Class ConfigHabitaciones
         ' Allows 100 seconds instead of the default 30.
         comando4.CommandTimeout = 100
         Try
-            ' A failed query leaves tabla4 empty, so no room changes state and no message is
-            ' shown.
+            ' A failed query is reported and no room changes state.
             adapter4.Fill(tabla4)
         Catch ex As Exception
-
+            MsgBox("No se ha podido recuperar las habitaciones a limpiar" & vbLf & ex.Message, MsgBoxStyle.Critical)
+            ConexionPrivaviaH.Close()
+            Exit Sub
         End Try
         ' The query can return one room several times, one row per reservation. Each repeat runs
         ' the same update and sets the same value.
@@ -1066,11 +1111,12 @@ Public Class ConfigHabitaciones
                 Dim tabla2 = New DataTable
                 comando2.CommandTimeout = 100
                 Try
-                    ' A failed query leaves tabla2 empty, so no warning is shown.
+                    ' A failed query is reported, since the conflicts could not be checked.
                     adapter2.Fill(tabla2)
                 Catch ex As Exception
-
+                    MsgBox("No se ha podido comprobar si hay conflicto con reservas" & vbLf & ex.Message, MsgBoxStyle.Critical)
                 End Try
+                ConexionPrivaviaH.Close()
                 If tabla2.Rows.Count > 0 Then
                     Dim reservas As String = ""
                     For i As Integer = 0 To tabla2.Rows.Count - 1

@@ -111,4 +111,26 @@ Public Class ConfigHabitacionesTests
         Assert.That(Tabla("select HANUMEROHAB,HAESTADO from HABITACIONES where HANUMEROHAB in ('2004','2005','2006') order by HANUMEROHAB").Rows.Cast(Of DataRow)().
             Select(Function(r) r(0) & "=" & r(1)), [Is].EqualTo({"2004=2", "2005=1", "2006=1"}))
     End Sub
+
+    <Test>
+    Public Sub CambiarElNumeroLlevaSusPreciosSiNoLoTieneOtra()
+        Habitacion("2007", 1, 2, 3) : Habitacion("2008", 1, 2, 3)
+        Tabla("update HABITACIONES set HAHABIZQ = '0',HAHABDCHA = '0',HAHABENFRENTE = '0' where HANUMEROHAB = '2008'")
+        Noches("2008", 60, #8/10/2053#, #8/11/2053#)
+        Dim c As New ConfigHabitaciones()
+        c.Show()
+        CabeceraFila(c.DataGridViewHABITA, c.DataGridViewHABITA.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("HANUMEROHAB").Value) = "2008").Index)
+        c.TextBoxNUMHAB.Text = "2007"
+        Responder()
+        Pulsar(c.PictureBox2)
+        Assert.That(Todo(), Does.Contain("Ya hay una habitación con ese numero"))
+        Assert.That(Valor("select count(*) from HABITACIONES where HANUMEROHAB = '2007'"), [Is].EqualTo(1))
+
+        c.TextBoxNUMHAB.Text = "2009"
+        Responder()
+        Pulsar(c.PictureBox2)
+        Assert.That(Todo(), Does.Contain("Habitación modificada con exito"))
+        Assert.That({Precios("2008"), Precios("2009")}, [Is].EqualTo({0, 2}))
+        Assert.That(c.DataGridViewHABITA.Columns(24).HeaderText, [Is].EqualTo("Blq"))
+    End Sub
 End Class
