@@ -6,14 +6,17 @@ Imports System.IO.Ports
 Public Class ControlAcceso
 
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1.Click
-        ' Turns the picked date into text with the current culture and keeps the first 10
-        ' characters, so the time part is dropped and only the day goes to the query.
-        Dim FechaINI As String = Mid(DateTimePickerccINI.Value, 1, 10)
-        Dim FechaFin As String = Mid(DateTimePickerccFIN.Value, 1, 10)
+        ' Keeps only the date part of the picked value, so the time part is dropped and only
+        ' the day goes to the query.
+        Dim FechaINI As Date = DateTimePickerccINI.Value.Date
+        Dim FechaFin As Date = DateTimePickerccFIN.Value.Date
 
         Dim conn As SqlConnection
         conn = New SqlConnection(CadenaConexionPrivaviaH)
-        conn.Open()
+        Try
+            conn.Open()
+        Catch ex As Exception
+        End Try
 
         If conn.State = ConnectionState.Open Then
             'No hacemos nada por que devemos de estar conectados
@@ -42,6 +45,7 @@ Public Class ControlAcceso
             adapter.Fill(tabla)
         Catch ex As Exception
             MsgBox("No se ha podido obtener los datos de Acceso" & vbLf & ex.Message, MsgBoxStyle.Critical)
+            conn.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -112,7 +116,7 @@ Public Class ControlAcceso
         ' Row 7 holds the headers and data starts at row 8, leaving rows 1 to 6 for the logo and
         ' title.
         hoja.Range(hoja.Cells(7, 1), hoja.Cells(7, ColL.Count)).Value2 = VectorColumnas
-        hoja.Range(hoja.Cells(7, 1), hoja.Cells(7, ColL.Count)).Interior.Color = System.Drawing.Color.LightSeaGreen
+        hoja.Range(hoja.Cells(7, 1), hoja.Cells(7, ColL.Count)).Interior.Color = ColorTranslator.ToOle(System.Drawing.Color.LightSeaGreen)
         hoja.Rows.Item(7).Font.Bold = True
 
         ' RowCount has no trailing new row because AllowUserToAddRows is off, so every array row
