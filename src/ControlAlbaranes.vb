@@ -27,7 +27,10 @@ Public Class ControlAlbaranes
 
     Private Sub ControlAlbaranes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim connection As New SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-        connection.Open()
+        Try
+            connection.Open()
+        Catch ex As Exception
+        End Try
         If connection.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -91,6 +94,7 @@ Public Class ControlAlbaranes
             .ValueMember = "PRID"
             .Text = ""
         End With
+        connection.Close()
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
@@ -101,7 +105,10 @@ Public Class ControlAlbaranes
             dtLimpia.Rows.Clear()
         End If
         Dim connection As New SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-        connection.Open()
+        Try
+            connection.Open()
+        Catch ex As Exception
+        End Try
         If connection.State = ConnectionState.Open Then
             Me.Cursor = Cursors.WaitCursor
         Else
@@ -153,10 +160,9 @@ Public Class ControlAlbaranes
         order by PRONOMBRE"
 
             Dim CmdBds2 As SqlCommand = New SqlCommand(Query2, connection)
-            ' Only the first ten characters of the local date text are sent, which drops the time.
-            ' The server converts that string to compare it with PDFECHA.
-            CmdBds2.Parameters.AddWithValue("@desde", Mid(DateTimePickeralbdes.Value, 1, 10))
-            CmdBds2.Parameters.AddWithValue("@hasta", Mid(DateTimePickeralbhas.Value, 1, 10))
+            ' Only the date part of the picker value is sent as a date, which drops the time.
+            CmdBds2.Parameters.AddWithValue("@desde", DateTimePickeralbdes.Value.Date)
+            CmdBds2.Parameters.AddWithValue("@hasta", DateTimePickeralbhas.Value.Date)
             ' All five parameters are always added. Those whose clause was left out are declared
             ' but unused, which SQL Server accepts.
             CmdBds2.Parameters.AddWithValue("@albaran", TextBoxalbaranc.Text.Trim)
@@ -192,10 +198,10 @@ Public Class ControlAlbaranes
             DataGridViconalb.Columns(3).Width = 80
             DataGridViconalb.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Else
-            ' Every selected column is in the GROUP BY, so lines that are identical in all of them
-            ' fold into one row. For example, two identical lines of 2 × 1.50 show as a single row
-            ' with Cantidad 2 and Total 6.00.
-            Dim Query As String = "SELECT distinct PDALBARAN,PRONOMBRE,PRNOMBRE,PENOMBRE,PRPESO,PPTIPOPESO,PDCANTIDAD,PDPRECIO,CAST(sum(PDCANTIDAD * PDPRECIO) AS DECIMAL(10, 2)) AS  total,
+            ' Lines that are identical in every grouped column fold into one row whose quantity and
+            ' total are summed. For example, two identical lines of 2 × 1.50 show as a single row
+            ' with Cantidad 4 and Total 6.00.
+            Dim Query As String = "SELECT distinct PDALBARAN,PRONOMBRE,PRNOMBRE,PENOMBRE,PRPESO,PPTIPOPESO,SUM(PDCANTIDAD) AS PDCANTIDAD,PDPRECIO,CAST(sum(PDCANTIDAD * PDPRECIO) AS DECIMAL(10, 2)) AS  total,
         PDFECHA, PRIVA,PDDESCUENTO 
         FROM SHERCOGESTIONHOTEL.dbo.PEDIDOS
         inner join SHERCOGESTIONHOTEL.dbo.PROVEEDORES on PDIDPROVEEDOR = PROID
@@ -207,8 +213,8 @@ Public Class ControlAlbaranes
         order by PRONOMBRE"
 
             Dim CmdBds As SqlCommand = New SqlCommand(Query, connection)
-            CmdBds.Parameters.AddWithValue("@desde", Mid(DateTimePickeralbdes.Value, 1, 10))
-            CmdBds.Parameters.AddWithValue("@hasta", Mid(DateTimePickeralbhas.Value, 1, 10))
+            CmdBds.Parameters.AddWithValue("@desde", DateTimePickeralbdes.Value.Date)
+            CmdBds.Parameters.AddWithValue("@hasta", DateTimePickeralbhas.Value.Date)
             CmdBds.Parameters.AddWithValue("@albaran", TextBoxalbaranc.Text.Trim)
             CmdBds.Parameters.AddWithValue("@proveedor", If(provcid, ""))
             CmdBds.Parameters.AddWithValue("@producto", If(prodid, ""))
@@ -260,6 +266,7 @@ Public Class ControlAlbaranes
             DataGridViconalb.Columns(11).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         End If
 
+        connection.Close()
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -487,7 +494,7 @@ Public Class ControlAlbaranes
         For i = 1 To columnCount
             If DataGridViconalb.Columns(i - 1).Visible = True Then
                 exHoja.Cells(7, columnIndex) = DataGridViconalb.Columns(i - 1).HeaderText.ToString
-                exHoja.Cells(7, columnIndex).Interior.Color = Color.LightSeaGreen
+                exHoja.Cells(7, columnIndex).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                 exHoja.Cells(7, columnIndex).Font.Bold = True
                 columnIndex = columnIndex + 1
             End If
@@ -521,7 +528,7 @@ Public Class ControlAlbaranes
             Height = 1
         End If
 
-        With exHoja.Cells(3, 4)
+        With exHoja.Cells(4, 4)
             .Font.Bold = True
             .Font.Size = 24
             .WrapText = False

@@ -53,4 +53,21 @@ Public Class ControlAlbaranesTests
         Assert.That({hoja.Cell(7, 1).GetString(), hoja.Cell(7, 3).GetString(), hoja.Cell(4, 4).GetString()}, [Is].EqualTo({"Albaran", "Total", "Listado albaranes"}))
         Assert.That({hoja.Cell(8, 1).GetString(), hoja.Cell(8, 2).GetString(), hoja.Cell(9, 3).GetString()}, [Is].EqualTo({"ALB-C1-2053", "CARNICAS CONTROL 2053", "3"}))
     End Sub
+
+    <Test>
+    Public Sub DosLineasIgualesSumanSuCantidad()
+        Tabla("delete from PEDIDOSPRODUCTOS where PRID = 20533")
+        Tabla("insert into PEDIDOSPRODUCTOS (PRID,PRNOMBRE,PRIDCATEGORIA,PRIDFAMILIA,PRTIPOPESO,PRTIPOUNIDAD,PRPESO,PRIVA) values (20533,'PAN CONTROL 2053',1,1,1,1,1,10)")
+        Dim panaderia = Proveedor("PANADERIA CONTROL 2053")
+        Linea("ALB-C5-2053", panaderia, 20533, 2, 1.5D, "25/04/2053")
+        Linea("ALB-C5-2053", panaderia, 20533, 2, 1.5D, "25/04/2053")
+        Linea("ALB-C5-2053", panaderia, 20533, 3, 1.5D, "25/04/2053")
+
+        Dim c As New ControlAlbaranes()
+        c.Show()
+        c.DateTimePickeralbdes.Value = #4/25/2053#
+        c.DateTimePickeralbhas.Value = #4/25/2053#
+        Pulsar(c.PictureBox1)
+        Assert.That(c.DataGridViconalb.Rows.Cast(Of DataGridViewRow)().Select(Function(r) $"{r.Cells("PDCANTIDAD").Value:0.##}|{r.Cells("total").Value}"), [Is].EquivalentTo({"4|6,00", "3|4,50"}))
+    End Sub
 End Class
