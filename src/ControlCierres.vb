@@ -2,12 +2,15 @@ Imports System.Data.SqlClient
 
 Public Class ControlCierres
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
-        ' Keeps the first ten characters of the picker value as text in the current culture, which
-        ' drops the time part. SQL Server then converts that string to a date.
-        Dim dateN = Mid(DateTimePickerccINI.Value, 1, 10)
-        Dim dateNaa = Mid(DateTimePickerccFIN.Value, 1, 10)
+        ' Keeps only the date part of the picker value, which
+        ' drops the time part. SQL Server then receives it as a date value.
+        Dim dateN = DateTimePickerccINI.Value.Date
+        Dim dateNaa = DateTimePickerccFIN.Value.Date
         Dim cn2 As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        cn2.Open()
+        Try
+            cn2.Open()
+        Catch ex As Exception
+        End Try
         If cn2.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", 16)
@@ -34,6 +37,7 @@ Public Class ControlCierres
             da.Fill(dt)
         Catch ex As Exception
             MsgBox("No se ha podido obtener los datos de la factura de la reserva" & Chr(10) & ex.Message, MsgBoxStyle.Critical)
+            cn2.Close()
             Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -109,7 +113,7 @@ Public Class ControlCierres
         For k As Integer = 1 To colu
             If DataGridViconcierre.Columns(k - 1).Visible = True Then
                 hoja.Cells(7, celda) = DataGridViconcierre.Columns(k - 1).HeaderText.ToString
-                hoja.Cells(7, celda).Interior.Color = Color.LightSeaGreen
+                hoja.Cells(7, celda).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                 hoja.Cells(7, celda).Font.Bold = True
                 celda = celda + 1
             End If
@@ -148,7 +152,7 @@ Public Class ControlCierres
         'si el valor de top es menor a 1 déjelo en 1
         If Top < 1 Then Top = 1
 
-        With hoja.Cells(4, 4)
+        With hoja.Cells(5, 4)
             .Font.Bold = True
             .Font.Size = 24
             .WrapText = False
