@@ -5,7 +5,10 @@ Public Class ControlEmpleados
     Private Sub ControlEmpleados_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Dim conexion As New SqlConnection(CadenaConexionPrivaviaH)
-        conexion.Open()
+        Try
+            conexion.Open()
+        Catch ex As SqlException
+        End Try
         If conexion.State = ConnectionState.Open Then
 
         Else
@@ -24,6 +27,8 @@ Public Class ControlEmpleados
             MsgBox("No se ha podido recuperar los usuarios", vbCritical)
             Cursor = Cursors.Default
             Exit Sub
+        Finally
+            conexion.Close()
         End Try
 
         DataGridViewEmple.DataSource = tabla
@@ -35,6 +40,7 @@ Public Class ControlEmpleados
         DataGridViewEmple.Columns(1).Width = 100
         DataGridViewEmple.Columns(2).HeaderText = "Contraseña"
         DataGridViewEmple.Columns(2).Width = 100
+        DataGridViewEmple.Columns(2).Visible = False
         DataGridViewEmple.Columns(3).HeaderText = "Fecha alta"
         DataGridViewEmple.Columns(3).Width = 85
         DataGridViewEmple.Columns(4).HeaderText = "Nivel"
@@ -105,7 +111,10 @@ Public Class ControlEmpleados
         End Select
 
         Dim conexion As New SqlConnection(CadenaConexionPrivaviaH)
-        conexion.Open()
+        Try
+            conexion.Open()
+        Catch ex As SqlException
+        End Try
 
         If conexion.State = ConnectionState.Open Then
 
@@ -126,6 +135,7 @@ Public Class ControlEmpleados
             adaptador.Fill(tabla)
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los usuarios" & ex.Message, vbCritical)
+            conexion.Close()
             Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -134,6 +144,7 @@ Public Class ControlEmpleados
             'Aqui ya hay un existente por lo tanto no se puede dejar grabar
             MsgBox("Ya hay un usuario con ese nombre, elije otro", vbCritical)
             Cursor = Cursors.Default
+            conexion.Close()
         Else
 
 
@@ -160,6 +171,7 @@ Public Class ControlEmpleados
                 adaptadorC1.Fill(tablac1)
             Catch ex As Exception
                 MsgBox("No se ha podido insertar el nuevo usuario" & vbLf & ex.Message, vbCritical)
+                conexion.Close()
                 Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -173,6 +185,7 @@ Public Class ControlEmpleados
                 adaptador3.Fill(tabla3)
             Catch ex As Exception
                 MsgBox("No se ha podido recuperar los usuarios", vbCritical)
+                conexion.Close()
                 Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -186,6 +199,7 @@ Public Class ControlEmpleados
             DataGridViewEmple.Columns(1).Width = 100
             DataGridViewEmple.Columns(2).HeaderText = "Contraseña"
             DataGridViewEmple.Columns(2).Width = 100
+            DataGridViewEmple.Columns(2).Visible = False
             DataGridViewEmple.Columns(3).HeaderText = "Fecha alta"
             DataGridViewEmple.Columns(3).Width = 85
             DataGridViewEmple.Columns(4).HeaderText = "Nivel"
@@ -205,7 +219,10 @@ Public Class ControlEmpleados
 
     Private Sub ButtonNRBUSCANIF_Click(sender As Object, e As EventArgs) Handles ButtonNRBUSCANIF.Click
         Dim conexion As New SqlConnection(CadenaConexionPrivaviaH)
-        conexion.Open()
+        Try
+            conexion.Open()
+        Catch ex As SqlException
+        End Try
 
         If conexion.State = ConnectionState.Open Then
 
@@ -228,6 +245,8 @@ Public Class ControlEmpleados
             MsgBox("No se ha podido recuperar los usuarios", vbCritical)
             Cursor = Cursors.Default
             Exit Sub
+        Finally
+            conexion.Close()
         End Try
 
         If tabla.Rows.Count > 0 Then

@@ -15,6 +15,7 @@ Public Class ControlEmpleadosTests
         Dim c As New ControlEmpleados()
         c.Show()
         Assert.That(c.DataGridViewEmple.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CStr(r.Cells("EMUSUARIO").Value) = "admin"))
+        Assert.That(c.DataGridViewEmple.Columns("EMPASS").Visible, [Is].False)
         c.TextBoxusuario.Text = "admin"
         Responder()
         c.ButtonNRBUSCANIF.PerformClick()
@@ -36,6 +37,7 @@ Public Class ControlEmpleadosTests
         Assert.That(Todo(), Does.Contain("Usuario añadido con exito"))
         Dim fila = c.DataGridViewEmple.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("EMUSUARIO").Value) = "tomas20")
         Assert.That({fila.Cells("EMNOMBRE").Value, fila.Cells("EMNIVELACCESO").Value}, [Is].EqualTo({"Tomás Recepción", 1}))
+        Assert.That(c.DataGridViewEmple.Columns("EMPASS").Visible, [Is].False)
         Responder()
         Pulsar(c.PictureBox1)
         Assert.That(Todo(), Does.Contain("Ya hay un usuario con ese nombre"))
