@@ -55,12 +55,11 @@ Partial Public Class ControlFacturas
             End If
 
             If Len(MaskedTextBoxfinbuscf.Text.Trim) > 4 Then
-                ' BFac is only cleared when a start date was given, so on invoices the end date is
-                ' applied only together with a start date.
-                If BFac = "" Then
-                    BRes = " and FACFECHA " & ComboBoxrtcontrolgrs.Text.Trim _
+                ' On invoices the end date applies in every case and replaces the default of today
+                ' onwards, as on corrective invoices.
+                BRes = " and FACFECHA " & ComboBoxrtcontrolgrs.Text.Trim _
                 & " @ffin"
-                End If
+                BFac = ""
                 ' For corrective invoices the end date always applies, and on its own it also
                 ' replaces the default of today onwards.
                 If fechas = "" Then
@@ -112,7 +111,10 @@ Partial Public Class ControlFacturas
 
         Dim cn As New SqlConnection(CadenaConexionPrivaviaH)
 
-        cn.Open()
+        Try
+            cn.Open()
+        Catch ex As Exception
+        End Try
         If cn.State = ConnectionState.Open Then
             Me.Cursor = Cursors.WaitCursor
         Else
@@ -278,6 +280,7 @@ Partial Public Class ControlFacturas
         Catch ex As Exception
             MsgBox("No se ha podido obtenerlas reservas" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
 
@@ -362,6 +365,7 @@ Partial Public Class ControlFacturas
                 Catch ex As Exception
                     MsgBox("No se ha podido obtener los datos de la factura" & vbLf & ex.Message, MsgBoxStyle.Critical)
                     Me.Cursor = Cursors.Default
+                    connection.Close()
                     Exit Sub
                 End Try
 
@@ -386,6 +390,7 @@ Partial Public Class ControlFacturas
                 Catch ex As Exception
                     MsgBox("No se ha podido obtener los datos de la factura" & vbLf & ex.Message, MsgBoxStyle.Critical)
                     Me.Cursor = Cursors.Default
+                    connection.Close()
                     Exit Sub
                 End Try
 

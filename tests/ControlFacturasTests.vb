@@ -57,6 +57,22 @@ Public Class ControlFacturasTests
     End Sub
 
     <Test>
+    Public Sub ConSoloLaFechaFinListaLasFacturasHastaEsaFecha()
+        Dim cli = ClienteConReserva("Teresa", "Hasta", "10000008F")
+        Dim anterior = NuevaFactura(cli(1), cli(0), 0, {110D, 0D, 0D, 0D}, "Doble", 1, 100D)
+        Tabla("update FACTURAS set FACFECHA = @p0 where FACNUM = @p1", Date.Today.AddDays(-3).ToString("dd/MM/yyyy"), anterior)
+        Dim control As New ControlFacturas()
+        control.Show()
+        control.MaskedTextBoxinibuscf.Text = ""
+        control.ComboBoxrtcontrolgrs.Text = "<="
+        control.MaskedTextBoxfinbuscf.Text = Date.Today.ToString("dd/MM/yyyy")
+        control.TextBoxNomBuscf.Text = "Teresa Hasta"
+        Responder()
+        Pulsar(control.PictureBox1)
+        Assert.That(control.DataGridViconfac.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Nº Factura").Value)), [Is].EqualTo({"F" & anterior}), Todo())
+    End Sub
+
+    <Test>
     Public Sub ReimprimeLaSimplificadaYLaRectificativaConSusTotales()
         Dim cli = ClienteConReserva("Olivia", "Reimprime", "10000002R")
         Dim simple = NuevaFactura(cli(1), cli(0), 1, {0D, 0D, 0D, 55D}, "Individual", 1, 50D)
