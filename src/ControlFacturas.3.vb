@@ -289,6 +289,7 @@ Partial Public Class ControlFacturas
                    MsgBoxStyle.Critical)
             ' Puts the cursor back before leaving on a failed load.
             Me.Cursor = Cursors.Default
+            conex.Close()
             Exit Sub
         End Try
         Me.DataGridViconfac.DefaultCellStyle.WrapMode = DataGridViewTriState.True
