@@ -166,11 +166,10 @@ Partial Public Class ControlFacturas
                 Exit Sub
             End If
 
-            ' The end-date filter reaches normal invoices only when a start date has cleared the
-            ' default. Corrective invoices get F1R in every case.
-            If sql = "" Then
-                Anula = " and FACFECHA " & ComboBoxrtcontrolgrs.Text.Trim & " @ffin"
-            End If
+            ' The end-date filter reaches normal invoices in every case and replaces the default.
+            ' Corrective invoices get F1R in every case.
+            Anula = " and FACFECHA " & ComboBoxrtcontrolgrs.Text.Trim & " @ffin"
+            sql = ""
 
             If ConsultaR = "" Then
                 If FechabRC = "" Then
@@ -387,6 +386,7 @@ Partial Public Class ControlFacturas
             Catch ex As Exception
                 MsgBox("No se ha podido obtenerlas reservas" + ControlChars.Lf + ex.Message, MsgBoxStyle.Critical)
                 Me.Cursor = Cursors.Default
+                conexionFA960.Close()
                 Exit Sub
             End Try
 
