@@ -257,6 +257,7 @@ Partial Public Class ControlFacturasGestoria
             Catch ex As Exception
                 MsgBox("No se ha podido obtenerlas reservas" + vbLf + ex.Message, MsgBoxStyle.Critical)
                 Cursor = Cursors.Default
+                conexionh.Close()
                 Exit Sub
             End Try
 
