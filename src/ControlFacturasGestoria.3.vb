@@ -17,8 +17,7 @@ Partial Public Class ControlFacturasGestoria
         Dim tipomod As String = "N"
         Dim numfac As Integer = 0
         Dim Ctt As Integer = 0
-        ' Only the zero case is rejected below. With several rows selected, the number, type
-        ' and letter come from the row enumerated last.
+        ' Anything other than exactly one selected row is rejected below.
         For Each fila As DataGridViewRow In DataGridViconfac.SelectedRows
             ' The first character of the number is the type letter. Characters 2 to 10 are
             ' converted implicitly to Integer, so "F000123" becomes 123. A non-numeric
@@ -30,13 +29,14 @@ Partial Public Class ControlFacturasGestoria
             LasVariables.tipofac = Mid(fila.Cells("Nº Factura").Value, 1, 1)
             numfac = numfac + 1
         Next
-        If numfac = 0 Then
+        If numfac <> 1 Then
             MsgBox("Selecciona una y solo una factura")
         Else
 
             Dim Con As SqlConnection
             Dim Conexionsql As String = LasVariables.CadenaConexionPrivaviaH
             Con = New SqlConnection(Conexionsql)
+            Try
             Con.Open()
             ' SqlConnection.Open raises an exception when it cannot connect, so a failure
             ' surfaces there rather than in the Else branch.
@@ -165,7 +165,10 @@ Partial Public Class ControlFacturasGestoria
 
                 FolderBrowserDialogch.RootFolder = Environment.SpecialFolder.MyComputer
                 FolderBrowserDialogch.ShowNewFolderButton = True
-                FolderBrowserDialogch.ShowDialog()
+                If FolderBrowserDialogch.ShowDialog() <> DialogResult.OK Then
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
+                End If
                 Dim desktopPath As String
                 desktopPath = FolderBrowserDialogch.SelectedPath
                 Dim nomfich As String = My.Application.Info.DirectoryPath.ToString
@@ -549,7 +552,10 @@ Partial Public Class ControlFacturasGestoria
             Else
                 FolderBrowserDialogch.RootFolder = Environment.SpecialFolder.MyComputer
                 FolderBrowserDialogch.ShowNewFolderButton = True
-                FolderBrowserDialogch.ShowDialog()
+                If FolderBrowserDialogch.ShowDialog() <> DialogResult.OK Then
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
+                End If
                 Dim desktopPath As String
                 desktopPath = FolderBrowserDialogch.SelectedPath
                 Dim quienlohace1 As Decimal = 0
@@ -622,9 +628,9 @@ Partial Public Class ControlFacturasGestoria
                         Dim porm1 As Int16 = Convert.ToInt16(TimeOfDay.Minute)
                         Dim pors1 As Int16 = Convert.ToInt16(TimeOfDay.Second)
 
-                        ' All receipts of one invoice use this same name pattern. Only the
-                        ' seconds field changes between them.
-                        LasVariables.PDFPorrah = VARdia & ano & ent & "FacturaSimplificada" & LasVariables.numfac1 & "_" & numf & "_" & Format(pors1, "00")
+                        ' All receipts of one invoice use this same name pattern, with the
+                        ' receipt number added at the end.
+                        LasVariables.PDFPorrah = VARdia & ano & ent & "FacturaSimplificada" & LasVariables.numfac1 & "_" & numf & "_" & Format(pors1, "00") & "_" & (i1 + 1)
                         Dim nombrefichdoc As String = desktopPath & "\" & LasVariables.PDFPorrah & ".pdf"
 
                         Dim BaseColor1 As BaseColor = New BaseColor(218, 141, 27)
@@ -1036,10 +1042,14 @@ Partial Public Class ControlFacturasGestoria
 
                     Dim cabtabtitufinal(4) As Object
 
-                    ' In this branch the page event class does not depend on tipofac, so
-                    ' standard and corrective invoices get the same one.
-                    Dim pieedit1 As CClassPDFPagefacSimpcog = New CClassPDFPagefacSimpcog
-                    escritorpdf1.PageEvent = pieedit1
+                    ' Standard and corrective invoices use different page event classes.
+                    If LasVariables.tipofac = "F" Then
+                        Dim pieedit1 As CClassPDFPagefacSimpcog = New CClassPDFPagefacSimpcog
+                        escritorpdf1.PageEvent = pieedit1
+                    Else
+                        Dim pieedit1 As CClassPDFPagefacSimpmrfig = New CClassPDFPagefacSimpmrfig
+                        escritorpdf1.PageEvent = pieedit1
+                    End If
 
 
                     doc1.Open()
@@ -1382,7 +1392,9 @@ Partial Public Class ControlFacturasGestoria
                 End If
             End If
 
-            Con.Close()
+            Finally
+                Con.Close()
+            End Try
         End If
 
 

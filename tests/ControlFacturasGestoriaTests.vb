@@ -59,4 +59,38 @@ Public Class ControlFacturasGestoriaTests
         Assert.That(Todo(), Does.Contain("Creada la factura rectificativa"))
         Assert.That(Valor("select FACRTOTAL from FACTURASRECTIFICATIVAS where FACRNUMFAC = @p0", simple), [Is].EqualTo(-66D))
     End Sub
+
+    <Test>
+    Public Sub ReimprimeLaSimplificadaGrandeEnTicketsYLaRectificativaConSuCabecera()
+        Dim cli = ClienteConReserva("Sara", "Tickets", "10000007T")
+        Dim grande = NuevaFactura(cli(1), cli(0), 1, {2200D, 0D, 0D, 0D}, "Doble", 20, 100D)
+        Dim simple = NuevaFactura(cli(1), cli(0), 1, {0D, 66D, 0D, 0D}, "Triple", 1, 60D)
+        Tabla("insert into FACTURASRECTIFICATIVAS (FACRNUM,FACRNUMFAC,FACRIDRESERVA,FACRIDCLIENTE,FACRFECHA,FACRSUBTOTAL,FACRIVA,FACRTOTAL,FACRSIMPIFICADA,FACREMPLEADO,FACRCONCEPTO)
+            values ((select isnull(max(FACRNUM),0) + 1 from FACTURASRECTIFICATIVAS),@p0,@p1,@p2,@p3,-60,-6,-66,1,1,'Anula la triple')", simple, cli(1), cli(0), Date.Today.ToString("dd/MM/yyyy"))
+        Dim rect = Valor("select FACRNUM from FACTURASRECTIFICATIVAS where FACRNUMFAC = @p0", simple)
+        Dim gestoria As New ControlFacturasGestoria()
+        gestoria.Show()
+        gestoria.TextBoxNomBuscf.Text = "Sara Tickets"
+        Responder()
+        Pulsar(gestoria.PictureBox1)
+        Dim numeros = gestoria.DataGridViconfac.Rows.Cast(Of DataGridViewRow).Select(Function(r) Trim(r.Cells("Nº Factura").Value)).ToList()
+
+        ' 2200 goes out as three receipts (950, 950 and 300), each in its own file.
+        Dim carpeta = CarpetaVacia("gestoria-tickets")
+        gestoria.FolderBrowserDialogch.SelectedPath = carpeta
+        CabeceraFila(gestoria.DataGridViconfac, numeros.IndexOf("F" & grande))
+        Responder(Aceptar)
+        Pulsar(gestoria.PictureBoxAsigTra)
+        Assert.That(IO.Directory.GetFiles(carpeta, "*FacturaSimplificada" & grande & "_*.pdf"), Has.Length.EqualTo(3), Todo())
+
+        ' A corrective simplified invoice under 1000 gets the corrective page.
+        carpeta = CarpetaVacia("gestoria-rectificativa")
+        gestoria.FolderBrowserDialogch.SelectedPath = carpeta
+        CabeceraFila(gestoria.DataGridViconfac, numeros.IndexOf("R" & rect))
+        Responder(Aceptar)
+        Pulsar(gestoria.PictureBoxAsigTra)
+        Dim pdf = IO.Directory.GetFiles(carpeta, "*FacturaSimplificada" & rect & "_*.pdf")
+        Assert.That(pdf, Has.Length.EqualTo(1), Todo())
+        Assert.That(TextoPDF(pdf(0)), Does.Contain("Factura Rectificativa"))
+    End Sub
 End Class
