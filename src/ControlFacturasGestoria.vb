@@ -251,6 +251,7 @@ Partial Public Class ControlFacturasGestoria
             dar_datoadapF_reserva.Fill(dtdatoF_reserva)
         Catch ex As Exception
             MsgBox("No se ha podido obtenerlas reservas" & vbLf & ex.Message, MsgBoxStyle.Critical)
+            conF_reserva.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -433,9 +434,9 @@ Partial Public Class ControlFacturasGestoria
         If flMediaFila < 1 Then flMediaFila = 1
         'fin del formateo del logotipo de la cabecera
 
-        hojas_trabajo.Cells(3, 4).Font.Bold = True
-        hojas_trabajo.Cells(3, 4).Font.Size = 24
-        hojas_trabajo.Cells(3, 4).WrapText = False 'Ajustar texto
+        hojas_trabajo.Cells(4, 4).Font.Bold = True
+        hojas_trabajo.Cells(4, 4).Font.Size = 24
+        hojas_trabajo.Cells(4, 4).WrapText = False 'Ajustar texto
         hojas_trabajo.Cells(4, 4).value = "Listado facturas"
 
         Dim rutaDestino = IO.Path.Combine(Application.StartupPath, "logo.PNG")

@@ -33,6 +33,8 @@ Public Class ControlFacturasGestoriaTests
 
         Dim hoja = ExcelMostrado(Sub() Pulsar(gestoria.PictureBox1CCLI))
         Assert.That({Leido(hoja.Cell(8, 1)), Leido(hoja.Cell(9, 1))}, [Is].EquivalentTo(numeros))
+        ' The title in bold at size 24 in its own cell.
+        Assert.That({hoja.Cell(4, 4).GetString(), hoja.Cell(4, 4).Style.Font.Bold, hoja.Cell(4, 4).Style.Font.FontSize}, [Is].EqualTo({"Listado facturas", True, 24}))
 
         Dim carpeta = CarpetaVacia("gestoria")
         gestoria.FolderBrowserDialogch.SelectedPath = carpeta
