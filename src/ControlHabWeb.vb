@@ -142,6 +142,7 @@ Public Class ControlHabWeb
         DataGridViewCuadrante.CommitEdit(DataGridViewDataErrorContexts.Commit)
 
         Dim updates As New List(Of Tuple(Of Integer, Decimal, Integer))()
+        Dim claves As New List(Of Tuple(Of String, Date))()
 
         For Each row As DataGridViewRow In DataGridViewCuadrante.Rows
             Dim numHab As String = row.Cells("NumHab").Value.ToString()
@@ -152,9 +153,10 @@ Public Class ControlHabWeb
                 Dim fecha As Date = DateTime.Parse(dtKey).Date
                 Dim key = Tuple.Create(numHab, fecha)
 
+                If Not dictFPID.ContainsKey(key) Then Continue For
                 Dim nuevoEstado As Boolean = CBool(row.Cells(i).Value)
                 Dim nuevoPrecio As Decimal = Convert.ToDecimal(row.Cells(i + 1).Value)
-                ' Each room needs a stored row for every day in the range, because the original
+                ' Days with no stored row for the room are skipped above, because the original
                 ' state and price are looked up by room and date.
                 Dim viejoEstado As Boolean = dictOriginalState(key)
                 Dim viejoPrecio As Decimal = dictOriginalPrice(key)
@@ -164,6 +166,7 @@ Public Class ControlHabWeb
                 If (nuevoEstado <> viejoEstado) OrElse (nuevoPrecio <> viejoPrecio) Then
                     Dim idFP As Integer = dictFPID(key)
                     updates.Add(Tuple.Create(If(nuevoEstado, 1, 0), nuevoPrecio, idFP))
+                    claves.Add(key)
                 End If
             Next
         Next
@@ -189,6 +192,11 @@ Public Class ControlHabWeb
             Next
         End Using
 
+        For n = 0 To updates.Count - 1
+            dictOriginalState(claves(n)) = (updates(n).Item1 = 1)
+            dictOriginalPrice(claves(n)) = updates(n).Item2
+        Next
+
         MessageBox.Show($"Se han guardado {updates.Count} cambios.", "OK",
                     MessageBoxButtons.OK, MessageBoxIcon.Information)
         Me.Cursor = Cursors.Default
@@ -207,14 +215,15 @@ Public Class ControlHabWeb
         ' are unblocked; otherwise all are blocked.
         Dim allBlocked As Boolean = True
         For Each row As DataGridViewRow In DataGridViewCuadrante.Rows
-            If Not CBool(row.Cells(e.ColumnIndex).Value) Then
+            If TypeOf row.Cells(e.ColumnIndex).Value Is Boolean AndAlso Not CBool(row.Cells(e.ColumnIndex).Value) Then
                 allBlocked = False
                 Exit For
             End If
         Next
         Dim nuevoEstado As Boolean = Not allBlocked
         For Each row As DataGridViewRow In DataGridViewCuadrante.Rows
-            row.Cells(e.ColumnIndex).Value = nuevoEstado
+            ' A room with no stored row for the day keeps its empty cell.
+            If TypeOf row.Cells(e.ColumnIndex).Value Is Boolean Then row.Cells(e.ColumnIndex).Value = nuevoEstado
         Next
         Me.Cursor = Cursors.Default
     End Sub
