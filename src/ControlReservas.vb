@@ -10,7 +10,10 @@ Public Class ControlReservas
             ListBoxahnomacrt.Visible = True
             TopMost = True
             Dim cnn As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-            cnn.Open()
+            Try
+                cnn.Open()
+            Catch ex As Exception
+            End Try
             If cnn.State = ConnectionState.Open Then
 
             Else
@@ -27,6 +30,7 @@ Public Class ControlReservas
             Catch ex As Exception
                 MsgBox("Error al buscar el cliente", MsgBoxStyle.Critical)
                 Me.Cursor = Cursors.Default
+                cnn.Close()
                 Exit Sub
             End Try
             With Me.ListBoxahnomacrt
@@ -47,7 +51,10 @@ Public Class ControlReservas
     Private Sub ListBoxahnom_Click(sender As Object, e As EventArgs) Handles ListBoxahnomacrt.Click
         Dim INaho As Object = ListBoxahnomacrt.SelectedValue
         Dim cnn As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        cnn.Open()
+        Try
+            cnn.Open()
+        Catch ex As Exception
+        End Try
         If cnn.State = ConnectionState.Open Then
 
         Else
@@ -64,8 +71,13 @@ Public Class ControlReservas
         Catch ex As Exception
             MsgBox("No se ha podido mostrar los clientes", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cnn.Close()
             Exit Sub
         End Try
+        If list.Rows.Count = 0 Then
+            cnn.Close()
+            Exit Sub
+        End If
         TextBoxahnombusacrt.Text = Convert.ToString(list.Rows(0)("NOMBRE"))
         idClienteRest = INaho
         ' This must come after the text is set. Setting the name fires TextChanged, which reloads
@@ -88,7 +100,10 @@ Public Class ControlReservas
             Res = " AND RESRNOMBRECOMPLETO = @nombre"
         End If
         Dim cnn As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        cnn.Open()
+        Try
+            cnn.Open()
+        Catch ex As Exception
+        End Try
         If cnn.State = ConnectionState.Open Then
 
         Else
@@ -117,6 +132,7 @@ Public Class ControlReservas
         Catch ex As Exception
             MsgBox("No se ha podido mostrar los clientes", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cnn.Close()
             Exit Sub
         End Try
         DataGridViewgrrtac.DataSource = Tabla

@@ -28,4 +28,15 @@ Public Class ControlReservasTests
         Assert.That(control.DataGridViewgrrtac.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("RESRID").Value & "|" & r.Cells("TCONOMBRE").Value & "|" & r.Cells("TZOBSERVACION").Value),
                     [Is].EquivalentTo({id & "|Cena|Creada reserva de restaurante con el cliente: MARIO TRAZADO", id & "|Cena|Modificada reserva de restaurante: hora 20:00 -> 21:00;"}))
     End Sub
+
+    <Test>
+    Public Sub PulsarLaListaSinNombreQueCoincidaNoFalla()
+        Dim control As New ControlReservas()
+        control.Show()
+        control.TextBoxahnombusacrt.Text = "nadie con este nombre"
+        Assert.That(control.ListBoxahnomacrt.Items.Count, [Is].EqualTo(0))
+        Responder()
+        Pulsar(control.ListBoxahnomacrt)
+        Assert.That(control.TextBoxahnombusacrt.Text, [Is].EqualTo("nadie con este nombre"))
+    End Sub
 End Class
