@@ -132,12 +132,16 @@ Public Class CuadranteOcupacion
         Cadena1cpM2 = " ((YEAR(FPFECHA)=@anio   AND MONTH(FPFECHA) = '" + elmesnumero + "') and (YEAR(FPFECHA)=@anio   AND MONTH(FPFECHA) = '" + elmesnumero + "'))"
 
 
-        Dim conn As New SqlClient.SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-        conn.Open()
+        Using conn As New SqlClient.SqlConnection(LasVariables.CadenaConexionPrivaviaH)
+        Try
+            conn.Open()
+        Catch ex As Exception
+        End Try
         If conn.State = ConnectionState.Open Then
 
         Else
             MsgBox("No se ha podido conectar al servidor", vbCritical)
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -475,7 +479,7 @@ Public Class CuadranteOcupacion
         ' The error paths above reset the cursor themselves before leaving.
         Me.Cursor = Cursors.Default
 
-        conn.Close()
+        End Using
     End Sub
 
     ''' <summary>
