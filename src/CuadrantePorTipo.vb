@@ -116,13 +116,18 @@ Public Class CuadrantePorTipo
 
         Cadena1cpM2 = " ((YEAR(dia)='" & ComboBoxcpañoo.Text & "'   AND MONTH(dia) = '" & NumeroMes & "') and (YEAR(dia)='" & ComboBoxcpañoo.Text & "'   AND MONTH(dia) = '" & NumeroMes & "'))"
         Dim cn As New SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-        cn.Open()
+        Try
+            cn.Open()
+        Catch ex As Exception
+        End Try
         If cn.State = ConnectionState.Open Then
 
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
+        Try
         ' On the first run there is no DataSource yet. After that, the previous table's rows are
         ' cleared before a new table replaces it.
         dtLimpia = DataGridViewculib.DataSource
@@ -132,7 +137,14 @@ Public Class CuadrantePorTipo
         Dim AñoAcalcular As String = ComboBoxcpañoo.Text
         ' The year text must convert to an integer. A leap year gives 29 for February, so the grid
         ' always has one column per real day.
-        Dim DiasDelMes As Integer = DateTime.DaysInMonth(ComboBoxcpañoo.Text, NumeroMes)
+        Dim DiasDelMes As Integer
+        Try
+            DiasDelMes = DateTime.DaysInMonth(ComboBoxcpañoo.Text, NumeroMes)
+        Catch ex As Exception
+            MsgBox("El año no es válido", MsgBoxStyle.Critical)
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End Try
         Dim COLUMNAS As String = ""
         Dim COLUMNAS2 As String = ""
         ' Builds the PIVOT list and the select list from the same day numbers. For a 30-day month,
@@ -309,7 +321,7 @@ Public Class CuadrantePorTipo
             ' The day number is taken from the first two characters of the date's text form, so
             ' this relies on the current culture writing the day first with two digits.
             Dim Dianumero As Integer = CInt(Mid(Convert.ToString(dtpt.Rows(i)("dia")), 1, 2))
-            Dim pepe As String = "Dia" & Dianumero
+            Dim pepe As String = "D" & Dianumero
             For Each column As DataGridViewColumn In DataGridViewculib.Columns
                 If column.Name = pepe Then
                     column.HeaderCell.Style.BackColor = Color.LightSalmon
@@ -319,7 +331,9 @@ Public Class CuadrantePorTipo
         Next
 
         Me.Cursor = Cursors.Default
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
     End Sub
     Private Sub PictureBoxsalrec_Click(sender As Object, e As EventArgs) Handles PictureBoxsalrec.Click
         ' Matches by text, so the button's text must stay "Cuadrante Por Tipo" for it to be
@@ -360,7 +374,7 @@ Public Class CuadrantePorTipo
                 ' Headers go on sheet row 7 and data starts at row 8. Rows 1 to 6 are left for the
                 ' logo and title.
                 hoja_trabajo.Cells(7, columna) = DataGridViewculib.Columns(i - 1).HeaderText.ToString
-                hoja_trabajo.Cells(7, columna).Interior.Color = Color.LightSeaGreen
+                hoja_trabajo.Cells(7, columna).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                 hoja_trabajo.Cells(7, columna).Font.Bold = True
                 columna = columna + 1
 
@@ -393,7 +407,7 @@ Public Class CuadrantePorTipo
         Dim AltodelaLCelda As Double = EntroAQUI.Offset(1, 0).Top - EntroAQUI.Top
         Dim ListadoAlto As Single = EntroAQUI.Top + (AltodelaLCelda / 2) + 77.5
         If ListadoAlto < 1 Then ListadoAlto = 1
-        With hoja_trabajo.Cells(3, 4)
+        With hoja_trabajo.Cells(4, 4)
             .Font.Bold = True
             .Font.Size = 24
             .WrapText = False
