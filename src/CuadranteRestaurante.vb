@@ -118,10 +118,14 @@ Public Class CuadranteRestaurante
         Cadena1cpM2 = " ((YEAR(dia)='" & ComboBoxcpañooR.Text & "'   AND MONTH(dia) = '" & mesnumero & "') and (YEAR(dia)='" & ComboBoxcpañooR.Text & "'   AND MONTH(dia) = '" & mesnumero & "'))"
         Dim cn As SqlConnection
         cn = New SqlConnection(CadenaConexionPrivaviaH)
-        cn.Open()
+        Try
+            cn.Open()
+        Catch ex As Exception
+        End Try
         If cn.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", vbCritical)
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -135,7 +139,15 @@ Public Class CuadranteRestaurante
         Dim Anopasado As String = ComboBoxcpañooR.Text
         ' A year text that is not a number makes DaysInMonth throw here. For February 2024 this
         ' gives 29, so the grid gets 29 day columns.
-        Dim ultimodia As Integer = Date.DaysInMonth(ComboBoxcpañooR.Text, mesnumero)
+        Dim ultimodia As Integer
+        Try
+            ultimodia = Date.DaysInMonth(ComboBoxcpañooR.Text, mesnumero)
+        Catch ex As Exception
+            MsgBox("El año no es válido", vbCritical)
+            Me.Cursor = Cursors.Default
+            cn.Close()
+            Exit Sub
+        End Try
         Dim Consulta As String = ""
         Dim campos As String = ""
         Dim numcolumnas As String = ""
@@ -295,6 +307,7 @@ Public Class CuadranteRestaurante
         Catch ex As Exception
             MsgBox("No se ha obtener la previsión", vbCritical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
         DataGridViewculibR.RowsDefaultCellStyle.BackColor = LightGray
@@ -328,16 +341,17 @@ Public Class CuadranteRestaurante
         Catch ex As Exception
             MsgBox("No se ha obtener las fechas", vbCritical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
 
-        ' For each weekend date, the grid column named "Dia" plus the day number gets a salmon
+        ' For each weekend date, the grid column named "D" plus the day number gets a salmon
         ' header.
         For j = 0 To dtfi.Rows.Count - 1
             ' The first two characters of the date text are taken as the day. This relies on the
             ' current culture writing the day first with two digits, so "05/..." gives 5.
             Dim dia As Integer = Mid(Convert.ToString(dtfi.Rows(j)("dia")), 1, 2)
-            Dim diamas As String = "Dia" & dia
+            Dim diamas As String = "D" & dia
             For Each column As DataGridViewColumn In DataGridViewculibR.Columns
                 If column.Name = diamas Then
                     column.HeaderCell.Style.BackColor = LightSalmon
@@ -392,7 +406,7 @@ Public Class CuadranteRestaurante
                 'la cabecera se traera que ponga lo que ponga en el DatagridView de 
                 'origen (no necesariamente el de la base de datos)
                 hoja.Cells.Item(7, FilaH) = DataGridViewculibR.Columns(i - 1).HeaderText.ToString
-                hoja.Cells.Item(7, FilaH).Interior.Color = LightSeaGreen
+                hoja.Cells.Item(7, FilaH).Interior.Color = System.Drawing.ColorTranslator.ToOle(LightSeaGreen)
                 hoja.Cells.Item(7, FilaH).Font.Bold = True
                 FilaH = FilaH + 1
             End If
@@ -424,7 +438,7 @@ Public Class CuadranteRestaurante
         Dim Y As Single = shape1.Top + top / 2 - 77.5
         If Y < 1 Then Y = 1
 
-        With hoja.Cells(3, 4)
+        With hoja.Cells(4, 4)
             .Font.Bold = True
             .Font.Size = 24
             .WrapText = False

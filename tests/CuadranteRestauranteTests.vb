@@ -27,4 +27,15 @@ Public Class CuadranteRestauranteTests
         Dim hoja = ExcelMostrado(Sub() Pulsar(pantalla.PictureBox1CCLIR))
         Assert.That(hoja.Column(2).CellsUsed().Select(Function(c) c.GetString()), Has.Member("Barco - Matrimonio y dos camas - Pax 5"))
     End Sub
+
+    <Test>
+    Public Sub UnAñoQueNoEsNumeroSeAvisa()
+        Dim pantalla As New CuadranteRestaurante()
+        pantalla.Show()
+        pantalla.ComboBoxcpañooR.Text = "dos mil"
+        Responder()
+        Pulsar(pantalla.PictureBoxactrecR)
+        Assert.That(Todo(), Does.Contain("El año no es válido"))
+        Assert.That(pantalla.Cursor, [Is].EqualTo(Cursors.Default))
+    End Sub
 End Class
