@@ -31,6 +31,7 @@ Partial Public Class Facturar
         ' a bare "and".
         If TextBoxnumres.Text.Trim = "" And TextBoxhabcd.Text.Trim = "" Then
             MsgBox("no hay reserva ni habitación. Es necesario poner uno de esos dos campos", MsgBoxStyle.Critical)
+            cnx.Close()
             Return
         End If
 
@@ -136,6 +137,7 @@ Partial Public Class Facturar
         Catch ex As Exception
             MsgBox("No se ha podido obtener los datos de la factura de la reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cnx.Close()
             Return
         End Try
 
@@ -167,6 +169,7 @@ Partial Public Class Facturar
         Catch ex As Exception
             MsgBox("No se ha podido obtener los datos de la factura de la reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cnx.Close()
             Return
         End Try
 
@@ -182,27 +185,30 @@ Partial Public Class Facturar
 
         Dim importesg As Decimal = 0
         Dim importesg1 As Decimal = 0
+        Dim sumanetgd As Decimal = 0 'suma sin iva
 
         Dim contaf As Integer = DataGridPendFact.Rows.Count
 
 
         ' Column lookup by name is case-insensitive, so "PRECIO" finds the alias Precio. Writing
         ' Value also writes into the bound DataTable. Only total2, the gross amount, is summed.
+        PictureBox1.Enabled = False
         For Each fila As DataGridViewRow In DataGridPendFact.Rows
             fila.Cells("PRECIO").Value = Math.Round(fila.Cells("PRECIO").Value, 2)
             fila.Cells("total2").Value = Math.Round(fila.Cells("total2").Value, 2)
             fila.Cells("total").Value = Math.Round(fila.Cells("total").Value, 2)
             sumagd = sumagd + fila.Cells("total2").Value
-            ' Lets pending window messages run while the loop lasts. Other events on this form,
-            ' including another click, can therefore run before the totals are set.
+            sumanetgd = sumanetgd + fila.Cells("total").Value
+            ' Lets pending window messages run while the loop lasts. Other events on this form
+            ' can therefore run before the totals are set; the button stays disabled meanwhile.
             My.Application.DoEvents()
 
         Next
+        PictureBox1.Enabled = True
 
-        ' The string "1,1" is converted to a number using the current culture. It means 1.1 only
-        ' where the comma is the decimal separator. The whole gross total is split as if every
-        ' line carried 10% VAT: 110,00 gives a net of 100,00 and VAT of 10,00.
-        importesg = sumagd / ("1,1")  'isuma sjuste
+        ' The net adds each line's net total at its own rate (the ELIVA of pending extras is always
+        ' '10'), and the VAT is the rest of the gross: 110,00 at 10% gives 100,00 and 10,00.
+        importesg = sumanetgd  'isuma sjuste
         importesg1 = sumagd - importesg 'ivasuma
 
         Labeltotp.Text = sumagd
@@ -214,10 +220,10 @@ Partial Public Class Facturar
         ' fills DataGridVParaFacturar2, with no column setup and no totals.
         Dim sqlquerygdf As String = ""
         'copys
-        sqlquerygdf = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * count(DRESFECHA) as CANTIDAD
+        sqlquerygdf = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * COUNT(distinct DRESFECHA) as CANTIDAD
             ,round((DRESPRECIO / 1.1) ,2) as Precio
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA   
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA   
             from DETALLEOCUPACION 
             inner JOIN HABITACIONES ON HANUMEROHAB = DONUMHABIACION
             inner JOIN TIPOHABITACION ON HATIPOHABITACION = CHID
@@ -231,8 +237,8 @@ Partial Public Class Facturar
 		ARPRECIO as precio2 ,ARTIPOPRODICTO,round( (sum(ARCANTIDAD)  * ARPRECIO ) ,2) AS TOTAL2 , '10' as ELIVA       
         FROM SHERCOGESTIONHOTEL.dbo.EXTRASRESERVA
         inner join TPVHOSPEDERIA.dbo.Productos on ARTIPOPRODICTO = IDProducto
-        inner join DETALLEOCUPACION on DOIDRESERVA = ARRESERVA and DONUMHABIACION = ARHABITACION
         where " + sqlquery + " AND ARPREFACTURADA = 1
+        and exists (select 1 from DETALLEOCUPACION where DOIDRESERVA = ARRESERVA and DONUMHABIACION = ARHABITACION)
         group by ARRESERVA, ARHABITACION,Nombre,ARFECHA,ARCANTIDAD,ARPRECIO,ARIVA,ARTIPOPRODICTO
         order by DONUMHABIACION,PRODUCTO"
 
@@ -251,6 +257,7 @@ Partial Public Class Facturar
         Catch ex As Exception
             MsgBox("No se ha podido obtener los datos de la prefactura de la reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cnx.Close()
             Return
         End Try
 
@@ -301,6 +308,7 @@ Partial Public Class Facturar
         Catch ex As Exception
             MsgBox("No se ha podido obtener los datos de la prefactura de la reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cnx.Close()
             Return
         End Try
 
@@ -342,19 +350,23 @@ Partial Public Class Facturar
 
         Dim importesgfr As Decimal = 0
         Dim importesg1fr As Decimal = 0
+        Dim sumanetfr As Decimal = 0 'suma sin iva
 
+        PictureBox1.Enabled = False
         For Each fila As DataGridViewRow In DataGridVParaFacturar.Rows
             fila.Cells("PRECIO").Value = Math.Round(fila.Cells("PRECIO").Value, 2)
             fila.Cells("total2").Value = Math.Round(fila.Cells("total2").Value, 2)
             fila.Cells("total").Value = Math.Round(fila.Cells("total").Value, 2)
             sumafr = sumafr + fila.Cells("total2").Value
+            sumanetfr = sumanetfr + fila.Cells("total").Value
             My.Application.DoEvents()
 
         Next
+        PictureBox1.Enabled = True
 
-        ' Same culture-dependent 10% split as the pending total, applied to the pre-invoiced lines
-        ' shown in DataGridVParaFacturar.
-        importesgfr = sumafr / ("1,1")  'isuma sjuste
+        ' Net is the sum of the per-line Total column, so each line keeps its own VAT rate, for
+        ' the pre-invoiced lines shown in DataGridVParaFacturar.
+        importesgfr = sumanetfr  'isuma sjuste
         importesg1fr = sumafr - importesgfr 'ivasuma
 
         Labeltotfacf.Text = sumafr

@@ -232,6 +232,42 @@ Public Class FacturarTests
     End Sub
 
     <Test>
+    Public Sub DosHuespedesNoDuplicanLasNoches()
+        ' A double with two guests (two occupancy rows): two nights at 105 (10 %) and two meals at 12,10 (21 %).
+        Dim reserva = Estancia("Marta", "77777777B", "841", 2, "12/03/2032", 105, "841", 2, "13/03/2032", 105)(0)
+        Dim otro = Valor("insert into CLIENTES (USNOMBRE,USAPELLIDO1,USDNI) values ('Nuria','Factura','88888888Y'); select SCOPE_IDENTITY()")
+        Tabla("insert into DETALLEOCUPACION (DOIDCLIENTE,DOIDRESERVA,DONUMHABIACION,DOCHECKOUT,DOPPREFACTURADA) values (@p0,@p1,'841','N',0)", otro, reserva)
+        Tabla("insert into EXTRASRESERVA (ARRESERVA,ARHABITACION,ARTIPOPRODICTO,ARCANTIDAD,ARPRECIO,ARFECHA,ARIVA,ARPREFACTURADA) values (@p0,'841',400,2,12.10,'12/03/2032',21,0)", reserva)
+        Dim factura As New Facturar()
+        factura.Show()
+        factura.TextBoxnumres.Text = reserva.ToString()
+        Responder()
+        Pulsar(factura.PictureBox1)
+        Assert.That(CDec(factura.Labeltotp.Text), [Is].EqualTo(234.2D), Todo())
+
+        ' The meals onto the draft: each night stays pending once.
+        factura.DataGridPendFact.ClearSelection()
+        factura.DataGridPendFact.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("ARTIPOPRODICTO").Value) = 400).Selected = True
+        Pulsar(factura.PictureBoxañañ)
+        Assert.That(factura.DataGridPendFact.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("CANTIDAD").Value)), [Is].EqualTo({1, 1}), Todo())
+        Assert.That(CDec(factura.Labeltotp.Text), [Is].EqualTo(210D))
+        ' And back off it.
+        factura.DataGridVParaFacturar.Rows(0).Selected = True
+        Pulsar(factura.PictureBoxañel)
+        Assert.That(Valor("select ARPREFACTURADA from EXTRASRESERVA where ARRESERVA = @p0", reserva), [Is].EqualTo(0), Todo())
+
+        ' All onto the draft: each night is billed once.
+        Seleccionar(factura.DataGridPendFact)
+        Pulsar(factura.PictureBoxañañ)
+        Assert.That(CDec(factura.Labeltotfacf.Text), [Is].EqualTo(234.2D), Todo())
+        factura.CheckBoxgrsimplificada.Checked = True
+        factura.FolderBrowserDialogfac.SelectedPath = CarpetaVacia("facturar-base")
+        Responder(MsgBoxResult.Yes, Aceptar)
+        Pulsar(factura.PictureBox7)
+        Assert.That(Valor("select FACTOTAL from FACTURAS where FACIDRESERVA = @p0", reserva), [Is].EqualTo(234.2D), Todo())
+    End Sub
+
+    <Test>
     Public Sub LaPrefacturaSaleEnLaImpresoraConLasLineasDelBorrador()
         Dim reserva = Estancia("Olga", "66666666K", "831", 3, "07/03/2032", 66)(0)
         Tabla("insert into EXTRASRESERVA (ARRESERVA,ARHABITACION,ARTIPOPRODICTO,ARCANTIDAD,ARPRECIO,ARFECHA,ARIVA,ARPREFACTURADA) values (@p0,'831',401,2,12.10,'07/03/2032',21,0)", reserva)
