@@ -14,7 +14,12 @@ Partial Public Class Facturar
         Dim prcrear As Decimal = 0
         Dim totalar As Decimal = 0
 
-        Dim Conexion As New SqlConnection(LasVariables.CadenaConexionPrivaviaH)
+        If TextBoxnumres.Text.Trim = "" And TextBoxhabcd.Text.Trim = "" Then
+            MsgBox("no hay reserva ni habitación. Es necesario poner uno de esos dos campos", vbCritical)
+            Exit Sub
+        End If
+
+        Using Conexion As New SqlConnection(LasVariables.CadenaConexionPrivaviaH)
         Conexion.Open()
         If Conexion.State = ConnectionState.Open Then
 
@@ -89,13 +94,6 @@ Partial Public Class Facturar
         Dim filtroHabitap As String = ""
         Dim filtroidrecd As String = ""
         Dim filtroHabitcd As String = ""
-
-        ' This check runs after the updates. With both boxes empty the marks are saved but no list
-        ' is reloaded.
-        If TextBoxnumres.Text.Trim = "" And TextBoxhabcd.Text.Trim = "" Then
-            MsgBox("no hay reserva ni habitación. Es necesario poner uno de esos dos campos", vbCritical)
-            Exit Sub
-        End If
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -218,13 +216,12 @@ Partial Public Class Facturar
             row.Cells("total").Value = Math.Round(row.Cells("total").Value, 2)
 
             totfac += row.Cells("total2").Value
+            subfac += row.Cells("total").Value
             My.Application.DoEvents()
 
         Next
 
-        ' The string "1,1" becomes 1.1 only where the current culture uses a comma as the decimal
-        ' separator. One 10% rate splits the whole total: 220.00 gives 200.00 net and 20.00 VAT.
-        subfac = totfac / "1,1"
+        ' The net adds each row's net total at its own rate, and the VAT is the rest of the gross.
 
         ivafac = totfac - subfac
 
@@ -239,10 +236,10 @@ Partial Public Class Facturar
         ' Pending items. Room nights count only occupancy rows with DOIDCLIENTE > 0 that match on
         ' both reservation and room. Because DRESFECHA is grouped, each row covers one night's
         ' price. Extras need a room, and their ELIVA column is fixed to '10'.
-        sentencia3 = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * count(DRESFECHA) as CANTIDAD
+        sentencia3 = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * COUNT(distinct DRESFECHA) as CANTIDAD
             ,round((DRESPRECIO / 1.1) ,2) as Precio
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA
             from DETALLEOCUPACION 
             inner JOIN HABITACIONES ON HANUMEROHAB = DONUMHABIACION
             inner JOIN TIPOHABITACION ON HATIPOHABITACION = CHID
@@ -327,12 +324,12 @@ Partial Public Class Facturar
 
 
             totfacp += row.Cells("total2").Value
+            subfacp += row.Cells("total").Value
             My.Application.DoEvents()
 
         Next
 
-        ' Same 10% split and culture rule as the pre-invoiced total above.
-        subfacp = totfacp / "1,1"
+        ' The pending net adds each row's net total at its own rate.
 
         ivafacp = totfacp - subfacp
 
@@ -343,17 +340,17 @@ Partial Public Class Facturar
         '--tercera consulta
 
         Dim sentencia4 As String = ""
-        ' Already pre-invoiced items. Reservation details join on the reservation only, so each
-        ' occupancy row of the reservation pairs with every marked night of any room. Extras must
+        ' Already pre-invoiced items. Reservation details join on both reservation and room, so each
+        ' occupancy row pairs only with the marked nights of its own room. Extras must
         ' have a matching occupancy row, and they have no price filter.
-        sentencia4 = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * count(DRESFECHA) as CANTIDAD
+        sentencia4 = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * COUNT(distinct DRESFECHA) as CANTIDAD
             ,round((DRESPRECIO / 1.1) ,2) as Precio
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA   
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA   
             from DETALLEOCUPACION 
             inner JOIN HABITACIONES ON HANUMEROHAB = DONUMHABIACION
             inner JOIN TIPOHABITACION ON HATIPOHABITACION = CHID
-            inner join DETALLERESERVAS on DOIDRESERVA = DRESIDRESERVA --and DRESHABITACION = DONUMHABIACION
+            inner join DETALLERESERVAS on DOIDRESERVA = DRESIDRESERVA and DRESHABITACION = DONUMHABIACION
             where " & filtroidre & " and DOIDCLIENTE > 0 AND DRESPREFACTURADA = 1
             group by DOIDRESERVA,DONUMHABIACION,CHNOMBRE ,DRESPRECIO,DRESFECHA
 		union all
@@ -363,7 +360,7 @@ Partial Public Class Facturar
 		ARPRECIO as precio2 ,ARTIPOPRODICTO,round( (sum(ARCANTIDAD)  * ARPRECIO ) ,2) AS TOTAL2 , '10' as ELIVA       
         FROM SHERCOGESTIONHOTEL.dbo.EXTRASRESERVA
         inner join TPVHOSPEDERIA.dbo.Productos on ARTIPOPRODICTO = IDProducto
-        inner join DETALLEOCUPACION on DOIDRESERVA = ARRESERVA and DONUMHABIACION = ARHABITACION
+        inner join (select distinct DOIDRESERVA, DONUMHABIACION from DETALLEOCUPACION) OCU on OCU.DOIDRESERVA = ARRESERVA and OCU.DONUMHABIACION = ARHABITACION
         where " & filtroidreap & " AND ARPREFACTURADA = 1
         group by ARRESERVA, ARHABITACION,Nombre,ARFECHA,ARCANTIDAD,ARPRECIO,ARIVA,ARTIPOPRODICTO
         order by DONUMHABIACION,PRODUCTO"
@@ -388,6 +385,7 @@ Partial Public Class Facturar
         DataGridVParaFacturar2.DataSource = datasert4
 
         Conexion.Close()
+        End Using
 
 
     End Sub
