@@ -29,6 +29,10 @@ Partial Public Class Facturar
         Dim Total As Decimal = 0.0
         Dim CADENAcONX As String
         CADENAcONX = CadenaConexionPrivaviaH
+        If TextBoxnumres.Text.Trim = "" And TextBoxhabcd.Text.Trim = "" Then
+            MsgBox("no hay reserva ni habitación. Es necesario poner uno de esos dos campos", vbCritical)
+            Exit Sub
+        End If
         Dim myConnection As SqlConnection
         myConnection = New SqlConnection(CADENAcONX)
         myConnection.Open()
@@ -38,6 +42,7 @@ Partial Public Class Facturar
             MsgBox("No se ha podido conectar al servidor", vbCritical)
             Exit Sub
         End If
+        Try
         Dim cont As Integer = 0
         For Each row As DataGridViewRow In DataGridVParaFacturar.SelectedRows
             cont = cont + 1
@@ -85,7 +90,7 @@ Partial Public Class Facturar
             End If
             Dim database As New SqlCommand(sql, myConnection)
             database.Parameters.AddWithValue("@habitacion", habitacion)
-            database.Parameters.AddWithValue("@fecha", Fecha)
+            database.Parameters.AddWithValue("@fecha", row.Cells("Fecha").Value)
             Dim da As New SqlDataAdapter(database)
             'Declaramos un dataset que recibirá los datos de la consulta a enviar
             Dim table As New DataTable
@@ -118,14 +123,6 @@ Partial Public Class Facturar
         Dim condhabc As String = ""
         Dim condhabp As String = ""
         Dim parametrosIn As New Dictionary(Of String, String)
-        ' At least one filter is needed to refresh. With both boxes empty the WHERE clauses would
-        ' begin with "and" and every query would fail. By the time this check runs, the selected
-        ' lines have already been unflagged.
-        If TextBoxnumres.Text.Trim = "" And TextBoxhabcd.Text.Trim = "" Then
-            MsgBox("no hay reserva ni habitación. Es necesario poner uno de esos dos campos", vbCritical)
-            Exit Sub
-        End If
-
         Cursor = Cursors.WaitCursor
         If TextBoxnumres.Text.Trim <> "" Then
             Dim listares As String = ListaParametros(TextBoxnumres.Text.Trim, "res", parametrosIn)
@@ -155,16 +152,16 @@ Partial Public Class Facturar
         qq = ""
 
         ' DONUMHABIACION is in the GROUP BY, so COUNT(distinct DONUMHABIACION) is 1 in every group
-        ' and CANTIDAD is just the count of rows for that date. For extras, Precio takes the VAT
+        ' and CANTIDAD is the one night of that date, whatever the guests in the room. For extras, Precio takes the VAT
         ' out at the row's own rate. For example, 12.10 at ARIVA 21 gives 10.00.
-        qq = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * count(DRESFECHA) as CANTIDAD
+        qq = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * COUNT(distinct DRESFECHA) as CANTIDAD
             ,round((DRESPRECIO / 1.1) ,2) as Precio
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA   
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA   
             from DETALLEOCUPACION 
             inner JOIN HABITACIONES ON HANUMEROHAB = DONUMHABIACION
             inner JOIN TIPOHABITACION ON HATIPOHABITACION = CHID
-            inner join DETALLERESERVAS on DOIDRESERVA = DRESIDRESERVA --and DRESHABITACION = DONUMHABIACION
+            inner join DETALLERESERVAS on DOIDRESERVA = DRESIDRESERVA and DRESHABITACION = DONUMHABIACION
             where " & condresv & " and DOIDCLIENTE > 0 AND DRESPREFACTURADA = 1
             group by DOIDRESERVA,DONUMHABIACION,CHNOMBRE ,DRESPRECIO,DRESFECHA
 		union all
@@ -174,7 +171,7 @@ Partial Public Class Facturar
 		ARPRECIO as precio2 ,ARTIPOPRODICTO,round( (sum(ARCANTIDAD)  * ARPRECIO ) ,2) AS TOTAL2 , '10' as ELIVA       
         FROM SHERCOGESTIONHOTEL.dbo.EXTRASRESERVA
         inner join TPVHOSPEDERIA.dbo.Productos on ARTIPOPRODICTO = IDProducto
-        inner join DETALLEOCUPACION on DOIDRESERVA = ARRESERVA and DONUMHABIACION = ARHABITACION
+        inner join (select distinct DOIDRESERVA, DONUMHABIACION from DETALLEOCUPACION) OCU on OCU.DOIDRESERVA = ARRESERVA and OCU.DONUMHABIACION = ARHABITACION
         where " & condresc & " AND ARPREFACTURADA = 1
         group by ARRESERVA, ARHABITACION,Nombre,ARFECHA,ARCANTIDAD,ARPRECIO,ARIVA,ARTIPOPRODICTO
         order by DONUMHABIACION,PRODUCTO"
@@ -293,13 +290,12 @@ Partial Public Class Facturar
             row.Cells("total2").Value = Math.Round(row.Cells("total2").Value, 2)
             row.Cells("total").Value = Math.Round(row.Cells("total").Value, 2)
             importetotal = importetotal + row.Cells("total2").Value
+            subtotal = subtotal + row.Cells("total").Value
             My.Application.DoEvents()
         Next
-        ' This split assumes 10% VAT on the whole sum, because total2 already includes VAT. For
-        ' example, 3 nights at 110 give 330, a subtotal of 300 and VAT of 30. The string "1,1" is
-        ' converted using the current culture, so it only reads as 1.1 where the comma is the
-        ' decimal separator.
-        subtotal = (importetotal / "1,1")
+        ' The subtotal is the sum of each line's total without VAT, at that line's own rate, and
+        ' the VAT is the rest of total2. For example, 3 nights at 110 give 330, a subtotal of 300
+        ' and VAT of 30.
         efivatotal = importetotal - subtotal
 
         Labeltotfacf.Text = importetotal
@@ -407,10 +403,10 @@ Partial Public Class Facturar
             row.Cells("total2").Value = Math.Round(row.Cells("total2").Value, 2)
             row.Cells("total").Value = Math.Round(row.Cells("total").Value, 2)
             importetotaldesglosefect = importetotaldesglosefect + row.Cells("total2").Value
+            subtotaldesglosefect = subtotaldesglosefect + row.Cells("total").Value
             My.Application.DoEvents()
         Next
-        ' The same 10% split is applied to the pending total as to the pre-invoiced one.
-        subtotaldesglosefect = (importetotaldesglosefect / "1,1")
+        ' The same per-line split is applied to the pending total as to the pre-invoiced one.
         efivatotaldesglosefect = importetotaldesglosefect - subtotaldesglosefect
 
         Labeltotp.Text = importetotaldesglosefect
@@ -418,8 +414,10 @@ Partial Public Class Facturar
         Labelivapd.Text = efivatotaldesglosefect.ToString("N2")
 
 
-        Cursor = Cursors.Default
-        myConnection.Close()
+        Finally
+            Cursor = Cursors.Default
+            myConnection.Close()
+        End Try
     End Sub
 
     Private Shared Function ListaParametros(texto As String, prefijo As String, parametros As Dictionary(Of String, String)) As String
