@@ -62,7 +62,7 @@ Partial Public Class Facturar
             End If
         End If
 
-        If numreservatotlarga = "" And numreservatotlarga = "" Then
+        If numreservatotlarga = "" And habittotlarga = "" Then
             MsgBox("No hay nada para facturar", 0 + vbCritical)
         Else
 
@@ -140,10 +140,11 @@ Partial Public Class Facturar
         Yposicion = Yposicion + spaceHeight
         e.Graphics.DrawString("--------------------------------------------", New Drawing.Font("courier new", 7, FontStyle.Bold), New SolidBrush(Drawing.Color.Black), start1, Yposicion)
         Yposicion = Yposicion + spaceHeight
-        ' This check runs after the logo and header are drawn. Leaving here still prints that
-        ' page, since HasMorePages stays False.
+        ' This check runs after the logo and header are drawn, so the job is cancelled here and
+        ' that page is not printed.
         If TextBoxnumres.Text.Trim = "" And TextBoxhabcd.Text.Trim = "" Then
             MsgBox("no hay reserva puesta", 0 + vbCritical)
+            e.Cancel = True
             Exit Sub
         End If
 
@@ -249,8 +250,9 @@ Partial Public Class Facturar
             ' must share one culture for the running total to be right.
             totfact = totfact + Var2tot
             Var2 = Var2a & Var2 & espacios & Var2b & Var2tot
-            e.Graphics.DrawString(Var2, New Drawing.Font("courier new", 7, FontStyle.Bold),
-                         New SolidBrush(Drawing.Color.Black), start1, Yposicion)
+            Using fuenteFila As New Drawing.Font("courier new", 7, FontStyle.Bold), brochaFila As New SolidBrush(Drawing.Color.Black)
+                e.Graphics.DrawString(Var2, fuenteFila, brochaFila, start1, Yposicion)
+            End Using
             Var2 = ""
             If flag3 = 0 Then
                 Yposicion = Yposicion + spaceHeight
@@ -264,8 +266,8 @@ Partial Public Class Facturar
         Yposicion = Yposicion + spaceHeight
         e.Graphics.DrawString("---------------------------------------------", New Drawing.Font("courier new", 7, FontStyle.Bold), New SolidBrush(Drawing.Color.Black), start1, Yposicion)
         Yposicion = Yposicion + spaceHeight
-        ' totfact is printed without a format, so 50 shows as "50" rather than "50,00".
-        e.Graphics.DrawString("TOTAL          " & totfact & " €", New Drawing.Font("courier new", 14, FontStyle.Bold), New SolidBrush(Drawing.Color.Black), start1, Yposicion)
+        ' totfact is printed with two decimals in the current culture, so 50 shows as "50,00".
+        e.Graphics.DrawString("TOTAL          " & Format(totfact, "0.00") & " €", New Drawing.Font("courier new", 14, FontStyle.Bold), New SolidBrush(Drawing.Color.Black), start1, Yposicion)
         Yposicion = Yposicion + spaceHeight
         e.Graphics.DrawString("---------------------------------------------", New Drawing.Font("courier new", 7, FontStyle.Bold), New SolidBrush(Drawing.Color.Black), start1, Yposicion)
         Yposicion = Yposicion + spaceHeight + 15
@@ -476,10 +478,6 @@ Partial Public Class Facturar
             thirsecondcb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, Facobserva, 32, 133, 0)
             thirsecondcb.EndText()
 
-            ' This is cleared after the page is drawn, so only the first page started after it is
-            ' set shows the document number; later pages print it empty.
-            PDFPorrah = ""
-
 
             ' añadir logo
             varlogo = iTextSharp.text.Image.GetInstance(ImagenEnBytes(My.Resources.Logo, System.Drawing.Imaging.ImageFormat.Png))
@@ -488,6 +486,12 @@ Partial Public Class Facturar
             varlogo.ScalePercent(15)
             document.Add(varlogo)
 
+        End Sub
+
+        Public Overrides Sub OnCloseDocument(writer As iTextSharp.text.pdf.PdfWriter, document As iTextSharp.text.Document)
+            ' This is cleared once the document is closed, so every page of it shows the document
+            ' number.
+            PDFPorrah = ""
         End Sub
 
     End Class
