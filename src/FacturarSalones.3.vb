@@ -25,7 +25,12 @@ Partial Public Class FacturarSalones
         Dim total As Decimal = 0.0
 
 
-        Dim sqlcon As New SqlConnection(CadenaConexionPrivaviaH)
+        If TextBoxnumres.Text.Trim = "" And TextBoxhabcd.Text.Trim = "" Then
+            MsgBox("no hay reserva ni habitación. Es necesario poner uno de esos dos campos", vbCritical)
+            Exit Sub
+        End If
+
+        Using sqlcon As New SqlConnection(CadenaConexionPrivaviaH)
         sqlcon.Open()
         If sqlcon.State = ConnectionState.Open Then
         Else
@@ -224,7 +229,7 @@ Partial Public Class FacturarSalones
         Dim sumiva As Decimal = 0.0
         For Each row As DataGridViewRow In DataGridVParaFacturar.Rows
             ' Rounding is applied to the bound table's cells before summing. TOTAL2, the gross
-            ' amount, is what gets added up.
+            ' amount, and TOTAL, the net amount, are what get added up.
             row.Cells("PRECIO").Value =
 Math.Round(row.Cells("PRECIO").Value, 2)
             row.Cells("total2").Value =
@@ -232,15 +237,13 @@ Math.Round(row.Cells("total2").Value, 2)
             row.Cells("total").Value =
 Math.Round(row.Cells("total").Value, 2)
             sumhotel = sumhotel + row.Cells("total2").Value
+            sumbase = sumbase + row.Cells("total").Value
 
             ' Keeps the form responsive while long result sets are walked.
             My.Application.DoEvents()
         Next
-        ' The string "1,1" is converted with the current culture, so it reads as 1.1 only where
-        ' the comma is the decimal separator. The whole sum is split as if every row carried 10%
-        ' VAT, whatever ARIVA the extras have. Example: 220.00 gives a base of 200.00 and VAT of
-        ' 20.00.
-        sumbase = sumhotel / "1,1"
+        ' The base is the sum of the net totals, each row at its own VAT rate, and the VAT is the
+        ' remainder. Example: 220.00 gross with 200.00 net gives VAT of 20.00.
         sumiva = sumhotel - sumbase
 
         Labeltotfacf.Text = sumhotel
@@ -254,10 +257,10 @@ Math.Round(row.Cells("total").Value, 2)
         ' These are pending items. Nights must be linked to an occupancy with DOIDCLIENTE > 0 and
         ' not yet flagged. Grouping includes DRESFECHA, so each night of a room is its own row.
         ' Extras need a room and a positive price.
-        tote = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * count(DRESFECHA) as CANTIDAD
+        tote = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * COUNT(distinct DRESFECHA) as CANTIDAD
             ,round((DRESPRECIO / 1.1) ,2) as Precio
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA
             from DETALLEOCUPACION 
             inner JOIN HABITACIONES ON HANUMEROHAB = DONUMHABIACION
             inner JOIN TIPOHABITACION ON HATIPOHABITACION = CHID
@@ -351,12 +354,12 @@ Math.Round(row.Cells("total2").Value, 2)
             row.Cells("total").Value =
 Math.Round(row.Cells("total").Value, 2)
             sumhotelpend = sumhotelpend + row.Cells("total2").Value
+            sumbasepend = sumbasepend + row.Cells("total").Value
 
             My.Application.DoEvents()
         Next
-        ' Same split as for the pre-invoiced totals: the sum is divided by "1,1" under the current
-        ' culture, and the VAT is the remainder.
-        sumbasepend = sumhotelpend / "1,1"
+        ' Same split as for the pre-invoiced totals: the base is the sum of the net totals, and
+        ' the VAT is the remainder.
         sumivapend = sumhotelpend - sumbasepend
         Labeltotp.Text = sumhotelpend
         Labelsubpd.Text = String.Format("{0:N2}", sumbasepend)
@@ -364,17 +367,17 @@ Math.Round(row.Cells("total").Value, 2)
 
         Dim totacta As String = ""
 
-        ' This is the pre-invoiced account. DETALLERESERVAS is joined on the reservation only, so
-        ' every flagged night of the reservation pairs with each occupied room of it. Extras here
+        ' This is the pre-invoiced account. DETALLERESERVAS is joined on reservation and room, so
+        ' each flagged night is listed under its own room. Extras here
         ' also require a matching occupancy.
-        totacta = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * count(DRESFECHA) as CANTIDAD
+        totacta = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * COUNT(distinct DRESFECHA) as CANTIDAD
             ,round((DRESPRECIO / 1.1) ,2) as Precio
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA   
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA   
             from DETALLEOCUPACION 
             inner JOIN HABITACIONES ON HANUMEROHAB = DONUMHABIACION
             inner JOIN TIPOHABITACION ON HATIPOHABITACION = CHID
-            inner join DETALLERESERVAS on DOIDRESERVA = DRESIDRESERVA --and DRESHABITACION = DONUMHABIACION
+            inner join DETALLERESERVAS on DOIDRESERVA = DRESIDRESERVA and DRESHABITACION = DONUMHABIACION
             where " & PRIMERACONDI & " and DOIDCLIENTE > 0 AND DRESPREFACTURADA = 1
             group by DOIDRESERVA,DONUMHABIACION,CHNOMBRE ,DRESPRECIO,DRESFECHA
 		union all
@@ -384,7 +387,7 @@ Math.Round(row.Cells("total").Value, 2)
 		ARPRECIO as precio2 ,ARTIPOPRODICTO,round( (sum(ARCANTIDAD)  * ARPRECIO ) ,2) AS TOTAL2 , '10' as ELIVA       
         FROM SHERCOGESTIONHOTEL.dbo.EXTRASRESERVA
         inner join TPVHOSPEDERIA.dbo.Productos on ARTIPOPRODICTO = IDProducto
-        inner join DETALLEOCUPACION on DOIDRESERVA = ARRESERVA and DONUMHABIACION = ARHABITACION
+        inner join (select distinct DOIDRESERVA, DONUMHABIACION from DETALLEOCUPACION) OCU on OCU.DOIDRESERVA = ARRESERVA and OCU.DONUMHABIACION = ARHABITACION
         where " & SEGUNDACONDIextraReservas & " AND ARPREFACTURADA = 1
         group by ARRESERVA, ARHABITACION,Nombre,ARFECHA,ARCANTIDAD,ARPRECIO,ARIVA,ARTIPOPRODICTO
         order by DONUMHABIACION,PRODUCTO"
@@ -411,6 +414,7 @@ Math.Round(row.Cells("total").Value, 2)
 
 
         sqlcon.Close()
+        End Using
 
     End Sub
 
