@@ -147,6 +147,7 @@ Partial Public Class GestionReservas
             Catch ex As Exception
                 MsgBox("No se ha podido obtener los huéspedes con habitación por reserva" & vbLf & ex.Message, vbCritical)
                 Me.Cursor = Cursors.Default
+                cn.Close()
                 Exit Sub
             End Try
 
@@ -184,6 +185,7 @@ Partial Public Class GestionReservas
             Catch ex As Exception
                 MsgBox("No se ha podido obtener los huéspedes con habitación" & vbLf & ex.Message, vbCritical)
                 Me.Cursor = Cursors.Default
+                cn.Close()
                 Exit Sub
             End Try
 
@@ -338,6 +340,7 @@ Partial Public Class GestionReservas
         Catch ex As Exception
             MsgBox("No se ha podido obtener los huéspedes con habitación por reserva" & vbLf & ex.Message, vbCritical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Function
         End Try
 
@@ -372,6 +375,7 @@ Partial Public Class GestionReservas
         Catch ex As Exception
             MsgBox("No se ha podido obtener los huéspedes con habitación" & vbLf & ex.Message, vbCritical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Function
         End Try
 
