@@ -70,7 +70,7 @@ Partial Public Class GestionReservas
                     rrfechafin = Mid(row3.Cells("RESFECHAFIN").Value, 1, 10)
                     rrfechafin2 = Mid(row3.Cells("RESFECHAFIN2").Value, 1, 10)
                     rrPAX = Trim(row3.Cells("RESPAX").Value)
-                    rrLosDias = DateDiff("d", nrfechaini, nrfechafin)
+                    rrLosDias = DateDiff("d", rrfechaini, rrfechafin)
                     rrtipocomida = Trim(row3.Cells("RESIDTIPOCOMIDA").Value)
 
                     ' The same row values are also copied into the ca3 set.
@@ -79,7 +79,7 @@ Partial Public Class GestionReservas
                     ca3fechafin = Mid(row3.Cells("RESFECHAFIN").Value, 1, 10)
                     ca3hfechafin2 = Mid(row3.Cells("RESFECHAFIN2").Value, 1, 10)
                     ca3PAX = Trim(row3.Cells("RESPAX").Value)
-                    ca3LosDias = DateDiff("d", nrfechaini, nrfechafin)
+                    ca3LosDias = DateDiff("d", ca3fechaini, ca3fechafin)
 
 
                     rrtipocomida = Trim(row3.Cells("RESIDTIPOCOMIDA").Value)
@@ -117,6 +117,7 @@ Partial Public Class GestionReservas
                     sqlDa.Fill(dtTable)
                 Catch ex As Exception
                     MsgBox("No se ha podido eliminar las reservas de este nº de reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
+                    conn.Close()
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 End Try
@@ -215,6 +216,7 @@ Partial Public Class GestionReservas
                 sqlDa.Fill(dtTable)
             Catch ex As Exception
                 MsgBox("No se ha podido comprobar si tiene factura este nº de reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
+                conn.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -258,6 +260,7 @@ Partial Public Class GestionReservas
             ' desasignar
             conn = New SqlConnection(CadenaConexionPrivaviaH)
             conn.Open()
+            Dim tran As SqlTransaction = conn.BeginTransaction()
 
             If conn.State = ConnectionState.Open Then
             Else
@@ -273,11 +276,13 @@ Partial Public Class GestionReservas
             dtTable = New DataTable
 
             sqlCmd.CommandTimeout = 100
+            sqlCmd.Transaction = tran
 
             Try
                 sqlDa.Fill(dtTable)
             Catch ex As Exception
                 MsgBox("No se ha podido eliminar la ocupación de la reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
+                conn.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -289,11 +294,13 @@ Partial Public Class GestionReservas
             dtTable2 = New DataTable
 
             sqlCmd2.CommandTimeout = 100
+            sqlCmd2.Transaction = tran
 
             Try
                 sqlDa2.Fill(dtTable2)
             Catch ex As Exception
                 MsgBox("No se ha podido eliminar los detalles de la reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
+                conn.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -305,11 +312,13 @@ Partial Public Class GestionReservas
             dtTable3 = New DataTable
 
             sqlCmd3.CommandTimeout = 100
+            sqlCmd3.Transaction = tran
 
             Try
                 sqlDa3.Fill(dtTable3)
             Catch ex As Exception
                 MsgBox("No se ha podido eliminar los extras de la reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
+                conn.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -319,8 +328,8 @@ Partial Public Class GestionReservas
             sqlCmd4 = New SqlCommand("update SHERCOGESTIONHOTEL.dbo.RESERVAS set resestado = 1," &
                                  "RESFECHHACANCEL = @fecha,RESUSUARIOCANCEL = @usuario,
         RESOBSCANCEL = @motivo  where RESID = @id", conn)
-            ' The date is sent as text in the current culture's format.
-            sqlCmd4.Parameters.AddWithValue("@fecha", CStr(Date.Now))
+            ' The date is sent as a date, not as text in the current culture's format.
+            sqlCmd4.Parameters.AddWithValue("@fecha", Date.Now)
             ' A missing user is sent as an empty string.
             sqlCmd4.Parameters.AddWithValue("@usuario", If(UsuarioActivo, ""))
             sqlCmd4.Parameters.AddWithValue("@motivo", motivoborrado.Trim)
@@ -330,11 +339,13 @@ Partial Public Class GestionReservas
             dtTable4 = New DataTable
 
             sqlCmd4.CommandTimeout = 100
+            sqlCmd4.Transaction = tran
 
             Try
                 sqlDa4.Fill(dtTable4)
             Catch ex As Exception
                 MsgBox("No se ha podido eliminar la reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
+                conn.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -347,11 +358,13 @@ Partial Public Class GestionReservas
             dtTable5 = New DataTable
 
             sqlCmd5.CommandTimeout = 100
+            sqlCmd5.Transaction = tran
 
             Try
                 sqlDa5.Fill(dtTable5)
             Catch ex As Exception
                 MsgBox("No se ha podido eliminar los login de la reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
+                conn.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -364,11 +377,13 @@ Partial Public Class GestionReservas
             dtTable6 = New DataTable
 
             sqlCmd6.CommandTimeout = 100
+            sqlCmd6.Transaction = tran
 
             Try
                 sqlDa6.Fill(dtTable6)
             Catch ex As Exception
                 MsgBox("No se ha podido eliminar los salones de la reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
+                conn.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -379,7 +394,7 @@ Partial Public Class GestionReservas
             sqlCmd7 = New SqlCommand("insert into trazas (TZFECHA,TZEMPLEADO,TZRESERVA,TZIDACCION,TZOBSERVACION)
                         values (@fecha,@usuario,@id,4,
                         'Eliminada reserva: ' + @id)", conn)
-            sqlCmd7.Parameters.AddWithValue("@fecha", CStr(Date.Now))
+            sqlCmd7.Parameters.AddWithValue("@fecha", Date.Now)
             sqlCmd7.Parameters.AddWithValue("@usuario", If(UsuarioActivo, ""))
             sqlCmd7.Parameters.AddWithValue("@id", rridreserva2)
 
@@ -387,14 +402,18 @@ Partial Public Class GestionReservas
             dtTable7 = New DataTable
 
             sqlCmd7.CommandTimeout = 100
+            sqlCmd7.Transaction = tran
 
             Try
                 sqlDa7.Fill(dtTable7)
             Catch ex As Exception
                 MsgBox("No se ha podido añadir la traza" & vbLf & ex.Message, MsgBoxStyle.Critical)
+                conn.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
+
+            tran.Commit()
 
 
             ' The grids are refilled before the connection is closed and the success message is
