@@ -41,7 +41,10 @@ Partial Public Class GestionReservas
             End If
 
             Dim r As New SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-            r.Open()
+            Try
+                r.Open()
+            Catch ex As Exception
+            End Try
             If r.State = ConnectionState.Open Then
             Else
                 MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -68,6 +71,7 @@ Partial Public Class GestionReservas
                 x.Fill(dtReserva)
             Catch ex As Exception
                 MsgBox("No se ha podido obtener los datos de la reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
+                r.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
