@@ -8,8 +8,11 @@ Partial Public Class GestionReservas
     ''' reloads the detail grid for that reservation.
     ''' </summary>
     Private Sub DataGridViewgrdetalle_RowHeaderMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridViewgrdetalle.RowHeaderMouseDoubleClick
-        Dim conn As New SqlConnection(CadenaConexionPrivaviaH)
-        conn.Open()
+        Using conn As New SqlConnection(CadenaConexionPrivaviaH)
+        Try
+            conn.Open()
+        Catch ex As Exception
+        End Try
         If conn.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", vbCritical)
@@ -328,6 +331,7 @@ Partial Public Class GestionReservas
             End If
         Next
 
+        End Using
     End Sub
 
     ''' <summary>
