@@ -12,6 +12,7 @@ Partial Public Class GestionReservas
         Dim libroTrabajo As Microsoft.Office.Interop.Excel.Workbook
         Dim hojaTrabajo As Microsoft.Office.Interop.Excel.Worksheet
 
+        Try
         applicacionExcel = New Microsoft.Office.Interop.Excel.Application
         libroTrabajo = applicacionExcel.Workbooks.Add
         'crear hoja de trabajo
@@ -71,7 +72,7 @@ Partial Public Class GestionReservas
             heightyCol = 1
         End If
 
-        With hojaTrabajo.Cells(3, 4)
+        With hojaTrabajo.Cells(4, 4)
             .Font.Bold = True
             .Font.Size = 24
             .WrapText = False
@@ -92,8 +93,15 @@ Partial Public Class GestionReservas
         hojaTrabajo = Nothing
         libroTrabajo = Nothing
         applicacionExcel = Nothing
-
-        Me.Cursor = Cursors.Default
+        Catch ex As Exception
+            If applicacionExcel IsNot Nothing Then
+                applicacionExcel.Quit()
+                applicacionExcel = Nothing
+            End If
+            MsgBox("No se ha podido exportar" & vbLf & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub GestionReservas_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
@@ -127,9 +135,9 @@ Partial Public Class GestionReservas
         where DRESFECHA = @fecha and DRESHABITACION is null and RESESTADO = 0"
 
         Dim command6 As SqlCommand = New SqlCommand(selshercoH6, cn6)
-        ' Keeps the first ten characters of the date text so the time of day is dropped. The text
-        ' form follows the current culture's date format.
-        command6.Parameters.AddWithValue("@fecha", Mid(CStr(DateTimePickersinasig.Value), 1, 10))
+        ' Passes only the date part so the time of day is dropped. The value is sent as a date,
+        ' not as text.
+        command6.Parameters.AddWithValue("@fecha", DateTimePickersinasig.Value.Date)
         Dim adapter6 As SqlDataAdapter = New SqlDataAdapter(command6)
         Dim table6 As DataTable = New DataTable()
 
@@ -139,6 +147,7 @@ Partial Public Class GestionReservas
             adapter6.Fill(table6)
         Catch ex As Exception
             MsgBox("No se ha podido comprobar las no aignadas" & vbLf & ex.Message, MsgBoxStyle.Critical)
+            cn6.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try

@@ -167,6 +167,7 @@ Public Class GestionReservasTests
         hoja = Mostrado(Sub() Pulsar(gestion.PictureBox1CCLI))
         Assert.That({hoja.Cell(7, 2).Value.ToString(), hoja.Cell(8, 5).Value.ToString(), hoja.Cell(9, 2).Value.ToString(), hoja.Cell(9, 4).Value.ToString()},
                     [Is].EqualTo({"Habit", "Estudio prueba", "1501", "FAUSTO QUINCE HUESPED"}))
+        Assert.That({hoja.Cell(4, 4).GetString(), hoja.Cell(4, 4).Style.Font.Bold}, [Is].EqualTo({"Listado hospedados", True}))
     End Sub
 
     ''' <summary>Runs an export and returns the first sheet of the workbook the Excel stand-in showed.</summary>
