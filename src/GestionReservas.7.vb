@@ -302,6 +302,7 @@ Partial Public Class GestionReservas
             DaX.Fill(dt)
         Catch ex As Exception
             MsgBox("No se ha podido obtenerlas reservas" & vbLf & ex.Message, vbCritical)
+            ConBD.Close()
             Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -477,7 +478,11 @@ Partial Public Class GestionReservas
                 Exit Sub
             End Try
 
-            Dim Comando3 = New SqlCommand(Texto2, ConBD)
+            Dim Texto3 = "select DOIDRESERVA from DETALLEOCUPACION where DOIDRESERVA = @resid" & vbNewLine &
+            "		                    union all" & vbNewLine &
+            "		                    select ARRESERVA FROM SHERCOGESTIONHOTEL.dbo.EXTRASRESERVA" & vbNewLine &
+            "                            where ARRESERVA = @resid"
+            Dim Comando3 = New SqlCommand(Texto3, ConBD)
             Comando3.Parameters.AddWithValue("@resid", RESID)
             Dim Da3 As New SqlDataAdapter(Comando3)
             Dim Dt3 As New DataTable
@@ -489,11 +494,9 @@ Partial Public Class GestionReservas
                 Cursor = Cursors.Default
                 Exit Sub
             End Try
-            ' Dt2 and Dt3 both come from Texto2 for the same booking, so their counts match unless
-            ' rows change between the two calls. The test therefore comes down to having at least
-            ' one occupancy or extra at state 3. For example, two occupancies at DOPPREFACTURADA 3
-            ' give 2 = 2 and the booking is set to 'S'. With none at 3, both counts are 0 and it
-            ' is set to 'N'.
+            ' Dt2 holds the occupancies and extras at state 3 and Dt3 all of them for the same
+            ' booking, so the booking is set to 'S' only when there is at least one and every one
+            ' is at state 3. Otherwise it is set to 'N'.
             If Dt2.Rows.Count = Dt3.Rows.Count And Dt3.Rows.Count > 0 Then
 
                 Dim Texto4 = "update reservas set RESPAGADO = 'S' where resid = @resid"

@@ -57,6 +57,13 @@ Public Class GestionReservasTests
         Assert.That(Celdas(gestion.DataGridViewgrreservas, "RESID", "nombre", "RESFECHAINI", "RESPAX", "DRESPAXREAL", "TCONOMBRE", "RESPAGADO", "pago"),
                     [Is].EqualTo({reserva & "|ANA QUINCE|02/04/2048 0:00:00|3|3|Alojamiento y desayuno (AD)|N|Pago con tarjeta"}), Todo())
 
+        ' One extra charged and the others not leaves it unpaid.
+        Tabla("update EXTRASRESERVA set ARPREFACTURADA = 3 where ARID = (select min(ARID) from EXTRASRESERVA where ARRESERVA = @p0)", reserva)
+        Pulsar(gestion.Button1)
+        gestion.MaskedTextBoxCont.Text = "04/04/2048"
+        Pulsar(gestion.PictureBoxgract)
+        Assert.That(Valor("select RESPAGADO from RESERVAS where RESID = @p0", reserva), [Is].EqualTo("N"))
+
         ' Everything charged (the stay's extras prefactured) marks it paid on the next search.
         Tabla("update EXTRASRESERVA set ARPREFACTURADA = 3 where ARRESERVA = @p0", reserva)
         Pulsar(gestion.Button1)
