@@ -74,7 +74,7 @@ Partial Public Class GestionReservas
             arriba = 1
         End If
 
-        With oSheet.Cells(3, 4)
+        With oSheet.Cells(4, 4)
             .Font.Bold = True
             .Font.Size = 24
             .WrapText = False
@@ -167,7 +167,10 @@ Partial Public Class GestionReservas
         ' processed wins.
         For Each fila2 As DataGridViewRow In DataGridViewgrreservas.SelectedRows
             Dim ConexionPrivaviaH As New SqlConnection(CadenaConexionPrivaviaH)
-            ConexionPrivaviaH.Open()
+            Try
+                ConexionPrivaviaH.Open()
+            Catch ex As Exception
+            End Try
             If ConexionPrivaviaH.State = ConnectionState.Open Then
                 'todo ok
             Else
@@ -188,6 +191,7 @@ Partial Public Class GestionReservas
             Catch ex As Exception
                 MsgBox("No se ha podido poner la reserva en pagado" & vbLf & ex.Message, vbCritical)
                 Cursor = Cursors.Default
+                ConexionPrivaviaH.Close()
                 Exit Sub
             End Try
 
@@ -209,6 +213,7 @@ Partial Public Class GestionReservas
                 VOReservaAnt = Trim(fila2.Cells("RESID").Value)
             Else
                 MsgBox("No se ha podido encontrar al cliente", vbCritical)
+                ConexionPrivaviaH.Close()
                 Exit Sub
             End If
             ConexionPrivaviaH.Close()

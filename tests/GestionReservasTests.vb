@@ -169,6 +169,7 @@ Public Class GestionReservasTests
         Dim gestion = Buscar("FAUSTO QUINCE")
         Dim hoja = Mostrado(Sub() Pulsar(gestion.PictureBox7))
         Assert.That({hoja.Cell(7, 1).Value.ToString(), hoja.Cell(8, 1).Value.ToString(), hoja.Cell(8, 3).Value.ToString().Trim()}, [Is].EqualTo({"ID", CStr(reserva), "FAUSTO QUINCE"}))
+        Assert.That({hoja.Cell(4, 4).GetString(), hoja.Cell(4, 4).Style.Font.Bold}, [Is].EqualTo({"Listado hospedados", True}))
 
         Cabecera(gestion.DataGridViewgrreservas, 0)
         hoja = Mostrado(Sub() Pulsar(gestion.PictureBox1CCLI))
