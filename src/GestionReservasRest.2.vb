@@ -24,6 +24,7 @@ Partial Public Class GestionReservasRest
         ' typed-in text stops here, before any query runs.
         If ComboBoxrtcontrol.Text.Trim = "" OrElse Not ComboBoxrtcontrol.Items.Contains(ComboBoxrtcontrol.Text) Then
             MsgBox("Falta poner el criterio de la busqueda de la fecha a mostrar")
+            conn.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -101,17 +102,14 @@ Partial Public Class GestionReservasRest
 		order by  RESRNOMBRECOMPLETO"
         End If
         If CheckBoxVerRest.Checked Then
-            sSql = " SELECT ARHABITACION as ARCANTIDAD,RESFECHAFIN as RESFECHAFIN,USNOMBRE + ', ' + USAPELLIDO1  + ', ' + USAPELLIDO2 as RESRNOMBRECOMPLETO, Nombre  as tipocomida,
-        'Extra' as habitacion,'' as RESGRUPO,ARFECHA,'' as RESRHORA,'' as COMNOMBRE,RESOBSERVAREST as RESROBSERVACION,'' as RESRTELEFONO,
-		EMUSUARIO,max(ARFECHAACCION) as ARFECHAACCION,'' as RESRTIPOCOMIDA,'' as RESRTESTADO,ARRESERVA as RESRID,'' as RESPROCEDENCIA,'' as pro,'0' as RESRENVIOCORREO,'' as ENV,'' as RESREMAIL
-        FROM SHERCOGESTIONHOTEL.dbo.EXTRASRESERVA
-        inner join EMPLEADOS on AREMPLEADO = EMID
-        inner join [TPVHOSPEDERIA].[dbo].[Productos] on IDProducto  = ARTIPOPRODICTO
-		inner join RESERVAS on RESID = ARRESERVA
-        inner join CLIENTESRESERVA on USID = RESIDCLIENTE
-        where ARFECHA " & ComboBoxrtcontrol.Text & " @fecha  " & cadREstaurante2ex_OLD & " " & criteriotipocomida & " and (IDCategoria = 10 or IDCategoria in (21,22,23,24)) and resestado = 0 and ARHABITACION is not null 
-        AND ARLISTADO = 0 and ARHABITACION is not null and ARTIPOPRODICTO not in (359) and RESCHECKOUT = 'N'
-        group by ARFECHA ,USNOMBRE + ', ' + USAPELLIDO1  + ', ' + USAPELLIDO2 , Nombre ,EMUSUARIO,RESFECHAFIN,ARHABITACION,RESOBSERVAREST,ARRESERVA
+            sSql = "SELECT RESRPAX,RESRFECHARES as RESFECHAFIN,RESRNOMBRECOMPLETO, TCONOMBRE  as tipocomida,
+        'Rest' as habitacion,'' as RESGRUPO,RESRFECHARES,RESRHORA,COMNOMBRE,RESROBSERVACION,RESRTELEFONO,
+		EMUSUARIO,RESRFECHAACCION,'' as RESRTIPOCOMIDA,RESRTESTADO,RESRID,'' as RESPROCEDENCIA,'' as pro,RESRENVIOCORREO,'' as ENV,isnull(RESREMAIL,'') as RESREMAIL
+        FROM SHERCOGESTIONHOTEL.dbo.RESERVASREST
+        inner join EMPLEADOS on RESREMPLEADO = EMID
+        inner join comedores on comid  = RESRTIDCOMEDOR
+        left join TIPOCOMIDA on TCOID = RESRTIPOCOMIDA
+        where RESRFECHARES " & ComboBoxrtcontrol.Text & " @fecha and RESRTESTADO IS NULL " & cadREstauranteex & " " & criteriotipocomidaext & "
 				
 		order by  RESRNOMBRECOMPLETO"
         End If
@@ -238,6 +236,7 @@ Partial Public Class GestionReservasRest
             adaptadorex.Fill(dtex)
         Catch ex As Exception
             MsgBox("No se ha podido recuperar las reservas" & ex.Message, vbCritical)
+            conn.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -377,8 +376,7 @@ Partial Public Class GestionReservasRest
         ' Each block returns the total for one category on the chosen date. Restaurant menus use
         ' meal codes 11, 12 and 10 and leave out state "A". Extras use categories 21 to 24, the
         ' same ones the list above allows. An extras block with no matching rows still returns one
-        ' row with a NULL quantity, because its SUM has no GROUP BY. The full-board block is the
-        ' exception: it groups by reservation and room, so it returns one row per room, or none.
+        ' row with a NULL quantity, because its SUM has no GROUP BY.
         ' The final ORDER BY sorts the whole union by date and then group name.
         Dim sSqlgrupos As String = "SELECT RESRFECHARES  as DOFECHA, 'Menus Restaurante comidas' as RESGRUPO ,sum(RESRPAX) as cantidad,RESRTIPOCOMIDA as RESIDTIPOCOMIDA,'' as tipocomida
   FROM SHERCOGESTIONHOTEL.dbo.RESERVASREST
@@ -433,7 +431,6 @@ Partial Public Class GestionReservasRest
   inner join TPVHOSPEDERIA.dbo.Productos on Productos.IDProducto = ARTIPOPRODICTO
   inner join TPVHOSPEDERIA.dbo.Categorias on IDCategoria = CATID
   where  ARFECHA = @fecha and CATID in (24)  and ARHABITACION is not null
-    group by ARRESERVA,ARHABITACION
   order by DOFECHA,RESGRUPO"
 
         Dim cmdgrup As New SqlCommand(sSqlgrupos, conn)
@@ -444,6 +441,7 @@ Partial Public Class GestionReservasRest
             adaptadorgrup.Fill(dtgrup)
         Catch ex As Exception
             MsgBox("No se ha podido recuperar las reservas de los grupos" & ex.Message, vbCritical)
+            conn.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try

@@ -70,6 +70,12 @@ Public Class GestionReservasRestTests
 
         pantalla.CheckBoxVerTCen.Checked = True
         Assert.That(Columna(pantalla.DataGridViewgrrt, "RESRNOMBRECOMPLETO").OrderBy(Function(s) s), [Is].EqualTo({"Ana, Media, Lunes", "Luis, Completa, Lunes", "TOMAS LUNES"}))
+
+        ' Not grouped, the restaurant option lists the restaurant bookings only.
+        pantalla.CheckBoxVerTTodas.Checked = True
+        pantalla.CheckBoxrtagpresv.Checked = False
+        pantalla.CheckBoxVerRest.Checked = True
+        Assert.That(Columna(pantalla.DataGridViewgrrt, "RESRNOMBRECOMPLETO").OrderBy(Function(s) s), [Is].EqualTo({"ROSA LUNES", "TOMAS LUNES"}), Todo())
         Assert.That(completa, [Is].GreaterThan(0))
     End Sub
 
