@@ -9,7 +9,7 @@ Partial Public Class GestionReservasRest
     Private Sub PictureBoxrtpdf_Click(sender As Object, e As EventArgs) Handles PictureBoxrtpdf.Click
         FolderBrowserDialogrt.RootFolder = Environment.SpecialFolder.MyComputer
         FolderBrowserDialogrt.ShowNewFolderButton = True
-        FolderBrowserDialogrt.ShowDialog()
+        If FolderBrowserDialogrt.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Dim Ruta As String = FolderBrowserDialogrt.SelectedPath
         Dim document As Document
         Dim writer As PdfWriter
@@ -21,11 +21,11 @@ Partial Public Class GestionReservasRest
 
         'Formación del nombre del PDF
         Dim CadenaDia, CadenaMes, CadenaAno As String
-        ' Mid cuts the text form of Date.Now: positions 1, 4 and 7 give day, month and year only
-        ' when the short date pattern is dd/MM/yyyy.
-        CadenaDia = Mid(Date.Now, 1, 2)
-        CadenaMes = Mid(Date.Now, 4, 2)
-        CadenaAno = Mid(Date.Now, 7, 4)
+        ' Day, month and year are taken as two, two and four digits, whatever the short date
+        ' pattern of the system.
+        CadenaDia = Date.Now.ToString("dd")
+        CadenaMes = Date.Now.ToString("MM")
+        CadenaAno = Date.Now.ToString("yyyy")
         PDFPorrah = ""
         Dim horas As Int16 = Convert.ToInt16(TimeOfDay.Hour)
         Dim minutos As Int16 = Convert.ToInt16(TimeOfDay.Minute)
@@ -72,7 +72,9 @@ Partial Public Class GestionReservasRest
         End If
         ' FileMode.Create creates or truncates the file. FileShare.None keeps other programs from
         ' opening it until the document is closed.
-        writer = PdfWriter.GetInstance(document, New FileStream(Archivo, FileMode.Create, FileAccess.Write, FileShare.None))
+        Dim fsPdf As New FileStream(Archivo, FileMode.Create, FileAccess.Write, FileShare.None)
+        writer = PdfWriter.GetInstance(document, fsPdf)
+        Try
 
         'ESTABLECIMIENTO DE PROPIEDADES DEL DOCUMENTO
         document.AddTitle("Reservas Restaurante")
@@ -194,7 +196,7 @@ Partial Public Class GestionReservasRest
             Dim _CajaHORAS As Object = row.Cells("tipocomida").Value
             Dim _CajaObserv As Object = row.Cells("habitacion").Value
             ' Rows whose habitacion is "Hosp" print an empty meal type in the SERVICIO column.
-            If _CajaObserv = "Hosp" Then
+            If _CajaObserv IsNot DBNull.Value AndAlso _CajaObserv = "Hosp" Then
                 _CajaHORAS = ""
             End If
 
@@ -224,21 +226,21 @@ Partial Public Class GestionReservasRest
             _pdftable.AddCell(_CeldaMesa)
             '-----------------------------------------------------------
             'NUMERO DE PARTICIPANTES
-            salvaguarda = _CajaNumR
+            salvaguarda = Convert.ToString(_CajaNumR)
             Dim _CeldaPax As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
             Alinear = 1
             _CeldaPax.HorizontalAlignment = Alinear
             _pdftable.AddCell(_CeldaPax)
             '-----------------------------------------------------------
             'NOMBRE DEL PARTICIPANTE
-            salvaguarda = _CajaNMbR
+            salvaguarda = Convert.ToString(_CajaNMbR)
             Dim _CeldaNombre As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
             Alinear = 0
             _CeldaNombre.HorizontalAlignment = Alinear
             _pdftable.AddCell(_CeldaNombre)
             '-----------------------------------------------------------
             'Tipo de comida (Cena, comida, desayuno)
-            salvaguarda = _CajaHORAS
+            salvaguarda = Convert.ToString(_CajaHORAS)
             Dim _CeldaTipo As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
             Alinear = 0
             _CeldaTipo.HorizontalAlignment = Alinear
@@ -248,6 +250,7 @@ Partial Public Class GestionReservasRest
             Dim Procede As String = ""
             ' Procedencia codes 1 to 4 map to short labels. Any other value, including an empty
             ' one, prints as RT.
+            If _Procede Is DBNull.Value Then _Procede = ""
             Select Case _Procede
                 Case "1"
                     Procede = "HS"
@@ -327,6 +330,9 @@ Partial Public Class GestionReservasRest
         ' Closing writes the PDF and releases the file. This must come before Process.Start,
         ' because the stream was opened with FileShare.None.
         document.Close()
+        Finally
+            fsPdf.Dispose()
+        End Try
 
         'MOSTRAR DOCUMENTO CREADO
         System.Diagnostics.Process.Start(Archivo)
