@@ -16,7 +16,10 @@ Partial Public Class GestionReservasRest
         iresrestID = ""
 
         Dim Coneccion As New SqlConnection(CadenaConexionPrivaviaH)
-        Coneccion.Open()
+        Try
+            Coneccion.Open()
+        Catch ex As Exception
+        End Try
 
         If Coneccion.State = ConnectionState.Open Then
         Else
@@ -29,6 +32,7 @@ Partial Public Class GestionReservasRest
         Dim control As String
         If ComboBoxrtcontrol.Text.Trim() = "" Then
             MsgBox("Falta poner el criterio de la busqueda de la fecha a mostrar")
+            Coneccion.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         Else
@@ -46,6 +50,7 @@ Partial Public Class GestionReservasRest
             Case "=", "<>", "!=", "<", ">", "<=", ">="
             Case Else
                 MsgBox("El criterio de la busqueda de la fecha no es válido")
+                Coneccion.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
         End Select
@@ -173,6 +178,7 @@ Partial Public Class GestionReservasRest
             Databook.Fill(DataTabenRes)
         Catch ex As Exception
             MsgBox("No se ha podido recuperar las reservas" & ex.Message, MsgBoxStyle.Critical)
+            Coneccion.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -327,9 +333,8 @@ Partial Public Class GestionReservasRest
         Dim CadSelectHabtgrupos As String
             ' These totals always use the exact chosen date, ignoring the operator and the today
             ' box. Restaurant codes 11, 12 and 10 exclude cancelled "A" rows. The extras parts
-            ' read categories 21 to 24. The extras SELECTs for 21, 22 and 23 aggregate without
-            ' GROUP BY, so each returns one row even when nothing matches, with cantidad NULL. The
-            ' 24 part is grouped by booking and room, so it gives one row per pair. The restaurant
+            ' read categories 21 to 24. The extras SELECTs for 21, 22, 23 and 24 aggregate without
+            ' GROUP BY, so each returns one row even when nothing matches, with cantidad NULL. The restaurant
             ' parts give no row on an empty day. UNION ALL keeps rows that are identical, and the
             ' ORDER BY sorts the whole result.
             CadSelectHabtgrupos = "SELECT RESRFECHARES  as DOFECHA, 'Menus Restaurante comidas' as RESGRUPO ,sum(RESRPAX) as cantidad,RESRTIPOCOMIDA as RESIDTIPOCOMIDA,'' as tipocomida
@@ -385,7 +390,6 @@ Partial Public Class GestionReservasRest
   inner join TPVHOSPEDERIA.dbo.Productos on Productos.IDProducto = ARTIPOPRODICTO
   inner join TPVHOSPEDERIA.dbo.Categorias on IDCategoria = CATID
   where  ARFECHA = '" & (Mid(DateTimePickergrrt.Value, 1, 10)) & "' and CATID in (24)  and ARHABITACION is not null  
-group by ARRESERVA,ARHABITACION
   order by DOFECHA,RESGRUPO"
 
         Dim ComandGrupos As SqlCommand

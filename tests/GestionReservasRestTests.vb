@@ -80,6 +80,23 @@ Public Class GestionReservasRestTests
     End Sub
 
     <Test>
+    Public Sub TotalDePensionCompletaEnUnaSolaFila()
+        Huespedes("Marta Completa Lunes", "20/03/2051", 413, "L201", 2, 413, "L202", 1)
+        Huespedes("Nico Completa Lunes", "20/03/2051", 413, "L203", 2)
+        Dim pantalla = Lista(#3/20/2051#)
+        Dim totales = Function() pantalla.DataGridViewgrtgrupos.Rows.Cast(Of DataGridViewRow)().Where(Function(r) r.Cells("cantidad").Value IsNot DBNull.Value).Select(Function(r) r.Cells("RESGRUPO").Value & "=" & r.Cells("cantidad").Value).ToList()
+        Assert.That(totales(), [Is].EqualTo({"Menus previstos Pensión completa=5"}), Todo())
+
+        ' The same total after the new booking dialog closes and the lists load again.
+        pantalla.DataGridViewgrtgrupos.DataSource = Nothing
+        Responder(EnPantalla(Of ReservaRest)(Sub(r)
+                                             End Sub, Function(r) r.PictureBox2))
+        Pulsar(pantalla.PictureBox2)
+        SinFallos()
+        Assert.That(totales(), [Is].EqualTo({"Menus previstos Pensión completa=5"}), Todo())
+    End Sub
+
+    <Test>
     Public Sub NuevaReservaDesdeLaListaQueSeVuelveACargarYSigueActiva()
         IDEmpleado = "1" : UsuarioActivo = "1"
         Mesa("ELENA MARTES", 3, 11, "07/03/2051", "13:30", 1)
