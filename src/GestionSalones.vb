@@ -17,10 +17,10 @@ Public Class GestionSalones
         End If
 
         Dim BuscaNom As String = ""
-        ' Only the date part of the picker's text is used, without the time, so the comparison is
-        ' made against a date with no time of day. The chosen operator and this date are joined
-        ' straight into the SQL text.
-        Dim BuscaFecha As String = " DSALFECHA " & Operador & " '" & Mid(DateTimesalfecha.Value, 1, 10) & "'"
+        ' Only the date part of the picker's value is used, without the time, so the comparison is
+        ' made against a date with no time of day. The chosen operator is joined straight into the
+        ' SQL text and the date is passed as a parameter.
+        Dim BuscaFecha As String = " DSALFECHA " & Operador & " @Fecha"
         Dim BuscaSalon As String = ""
         Dim BuscaReserva As String = ""
         Dim BuscaCancel As String = ""
@@ -62,7 +62,10 @@ Public Class GestionSalones
         Dim adapt As SqlDataAdapter
         Dim tblusuarios As DataTable
 
-        conn.Open()
+        Try
+            conn.Open()
+        Catch ex As Exception
+        End Try
 
         If conn.State = ConnectionState.Open Then
 
@@ -87,6 +90,7 @@ Public Class GestionSalones
         If BuscaNom <> "" Then comand.Parameters.AddWithValue("@Nombre", "%" & TextBoxNomBus.Text.Trim() & "%")
         If BuscaReserva <> "" Then comand.Parameters.AddWithValue("@Reserva", TextBoxgrresbusS.Text.Trim())
         If BuscaSalon <> "" Then comand.Parameters.AddWithValue("@Salon", ComboBoxSalonGS.Text.Trim())
+        comand.Parameters.AddWithValue("@Fecha", DateTimesalfecha.Value.Date)
         adapt = New SqlDataAdapter(comand)
         tblusuarios = New DataTable
         comand.CommandTimeout = 100
@@ -94,6 +98,7 @@ Public Class GestionSalones
             adapt.Fill(tblusuarios)
         Catch ex As Exception
             MsgBox("No se ha podido obtener las reservas de salones" & vbLf & ex.Message, vbCritical)
+            conn.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -127,7 +132,7 @@ Public Class GestionSalones
         DataGridViewgrreservasSal.Columns(10).HeaderText = "Empleado"
         DataGridViewgrreservasSal.Columns(10).Width = 150
 
-        DataGridViewgrreservasSal.Columns(11).Visible = False
+        DataGridViewgrreservasSal.Columns(11).Visible = True
         DataGridViewgrreservasSal.Columns(12).Visible = False
         DataGridViewgrreservasSal.Columns(13).Visible = False
         DataGridViewgrreservasSal.Columns(14).Visible = False
@@ -169,6 +174,7 @@ Public Class GestionSalones
             adapt.Fill(tblusuarios)
         Catch ex As Exception
             MsgBox("No se ha podido encontrar los salones", vbCritical)
+            conn.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -268,6 +274,7 @@ Public Class GestionSalones
                 adapt.Fill(tblusuarios)
             Catch ex As Exception
                 MsgBox("No se ha podido comprobar si tiene factura este nº de reserva" & vbLf & ex.Message, vbCritical)
+                conn.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -340,16 +347,18 @@ Public Class GestionSalones
             adapt2.Fill(tblusuarios2)
         Catch ex As Exception
             MsgBox("No se ha podido eliminar los extras de la reserva" & vbLf & ex.Message, vbCritical)
+            conn2.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
 
         ''eliminar reserva salon
-        comand2 = New SqlCommand("update SHERCOGESTIONHOTEL.dbo.DETALLESALONES set DSALESTADO = 1,DSALFECHACANCEL = '" & Date.Now & "',DSALUSUARIOCANCEL = '" & LasVariables.IDEmpleado & "',
+        comand2 = New SqlCommand("update SHERCOGESTIONHOTEL.dbo.DETALLESALONES set DSALESTADO = 1,DSALFECHACANCEL = @FechaCancel,DSALUSUARIOCANCEL = '" & LasVariables.IDEmpleado & "',
         DSALCAUSA = @Causa  where DSALID = '" & idres & "'", conn2)
         ' The booking row is kept, not deleted. It is marked state 1 with the time and employee,
         ' so it appears under "Ver solo canceladas".
         comand2.Parameters.AddWithValue("@Causa", CausaCancel.Trim())
+        comand2.Parameters.AddWithValue("@FechaCancel", Date.Now)
         adapt2 = New SqlDataAdapter(comand2)
         tblusuarios2 = New DataTable
         comand2.CommandTimeout = 100
@@ -357,6 +366,7 @@ Public Class GestionSalones
             adapt2.Fill(tblusuarios2)
         Catch ex As Exception
             MsgBox("No se ha podido eliminar la reserva de salón" & vbLf & ex.Message, vbCritical)
+            conn2.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -390,7 +400,7 @@ Public Class GestionSalones
         For i = 1 To NumeroDeCol
             If DataGridViewgrreservasSal.Columns(i - 1).Visible = True Then
                 ' Rows 1 to 6 are left for the logo and title. Headers go in row 7 and data starts
-                ' in row 8. Only visible columns are copied, so hidden columns 11 to 15 are not
+                ' in row 8. Only visible columns are copied, so hidden columns 12 to 15 are not
                 ' exported.
                 xlworksheet.Cells.Item(7, conto) = DataGridViewgrreservasSal.Columns(i - 1).HeaderText.ToString
                 xlworksheet.Cells.Item(7, conto).interior.Color = System.Drawing.Color.LightSeaGreen
@@ -435,7 +445,7 @@ Public Class GestionSalones
             TargetDH = 1
         End If
 
-        With xlworksheet.Cells(3, 4)
+        With xlworksheet.Cells(4, 4)
             .Font.Bold = True
             .Font.Size = 24
             .WrapText = False

@@ -77,9 +77,11 @@ Public Class GestionSalonesTests
         Salon(1, "JUNTA ABRIL", "05/04/2051", "10:00", "12:00")
         Dim pantalla = Gestion(#4/5/2051#)
         Dim hoja = ExcelMostrado(Sub() Pulsar(pantalla.PictureBox7))
-        Assert.That(Leido(hoja.Cell(4, 4)), [Is].EqualTo("Listado Salones"))
+        Assert.That({Leido(hoja.Cell(4, 4)), hoja.Cell(4, 4).Style.Font.Bold}, [Is].EqualTo({"Listado Salones", True}))
         Assert.That({Leido(hoja.Cell(7, 1)), Leido(hoja.Cell(7, 2)), Leido(hoja.Cell(7, 6))}, [Is].EqualTo({"Salón", "Nombre", "Entrada"}))
         Assert.That({Leido(hoja.Cell(8, 2)), Leido(hoja.Cell(8, 6)), Leido(hoja.Cell(9, 2)), Leido(hoja.Cell(9, 5))}, [Is].EqualTo({"JUNTA ABRIL", "10:00", "COMUNION ABRIL", "05/04/2051"}))
+        ' The paid column is shown and exported after the employee.
+        Assert.That({Leido(hoja.Cell(7, 12)), Leido(hoja.Cell(8, 12))}, [Is].EqualTo({"Pagado", "N"}))
     End Sub
 
     <Test>
