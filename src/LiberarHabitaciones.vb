@@ -36,6 +36,7 @@ Public Class LiberarHabitaciones
             DAP.Fill(DT)
         Catch ex As Exception
             MsgBox("No se ha podido obtener el control de las habitaciones" + vbLf + ex.Message, MsgBoxStyle.Critical)
+            CONN.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -92,6 +93,7 @@ Public Class LiberarHabitaciones
             DAP.Fill(DT)
         Catch ex As Exception
             MsgBox("No se ha podido obtener el control de las habitaciones sucias" + vbLf + ex.Message, MsgBoxStyle.Critical)
+            CONN.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -146,9 +148,9 @@ Public Class LiberarHabitaciones
   and HANUMEROHAB in ( select DONUMHABIACION from DETALLEOCUPACION 
   where  res.DRESIDRESERVA = DOIDRESERVA )"
         Dim CMD As New SqlClient.SqlCommand(SQLQuery, CONN)
-        ' The date is the first 10 characters of Date.Now turned to text, so its form follows the
-        ' current culture and SQL Server has to parse it.
-        CMD.Parameters.AddWithValue("@fecha", Mid(Date.Now, 1, 10))
+        ' The date is today's date with no time part, sent as a date value so SQL Server does not
+        ' have to parse text.
+        CMD.Parameters.AddWithValue("@fecha", Date.Today)
 
         Dim DAP As New SqlClient.SqlDataAdapter(CMD)
         Dim DT As New DataTable
@@ -157,6 +159,7 @@ Public Class LiberarHabitaciones
             DAP.Fill(DT)
         Catch ex As Exception
             MsgBox("No se ha podido buscar a los clientes" + vbLf + ex.Message, MsgBoxStyle.Critical)
+            CONN.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -185,8 +188,9 @@ Public Class LiberarHabitaciones
         For Each row As DataGridViewRow In DataGridViewconhab.SelectedRows
 
             Dim nhab = row.Cells("HANUMEROHAB").Value
-            ' The release record is written before the update and for every selected room,
-            ' including held rooms that the update then leaves alone.
+            If numerosHab.Contains(Convert.ToString(nhab).Trim()) Then Continue For
+            ' The release record is written before the update, for every selected room not held
+            ' by a guest.
             Dim SQLQcli As New SqlClient.SqlCommand("insert into LIBERARHABITACIONES (LHHABITACION,LHFECHALIB,LHEMPLEADO)
                         values (@hab,@fecha,@empleado)", CONN)
             SQLQcli.Parameters.AddWithValue("@hab", Convert.ToString(nhab))
@@ -201,6 +205,7 @@ Public Class LiberarHabitaciones
                 DAPcli.Fill(DTcli)
             Catch ex As Exception
                 MsgBox("No se ha podido añadir la liberación" + vbLf + ex.Message, MsgBoxStyle.Critical)
+                CONN.Close()
                 Me.Cursor = Cursors.Default
                 ' Each statement commits on its own; leaving here keeps the rooms already
                 ' processed and skips the refresh.
@@ -222,6 +227,7 @@ Public Class LiberarHabitaciones
                 DAPsup.Fill(DTsup)
             Catch ex As Exception
                 MsgBox("No se ha podido actualizar el estado de la habitacion" + vbLf + ex.Message, MsgBoxStyle.Critical)
+                CONN.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -240,6 +246,7 @@ Public Class LiberarHabitaciones
                 DAPtraz.Fill(DTtraz)
             Catch ex As Exception
                 MsgBox("No se ha podido añadir la traza" + vbLf + ex.Message, MsgBoxStyle.Critical)
+                CONN.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try

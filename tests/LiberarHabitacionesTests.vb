@@ -44,5 +44,7 @@ Public Class LiberarHabitacionesTests
         Assert.That(Valor("select HAESTADO from HABITACIONES where HANUMEROHAB = '1734'"), [Is].EqualTo(2))
         Assert.That(Listadas(liberar), Has.No.Member("1733").And.Member("1734"))
         Assert.That(Valor("select count(*) from TRAZAS where TZIDACCION = 14 and TZHABITACION = '1733'"), [Is].EqualTo(1))
+        Assert.That(Valor("select count(*) from TRAZAS where TZIDACCION = 14 and TZHABITACION = '1734'"), [Is].EqualTo(0))
+        Assert.That(Valor("select count(*) from LIBERARHABITACIONES where LHHABITACION = '1734'"), [Is].EqualTo(0))
     End Sub
 End Class
