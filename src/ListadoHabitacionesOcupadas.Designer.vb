@@ -217,10 +217,10 @@ Partial Class ListadoHabitacionesOcupadas
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(930, 624)
+        Me.Controls.Add(Me.DataGridViewconhab)
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel4)
-        Me.Controls.Add(Me.DataGridViewconhab)
         Me.Controls.Add(Me.Panel1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "ListadoHabitacionesOcupadas"

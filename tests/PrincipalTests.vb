@@ -56,6 +56,9 @@ Public Class PrincipalTests
             Assert.That(p.PanelContenedor.Controls(0), [Is].SameAs(pantalla), m.Item2 & " delante")
             Assert.That(p.FlowLayoutBotones.Controls.OfType(Of Button).Count(Function(b) b.Text = pantalla.Text), [Is].EqualTo(1), m.Item2)
         Next
+        ' The occupied rooms' grid fills the room the top and side panels leave, not the room under them.
+        Dim ocupadas = p.PanelContenedor.Controls.OfType(Of ListadoHabitacionesOcupadas)().Single()
+        Assert.That(ocupadas.DataGridViewconhab.Bounds.IntersectsWith(ocupadas.Panel4.Bounds), [Is].False, ocupadas.DataGridViewconhab.Bounds.ToString())
 
         ' A second click keeps the one copy.
         Responder()
