@@ -70,6 +70,7 @@ ORDER BY USNOMBRE ,USAPELLIDO1 , USAPELLIDO2;"
         Catch ex As Exception
             MsgBox("No se ha podido comprobar si quienes an dormido en esos dias" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conex.Close()
             Exit Sub
         End Try
         DataGridViewcligc.DefaultCellStyle.WrapMode = DataGridViewTriState.True
@@ -104,7 +105,7 @@ ByVal elementName As String, ByVal innerText As String)
         For t = 1 To cantColumnas
             If DataGridViewcligc.Columns(t - 1).Visible = True Then
                 HojaExcel.Cells(7, Columna) = DataGridViewcligc.Columns(t - 1).HeaderText.ToString
-                HojaExcel.Cells(7, Columna).Interior.Color = Color.LightSeaGreen
+                HojaExcel.Cells(7, Columna).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                 HojaExcel.Cells(7, Columna).Font.Bold = True
                 Columna += 1
             End If
@@ -139,7 +140,7 @@ ByVal elementName As String, ByVal innerText As String)
 
         If img_height < 1 Then img_height = 1
         ' Titulo
-        Dim Titulo = HojaExcel.Cells(3, 4)
+        Dim Titulo = HojaExcel.Cells(4, 4)
         Titulo.Font.Bold = True
         Titulo.Font.Size = 24
         Titulo.WrapText = False
