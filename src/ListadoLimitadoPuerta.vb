@@ -36,6 +36,7 @@ Public Class ListadoLimitadoPuerta
         Catch ex As Exception
             MsgBox("No se ha podido recuperar las reservas" & ex.Message, vbCritical)
             Me.Cursor = Cursors.Default
+            DatosRecuperarReservas.Close()
             Exit Sub
         End Try
         ' 3 Cargar en el DataGridView las reservas
@@ -99,6 +100,7 @@ Public Class ListadoLimitadoPuerta
             Catch ex As Exception
                 MsgBox("No se ha podido añadir a mano a la persona" & ex.Message, vbCritical)
                 Me.Cursor = Cursors.Default
+                c_sqlconexion.Close()
                 Exit Sub
             End Try
             '3- Recuperar la fila que he introducido y cargalarla
@@ -119,8 +121,10 @@ Public Class ListadoLimitadoPuerta
             Catch ex As Exception
                 MsgBox("No se ha podido recuperar el listado" & ex.Message, vbCritical)
                 Me.Cursor = Cursors.Default
+                c_sqlconexion.Close()
                 Exit Sub
             End Try
+            c_sqlconexion.Close()
             DataGridViewlispta.DataSource = tablarecuperar2
             ' The head count is kept so the next entry can reuse it.
             TextBoxNRNOMlis.Text = ""
@@ -162,6 +166,7 @@ Public Class ListadoLimitadoPuerta
                 ' kept.
                 MsgBox("No se ha podido eliminar del listado a mano" & ex.Message, vbCritical)
                 Me.Cursor = Cursors.Default
+                baseborraredlistadopuerta.Close()
                 Exit Sub
             End Try
             ' The grid row is dropped locally, so the list matches without reloading.
