@@ -234,6 +234,7 @@ Partial Public Class NuevaReserva2
             adapter.Fill(mDatasetVENDETRA)
         Catch ex As Exception
             MsgBox("NO SE HA PODIDO RECUPERAR LAS HABITACIONES DISPONIBLES POR PRECIO", 16 + 0)
+            Myconexion3.Close()
             Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -348,6 +349,7 @@ Partial Public Class NuevaReserva2
             adapter55.Fill(mDatasetVENDETRA55)
         Catch ex As Exception
             MsgBox("NO SE HA PODIDO RECUPERAR LAS HABITACIONES DISPONIBLES POR CANTIDAD", 16 + 0)
+            Myconexion3.Close()
             Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -393,7 +395,7 @@ Partial Public Class NuevaReserva2
         fechasalida = DateAdd("d", -1, DateTimePickerNRFINNR.Value)
         SSQLLCREA2 = ""
 
-        dias = DateDiff(DateInterval.Day, DateTimePickerNRININR.Value, fechasalida)
+        dias = DateDiff(DateInterval.Day, DateTimePickerNRININR.Value.Date, fechasalida.Date)
         SSQLLCREA3 = ""
 
 
@@ -490,6 +492,7 @@ Partial Public Class NuevaReserva2
             adapter3.Fill(mDatasetVENDETRA3)
         Catch ex As Exception
             MsgBox("No se ha podido recuperar LA HABITACIONES RESERVADAS", 16 + 0)
+            Myconexion3.Close()
             Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -596,6 +599,7 @@ union all
             adapter4.Fill(mDatasetVENDETRA4)
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de habitación", 16 + 0)
+            Myconexion3.Close()
             Cursor = Cursors.Default
             Exit Sub
         End Try
