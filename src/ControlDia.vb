@@ -409,7 +409,7 @@ Public Class ControlDia
         Dim top As Single = rng.Top + altoRango / 2 + 77.5
         If top < 1 Then top = 1
 
-        With pagina.Cells(3, 4)
+        With pagina.Cells(4, 4)
             .Font.Bold = True
             .Font.Size = 24
             .WrapText = False

@@ -55,7 +55,7 @@ Partial Public Class ReservarHabitaciones2
         If cabetop < 1 Then
             cabetop = 1
         End If
-        With exHoja.Cells(3, 4)
+        With exHoja.Cells(4, 4)
             .Font.Bold = True
             .Font.Size = 24
             .WrapText = False
