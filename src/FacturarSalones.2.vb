@@ -256,10 +256,10 @@ Partial Public Class FacturarSalones
         ' Pre-billed items, one row per reservation, room, room type and price, with Fecha set to
         ' the last night. Because the query groups by room, COUNT(distinct DONUMHABIACION) is 1
         ' and CANTIDAD equals the number of nights.
-        SqlREF = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * count(DRESFECHA) as CANTIDAD
+        SqlREF = "select distinct DOIDRESERVA, DONUMHABIACION, CHNOMBRE AS PRODUCTO,max(DRESFECHA) as Fecha,  COUNT(distinct DONUMHABIACION) * COUNT(distinct DRESFECHA) as CANTIDAD
             ,round((DRESPRECIO / 1.1) ,2) as Precio
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
-            ,(count(DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA   
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round((DRESPRECIO / 1.1),2) as total,DRESPRECIO as precio2, 0 as ARTIPOPRODICTO
+            ,(COUNT(distinct DRESFECHA) * COUNT(distinct DONUMHABIACION)) * round(DRESPRECIO ,2) as total2, '10' as ELIVA   
             from DETALLEOCUPACION 
             inner JOIN HABITACIONES ON HANUMEROHAB = DONUMHABIACION
             inner JOIN TIPOHABITACION ON HATIPOHABITACION = CHID
@@ -273,7 +273,7 @@ Partial Public Class FacturarSalones
 		ARPRECIO as precio2 ,ARTIPOPRODICTO,round( (sum(ARCANTIDAD)  * ARPRECIO ) ,2) AS TOTAL2 , '10' as ELIVA       
         FROM SHERCOGESTIONHOTEL.dbo.EXTRASRESERVA
         inner join TPVHOSPEDERIA.dbo.Productos on ARTIPOPRODICTO = IDProducto
-        inner join DETALLEOCUPACION on DOIDRESERVA = ARRESERVA and DONUMHABIACION = ARHABITACION
+        inner join (select distinct DOIDRESERVA, DONUMHABIACION from DETALLEOCUPACION) OCU on OCU.DOIDRESERVA = ARRESERVA and OCU.DONUMHABIACION = ARHABITACION
         where " & whereprereser2 & " AND ARPREFACTURADA = 1
         group by ARRESERVA, ARHABITACION,Nombre,ARFECHA,ARCANTIDAD,ARPRECIO,ARIVA,ARTIPOPRODICTO
         order by DONUMHABIACION,PRODUCTO"
