@@ -510,7 +510,7 @@ Partial Public Class AgregarHuespedes
             For i As Integer = 1 To numColumns
                 If DataGridViewexcelres.Columns(i - 1).Visible Then ' Verificar visibilidad de la columna
                     worksheet.Cells(7, colIndex) = DataGridViewexcelres.Columns(i - 1).HeaderText.ToString
-                    worksheet.Cells(7, colIndex).Interior.Color = Color.LightSeaGreen
+                    worksheet.Cells(7, colIndex).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                     worksheet.Cells(7, colIndex).Font.Bold = True
                     colIndex += 1
                 End If

@@ -510,7 +510,7 @@ Partial Public Class AgregarHuespedes
             For z = 1 To columnas5
                 If DataGridViewexcelres.Columns(z - 1).Visible = True Then
                     oExcelvh.Cells(7, contex) = DataGridViewexcelres.Columns(z - 1).HeaderText.ToString
-                    oExcelvh.Cells(7, contex).Interior.Color = Color.LightSeaGreen
+                    oExcelvh.Cells(7, contex).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                     oExcelvh.Cells(7, contex).Font.Bold = True
                     contex = contex + 1
                 End If

@@ -162,7 +162,7 @@ Public Class Blog
         For col = 1 To DataGridVblog.ColumnCount
             If DataGridVblog.Columns(col - 1).Visible = True Then
                 shXL.Cells(7, iC) = DataGridVblog.Columns(col - 1).HeaderText.ToString
-                shXL.Cells(7, iC).Interior.Color = System.Drawing.Color.LightSeaGreen
+                shXL.Cells(7, iC).Interior.Color = ColorTranslator.ToOle(System.Drawing.Color.LightSeaGreen)
                 shXL.Cells(7, iC).Font.Bold = True
                 iC = iC + 1
             End If

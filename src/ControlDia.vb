@@ -368,7 +368,7 @@ Public Class ControlDia
 
                 'CELDA SOMBREADA
                 pagina.Cells.Item(7, cola) = DataGridViewgrreservase.Columns(Col - 1).HeaderText.ToString()
-                pagina.Cells.Item(7, cola).Interior.Color = Color.LightSeaGreen
+                pagina.Cells.Item(7, cola).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                 pagina.Cells.Item(7, cola).Font.Bold = True
                 cola = cola + 1
             End If

@@ -451,7 +451,7 @@ Partial Public Class ControlFacturas
         ' The header goes on row 7, leaving rows 1 to 6 for the logo and the title.
         HojaCalculoConClientes.Range(HojaCalculoConClientes.Cells(30 - 23, 1), HojaCalculoConClientes.Cells(30 - 23, Lista.Count)).Value2 = cabecera
 
-        HojaCalculoConClientes.Range(HojaCalculoConClientes.Cells(30 - 23, 1), HojaCalculoConClientes.Cells(30 - 23, Lista.Count)).Interior.Color = Color.LightSeaGreen
+        HojaCalculoConClientes.Range(HojaCalculoConClientes.Cells(30 - 23, 1), HojaCalculoConClientes.Cells(30 - 23, Lista.Count)).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
 
         HojaCalculoConClientes.Rows.Item(30 - 23).Font.Bold = True
 

@@ -392,7 +392,7 @@ Partial Public Class ControlFacturasGestoria
             ' loop below does the same, so headers and values stay aligned.
             If DataGridViconfac.Columns(col - 1).Visible Then
                 hojas_trabajo.Cells.Item(7, IndiceColumna) = DataGridViconfac.Columns(col - 1).HeaderText.ToString
-                hojas_trabajo.Cells.Item(7, IndiceColumna).Interior.Color = Color.LightSeaGreen
+                hojas_trabajo.Cells.Item(7, IndiceColumna).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                 hojas_trabajo.Cells.Item(7, IndiceColumna).Font.Bold = True
                 IndiceColumna += 1
             End If

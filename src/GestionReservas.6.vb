@@ -30,7 +30,7 @@ Partial Public Class GestionReservas
                 ' and title. y counts only visible columns, so hidden grid columns leave no gaps
                 ' in the sheet.
                 hojaTrabajo.Cells(7, y) = DataGridViewgrdetalle.Columns(i - 1).HeaderText.ToString
-                hojaTrabajo.Cells(7, y).Interior.Color = Color.LightSeaGreen
+                hojaTrabajo.Cells(7, y).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                 hojaTrabajo.Cells(7, y).Font.Bold = True
                 y = y + 1
             End If

@@ -32,7 +32,7 @@ Partial Public Class GestionReservas
                 ' columnavisible moves on only for visible columns, so hidden grid columns leave
                 ' no empty spreadsheet column.
                 oSheet.Cells(7, columnavisible) = DataGridViewgrreservas.Columns(i - 1).HeaderText.ToString 'Escribe cabeceras
-                oSheet.Cells(7, columnavisible).Interior.Color = Color.LightSeaGreen
+                oSheet.Cells(7, columnavisible).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                 oSheet.Cells(7, columnavisible).Font.Bold = True
                 columnavisible += 1
             End If

@@ -403,7 +403,7 @@ Public Class GestionSalones
                 ' in row 8. Only visible columns are copied, so hidden columns 12 to 15 are not
                 ' exported.
                 xlworksheet.Cells.Item(7, conto) = DataGridViewgrreservasSal.Columns(i - 1).HeaderText.ToString
-                xlworksheet.Cells.Item(7, conto).interior.Color = System.Drawing.Color.LightSeaGreen
+                xlworksheet.Cells.Item(7, conto).interior.Color = ColorTranslator.ToOle(System.Drawing.Color.LightSeaGreen)
                 xlworksheet.Cells.Item(7, conto).Font.Bold = True
                 conto = conto + 1
             End If

@@ -23,7 +23,7 @@ Partial Public Class ReservarHabitaciones2
         For i = 1 To filas
             If DataGridViewrhhabitas.Columns(i - 1).Visible = True Then
                 exHoja.Cells(7, columna) = DataGridViewrhhabitas.Columns(i - 1).HeaderText.ToString
-                exHoja.Cells(7, columna).Interior.Color = Color.LightSeaGreen
+                exHoja.Cells(7, columna).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                 exHoja.Cells(7, columna).Font.Bold = True
                 columna = columna + 1
             End If
