@@ -104,7 +104,7 @@ Partial Public Class AgregarHuespedes
             Exit Sub
         End If
         ' This compare sees the country text before it is upper-cased at 118.
-        If TextBoxahloc.Text.Trim = "" And ComboBoxahpais.Text.Trim <> "España" Then
+        If TextBoxahloc.Text.Trim = "" And ComboBoxahpais.Text.Trim.ToUpper <> "ESPAÑA" Then
             MsgBox("Falta poner la localidad")
             Exit Sub
         End If
@@ -118,7 +118,7 @@ Partial Public Class AgregarHuespedes
         End If
         ' Same as the locality check: required only when the country text is not España, and
         ' compared before upper-casing.
-        If TextBoxahprov.Text.Trim = "" And ComboBoxahpais.Text.Trim <> "España" Then
+        If TextBoxahprov.Text.Trim = "" And ComboBoxahpais.Text.Trim.ToUpper <> "ESPAÑA" Then
             MsgBox("Falta poner la provincia")
             Exit Sub
         End If
@@ -211,7 +211,7 @@ Partial Public Class AgregarHuespedes
         Dim codprov As String = ""
         Dim Municipio As String = ""
 
-        If ComboBoxahpais.Text = "España" Then
+        If ComboBoxahpais.Text.Trim.ToUpper = "ESPAÑA" Then
             Dim Qprov As String
             Qprov = "SELECT PROVCOD,PROVPROVINCIA
         FROM SHERCOGESTIONHOTEL.dbo.PROVINCIAS where PROVPROVINCIA = @provincia
