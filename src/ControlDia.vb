@@ -368,7 +368,7 @@ Public Class ControlDia
 
                 'CELDA SOMBREADA
                 pagina.Cells.Item(7, cola) = DataGridViewgrreservase.Columns(Col - 1).HeaderText.ToString()
-                pagina.Cells.Item(7, cola).Interior.Color = Color.LightSeaGreen
+                pagina.Cells.Item(7, cola).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                 pagina.Cells.Item(7, cola).Font.Bold = True
                 cola = cola + 1
             End If
@@ -409,7 +409,7 @@ Public Class ControlDia
         Dim top As Single = rng.Top + altoRango / 2 + 77.5
         If top < 1 Then top = 1
 
-        With pagina.Cells(3, 4)
+        With pagina.Cells(4, 4)
             .Font.Bold = True
             .Font.Size = 24
             .WrapText = False

@@ -251,6 +251,7 @@ Partial Public Class ControlFacturasGestoria
             dar_datoadapF_reserva.Fill(dtdatoF_reserva)
         Catch ex As Exception
             MsgBox("No se ha podido obtenerlas reservas" & vbLf & ex.Message, MsgBoxStyle.Critical)
+            conF_reserva.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -391,7 +392,7 @@ Partial Public Class ControlFacturasGestoria
             ' loop below does the same, so headers and values stay aligned.
             If DataGridViconfac.Columns(col - 1).Visible Then
                 hojas_trabajo.Cells.Item(7, IndiceColumna) = DataGridViconfac.Columns(col - 1).HeaderText.ToString
-                hojas_trabajo.Cells.Item(7, IndiceColumna).Interior.Color = Color.LightSeaGreen
+                hojas_trabajo.Cells.Item(7, IndiceColumna).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                 hojas_trabajo.Cells.Item(7, IndiceColumna).Font.Bold = True
                 IndiceColumna += 1
             End If
@@ -433,9 +434,9 @@ Partial Public Class ControlFacturasGestoria
         If flMediaFila < 1 Then flMediaFila = 1
         'fin del formateo del logotipo de la cabecera
 
-        hojas_trabajo.Cells(3, 4).Font.Bold = True
-        hojas_trabajo.Cells(3, 4).Font.Size = 24
-        hojas_trabajo.Cells(3, 4).WrapText = False 'Ajustar texto
+        hojas_trabajo.Cells(4, 4).Font.Bold = True
+        hojas_trabajo.Cells(4, 4).Font.Size = 24
+        hojas_trabajo.Cells(4, 4).WrapText = False 'Ajustar texto
         hojas_trabajo.Cells(4, 4).value = "Listado facturas"
 
         Dim rutaDestino = IO.Path.Combine(Application.StartupPath, "logo.PNG")

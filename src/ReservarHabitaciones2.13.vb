@@ -23,7 +23,7 @@ Partial Public Class ReservarHabitaciones2
         For i = 1 To filas
             If DataGridViewrhhabitas.Columns(i - 1).Visible = True Then
                 exHoja.Cells(7, columna) = DataGridViewrhhabitas.Columns(i - 1).HeaderText.ToString
-                exHoja.Cells(7, columna).Interior.Color = Color.LightSeaGreen
+                exHoja.Cells(7, columna).Interior.Color = ColorTranslator.ToOle(Color.LightSeaGreen)
                 exHoja.Cells(7, columna).Font.Bold = True
                 columna = columna + 1
             End If
@@ -55,7 +55,7 @@ Partial Public Class ReservarHabitaciones2
         If cabetop < 1 Then
             cabetop = 1
         End If
-        With exHoja.Cells(3, 4)
+        With exHoja.Cells(4, 4)
             .Font.Bold = True
             .Font.Size = 24
             .WrapText = False

@@ -109,6 +109,30 @@ Public Class AgregarHuespedesTests
     End Sub
 
     <Test>
+    Public Sub RegistraUnNIECuyaLetraDeControlEsLaDeSuPrefijo()
+        Dim id = Estancia("Xenia Nie", #5/2/2049#, "156")
+        EnHuespedes("Xenia Nie",
+            Sub(a)
+                Pulsar(a.PictureBoxahnuevohu)
+                a.ComboBoxahtipodni.SelectedItem = "NIE"
+                a.TextBoxahdni2.Text = "X1234558X"
+                a.TextBoxIDESP.Text = "E12345678"
+                a.TextBoxahnom.Text = "Xenia"
+                a.TextBoxahape1.Text = "Nie"
+                a.TextBoxahtelef.Text = "600123124"
+                a.MaskedTextBoxahnac.Text = "03041985"
+                a.ComboBoxahsexo.SelectedItem = "Mujer"
+                a.ComboBoxahprov.SelectedValue = "28"
+                a.ComboBoxahmun.SelectedIndex = 0
+                a.TextBoxahcp.Text = "28001"
+                a.TextBoxahcalle.Text = "Calle Mayor 3"
+                Pulsar(a.PictureBoxahguarda)
+                Assert.That(Nombres(a.DataGridViewghhuesp), [Is].EqualTo({"XENIA NIE"}), Todo())
+            End Sub)
+        Assert.That(Valor("select USTIPODOC from CLIENTES where USDNI = 'X1234558X' and USRESERVA = @p0", id), [Is].EqualTo(3))
+    End Sub
+
+    <Test>
     Public Sub UnViajeroExtranjeroDadoDeAltaAManoGuardaSuPais()
         Dim id = Estancia("Walter Pais", #5/23/2049#, "157")
         EnHuespedes("Walter Pais",
@@ -179,6 +203,20 @@ Public Class AgregarHuespedesTests
     End Sub
 
     <Test>
+    Public Sub CambiaDeHabitacionSinEscribirPrecioYConservaElDeLaHabitacion()
+        Dim id = Estancia("Nico Mueve", #5/20/2049#, "156", "157")
+        Dim nico = Huesped(id, "NICO", "77777777B", "156")
+        EnHuespedes("Nico Mueve",
+            Sub(a)
+                Marca(a.DataGridViewahhabconhuesp, "Selho", 0)
+                Pulsar(a.PictureBoxahdesag)
+            End Sub, MsgBoxResult.Yes, MsgBoxResult.Yes, "157", MsgBoxResult.Yes, "")
+        Assert.That(Todo(), Does.Not.Contain("No se ha podido"))
+        Assert.That(Valor("select DONUMHABIACION from DETALLEOCUPACION where DOIDCLIENTE = @p0", nico), [Is].EqualTo("157"))
+        Assert.That(Tabla("select distinct DRESPRECIO from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '157'", id).Rows(0)(0), [Is].EqualTo(90D), Todo())
+    End Sub
+
+    <Test>
     Public Sub FiltraLosHuespedesBuscaElGrupoYEnseñaDondeMirarElSoporte()
         Dim id = Estancia("Luis Filtra", #5/14/2049#, "156")
         Huesped(id, "LUIS", "44444444A", grupo:="PEREGRINOS DE LEON")
@@ -209,6 +247,21 @@ Public Class AgregarHuespedesTests
         Assert.That(ayuda, [Is].EqualTo("Ver IDESP"))
     End Sub
 
+    <Test>
+    Public Sub FiltraPorTextoConCorchetes()
+        Dim id = Estancia("Olivia Filtra", #5/26/2049#, "157")
+        Huesped(id, "OLIVIA", "88888888Y", grupo:="GRUPO [A]")
+        EnHuespedes("Olivia Filtra",
+            Sub(a)
+                a.TextBoxahnombus.Text = "[oli"
+                Assert.That(Nombres(a.DataGridViewghhuesp), [Is].Empty)
+                a.TextBoxahgrupobus.Text = "PO [A"
+                Assert.That(Nombres(a.DataGridViewghhuesp), [Is].EqualTo({"OLIVIA PRUEBA"}))
+                a.TextBoxahdni1.Text = "[8"
+                Assert.That(Nombres(a.DataGridViewghhuesp), [Is].Empty)
+            End Sub)
+    End Sub
+
     ''' <summary>A travellers' template: a title block, headers in row 8, one guest a row from row 9.</summary>
     Private Shared Sub Plantilla(fichero As String, ParamArray viajeros()() As Object)
         Using libro As New XLWorkbook()
@@ -227,6 +280,15 @@ Public Class AgregarHuespedesTests
             ' The template's table is drawn further down than the rows filled in.
             hoja.Range(8, 1, 30, 19).Style.Border.OutsideBorder = XLBorderStyleValues.Thin
             libro.SaveAs(fichero)
+        End Using
+    End Sub
+
+    ''' <summary>The template without the table drawn below the guests, so the sheet's used range ends at the last one.</summary>
+    Private Shared Sub PlantillaJusta(fichero As String, ParamArray viajeros()() As Object)
+        Plantilla(fichero, viajeros)
+        Using libro As New XLWorkbook(fichero)
+            libro.Worksheet(1).Range(9 + viajeros.Length, 1, 40, 19).Clear()
+            libro.Save()
         End Using
     End Sub
 
@@ -261,6 +323,21 @@ Public Class AgregarHuespedesTests
     End Sub
 
     <Test>
+    Public Sub ListaLosMasDeMilErroresDeUnaPlantillaGrande()
+        Dim id = Estancia("Paco Grande", #5/2/2049#, "157")
+        Dim carpeta = CarpetaVacia("plantilla-grande")
+        Dim fichero = IO.Path.Combine(carpeta, "Plantilla viajeros españa.xlsx")
+        ' 90 rows with only the reservation and the room give 12 errors each.
+        Plantilla(fichero, Enumerable.Repeat(New Object() {id, 157}, 90).ToArray())
+        EnHuespedes("Paco Grande",
+            Sub(a)
+                a.FolderBrowserDialogasg.SelectedPath = carpeta
+                Pulsar(a.Button2)
+                Assert.That(Todo(), Does.Contain("En la linea 98 falta el 1º apellido"))
+            End Sub, Aceptar)
+    End Sub
+
+    <Test>
     Public Sub ImportaLaPlantillaDeViajerosExtranjeros()
         Dim id = Estancia("Rene Extranjero", #5/20/2049#, "256")
         Dim viajero = Function(nombre As String, pasaporte As String, sexo As String) _
@@ -280,5 +357,52 @@ Public Class AgregarHuespedesTests
             End Sub, Aceptar, Aceptar)
         Assert.That(Tabla("select concat(USDNI, '|', USPAIS, '|', USTIPODOC, '|', USSEXO) from CLIENTES where USRESERVA = @p0 order by USNOMBRE", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0)),
                     [Is].EqualTo({"FR1234567|FRA|4|0", "FR7654321|FRA|4|1"}))
+    End Sub
+
+    <Test>
+    Public Sub ImportaHastaLaUltimaFilaYGuardaSexoDocumentoYParentescoComoLosAceptaLaValidacion()
+        Dim id = Estancia("Tere Justa", #5/26/2049#, "156")
+        Dim viajero = Function(nombre As String, tipo As String, dni As String, sexo As String, parentesco As String) _
+            New Object() {id, 156, nombre, "Justa", Nothing, tipo, dni, sexo, "ESP", "600999888", Nothing, #3/4/1975#,
+                          "Calle Real 2", "41001", "Sevilla", "Sevilla", "XYZ123456", Nothing, parentesco}
+        Dim carpeta = CarpetaVacia("plantilla-justa")
+        Dim fichero = IO.Path.Combine(carpeta, "Plantilla viajeros españa.xlsx")
+        PlantillaJusta(fichero, viajero("Tere", "DNI", "44444444A", "m", Nothing), viajero("Ugo", "Pasaporte", "YA1234567", "H", "Vecino"), viajero("Vera", "DNI", "55555555A", "M", Nothing))
+        EnHuespedes("Tere Justa",
+            Sub(a)
+                a.FolderBrowserDialogasg.SelectedPath = carpeta
+                Pulsar(a.Button2)
+                Assert.That(Todo(), Does.Contain("En la linea 11 el DNI/NIE 55555555A no es correcto"))
+                PlantillaJusta(fichero, viajero("Tere", "DNI", "44444444A", "m", Nothing), viajero("Ugo", "Pasaporte", "YA1234567", "H", "Vecino"), viajero("Vera", "DNI", "55555555K", "M", Nothing))
+                Pulsar(a.Button2)
+                Assert.That(Todo(), Does.Contain("3 Huespedes importados"))
+            End Sub, Aceptar, Aceptar)
+        Assert.That(Tabla("select concat(USNOMBRE, '|', USSEXO, '|', USTIPODOC, '|', USPARENTESCO) from CLIENTES where USRESERVA = @p0 order by USNOMBRE", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0)),
+                    [Is].EqualTo({"TERE|1|2|00", "UGO|0|4|00", "VERA|1|2|00"}))
+    End Sub
+
+    <Test>
+    Public Sub ImportaExtranjerosHastaLaUltimaFilaConSusMenoresYComprobandoPaisYParentesco()
+        Dim id = Estancia("Rene Justo", #5/29/2049#, "256")
+        ' A guest without a passport is a minor, marked S.
+        Dim viajero = Function(nombre As String, pasaporte As String, sexo As String, pais As String, parentesco As String) _
+            New Object() {id, 256, nombre, "Justo", Nothing, If(pasaporte Is Nothing, Nothing, "PAS"), pasaporte, sexo, pais, "+33600111222", Nothing, #6/7/1988#,
+                          "Rue de Lyon 3", "75012", "Paris", "Paris", Nothing, If(pasaporte Is Nothing, "S", Nothing), parentesco, Nothing, "Francia"}
+        Dim carpeta = CarpetaVacia("extranjeros-justa")
+        Dim fichero = IO.Path.Combine(carpeta, "Plantilla viajeros extranjeros.xlsx")
+        PlantillaJusta(fichero, viajero("Rene", "FR1234567", "H", "Francia", Nothing), viajero("Sophie", "FR7654321", "m", "Francia", "Vecino"),
+                       viajero("Lea", Nothing, "M", "Francia", "Hijo/a"), viajero("Max", Nothing, "H", "Francia", "Hijo/a"), viajero("Theo", "FR1112223", "H", "Narnia", Nothing))
+        EnHuespedes("Rene Justo",
+            Sub(a)
+                a.FolderBrowserDialogasg.SelectedPath = carpeta
+                Pulsar(a.Button4)
+                Assert.That(Todo(), Does.Contain("En la linea 10 el parentesco Vecino no es correcto").And.Contain("En la linea 13 el pais Narnia no es correcto"))
+                PlantillaJusta(fichero, viajero("Rene", "FR1234567", "H", "Francia", Nothing), viajero("Sophie", "FR7654321", "m", "Francia", "Cónyuge"),
+                               viajero("Lea", Nothing, "M", "Francia", "Hijo/a"), viajero("Max", Nothing, "H", "Francia", "Hijo/a"), viajero("Theo", "FR1112223", "H", "Francia", Nothing))
+                Pulsar(a.Button4)
+            End Sub, Aceptar, Aceptar)
+        Assert.That(Tabla("select concat(USNOMBRE, '|', USSEXO, '|', USPARENTESCO, '|', DONUMHABIACION) from CLIENTES left join DETALLEOCUPACION on DOIDCLIENTE = USID
+            where USRESERVA = @p0 order by USNOMBRE", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0)),
+                    [Is].EqualTo({"LEA|1|HJ|256", "MAX|0|HJ|256", "RENE|0|00|256", "SOPHIE|1|CY|256", "THEO|0|00|256"}))
     End Sub
 End Class

@@ -57,6 +57,13 @@ Public Class GestionReservasTests
         Assert.That(Celdas(gestion.DataGridViewgrreservas, "RESID", "nombre", "RESFECHAINI", "RESPAX", "DRESPAXREAL", "TCONOMBRE", "RESPAGADO", "pago"),
                     [Is].EqualTo({reserva & "|ANA QUINCE|02/04/2048 0:00:00|3|3|Alojamiento y desayuno (AD)|N|Pago con tarjeta"}), Todo())
 
+        ' One extra charged and the others not leaves it unpaid.
+        Tabla("update EXTRASRESERVA set ARPREFACTURADA = 3 where ARID = (select min(ARID) from EXTRASRESERVA where ARRESERVA = @p0)", reserva)
+        Pulsar(gestion.Button1)
+        gestion.MaskedTextBoxCont.Text = "04/04/2048"
+        Pulsar(gestion.PictureBoxgract)
+        Assert.That(Valor("select RESPAGADO from RESERVAS where RESID = @p0", reserva), [Is].EqualTo("N"))
+
         ' Everything charged (the stay's extras prefactured) marks it paid on the next search.
         Tabla("update EXTRASRESERVA set ARPREFACTURADA = 3 where ARRESERVA = @p0", reserva)
         Pulsar(gestion.Button1)
@@ -162,11 +169,13 @@ Public Class GestionReservasTests
         Dim gestion = Buscar("FAUSTO QUINCE")
         Dim hoja = Mostrado(Sub() Pulsar(gestion.PictureBox7))
         Assert.That({hoja.Cell(7, 1).Value.ToString(), hoja.Cell(8, 1).Value.ToString(), hoja.Cell(8, 3).Value.ToString().Trim()}, [Is].EqualTo({"ID", CStr(reserva), "FAUSTO QUINCE"}))
+        Assert.That({hoja.Cell(4, 4).GetString(), hoja.Cell(4, 4).Style.Font.Bold}, [Is].EqualTo({"Listado hospedados", True}))
 
         Cabecera(gestion.DataGridViewgrreservas, 0)
         hoja = Mostrado(Sub() Pulsar(gestion.PictureBox1CCLI))
         Assert.That({hoja.Cell(7, 2).Value.ToString(), hoja.Cell(8, 5).Value.ToString(), hoja.Cell(9, 2).Value.ToString(), hoja.Cell(9, 4).Value.ToString()},
                     [Is].EqualTo({"Habit", "Estudio prueba", "1501", "FAUSTO QUINCE HUESPED"}))
+        Assert.That({hoja.Cell(4, 4).GetString(), hoja.Cell(4, 4).Style.Font.Bold}, [Is].EqualTo({"Listado hospedados", True}))
     End Sub
 
     ''' <summary>Runs an export and returns the first sheet of the workbook the Excel stand-in showed.</summary>
