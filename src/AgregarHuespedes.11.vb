@@ -706,16 +706,7 @@ Partial Public Class AgregarHuespedes
                 codigomunicipio = Convert.ToString(setmun.Rows(0)("Codigomunp")).Trim
             Catch ex As Exception
                 MsgBox("Municipio no encontrado " & Nlocalidad, MsgBoxStyle.Critical)
-                Me.Cursor = Cursors.Default
-                hojaDeTrabajo.Close(False)
-                objExcel.Quit()
-                If System.Runtime.InteropServices.Marshal.IsComObject(hojaDeTrabajo) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(hojaDeTrabajo)
-                If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
-                hojaDeTrabajo = Nothing
-                objExcel = Nothing
-                GC.Collect()
-                GC.WaitForPendingFinalizers()
-                conn.Close()
+                CerrarExcel(hojaDeTrabajo, objExcel, conn)
                 Exit Sub
             End Try
 
