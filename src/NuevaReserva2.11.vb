@@ -28,7 +28,7 @@ Partial Public Class NuevaReserva2
                 rrfechafin = Mid(fila.Cells("RESFECHAFIN").Value, 1, 10)
                 rrfechafin2 = Mid(fila.Cells("RESFECHAFIN2").Value, 1, 10)
                 rrPAX = Trim(fila.Cells("RESPAX").Value)
-                rrLosDias = DateDiff("d", nrfechaini, nrfechafin)
+                rrLosDias = DateDiff("d", CDate(rrfechaini), CDate(rrfechafin))
 
                 ' The dialog is modal and opens once per selected row. The shared rr values above
                 ' are overwritten before each opening, so each dialog sees only its own row.
@@ -134,6 +134,7 @@ Partial Public Class NuevaReserva2
         Catch ex As Exception
             MsgBox("Error al buscar el grupo", vbCritical)
             Me.Cursor = Cursors.Default
+            con.Close()
             Exit Sub
         End Try
 
