@@ -89,10 +89,12 @@ Partial Public Class NuevaReserva2
                 Catch ex As Exception
                     MsgBox("No se ha podido ver los nombres de las habitaciones" & vbLf & ex.Message, MsgBoxStyle.Critical, Nothing)
                     Cursor = Cursors.Default
+                    connection.Close()
                     Exit Sub
                 End Try
                 ' The names are read before the delete because, once the rows are gone, the join
                 ' has nothing left to return them from.
+                If datatablechk.Rows.Count = 0 Then Continue For
                 Dim nombrehabitacion As String = Convert.ToString(datatablechk.Rows(0)("CHNOMBRE"))
                 Dim nombrecama As String = Convert.ToString(datatablechk.Rows(0)("TCNOMBRECAMA"))
 
@@ -154,6 +156,7 @@ Partial Public Class NuevaReserva2
                 Catch ex As Exception
                     MsgBox("No se ha podido añadir la traza" & vbLf & ex.Message, MsgBoxStyle.Critical, Nothing)
                     Cursor = Cursors.Default
+                    connection.Close()
                     Exit Sub
                 End Try
             Next

@@ -351,4 +351,22 @@ Public Class NuevaReserva2Tests
         Pulsar(nr.PictureBox2)
         Assert.That(visto, [Is].EqualTo("VerDisponibilidadTipologia"))
     End Sub
+
+    <Test>
+    Public Sub QuitaDeUnaVezLasDosLineasDeUnMismoTipo()
+        Dim nr = Nueva(#5/22/2048#, #5/25/2048#)
+        Dim numero = CInt(nr.Labelnumres2NR.Text)
+        nr.CheckBoxnrMPce.Checked = True
+        Añadir(nr, Doble, 1, "22052048", "23052048", "24052048")
+        ' Weekday and weekend prices make two lines with the same code.
+        nr.DataGridViewreservas.ClearSelection()
+        For Each linea As DataGridViewRow In nr.DataGridViewreservas.Rows
+            linea.Selected = True
+        Next
+        Assert.That(nr.DataGridViewreservas.SelectedRows.Count, [Is].EqualTo(2))
+        Responder(MsgBoxResult.Yes)
+        nr.ToolStripMenuItem2.PerformClick()
+        Assert.That(Lineas(numero), [Is].Empty, Todo())
+        Assert.That(nr.DataGridViewreservas.Rows.Count, [Is].EqualTo(0))
+    End Sub
 End Class
