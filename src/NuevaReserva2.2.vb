@@ -19,9 +19,12 @@ Partial Public Class NuevaReserva2
             ' Reset so the carried-over details are filled in only once.
             VieneDeOtro = 0
         End If
-        Dim sqlConexion20 As New SqlConnection(CadenaConexionPrivaviaH)
+        Using sqlConexion20 As New SqlConnection(CadenaConexionPrivaviaH)
         Dim FechaFinRest As Date
-        sqlConexion20.Open()
+        Try
+            sqlConexion20.Open()
+        Catch ex As Exception
+        End Try
 
         If sqlConexion20.State = ConnectionState.Open Then
 
@@ -96,7 +99,7 @@ Partial Public Class NuevaReserva2
 
         ' The new booking number is found again by the marker text written just above, since the
         ' insert returns no id; the first row returned is the one used.
-        Dim sacanuevonumres = New SqlCommand("SELECT resid FROM RESERVAS where RESOBSERVACION = @observacion ", sqlConexion20)
+        Dim sacanuevonumres = New SqlCommand("SELECT resid FROM RESERVAS where RESOBSERVACION = @observacion ORDER BY resid DESC", sqlConexion20)
         sacanuevonumres.Parameters.AddWithValue("@observacion", "Reservada##sistema " & IDEmpleado)
 
         Dim Adaptador2 As New SqlDataAdapter(sacanuevonumres)
@@ -116,8 +119,8 @@ Partial Public Class NuevaReserva2
         nridreserva = Convert.ToInt32(Tabla2.Rows(0).Item("resid"))
         If VieneDeOtroh = 1 Then
             ' Duplicates every guest of VOReservaAnt into the new booking and changes only
-            ' USRESERVA. If the earlier booking has no guests, nothing is copied, but the trace
-            ' and the success message still follow.
+            ' USRESERVA and USCVC, which is left empty. If the earlier booking has no guests,
+            ' nothing is copied, but the trace and the success message still follow.
             Dim CCopiahuesp As String = "INSERT INTO [SHERCOGESTIONHOTEL].[dbo].[CLIENTES] (
       [USNOMBRE],
       [USAPELLIDO1],
@@ -169,7 +172,7 @@ SELECT
       [USESHUESPED],
       [USTELEFONOMOVIL],
       [USCADUCIDAD],
-      [USCVC],
+      NULL,
       [USTARJETA],
       [USCP],
       [USPAISNACIMIENTO],
@@ -277,6 +280,7 @@ WHERE [USRESERVA] = @reservaanterior"
         End If
         Cursor = Cursors.Default
         sqlConexion20.Close()
+        End Using
     End Sub
 
 End Class

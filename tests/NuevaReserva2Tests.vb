@@ -131,6 +131,18 @@ Public Class NuevaReserva2Tests
     End Sub
 
     <Test>
+    Public Sub OtraPantallaDelMismoEmpleadoTomaOtroNumero()
+        Dim primera = Nueva(#4/3/2048#, #4/5/2048#)
+        Dim numero = CInt(primera.Labelnumres2NR.Text)
+        primera.CheckBoxnrsolo.Checked = True
+        Añadir(primera, Doble, 1, "03042048", "04042048")
+        ' The same employee opens Nueva reserva on another workstation.
+        Dim segunda = Nueva(#4/3/2048#, #4/5/2048#)
+        Assert.That(CInt(segunda.Labelnumres2NR.Text), [Is].Not.EqualTo(numero))
+        Assert.That(Lineas(numero), Has.Length.EqualTo(2), "la primera conserva sus habitaciones")
+    End Sub
+
+    <Test>
     Public Sub AñadeDosTiposDeHabitacionConElPrecioDeCadaNoche()
         Dim nr = Nueva(#3/13/2048#, #3/16/2048#)
         Dim numero = CInt(nr.Labelnumres2NR.Text)
