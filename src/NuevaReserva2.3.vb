@@ -8,7 +8,10 @@ Partial Public Class NuevaReserva2
     ''' </summary>
     Private Sub PictureBoxNRBOTHABITA_Click(sender As Object, e As EventArgs) Handles PictureBoxNRBOTHABITA.Click
         Dim conectBD As New SqlConnection(CadenaConexionPrivaviaH)
-        conectBD.Open()
+        Try
+            conectBD.Open()
+        Catch ex As Exception
+        End Try
         If conectBD.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -22,7 +25,14 @@ Partial Public Class NuevaReserva2
         Dim da As SqlDataAdapter = New SqlDataAdapter(cmd)
         Dim dt As DataTable = New DataTable
         cmd.CommandTimeout = 100
-        da.Fill(dt)
+        Try
+            da.Fill(dt)
+        Catch ex As Exception
+            MsgBox("No se ha podido comprobar el nº de reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
+            conectBD.Close()
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End Try
 
         ' A number that already exists in RESERVAS is reused as is. Otherwise a blank row is
         ' inserted, marked with the employee in RESOBSERVACION.
@@ -39,6 +49,7 @@ Partial Public Class NuevaReserva2
                 da_1.Fill(dt_1)
             Catch ex As Exception
                 MsgBox("No se ha podido reservar el nº de reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
+                conectBD.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -56,6 +67,7 @@ Partial Public Class NuevaReserva2
                 Ada_npreserva.Fill(tabla_npreserva)
             Catch ex As Exception
                 MsgBox("No se ha podido obtener un nuevo nº de reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
+                conectBD.Close()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -191,7 +203,10 @@ Partial Public Class NuevaReserva2
             viscrz = ""
         End If
         Dim conectBD As New SqlConnection(CadenaConexionPrivaviaH)
-        conectBD.Open()
+        Try
+            conectBD.Open()
+        Catch ex As Exception
+        End Try
         If conectBD.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -264,6 +279,7 @@ Partial Public Class NuevaReserva2
             da.Fill(dt)
         Catch ex As Exception
             MsgBox("NO SE HA PODIDO RECUPERAR LAS HABITACIONES DISPONIBLES POR PRECIO", MsgBoxStyle.Critical)
+            conectBD.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
