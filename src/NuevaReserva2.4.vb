@@ -115,7 +115,10 @@ Partial Public Class NuevaReserva2
         End If
 
         Dim cn As New SqlConnection(CadenaConexionPrivaviaH)
-        cn.Open()
+        Try
+            cn.Open()
+        Catch ex As Exception
+        End Try
 
         If cn.State = ConnectionState.Open Then
 
@@ -190,6 +193,7 @@ Partial Public Class NuevaReserva2
         Catch ex As Exception
             MsgBox("NO SE HA PODIDO RECUPERAR LAS HABITACIONES DISPONIBLES POR PRECIO", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly) 'Muestra un mensaje si da error
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
 
@@ -294,6 +298,7 @@ Partial Public Class NuevaReserva2
         Catch ex As Exception
             MsgBox("NO SE HA PODIDO RECUPERAR LAS HABITACIONES DISPONIBLES POR CANTIDAD", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly) 'Muestra un mensaje si da error
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
 
@@ -401,11 +406,11 @@ Partial Public Class NuevaReserva2
             strLetra = Mid$(strA, 1, 1)
             Select Case strLetra
                 Case "X"
-                    strA = Replace(strA, "X", "0")
+                    strA = Replace(strA, "X", "0", 1, 1)
                 Case "Y"
-                    strA = Replace(strA, "Y", "1")
+                    strA = Replace(strA, "Y", "1", 1, 1)
                 Case "Z"
-                    strA = Replace(strA, "Z", "2")
+                    strA = Replace(strA, "Z", "2", 1, 1)
                 Case Else
                     Exit Function
             End Select
@@ -490,8 +495,8 @@ Partial Public Class NuevaReserva2
 
             Else
 
-                ' This maps 1 to A, 2 to B and so on.
-                calculado = Chr(64 + suma)
+                ' This maps 1 to A, 2 to B and so on, and 0 to J.
+                calculado = Mid("JABCDEFGHI", suma + 1, 1)
 
             End If
 
