@@ -10,8 +10,11 @@ Partial Public Class NuevaReserva2
         Dim quieninv As String = ""
         Dim dondeinv As String = ""
 
-        Dim sqlconection3 As New SqlConnection(CadenaConexionPrivaviaH)
-        sqlconection3.Open()
+        Using sqlconection3 As New SqlConnection(CadenaConexionPrivaviaH)
+        Try
+            sqlconection3.Open()
+        Catch ex As Exception
+        End Try
         If sqlconection3.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -25,7 +28,13 @@ Partial Public Class NuevaReserva2
         Dim adaptadornumres As New SqlDataAdapter(comandonumres)
         Dim DTnumres As New DataTable
         comandonumres.CommandTimeout = 100
-        adaptadornumres.Fill(DTnumres)
+        Try
+            adaptadornumres.Fill(DTnumres)
+        Catch ex As Exception
+            MsgBox("No se ha podido comprobar el nº de reserva" & vbLf & ex.Message, MsgBoxStyle.Critical)
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End Try
         If DTnumres.Rows.Count = 0 Then
             Dim Comando21 As New SqlCommand("insert into RESERVAS (RESOBSERVACION) values ('" & "Reservada##sistema " & LasVariables.IDEmpleado & "')", sqlconection3)
             Dim Adaptador21 As New SqlDataAdapter(Comando21)
@@ -400,7 +409,13 @@ Partial Public Class NuevaReserva2
                     Catch ex As Exception
                         MsgBox("No se ha podido obtener los precios del menu" & vbLf & ex.Message, MsgBoxStyle.Critical)
                         Me.Cursor = Cursors.Default
+                        Exit Sub
                     End Try
+                    If DTproductos.Rows.Count = 0 Then
+                        MsgBox("No se ha podido obtener los precios del menu", MsgBoxStyle.Critical)
+                        Me.Cursor = Cursors.Default
+                        Exit Sub
+                    End If
                     Dim cday As Integer
                     cday = Weekday(CDate(Mid(fechaactur, 1, 10)))
                     Dim preciofindes As Decimal
@@ -466,6 +481,7 @@ Partial Public Class NuevaReserva2
             CheckBoxnrPCCe.Checked = False
             CheckBoxnrMPce.Checked = False
             CheckBoxnrsolo.Checked = False
+            CheckBoxMPAlmuerzo.Checked = False
             DateTimePickerNRININR.Value = Date.Now.ToString("dd/MM/yyyy")
             DateTimePickerNRFINNR.Value = Date.Now
             DateTimePickerNRFINNR.Value = DateTimePickerNRFINNR.Value.AddDays(1).ToString("dd/MM/yyyy")
@@ -877,7 +893,7 @@ Partial Public Class NuevaReserva2
                 Else
                     fila1.Cells("UR").Style.BackColor = Color.LightYellow
                 End If
-                If fila1.Cells("IV").Value = "1" Then
+                If fila1.Cells("IV").Value = "0" Then
                     fila1.Cells("IV").Value = DBNull.Value
                 Else
                     fila1.Cells("IV").Style.BackColor = Color.LightYellow
@@ -966,6 +982,7 @@ union all
             sqlconection3.Close()
 
         End If
+        End Using
 
     End Sub
 

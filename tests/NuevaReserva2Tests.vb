@@ -143,6 +143,47 @@ Public Class NuevaReserva2Tests
     End Sub
 
     <Test>
+    Public Sub TrasGuardarConMediaPensionAlmuerzoLaSiguientePideSuRegimen()
+        Dim nr = Nueva(#4/10/2048#, #4/11/2048#)
+        nr.CheckBoxMPAlmuerzo.Checked = True
+        Añadir(nr, Individual, 1, "10042048")
+        nr.TextBoxNRPAX.Text = "1"
+        nr.ComboBoxnrproced.SelectedIndex = 0
+        nr.TextBoxNRNOM.Text = "Marta"
+        nr.TextBoxNR1APE.Text = "Quince"
+        nr.TextBoxNRTELEF.Text = "600150444"
+        nr.TextBoxNREMAIL.Text = "marta@example.com"
+        Responder()
+        Pulsar(nr.PictureBoxGuardaRes)
+        Assert.That(Todo(), Does.Contain("Reserva guardada con exito"))
+
+        Responder()
+        nr.ToolStripMenuItem1.PerformClick()
+        Assert.That(Todo(), Does.Contain("Falta por poner el regimen"))
+    End Sub
+
+    <Test>
+    Public Sub SinPrecioDeLaCenaLoDiceAlGuardar()
+        Tabla("update TPVHOSPEDERIA.dbo.Productos set IDProducto = 99363 where IDProducto = 363")
+        Try
+            Dim nr = Nueva(#4/17/2048#, #4/18/2048#)
+            nr.CheckBoxnrMPce.Checked = True
+            Añadir(nr, Individual, 1, "17042048")
+            nr.TextBoxNRPAX.Text = "1"
+            nr.ComboBoxnrproced.SelectedIndex = 0
+            nr.TextBoxNRNOM.Text = "Nuria"
+            nr.TextBoxNR1APE.Text = "Quince"
+            nr.TextBoxNRTELEF.Text = "600150555"
+            nr.TextBoxNREMAIL.Text = "nuria@example.com"
+            Responder()
+            Pulsar(nr.PictureBoxGuardaRes)
+            Assert.That(Todo(), Does.Contain("No se ha podido obtener los precios del menu"))
+        Finally
+            Tabla("update TPVHOSPEDERIA.dbo.Productos set IDProducto = 363 where IDProducto = 99363")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub AñadeDosTiposDeHabitacionConElPrecioDeCadaNoche()
         Dim nr = Nueva(#3/13/2048#, #3/16/2048#)
         Dim numero = CInt(nr.Labelnumres2NR.Text)
