@@ -132,6 +132,7 @@ Partial Public Class NuevaReserva2
             Try
                 Da2.Fill(Dt2)
             Catch ex As Exception
+                CONN.Close()
                 MsgBox("Error al buscar el grupo", MsgBoxStyle.Critical)
                 Cursor = Cursors.Default
                 Exit Sub
@@ -170,13 +171,17 @@ Partial Public Class NuevaReserva2
         Try
             Da2.Fill(Dt2)
         Catch ex As Exception
-
+            CONN.Close()
             MsgBox("No se ha podido asignar el grupo", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
             Exit Sub
         End Try
 
 
+        If Dt2.Rows.Count = 0 Then
+            CONN.Close()
+            Exit Sub
+        End If
         TextBoxnrgrupobus.Text = Convert.ToString(Dt2.Rows(0).Item("USgrupo"))
         ' Hide the list only after setting the text. Setting it raises TextChanged, which runs the
         ' search again and shows the list whenever the text is longer than 2 characters.
@@ -222,6 +227,7 @@ Partial Public Class NuevaReserva2
         Try
             Da2.Fill(Dt2)
         Catch ex As Exception
+            CONN.Close()
             MsgBox("No se ha podido obtener el NIF con ese nombre y apellido" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
             Exit Sub
@@ -230,6 +236,7 @@ Partial Public Class NuevaReserva2
         ' When no guest matches, the guest fields are cleared and the guest count goes back to
         ' "1".
         If Dt2.Rows.Count = 0 Then
+            CONN.Close()
             MsgBox("No hay ningun cliente con ese nombre y apellido", MsgBoxStyle.Critical)
             Me.TextBoxNRPAX.Text = ""
             Me.TextBoxNRNOM.Text = ""
@@ -285,6 +292,7 @@ Partial Public Class NuevaReserva2
         Try
             Da2.Fill(Dt2)
         Catch ex As Exception
+            CONN.Close()
             MsgBox("No se ha podido obtener el teléfono" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
             Exit Sub
@@ -293,10 +301,12 @@ Partial Public Class NuevaReserva2
         ' A phone number shared by several guests of this booking is rejected rather than picking
         ' one of them.
         If Dt2.Rows.Count > 1 Then
+            CONN.Close()
             MsgBox("Hay mas de un resultado buscando solo por el teléfono, busca por nombre, apellido y teléfono", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
             Exit Sub
         ElseIf Dt2.Rows.Count = 0 Then
+            CONN.Close()
             MsgBox("No hay ningun cliente con ese NIF/CIF", MsgBoxStyle.Critical)
             Me.TextBoxNRPAX.Text = ""
             Me.TextBoxNRNOM.Text = ""
@@ -529,6 +539,7 @@ Partial Public Class NuevaReserva2
             Try
                 Da2.Fill(Dt2)
             Catch ex As Exception
+                CONN.Close()
                 MsgBox("Error al buscar el grupo", MsgBoxStyle.Critical)
                 Cursor = Cursors.Default
                 Exit Sub
@@ -553,16 +564,16 @@ Partial Public Class NuevaReserva2
         Dim esValido As Boolean = False
 
         ' Verificar el prefijo y longitud para determinar la marca
-        If numero Like "4###########" Or numero Like "4###############" Then
+        If numero Like "4############" Or numero Like "4###############" Then
             marca = "Visa"
             esValido = VerificarLuhn(numero)
-        ElseIf numero Like "5[1-5]############" Then
+        ElseIf numero Like "5[1-5]##############" Then
             marca = "MasterCard"
             esValido = VerificarLuhn(numero)
-        ElseIf numero Like "3[47]###########" Then
+        ElseIf numero Like "3[47]#############" Then
             marca = "American Express"
             esValido = VerificarLuhn(numero)
-        ElseIf numero Like "6[45]############" Or numero Like "6011###########" Then
+        ElseIf numero Like "6[45]##############" Or numero Like "6011############" Then
             marca = "Discover"
             esValido = VerificarLuhn(numero)
         End If
