@@ -46,6 +46,12 @@ Partial Public Class NuevaReserva2
                 MES = Mid(MES_AÑO_CADUCIDAD, 1, 2)
                 AÑO_CADUCIDAD = Mid(MES_AÑO_CADUCIDAD, 3, 2)
 
+                If MES < 1 Or MES > 12 Then
+                    MsgBox("Fecha caducidad de la tarjeta no valida")
+                    MaskedTextBox1.Text = ""
+                    Exit Sub
+                End If
+
                 ' Both sides are two-character strings, so text order matches numeric order (e.g.
                 ' "24" < "25").
                 If AÑO_CADUCIDAD < Mid(Year(Now), 3, 2) Then

@@ -406,6 +406,17 @@ Public Class NuevaReserva2Tests
     End Sub
 
     <Test>
+    Public Sub LaCaducidadConUnMesQueNoExisteNoSeAcepta()
+        Dim nr = Nueva(#3/6/2048#, #3/7/2048#)
+        nr.MaskedTextBox2.Text = "4111 1111 1111 1111"
+        nr.MaskedTextBox1.Text = "13/99"
+        Responder()
+        Pulsar(nr.Button2)
+        Assert.That(Todo(), Does.Contain("Fecha caducidad de la tarjeta no valida"))
+        Assert.That(nr.PictureBoxtok.Visible, [Is].False)
+    End Sub
+
+    <Test>
     Public Sub QuitaDeUnaVezLasDosLineasDeUnMismoTipo()
         Dim nr = Nueva(#5/22/2048#, #5/25/2048#)
         Dim numero = CInt(nr.Labelnumres2NR.Text)
