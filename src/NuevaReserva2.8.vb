@@ -164,12 +164,22 @@ Partial Public Class NuevaReserva2
             ' Cot, extra bed and reduced use are 0 when their box is unticked. Otherwise the combo
             ' text is converted to Integer.
             If CheckBoxcuna.Checked = True Then
-                tipcu = ComboBoxcuna.Text
+                Try
+                    tipcu = ComboBoxcuna.Text
+                Catch
+                    MsgBox("Valor no valido. Operación cancelada")
+                    Exit Sub
+                End Try
             End If
             Dim sup As Integer
             sup = 0
             If CheckBoxconsup.Checked = True Then
-                sup = ComboBoxsup.Text
+                Try
+                    sup = ComboBoxsup.Text
+                Catch
+                    MsgBox("Valor no valido. Operación cancelada")
+                    Exit Sub
+                End Try
             End If
             Dim sill As String
             sill = "N"
@@ -179,11 +189,17 @@ Partial Public Class NuevaReserva2
             Dim usored As Integer
             usored = 0
             If CheckBoxusored.Checked = True Then
-                usored = ComboBoxUSORED.Text
+                Try
+                    usored = ComboBoxUSORED.Text
+                Catch
+                    MsgBox("Valor no valido. Operación cancelada")
+                    Exit Sub
+                End Try
             End If
 
             ' This one connection serves every command below.
             Dim cdb4 As New SqlClient.SqlConnection(CadenaConexionPrivaviaH)
+            Try
             cdb4.Open()
 
             If cdb4.State = ConnectionState.Open Then
@@ -281,6 +297,7 @@ Partial Public Class NuevaReserva2
                                 valorinvit = "1"
                             End If
                         End If
+                        If CDbl(valor) = 0 And personal <> "" And CheckBoxinvitacion.Checked = True Then valorinvit = "1" Else valorinvit = "0"
                         nomtipavi = DataGridViewNRdisp.Rows.Item(Selecteditem).Cells.Item(1).Value
                         codigo = DataGridViewNRdisp.Rows.Item(Selecteditem).Cells.Item(0).Value
                         Dim col3ab4 As String
@@ -945,8 +962,10 @@ union all
             Next
 
 
-            ' The connection is closed only here, at the end of the full path.
-            cdb4.Close()
+            Finally
+                ' The connection is closed here on every path once it has been opened.
+                cdb4.Close()
+            End Try
 
         End If
     End Sub
