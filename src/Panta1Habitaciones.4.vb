@@ -12,7 +12,7 @@ Partial Public Class Panta1Habitaciones
         'recorrer todos los controles del formulario
         For Each cntrl As Control In Me.Controls
             'recorrer todos los controles de cada control
-            For Each btn As Button In cntrl.Controls
+            For Each btn As Control In cntrl.Controls
                 If TypeOf btn Is Button Then
 
                     Dim botonhabita As String
@@ -29,7 +29,7 @@ Partial Public Class Panta1Habitaciones
         'recorrer todos los controles del formulario
         For Each cntrl As Control In Me.Controls
             'recorrer todos los controles de cada control
-            For Each btn As Button In cntrl.Controls
+            For Each btn As Control In cntrl.Controls
                 If TypeOf btn Is Button Then
 
                     Dim botonhabita As String
@@ -46,7 +46,7 @@ Partial Public Class Panta1Habitaciones
         'recorrer todos los controles del formulario
         For Each cntrl As Control In Me.Controls
             'recorrer todos los controles de cada control
-            For Each btn As Button In cntrl.Controls
+            For Each btn As Control In cntrl.Controls
                 If TypeOf btn Is Button Then
 
                     Dim botonhabita As String
@@ -63,7 +63,7 @@ Partial Public Class Panta1Habitaciones
         'recorrer todos los controles del formulario
         For Each cntrl As Control In Me.Controls
             'recorrer todos los controles de cada control
-            For Each btn As Button In cntrl.Controls
+            For Each btn As Control In cntrl.Controls
                 If TypeOf btn Is Button Then
 
                     Dim botonhabita As String
@@ -244,13 +244,14 @@ Partial Public Class Panta1Habitaciones
     End Sub
     ''' <summary>
     ''' This runs both for the panel's own Click, declared by Handles, and for each button attached
-    ''' in the load routine. The sender is whichever control raised the event, so the value stored
-    ''' is that control's Text.
+    ''' in the load routine. A click on the panel itself is ignored; for a button, the value stored
+    ''' is that button's Text.
     ''' </summary>
     Private Sub botonHabitacionPanel1arriba1_Click(sender As Object, e As EventArgs) Handles Panel1arriba1.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         ' sender is typed Object, so .text is resolved at run time by late binding. This needs
-        ' Option Strict Off; the member name is matched without regard to case. Any control with a
-        ' Text property works here. For a button whose Text is "117", VerHabitaNum becomes "117".
+        ' Option Strict Off; the member name is matched without regard to case. Only a button
+        ' reaches this line. For a button whose Text is "117", VerHabitaNum becomes "117".
         LasVariables.VerHabitaNum = sender.text
         ' The number must be stored before the dialog opens, because the detail window reads it
         ' from the shared LasVariables rather than receiving it as an argument. ShowDialog is
@@ -264,42 +265,49 @@ Partial Public Class Panta1Habitaciones
     ''' modally.
     ''' </summary>
     Private Sub botonHabitacionPanel1arriba2_Click(sender As Object, e As EventArgs) Handles Panel1arriba2.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
 
     Private Sub botonHabitacionPanel1dchlat_Click(sender As Object, e As EventArgs) Handles Panel1dchlat.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
 
     ''' <summary>
-    ''' Serves the even-numbered lower group, 102 to 108, and clicks on its panel.
+    ''' Serves the even-numbered lower group, 102 to 108, and ignores clicks on its panel.
     ''' </summary>
     Private Sub botonHabitacionPanel1iqzabaj_Click(sender As Object, e As EventArgs) Handles Panel1iqzabaj.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
 
     ''' <summary>
-    ''' Serves the odd-numbered lower group, 101 to 107, and clicks on its panel.
+    ''' Serves the odd-numbered lower group, 101 to 107, and ignores clicks on its panel.
     ''' </summary>
     Private Sub botonHabitacionPanel1iqzabaj2_Click(sender As Object, e As EventArgs) Handles Panel1iqzabaj2.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
 
     Private Sub botonHabitacionPanel1dchabaj2_Click(sender As Object, e As EventArgs) Handles Panel1dchabaj2.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
 
     Private Sub botonHabitacionPanel1dchabaj_Click(sender As Object, e As EventArgs) Handles Panel1dchabaj.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
 
     Private Sub botonHabitacionPanel1izqlat_Click(sender As Object, e As EventArgs) Handles Panel1izqlat.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
@@ -308,6 +316,7 @@ Partial Public Class Panta1Habitaciones
     ''' This handler has one button, 206, plus its panel.
     ''' </summary>
     Private Sub botonHabitacionPanel2abajoextraiqz_Click(sender As Object, e As EventArgs) Handles Panel2abajoextraiqz.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
@@ -316,36 +325,43 @@ Partial Public Class Panta1Habitaciones
     ''' This handler has one button, 255, plus its panel.
     ''' </summary>
     Private Sub botonHabitacionPanel2abajoextradch_Click(sender As Object, e As EventArgs) Handles Panel2abajoextradch.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
 
     Private Sub botonHabitacionPanel2arriba1_Click(sender As Object, e As EventArgs) Handles Panel2arriba1.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
 
     Private Sub botonHabitacionPanel2arriba2_Click(sender As Object, e As EventArgs) Handles Panel2arriba2.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
 
     Private Sub botonHabitacionPanel2dchlat_Click(sender As Object, e As EventArgs) Handles Panel2dchlat.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
 
     Private Sub botonHabitacionPanel2iqzabaj_Click(sender As Object, e As EventArgs) Handles Panel2iqzabaj.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
 
     Private Sub botonHabitacionPanel2dchabaj_Click(sender As Object, e As EventArgs) Handles Panel2dchabaj.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
 
     Private Sub botonHabitacionPanel2izqlat_Click(sender As Object, e As EventArgs) Handles Panel2izqlat.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
@@ -354,6 +370,7 @@ Partial Public Class Panta1Habitaciones
     ''' detail window receives depends on how that text is written.
     ''' </summary>
     Private Sub botonHabitacionPanel2barco1_Click(sender As Object, e As EventArgs) Handles Panelbarco1.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
@@ -361,6 +378,7 @@ Partial Public Class Panta1Habitaciones
     ''' Berth buttons B6 to B10 and their panel.
     ''' </summary>
     Private Sub botonHabitacionPanel2barco2_Click(sender As Object, e As EventArgs) Handles Panelbarco2.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
@@ -368,6 +386,7 @@ Partial Public Class Panta1Habitaciones
     ''' Berth buttons B11 to B15 and their panel.
     ''' </summary>
     Private Sub botonHabitacionPanel2barco3_Click(sender As Object, e As EventArgs) Handles Panelbarco3.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub
@@ -375,6 +394,7 @@ Partial Public Class Panta1Habitaciones
     ''' Berth buttons B16 to B20 and their panel.
     ''' </summary>
     Private Sub botonHabitacionPanel2barco4_Click(sender As Object, e As EventArgs) Handles Panelbarco4.Click
+        If Not TypeOf sender Is Button Then Exit Sub
         LasVariables.VerHabitaNum = sender.text
         VerHabitacion.ShowDialog()
     End Sub

@@ -77,6 +77,20 @@ Public Class Panta1HabitacionesTests
             Boton(plano, "Buttonh141").PerformClick()
             Assert.That(Todo(), [Is].Empty)
             Assert.That(vistas, [Is].EqualTo({"Prueba 143|Sucia", "Prueba 141|Limpia"}))
+
+            ' A click on a panel's empty space opens no room.
+            For Each panel In {"Panel1arriba1", "Panel1iqzabaj"}
+                ' A detail window for no room would first say it has none.
+                Responder(MsgBoxResult.Ok, New Action(Of Form)(Sub(f)
+                                                                   vistas.Add(f.Name)
+                                                                   f.Close()
+                                                               End Sub))
+                Pulsar(plano.Controls.Find(panel, True).Single())
+                ' Its MouseClick scan of the form's containers goes on without error.
+                GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(plano.Controls.Find(panel, True).Single(), {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                Assert.That(Todo(), [Is].Empty, panel)
+            Next
+            Assert.That(vistas.Count, [Is].EqualTo(2))
         Finally
             plano.Dispose()
         End Try
