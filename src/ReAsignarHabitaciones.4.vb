@@ -9,7 +9,10 @@ Partial Public Class ReAsignarHabitaciones
     Private Sub ReAsignarHabitaciones_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A single connection serves every query in this load, in the order shown.
         Dim conrrh As New SqlClient.SqlConnection(CadenaConexionPrivaviaH)
-        conrrh.Open()
+        Try
+            conrrh.Open()
+        Catch ex As Exception
+        End Try
         If conrrh.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -26,6 +29,7 @@ Partial Public Class ReAsignarHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            conrrh.Close()
             Return
         End Try
         ' The data source is cleared before Items.Clear because a bound ComboBox does not let its
@@ -51,6 +55,7 @@ Partial Public Class ReAsignarHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de Cama", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            conrrh.Close()
             Return
         End Try
         ComboBoxHTCres.DataSource = Nothing
@@ -72,6 +77,7 @@ Partial Public Class ReAsignarHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            conrrh.Close()
             Return
         End Try
         ComboBoxresancho.DataSource = Nothing
@@ -480,6 +486,7 @@ Partial Public Class ReAsignarHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones disponibles" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            conrrh.Close()
             Return
         End Try
         cuantashabitaciones = dt.Rows.Count ' para saber el tamaño del array
@@ -1012,6 +1019,7 @@ Partial Public Class ReAsignarHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones disponibles" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            conrrh.Close()
             Return
         End Try
         DataGridViewrhhabitas.DataSource = dtr
@@ -1289,6 +1297,7 @@ Partial Public Class ReAsignarHabitaciones
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones ocupadas" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            conrrh.Close()
             Return
         End Try
         ' This runs after this booking's own rooms are marked, so disabling a check box here also
