@@ -10,11 +10,24 @@ Partial Public Class ReAsignarHabitaciones
             Exit Sub
         End If
 
+        For Each filav As DataGridViewRow In DataGridViewrhhabitas.Rows
+            Dim valorv As Decimal
+            If Not filav.IsNewRow AndAlso (Not Decimal.TryParse(Convert.ToString(filav.Cells("dresprecio").Value).Trim, valorv) _
+                OrElse Not Decimal.TryParse(Convert.ToString(filav.Cells("DRESSUPCAMBHAB").Value).Trim, valorv) _
+                OrElse Not Decimal.TryParse(Convert.ToString(filav.Cells("drespaxreal").Value).Trim, valorv)) Then
+                MsgBox("Falta el precio, el suplemento o los pax de la habitación " & Convert.ToString(filav.Cells("DRESHABITACION").Value).Trim, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
+        Next
+
         ' Every command below shares this one connection, and none runs in a transaction. Each
         ' statement commits on its own, so any Exit Sub below leaves what was already written in
         ' place. That includes rooms renamed, deleted or added earlier in the same run.
-        Dim cone As New SqlClient.SqlConnection(CadenaConexionPrivaviaH)
-        cone.Open()
+        Using cone As New SqlClient.SqlConnection(CadenaConexionPrivaviaH)
+        Try
+            cone.Open()
+        Catch ex As Exception
+        End Try
         If cone.State = ConnectionState.Open Then
 
         Else
@@ -46,9 +59,8 @@ Partial Public Class ReAsignarHabitaciones
                 If Convert.ToString(ds9999999.Rows(z).Item("DRESHABITACION")).Trim = Trim(fila.Cells("DRESHABITACION").Value) Then
                     Dim hhab As String = Trim(fila.Cells("DRESHABITACION").Value)
 
-                    ' An empty or non-numeric price, DRESSUPCAMBHAB or pax cell makes the Decimal
-                    ' conversion throw. Unlike the DRESINVITADO and DRESQUIENINVITA reads below,
-                    ' these conversions sit outside any Try.
+                    ' The check at the top has refused an empty or non-numeric price,
+                    ' DRESSUPCAMBHAB or pax cell, so these Decimal conversions do not throw.
                     Dim prec As Decimal = Trim(fila.Cells("dresprecio").Value)
                     Dim descu As String = Trim(fila.Cells("DRESDESCUENTO").Value)
                     Dim idre As String = Trim(fila.Cells("DRESIDRESERVA").Value)
@@ -306,9 +318,12 @@ Aqui:
 
                         Dim habitacionantiguai1 As String = Convert.ToString(ds9999999.Rows(z).Item("DRESHABITACION")).Trim
                         ' The detail row keeps its prices and dates but takes the target room
-                        ' number and its grid pax. DRESLLAVEENTREGADA is set back to 'N'.
+                        ' number and its grid pax, unless the target already has a row in this
+                        ' booking; then the old row is removed. DRESLLAVEENTREGADA is set back to 'N'.
                         Dim CONEXION888888887 As New SqlClient.SqlCommand("update  DETALLERESERVAS set DRESHABITACION = @nueva , DRESPAXREAL = @paxreal,DRESLLAVEENTREGADA ='N'
                              where DRESHABITACION = @habitacion and dresIDRESERVA = @idreserva
+                             and not exists (select 1 from DETALLERESERVAS where DRESHABITACION = @nueva and dresIDRESERVA = @idreserva);
+                             delete from DETALLERESERVAS where DRESHABITACION = @habitacion and dresIDRESERVA = @idreserva
                             ", cone)
                         Dim ADAPTADOR888888887 As New SqlClient.SqlDataAdapter(CONEXION888888887)
                         Dim ds888888887 As New DataTable
@@ -514,7 +529,8 @@ Aqui:
                 Dim CONEXION22 = New SqlClient.SqlCommand("select DRESHABITACION, DRESFECHAINI, DRESFECHAFIN from DETALLERESERVAS 
                 inner join RESERVAS on RESID = DRESIDRESERVA
                 where DRESHABITACION = @habitacion and ((@fechaini between  DRESFECHAINI and DRESFECHAFIN2) 
-                OR (@fechafin2 between  DRESFECHAINI and DRESFECHAFIN2))", cone)
+                OR (@fechafin2 between  DRESFECHAINI and DRESFECHAFIN2)
+                OR (DRESFECHAINI between @fechaini and @fechafin2))", cone)
                 Dim ADAPTADOR22 = New SqlClient.SqlDataAdapter(CONEXION22)
                 Dim ds22 = New DataTable
                 CONEXION22.CommandTimeout = 100
@@ -859,6 +875,7 @@ Aqui:
         cone.Close()
         MyBase.Dispose()
         Me.Close()
+        End Using
 
     End Sub
 

@@ -16,20 +16,8 @@ Public Class ReAsignarHabitacionesTests
         Dim otra = NuevaEstancia("Vera Ocupa", #6/5/2049#, #6/7/2049#, 3, {3, 4, 3, 75})
         Tabla("update DETALLERESERVAS set DRESHABITACION = '256' where DRESIDRESERVA = @p0", otra)
         Dim id = NuevaEstancia("Ursula Web", #6/5/2049#, #6/7/2049#, 8)
-        Nivelacceso = "10"
-        UsuarioActivo = "1"
-        IDEmpleado = "1"
-        Dim principal = Global.SelbeVel.My.MyProject.Forms.Principal
-        principal.Show()
-        Responder()
-        principal.GestionReservas2ToolStripMenuItem.PerformClick()
-        Dim gestion = principal.PanelContenedor.Controls.OfType(Of GestionReservas2)().Single()
         ' Vera's lines are as Nueva reserva writes them (no discount, heater or supplements): the plan opens on her room and saves it.
-        gestion.TextBoxNomBus.Text = "Vera Ocupa"
-        Pulsar(gestion.PictureBoxgract)
-        gestion.DataGridViewgrreservas.Rows(0).Selected = True
-        Pulsar(gestion.PictureBoxgrreasig)
-        Dim plano = principal.PanelContenedor.Controls.OfType(Of ReAsignarHabitaciones)().Single()
+        Dim plano = AbrePlano("Vera Ocupa")
         Assert.That(plano.CheckBoxh256.Checked, [Is].True, Todo())
         Assert.That(plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CStr(f.Cells("DRESHABITACION").Value)), [Is].EqualTo({"256", "256"}))
         ' Unticking her room takes out both its nights and leaves the room ticked after them.
@@ -44,11 +32,7 @@ Public Class ReAsignarHabitacionesTests
         Pulsar(plano.PictureBox2)
         Assert.That(Todo(), Does.StartWith("Manda otra vez el correo para el check-in"))
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '256' and DRESDESCUENTO = 0", otra), [Is].EqualTo(2))
-        gestion.TextBoxNomBus.Text = "Ursula Web"
-        Pulsar(gestion.PictureBoxgract)
-        gestion.DataGridViewgrreservas.Rows(0).Selected = True
-        Pulsar(gestion.PictureBoxgrreasig)
-        plano = principal.PanelContenedor.Controls.OfType(Of ReAsignarHabitaciones)().Single()
+        plano = AbrePlano("Ursula Web")
         Assert.That(plano.Labelresid.Text, [Is].EqualTo(CStr(id)), Todo())
         ' The Triple is another reservation's those nights.
         Assert.That(plano.CheckBoxh256.Enabled, [Is].False)
@@ -66,5 +50,66 @@ Public Class ReAsignarHabitacionesTests
         Assert.That(codigos.Select(Function(r) Convert.ToString(r(0))), [Is].EqualTo({"", "156", "157"}))
         Assert.That(CStr(codigos(0)(1)), Does.StartWith("ELOAG"))
         Assert.That(codigos.Select(Function(r) CStr(r(1))).Distinct().Count(), [Is].EqualTo(3))
+    End Sub
+
+    ''' <summary>Gestión de reservas › the holder's reservation › Reasignar habitaciones, as the user opens it.</summary>
+    Private Function AbrePlano(nombre As String) As ReAsignarHabitaciones
+        Nivelacceso = "10"
+        UsuarioActivo = "1"
+        IDEmpleado = "1"
+        Dim principal = Global.SelbeVel.My.MyProject.Forms.Principal
+        principal.Show()
+        Responder()
+        principal.GestionReservas2ToolStripMenuItem.PerformClick()
+        Dim gestion = principal.PanelContenedor.Controls.OfType(Of GestionReservas2)().Single()
+        gestion.TextBoxNomBus.Text = nombre
+        Pulsar(gestion.PictureBoxgract)
+        gestion.DataGridViewgrreservas.Rows(0).Selected = True
+        Pulsar(gestion.PictureBoxgrreasig)
+        Return principal.PanelContenedor.Controls.OfType(Of ReAsignarHabitaciones)().Single()
+    End Function
+
+    <Test>
+    Public Sub PasaLosHuespedesAOtraHabitacionDeLaReservaSinDuplicarla()
+        CreaHabitaciones(#7/12/2057#, 2)
+        Dim id = NuevaEstancia("Mara Mueve", #7/12/2057#, #7/14/2057#, 4, {4, 5, 4, 90}, {4, 5, 4, 90})
+        Tabla("update DETALLERESERVAS set DRESHABITACION = '156' where DRESIDRESERVA = @p0 and DRES2SUBRES = 0", id)
+        Tabla("update DETALLERESERVAS set DRESHABITACION = '157' where DRESIDRESERVA = @p0 and DRES2SUBRES = 1", id)
+        Dim cliente = Huesped(id, "156", "Lola Mueve", "11111111H")
+        Dim plano = AbrePlano("Mara Mueve")
+        ' 156 is unticked and its guest goes to 157, which the reservation already holds: 157 keeps its own two nights.
+        Pulsar(plano.CheckBoxh156)
+        Responder(MsgBoxResult.Yes, "157")
+        Pulsar(plano.PictureBox2)
+        Assert.That(Todo(), Does.Contain("¿Quieres pasarlos a otra habitación?").And.Contain("Manda otra vez el correo"))
+        Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '157'", id), [Is].EqualTo(2))
+        Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '156'", id), [Is].EqualTo(0))
+        Assert.That(Valor("select DONUMHABIACION from DETALLEOCUPACION where DOIDCLIENTE = @p0", cliente), [Is].EqualTo("157"))
+    End Sub
+
+    <Test>
+    Public Sub NoAñadeUnaHabitacionReservadaDentroDeLaEstancia()
+        CreaHabitaciones(#7/20/2057#, 5)
+        Dim id = NuevaEstancia("Nico Solapa", #7/20/2057#, #7/23/2057#, 2, {4, 5, 4, 90})
+        Tabla("update DETALLERESERVAS set DRESHABITACION = '156' where DRESIDRESERVA = @p0", id)
+        Dim plano = AbrePlano("Nico Solapa")
+        ' A night's price cleared in the grid: nothing is saved until it is put back.
+        plano.DataGridViewrhhabitas.Rows(0).Cells("DRESPRECIO").Value = DBNull.Value
+        Responder()
+        Pulsar(plano.PictureBox2)
+        Assert.That(Todo(), [Is].EqualTo("Falta el precio, el suplemento o los pax de la habitación 156"))
+        plano.DataGridViewrhhabitas.Rows(0).Cells("DRESPRECIO").Value = 90
+        ' While the plan is open another desk books 157 for a night inside this stay, and 256 from the day this one leaves.
+        Dim dentro = NuevaEstancia("Olga Dentro", #7/21/2057#, #7/22/2057#, 2, {4, 5, 4, 90})
+        Tabla("update DETALLERESERVAS set DRESHABITACION = '157' where DRESIDRESERVA = @p0", dentro)
+        Dim despues = NuevaEstancia("Pablo Despues", #7/23/2057#, #7/25/2057#, 3, {3, 4, 3, 75})
+        Tabla("update DETALLERESERVAS set DRESHABITACION = '256' where DRESIDRESERVA = @p0", despues)
+        Pulsar(plano.CheckBoxh256)
+        Pulsar(plano.CheckBoxh157)
+        Responder()
+        Pulsar(plano.PictureBox2)
+        Assert.That(Todo(), Does.StartWith("La Habitación '157' ya esta reservada"))
+        Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '157'", id), [Is].EqualTo(0))
+        Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '256'", id), [Is].EqualTo(1))
     End Sub
 End Class
