@@ -246,7 +246,10 @@ Partial Public Class ReAsignarHabitaciones
         End If
 
         Dim con As New SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-        con.Open()
+        Try
+            con.Open()
+        Catch ex As Exception
+        End Try
         If con.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", 16)
@@ -274,6 +277,7 @@ Partial Public Class ReAsignarHabitaciones
             ' The cursor is reset here so that a failed query does not leave the form showing a
             ' busy cursor.
             Cursor = Cursors.Default
+            con.Close()
             Exit Sub
         End Try
 
