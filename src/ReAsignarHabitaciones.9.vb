@@ -64,6 +64,28 @@ Partial Public Class ReAsignarHabitaciones
 
         End If
 
+        If TextBoxresPrecio2.Text.Trim <> "0" And TextBoxresPrecio2.Text.Trim <> "" And Not IsNumeric(TextBoxresPrecio2.Text.Trim) Then
+            MsgBox("Precio no valido", vbCritical)
+            Return
+        End If
+
+        If CheckBoxsupletoria.Checked Then
+            For Each row As DataGridViewRow In DataGridViewrhhabitas.SelectedRows
+                Dim habicomprobar = (row.Cells("DRESHABITACION").Value)
+                Dim camasupcomprobar As String = "N"
+                For j = 0 To cuantashabitaciones - 1
+                    If habicomprobar = miArrayHabitaciones(j, 1) Then
+                        camasupcomprobar = miArrayHabitaciones(j, 23)
+                        Exit For
+                    End If
+                Next
+                If camasupcomprobar = "N" Then
+                    MsgBox("En la habitación " & habicomprobar & " no cabe una cama supletoria", vbCritical)
+                    Return
+                End If
+            Next
+        End If
+
         For Each row As DataGridViewRow In DataGridViewrhhabitas.SelectedRows
             Dim preciochabi As Decimal = 0
             Dim tipohabita As Integer = 0
@@ -130,9 +152,9 @@ Partial Public Class ReAsignarHabitaciones
             End If
             Dim camasup As Decimal = 0
             If CheckBoxsupletoria.Checked Then
-                ' This is a text comparison, so it accepts any text that sorts from "0" up to, but
-                ' not including, "3", judged character by character.
-                If TextBoxahsupcant.Text.Trim >= "0" And TextBoxahsupcant.Text.Trim < "3" Then
+                Dim cantsup As Integer
+                ' Accepts a whole number from 0 up to, but not including, 3.
+                If Integer.TryParse(TextBoxahsupcant.Text.Trim, cantsup) AndAlso cantsup >= 0 AndAlso cantsup < 3 Then
                     row.Cells("DRESSUPLETORIA").Value = TextBoxahsupcant.Text.Trim
                     camasup = CDec(TextBoxprecamsup.Text.Trim)
                     preciochabi = preciochabi + camasup
@@ -159,8 +181,10 @@ Partial Public Class ReAsignarHabitaciones
 
                 End If
             Else
-                If row.Cells("DRESDESCUENTO").Value <> "0" Then
-                    rhdto = row.Cells("DRESDESCUENTO").Value
+                ' The grid price already has the stored discount (a whole percent) taken off at
+                ' load, so it is taken off again only from a newly typed price.
+                If row.Cells("DRESDESCUENTO").Value <> "0" And TextBoxresPrecio2.Text.Trim <> "0" And TextBoxresPrecio2.Text.Trim <> "" Then
+                    rhdto = row.Cells("DRESDESCUENTO").Value / 100
                     coste2 = rhdto * preciochabi
                 End If
             End If
@@ -178,10 +202,13 @@ Partial Public Class ReAsignarHabitaciones
 
             If CheckBoxUsoRed.Checked = True Then
 1:              If i = 0 Then
-                    paxNOINV = InputBox("¿Cuantas personas van a esta habitación?")
-                    ' Accepts 1 to 4 guests, or any count below the room's type value from the
-                    ' array.
-                    If (paxNOINV > 0 And paxNOINV < 5) Or paxNOINV < tipohabita Then
+                    Dim respuestapax As String = InputBox("¿Cuantas personas van a esta habitación?")
+                    ' Cancel gives an empty answer and leaves, like the other refusals below.
+                    If respuestapax = "" Then Exit Sub
+                    Integer.TryParse(respuestapax, paxNOINV)
+                    ' Accepts 1 to 4 guests, or any positive count below the room's type value
+                    ' from the array.
+                    If paxNOINV > 0 And (paxNOINV < 5 Or paxNOINV < tipohabita) Then
 
                         row.Cells("drespaxreal").Value = paxNOINV
 
@@ -200,9 +227,10 @@ Partial Public Class ReAsignarHabitaciones
 
             End If
             If CheckBoxCuna.Checked = True Then
-                ' Same textual range check as the extra bed, here from "0" up to, but not
-                ' including, "4".
-                If TextBoxahcuna.Text.Trim >= "0" And TextBoxahcuna.Text.Trim < "4" Then
+                ' Same whole-number range check as the extra bed, here from 0 up to, but not
+                ' including, 4.
+                Dim cantcuna As Integer
+                If Integer.TryParse(TextBoxahcuna.Text.Trim, cantcuna) AndAlso cantcuna >= 0 AndAlso cantcuna < 4 Then
                     row.Cells("DRESCUNA").Value = TextBoxahcuna.Text.Trim
 
                     miotrotexto = miotrotexto & "Cuna a la habitacón  " & habibelegi & Chr(10) & ""
@@ -223,7 +251,10 @@ Partial Public Class ReAsignarHabitaciones
         DataGridViewrhhabitas.Refresh()
 
         Dim conexionHabitacion As New SqlConnection(CadenaConexionPrivaviaH)
-        conexionHabitacion.Open()
+        Try
+            conexionHabitacion.Open()
+        Catch ex As Exception
+        End Try
         If conexionHabitacion.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", vbCritical)
@@ -250,6 +281,7 @@ Partial Public Class ReAsignarHabitaciones
             da5traza.Fill(dt5)
         Catch ex As Exception
             MsgBox("No se ha podido añadir la traza" & vbLf & ex.Message, vbCritical)
+            conexionHabitacion.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try

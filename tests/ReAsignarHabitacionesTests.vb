@@ -69,6 +69,10 @@ Public Class ReAsignarHabitacionesTests
         Return principal.PanelContenedor.Controls.OfType(Of ReAsignarHabitaciones)().Single()
     End Function
 
+    Private Function Columna(plano As ReAsignarHabitaciones, nombre As String) As List(Of String)
+        Return plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) Leido(f.Cells(nombre).Value)).ToList()
+    End Function
+
     <Test>
     Public Sub PasaLosHuespedesAOtraHabitacionDeLaReservaSinDuplicarla()
         CreaHabitaciones(#7/12/2057#, 2)
@@ -111,5 +115,57 @@ Public Class ReAsignarHabitacionesTests
         Assert.That(Todo(), Does.StartWith("La Habitación '157' ya esta reservada"))
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '157'", id), [Is].EqualTo(0))
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '256'", id), [Is].EqualTo(1))
+    End Sub
+
+    <Test>
+    Public Sub ModificaLasHabitacionesSinQuitarDosVecesElDescuento()
+        CreaHabitaciones(#8/3/2057#, 2)
+        Dim id = NuevaEstancia("Rita Rebaja", #8/3/2057#, #8/5/2057#, 8, {4, 5, 4, 100}, {4, 5, 4, 100})
+        Tabla("update DETALLERESERVAS set DRESHABITACION = '156', DRESDESCUENTO = 10 where DRESIDRESERVA = @p0 and DRES2SUBRES = 0", id)
+        Tabla("update DETALLERESERVAS set DRESHABITACION = '157', DRESDESCUENTO = 10 where DRESIDRESERVA = @p0 and DRES2SUBRES = 1", id)
+        ' 157 takes an extra bed, 156 does not.
+        Tabla("update HABITACIONES set HASISUPLETORIA = 'S' where HANUMEROHAB = '157'")
+        Dim plano = AbrePlano("Rita Rebaja")
+        Tabla("update HABITACIONES set HASISUPLETORIA = 'N' where HANUMEROHAB = '157'")
+        Assert.That(Columna(plano, "DRESPRECIO"), [Is].EqualTo({"90", "90", "90", "90"}), Todo())
+        For Each fila As DataGridViewRow In plano.DataGridViewrhhabitas.Rows
+            fila.Selected = True
+        Next
+        ' A heater: the price keeps the stored 10 % taken off once.
+        plano.CheckBoxreCalef.Checked = True
+        Responder()
+        Pulsar(plano.PictureBoxrhmodfa)
+        Assert.That(Todo(), [Is].EqualTo("Modificado con éxito"))
+        Assert.That(Columna(plano, "DRESPRECIO"), [Is].EqualTo({"90", "90", "90", "90"}))
+        ' A new price of 100 a night takes the stored 10 % off.
+        plano.TextBoxresPrecio2.Text = "100"
+        Pulsar(plano.PictureBoxrhmodfa)
+        Assert.That(Columna(plano, "DRESPRECIO"), [Is].EqualTo({"90", "90", "90", "90"}))
+        ' Refused, changing no room: a price that is not a number, an extra bed that 156 has no room for, ten cots,
+        ' and the guest count's question cancelled.
+        plano.TextBoxresPrecio2.Text = "cien"
+        Responder()
+        Pulsar(plano.PictureBoxrhmodfa)
+        Assert.That(Todo(), [Is].EqualTo("Precio no valido"))
+        plano.TextBoxresPrecio2.Text = "0"
+        plano.CheckBoxsupletoria.Checked = True
+        plano.TextBoxprecamsup.Text = "20"
+        Responder()
+        Pulsar(plano.PictureBoxrhmodfa)
+        Assert.That(Todo(), [Is].EqualTo("En la habitación 156 no cabe una cama supletoria"))
+        plano.CheckBoxsupletoria.Checked = False
+        plano.CheckBoxCuna.Checked = True
+        plano.TextBoxahcuna.Text = "10"
+        Responder()
+        Pulsar(plano.PictureBoxrhmodfa)
+        Assert.That(Todo(), [Is].EqualTo("Cantidad no valida para la cuna"))
+        plano.CheckBoxCuna.Checked = False
+        plano.CheckBoxUsoRed.Checked = True
+        Responder()
+        Pulsar(plano.PictureBoxrhmodfa)
+        Assert.That(Todo(), [Is].EqualTo("¿Cuantas personas van a esta habitación?"))
+        Assert.That(Columna(plano, "DRESPRECIO"), [Is].EqualTo({"90", "90", "90", "90"}))
+        Assert.That(Columna(plano, "DRESSUPLETORIA").Concat(Columna(plano, "DRESCUNA")).Distinct(), [Is].EqualTo({"0"}))
+        Assert.That(Columna(plano, "DRESPAXREAL"), [Is].EqualTo({"4", "4", "4", "4"}))
     End Sub
 End Class
