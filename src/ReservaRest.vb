@@ -75,24 +75,30 @@ Public Class ReservaRest
             ' fields are then checked in screen order. Only the first missing field is reported.
             If TextBoxemailrt.Text.Trim = "" Then
                 MsgBox("Falta poner el Email (necesario para el envio del mail de confirmación de la reserva)")
+                conex.Close()
                 Exit Sub
             End If
             Dim CORREOCORRECTO As Boolean
             CORREOCORRECTO = IsValidEmail(TextBoxemailrt.Text.Trim)
             If CORREOCORRECTO = False Then
                 MsgBox("Correo mal puesto")
+                conex.Close()
                 Exit Sub
             ElseIf TextBoxNOMemrt.Text.Trim = "" Then
                 MsgBox("No se ha puesto el nombre completo", MsgBoxStyle.Critical)
+                conex.Close()
                 Exit Sub
             ElseIf TextBoxpaxrt.Text.Trim = "" Or TextBoxpaxrt.Text.Trim = "0" Then
                 MsgBox("No se ha puesto el pax", MsgBoxStyle.Critical)
+                conex.Close()
                 Exit Sub
             ElseIf TextBoxtelefemprt.Text.Trim = "" Then
                 MsgBox("No se ha puesto el teléfono", MsgBoxStyle.Critical)
+                conex.Close()
                 Exit Sub
             ElseIf ComboBoxnivaccrt.Text = "" Then
                 MsgBox("No se ha puesto el tipo de servicio", MsgBoxStyle.Critical)
+                conex.Close()
                 Exit Sub
             End If
 
@@ -115,6 +121,7 @@ Public Class ReservaRest
             ' leaves both off, and the save stops here.
             If CheckBoxrescarta.Checked = False And CheckBoxresmenu.Checked = False Then
                 MsgBox("No has seleccionado si es menu o carta o bien el restaurante esta completo", MsgBoxStyle.Critical)
+                conex.Close()
                 Exit Sub
             End If
 
@@ -127,6 +134,7 @@ Public Class ReservaRest
                 Me.ActiveControl = MaskedTextBoxhorart
                 Me.Cursor = Cursors.Default
 
+                conex.Close()
                 Exit Sub
 
             End If
@@ -178,6 +186,7 @@ Public Class ReservaRest
             If tablacom.Rows.Count = 0 Then
                 MsgBox("No se ha podido obtener el comedor", MsgBoxStyle.Critical)
                 Me.Cursor = Cursors.Default
+                conex.Close()
                 Exit Sub
             Else
                 comedorid = Convert.ToString(tablacom.Rows(0)("COMID"))
@@ -205,7 +214,7 @@ Public Class ReservaRest
         ,RESROBSERVACION,RESRTELEFONO,RESREMAIL ,RESRTIDCOMEDOR,RESRENVIOCORREO,RESRESCARTA,RESENVIADOSMS )
         values (@pax,@nombre,@tipocomida,
         @fechares,@hora,@empleado,@fechaaccion,
-        @observacion,@telefono,@email,@comedor,@enviocorreo,@escarta,1)"
+        @observacion,@telefono,@email,@comedor,@enviocorreo,@escarta,1); SELECT SCOPE_IDENTITY() AS id"
 
             'AÑADIMOS LA RESERVA
             Dim cmdinsres As New SqlClient.SqlCommand(sql, conex)
@@ -227,7 +236,7 @@ Public Class ReservaRest
             Dim adapinsres As New SqlClient.SqlDataAdapter(cmdinsres)
             Dim tablainsres As New DataTable
             Try
-                ' Fill is used only to run the INSERT; no rows come back. Every database error
+                ' Fill runs the INSERT and reads back the new RESRID as "id". Every database error
                 ' lands in this catch, whatever its cause.
                 adapinsres.Fill(tablainsres)
             Catch ex As Exception
@@ -238,20 +247,9 @@ Public Class ReservaRest
 
             '****************obtenemos la reserva****************+
 
-            Dim cm536 As New SqlClient.SqlCommand("SELECT max(resrid) as id FROM RESERVASREST", conex)
-            ' The booking number is taken as the highest RESRID right after the insert. The audit
+            ' The booking number is the RESRID returned by the insert batch itself. The audit
             ' entry and the email both carry this number.
-            Dim adap536 As New SqlClient.SqlDataAdapter(cm536)
-            Dim dt536 As New DataTable
-            cm536.CommandTimeout = 100
-            Try
-                adap536.Fill(dt536)
-            Catch ex As Exception
-                MsgBox("No se ha podido obtener el comedor" + Chr(10) + ex.Message, MsgBoxStyle.Critical)
-                Me.Cursor = Cursors.Default
-                Exit Sub
-            End Try
-            Dim numerodereserva = Convert.ToString(dt536.Rows(0)("id"))
+            Dim numerodereserva = Convert.ToString(tablainsres.Rows(0)("id"))
 
 
             ' The client name is appended to fixed text inside SQL. It still travels as a
@@ -342,22 +340,25 @@ Public Class ReservaRest
                     .IsBodyHtml = True
                     .Priority = MailPriority.Normal
                 End With
+                Dim correoenviadook As Boolean = False
                 Try
                     'Enviamos el mensaje 
                     MiCliente.Send(MiEmail)
+                    correoenviadook = True
                     'Para dar el aviso de q todo fue OK
                     MessageBox.Show("Su mensaje de correo ha sido enviado.", "Correo enviado", MessageBoxButtons.OK)
                 Catch ex As Exception
                     ' A send failure is only shown. The booking stays saved, and the audit row
-                    ' below is still written.
+                    ' below is not written.
                     MessageBox.Show("Error: " & ex.Message, "Error al enviar correo", MessageBoxButtons.OK)
                 End Try
 
+                If correoenviadook Then
                 'apuntamos en traza
                 Dim cmdins5 = New SqlCommand("insert into trazas (TZFECHA,TZEMPLEADO,TZRESERVA,TZIDACCION,TZOBSERVACION)
                         values (@fecha,@empleado,@reserva,42,
                         'Enviado correo confirmación restaurante: ' + @reserva)", conex)
-                ' Audit action 42 is written after the send attempt whatever its outcome.
+                ' Audit action 42 is written only when the send succeeded.
                 cmdins5.Parameters.AddWithValue("@fecha", CStr(Date.Now))
                 cmdins5.Parameters.AddWithValue("@empleado", Convert.ToString(UsuarioActivo))
                 cmdins5.Parameters.AddWithValue("@reserva", numerodereserva)
@@ -373,6 +374,7 @@ Public Class ReservaRest
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 End Try
+                End If
             End If
             '**********************FIN CORREO DE CONFIRMACION*************************************************
 
@@ -604,6 +606,10 @@ Public Class ReservaRest
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
+        If tablabu.Rows.Count = 0 Then
+            conex.Close()
+            Exit Sub
+        End If
 
         TextBoxNOMemrt.Text = Convert.ToString(tablabu.Rows(0)("RESRNOMBRECOMPLETO"))
         TextBoxtelefemprt.Text = Convert.ToString(tablabu.Rows(0)("RESRTELEFONO"))
@@ -706,6 +712,7 @@ Public Class ReservaRest
 
         If tablatreserestaurante.Rows.Count() = 0 Then
             MsgBox("No hay ningun cliente con ese teléfono", MsgBoxStyle.Critical)
+            conex.Close()
         Else
             TextBoxNOMemrt.Text = Convert.ToString(tablatreserestaurante.Rows(0)("RESRNOMBRECOMPLETO")).Trim
             ' FormD splits accented letters, then acute accents and apostrophes are removed. For

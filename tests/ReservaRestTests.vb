@@ -85,6 +85,24 @@ Public Class ReservaRestTests
     End Sub
 
     <Test>
+    Public Sub SiElCorreoNoSaleLaReservaQuedaSinTrazaDeEnvio()
+        Dim r = Formulario(#3/15/2051#, "Terraza", "2", "14:00", "Comida", "Pablo Sin Correo")
+        r.CheckBoxcorreoconf.Checked = True
+        ' The mail server's certificate is refused, so the send fails.
+        Dim anterior = Net.ServicePointManager.ServerCertificateValidationCallback
+        Net.ServicePointManager.ServerCertificateValidationCallback = Function() False
+        Try
+            Responder()
+            Pulsar(r.PictureBoxguart)
+        Finally
+            Net.ServicePointManager.ServerCertificateValidationCallback = anterior
+        End Try
+        Assert.That(Todo(), Does.Contain("Reserva añadida con exito").And.Not.Contain("Su mensaje de correo ha sido enviado."))
+        Dim id = Valor("select RESRID from RESERVASREST where RESRNOMBRECOMPLETO = 'PABLO SIN CORREO'")
+        Assert.That(Valor("select count(*) from TRAZAS where TZRESERVA = @p0 and TZIDACCION = 42", id), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
     Public Sub AvisoAlPersonalCuandoLasComidasDelDiaLleganA150()
         ' A Tuesday: the limit is 150 lunches; dinners do not count.
         Dim inicio = Date.Now.AddSeconds(-1)
@@ -110,6 +128,10 @@ Public Class ReservaRestTests
         Tabla("update RESERVASREST set RESRTELEFONO = '677001818', RESREMAIL = 'ines.j18@example.com' where RESRNOMBRECOMPLETO = 'INES BUSCADA'")
         Dim r As New ReservaRest()
         r.Show()
+        ' A name nobody has: the list is empty, and a click on it changes nothing.
+        r.TextBoxbnR.Text = "nadie asi"
+        Pulsar(r.ListBoxbnR)
+        Assert.That(r.TextBoxNOMemrt.Text, [Is].EqualTo(""))
         r.TextBoxbnR.Text = "es busc"
         Assert.That(r.ListBoxbnR.Items.Count, [Is].EqualTo(2))
         r.ListBoxbnR.SelectedIndex = 1
