@@ -11,10 +11,15 @@ Partial Public Class ReservarHabitaciones2
 
         'Rellenar el ID de la reserva
         Labelresid.Text = ca3idreserva
+        ' PAX Total: the reservation's guests, which the assigned guests (LabelresPAXrest) are compared with.
+        LabelresPAX.Text = ca3PAX
 
         'Conexion a Base Datos
         Dim cn As New SqlConnection(CadenaConexionPrivaviaH)
-        cn.Open()
+        Try
+            cn.Open()
+        Catch ex As Exception
+        End Try
         If cn.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -113,6 +118,7 @@ Partial Public Class ReservarHabitaciones2
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
         ' Column indexes follow the SELECT order. Columns 12 to 14 are codigo, DRESPAXREAL and
@@ -192,6 +198,7 @@ Partial Public Class ReservarHabitaciones2
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los asignados ya a la reserva", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
         Me.DataGridViewtotales2.DataSource = dtconsul2
@@ -574,6 +581,7 @@ Partial Public Class ReservarHabitaciones2
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones disponibles" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
         cuantashabitaciones = dthabis.Rows.Count
@@ -649,6 +657,7 @@ Partial Public Class ReservarHabitaciones2
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones disponibles" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
 
@@ -689,22 +698,25 @@ Partial Public Class ReservarHabitaciones2
 
         'contador de PAX
         Dim cuentaPAXreal As Integer
-        ' Rows carry a DRESFECHA each, so a room with several dated rows adds its DRESPAXREAL once
-        ' per row. Example: 2 guests on 3 rows adds 6. Every row must hold a number in
-        ' DRESPAXREAL, because the cell value is added to an Integer.
+        Dim habAnteriorPAX As String = ""
+        ' Rows carry a DRESFECHA each and come ordered by room, so a room with several dated rows
+        ' adds its DRESPAXREAL only on its first row. Example: 2 guests on 3 rows adds 2. Every row
+        ' must hold a number in DRESPAXREAL, because the cell value is added to an Integer.
         If dtdetalle.Rows.Count > 0 Then
             cuentaPAXreal = 0
             For Each fila As DataGridViewRow In DataGridViewrhhabitas.Rows
                 ' With "#.#0" a value below 1 loses its leading zero. Example: 0.5 becomes ".50",
                 ' and 85 becomes "85.00", using the current culture's decimal separator.
                 fila.Cells("DRESPRECIO").Value = Format(fila.Cells("DRESPRECIO").Value, "#.#0")
-                cuentaPAXreal += fila.Cells("DRESPAXREAL").Value
+                If Convert.ToString(fila.Cells("DRESHABITACION").Value) <> habAnteriorPAX Then
+                    cuentaPAXreal += fila.Cells("DRESPAXREAL").Value
+                End If
+                habAnteriorPAX = Convert.ToString(fila.Cells("DRESHABITACION").Value)
             Next
             LabelresPAXrest.Text = cuentaPAXreal
-            ' Both sides are Text, so this compares strings, not numbers: "9" counts as greater
-            ' than "10".
-            If LabelresPAX.Text < LabelresPAXrest.Text Then
-                LabelresPAXrest.BackColor = Color.LightGray
+            ' Both sides are read as numbers, so "9" counts as less than "10".
+            If Val(LabelresPAX.Text) <> Val(LabelresPAXrest.Text) Then
+                LabelresPAXrest.BackColor = Color.Red
             Else
                 LabelresPAXrest.BackColor = Color.LightGray
             End If
@@ -970,6 +982,7 @@ Partial Public Class ReservarHabitaciones2
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones ocupadas" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            cn.Close()
             Exit Sub
         End Try
         Dim cantilla As Integer = dtdetalleverde.Rows.Count

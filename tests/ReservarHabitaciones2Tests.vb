@@ -95,6 +95,8 @@ Public Class ReservarHabitaciones2Tests
         Tabla("insert into DETALLEOCUPACION (DOIDCLIENTE,DONUMHABIACION,DOIDRESERVA,DOFECHA,DODIAS) values (1,'157',@p0,'23/04/2049',2)", id)
         EnElPlano("Fausto Quita",
             Sub(r)
+                ' Guests are counted once a room, not once a night, against the reservation's 7.
+                Assert.That({r.LabelresPAX.Text, r.LabelresPAXrest.Text, r.LabelresPAXrest.BackColor.Name}, [Is].EqualTo({"7", "7", "LightGray"}))
                 r.DataGridViewrhhabitas.ClearSelection()
                 Pulsar(r.PictureBox5)
                 Assert.That(Todo(), Does.Contain("No has seleccionado nunguna"))
