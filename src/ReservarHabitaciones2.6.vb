@@ -154,7 +154,10 @@ Partial Public Class ReservarHabitaciones2
         End If
 
         Using cn As New SqlConnection(CadenaConexionPrivaviaH)
-            cn.Open()
+            Try
+                cn.Open()
+            Catch ex As SqlException
+            End Try
             If cn.State <> ConnectionState.Open Then
                 MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
                 Exit Sub
