@@ -110,7 +110,10 @@ Partial Public Class ReservarHabitaciones2
 
 
                 Dim ConexionPrivaviaH As New SqlClient.SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-                ConexionPrivaviaH.Open()
+                Try
+                    ConexionPrivaviaH.Open()
+                Catch ex As Exception
+                End Try
                 If ConexionPrivaviaH.State = ConnectionState.Open Then
                 Else
                     MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -141,6 +144,7 @@ Partial Public Class ReservarHabitaciones2
                     ' highlighting stays on screen.
                     MsgBox("No se ha podido obtener el filtro de las habitaciones" & vbLf & ex.Message, MsgBoxStyle.Critical)
                     Me.Cursor = Cursors.Default
+                    ConexionPrivaviaH.Close()
                     Exit Sub
                 End Try
                 Dim numeroRegistros As Integer = Datos.Rows.Count
