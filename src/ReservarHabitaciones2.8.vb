@@ -114,8 +114,11 @@ Partial Public Class ReservarHabitaciones2
                 Select Case contUsoRed
                     Case 0
                         While contUsoRed = 0
-                            cantuso = InputBox("¿Cuantas personas van a esta habitación?")
-                            If cantuso > 0 And cantuso < 5 Or cantuso < capacidadHabit Then
+                            ' Cancel (or an empty answer) leaves the edit, as an invalid crib count does.
+                            Dim respuestauso As String = InputBox("¿Cuantas personas van a esta habitación?").Trim
+                            If respuestauso = "" Then Exit Sub
+                            If Not Integer.TryParse(respuestauso, cantuso) Then cantuso = 0
+                            If cantuso > 0 And (cantuso < 5 Or cantuso < capacidadHabit) Then
                                 Fila.Cells("DRESPAXREAL").Value = cantuso
                                 contUsoRed = contUsoRed + 1
 
@@ -132,7 +135,8 @@ Partial Public Class ReservarHabitaciones2
 
             End If
             If CheckBoxCuna.Checked = True Then
-                If TextBoxahcuna.Text.Trim >= "0" And TextBoxahcuna.Text.Trim < "4" Then
+                Dim cantcuna As Integer
+                If Integer.TryParse(TextBoxahcuna.Text.Trim, cantcuna) AndAlso cantcuna >= 0 AndAlso cantcuna < 4 Then
                     Fila.Cells("DRESCUNA").Value = TextBoxahcuna.Text.Trim
                 Else
                     MsgBox("Cantidad no valida para la cuna")
@@ -144,10 +148,13 @@ Partial Public Class ReservarHabitaciones2
             End If
         Next
         DataGridViewrhhabitas.Refresh()
-        ' Only the selected rows are totalled, not the whole grid.
+        ' Only the selected rows are totalled, not the whole grid, and each room once however many
+        ' of its nights (one row each) are selected.
         Dim S As Integer = 0
+        Dim habsSumadas As New List(Of String)
         For Each Fila As DataGridViewRow In DataGridViewrhhabitas.SelectedRows
-            S = S + Fila.Cells("DRESPAXREAL").Value
+            If Not habsSumadas.Contains(Convert.ToString(Fila.Cells("DRESHABITACION").Value)) Then S = S + Fila.Cells("DRESPAXREAL").Value
+            habsSumadas.Add(Convert.ToString(Fila.Cells("DRESHABITACION").Value))
         Next
         LabelresPAXrest.Text = S
         ' Resets the inputs so the next edit starts from defaults. Unchecking CheckBoxInvitacion
@@ -173,7 +180,10 @@ Partial Public Class ReservarHabitaciones2
     ''' </summary>
     Private Sub PictureBox4_Click(sender As Object, e As EventArgs) Handles PictureBox4.Click
         Dim sqlcon As New SqlConnection(CadenaConexionPrivaviaH)
-        sqlcon.Open()
+        Try
+            sqlcon.Open()
+        Catch ex As Exception
+        End Try
         If sqlcon.State = ConnectionState.Open Then
             Cursor = Cursors.WaitCursor
         Else
@@ -193,6 +203,7 @@ Partial Public Class ReservarHabitaciones2
         Catch ex As Exception
             MsgBox("No se ha podido comprobar clientes sin habitacion" & vbNewLine & ex.Message, 16)
             Cursor = Cursors.Default
+            sqlcon.Close()
             Exit Sub
         End Try
         Dim rowcont As Integer = 0
@@ -215,6 +226,7 @@ Partial Public Class ReservarHabitaciones2
             Catch ex As Exception
                 MsgBox("No se ha podido elimiar los huespedes sin habitacion" & vbNewLine & ex.Message, 16)
                 Cursor = Cursors.Default
+                sqlcon.Close()
                 Exit Sub
             End Try
         Next

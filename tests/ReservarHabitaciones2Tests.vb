@@ -132,9 +132,19 @@ Public Class ReservarHabitaciones2Tests
                 r.TextBoxrhdto.Text = "10"
                 Pulsar(r.PictureBoxrhmodf)
                 Assert.That(r.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CDec(f.Cells("DRESPRECIO").Value)), [Is].EqualTo({81D, 81D}))
+                ' Reduced use: 0 guests is refused and asked again, 2 is taken, counted once for the room's two nights.
+                r.CheckBoxUsoRed.Checked = True
+                Pulsar(r.PictureBoxrhmodf)
+                Assert.That(Todo(), Does.Contain("Cantidad no valida"))
+                Assert.That(r.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CInt(f.Cells("DRESPAXREAL").Value)), [Is].EqualTo({2, 2}))
+                Assert.That(r.LabelresPAXrest.Text, [Is].EqualTo("2"))
+                ' Cancelling the question leaves the edit.
+                r.CheckBoxUsoRed.Checked = True
+                Pulsar(r.PictureBoxrhmodf)
+                r.CheckBoxUsoRed.Checked = False
                 Pulsar(r.PictureBox2)
                 Assert.That(Todo(), Does.Contain("Precios cambiados y trazados con éxito"))
-            End Sub)
+            End Sub, "0", "2")
         Assert.That(Tabla("select DRESPRECIO from DETALLERESERVAS where DRESIDRESERVA = @p0", id).Rows.Cast(Of DataRow)().Select(Function(f) f(0)), [Is].EqualTo({81D, 81D}))
         Assert.That(Valor("select count(*) from TRAZAS where TZRESERVA = @p0 and TZIDACCION = 37", id), [Is].EqualTo(2))
     End Sub
