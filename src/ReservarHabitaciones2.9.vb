@@ -31,7 +31,10 @@ Partial Public Class ReservarHabitaciones2
         Dim fecha2 As String = "N"
         Dim dresvercruz As String = "N"
         Dim SERVIDOROrh As New SqlConnection(CadenaConexionPrivaviaH)
-        SERVIDOROrh.Open()
+        Try
+            SERVIDOROrh.Open()
+        Catch ex As Exception
+        End Try
         If SERVIDOROrh.State = ConnectionState.Open Then
 
         Else
@@ -76,6 +79,7 @@ Partial Public Class ReservarHabitaciones2
             ' At least one refurbishment option must be ticked, or there is nothing to filter on.
             If CheckBoxresreforma.Checked = False And CheckBoxressinrefor.Checked = False And CheckBoxresignoraref.Checked = False Then
                 MsgBox("Selecciona que tipo de reforma quieres ver")
+                SERVIDOROrh.Close()
                 Exit Sub
             End If
             ' Ticking both refurbished and not refurbished means no preference, so the boxes are
@@ -99,6 +103,7 @@ Partial Public Class ReservarHabitaciones2
             'Miramos el baño por separado
             If CheckBoxresbañera.Checked = False And CheckBoxresducha.Checked = False And CheckBoxreslavabo.Checked = False And CheckBoxresWC.Checked = False And CheckBoxresignorabaño.Checked = False And CheckBoxressolosinbaño.Checked = False Then
                 MsgBox("Selecciona que tipo de baños quieres ver")
+                SERVIDOROrh.Close()
                 Exit Sub
             End If
             If CheckBoxresbañera.Checked = True And CheckBoxresducha.Checked = True And CheckBoxreslavabo.Checked = True And CheckBoxresWC.Checked = True Then
@@ -217,6 +222,7 @@ Partial Public Class ReservarHabitaciones2
                 ' Restores the default cursor before leaving, so the form does not stay in a busy
                 ' state after the error message.
                 Me.Cursor = Cursors.Default
+                SERVIDOROrh.Close()
                 Exit Sub
             End Try
 
