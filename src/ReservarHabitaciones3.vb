@@ -81,6 +81,7 @@ Public Class ReservarHabitaciones3
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conn.Close()
             Exit Sub
         End Try
 
@@ -149,6 +150,7 @@ Public Class ReservarHabitaciones3
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones disponibles" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conn.Close()
             Exit Sub
         End Try
 
@@ -285,6 +287,7 @@ Public Class ReservarHabitaciones3
             ' checked.
             If CheckBoxresreforma.Checked = False And CheckBoxressinrefor.Checked = False And CheckBoxresignoraref.Checked = False Then
                 MsgBox("Selecciona que tipo de reforma quieres ver")
+                conn.Close()
                 Exit Sub
             End If
             ' Checking both renovated and unrenovated means the same as "both", so the boxes are
@@ -309,6 +312,7 @@ Public Class ReservarHabitaciones3
             ' checked.
             If CheckBoxresbañera.Checked = False And CheckBoxresducha.Checked = False And CheckBoxreslavabo.Checked = False And CheckBoxresWC.Checked = False And CheckBoxresignorabaño.Checked = False And CheckBoxressolosinbaño.Checked = False Then
                 MsgBox("Selecciona que tipo de baños quieres ver")
+                conn.Close()
                 Exit Sub
             End If
             ' Checking all four fixtures is turned into "all components", which removes the
@@ -386,7 +390,7 @@ Public Class ReservarHabitaciones3
             inner join TIPOHABITACION on HATIPOHABITACION = CHID
             where HAESTADO <= 2 and HATIPOESTACIA = 1 " & inserreforma & " " & inserbañera & " " & inserlavabo & " " & inserwwc & " " & inserducha & "
             and HATIPOHABITACION = " & tipohab & " and HAIDCAMA = " & tipocama & "
-            and HANUMEROHAB not in (select DRES2HABITACION from DETALLERESERVAS2 where (DRES2FECHAINI >= @fechaini and DRES2FECHAFIN <= @fechafin)
+            and HANUMEROHAB not in (select DRES2HABITACION from DETALLERESERVAS2 where (DRES2FECHAINI < @fechafin and DRES2FECHAFIN > @fechaini)
             and DRES2TIPOHAB = " & tipohab & " and DRES2TIPOCAMA = " & tipocama & " and DRES2HABITACION is not null)
             order by CAST(HANUMEROHAB AS INT)"
 
@@ -401,6 +405,7 @@ Public Class ReservarHabitaciones3
             Catch ex As Exception
                 MsgBox("No se ha podido obtener el filtro de las habitaciones" & vbLf & ex.Message, MsgBoxStyle.Critical)
                 Me.Cursor = Cursors.Default
+                conn.Close()
                 Exit Sub
             End Try
 
@@ -473,7 +478,7 @@ Public Class ReservarHabitaciones3
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones reservadas" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
-            sender.checked = False
+            conn.Close()
             Exit Sub
         End Try
         ' TOP 1 returns one row or none, so this stops only when no pending sub-reservation
@@ -481,6 +486,7 @@ Public Class ReservarHabitaciones3
         If DT.Rows.Count <> 1 Then
             MsgBox("No se ha encontrado tipo habitacion y cama disponible para asignar la habitación", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conn.Close()
             Exit Sub
         End If
         Dim subres As String = Convert.ToString((DT.Rows(0)("DRES2SUBRES")))
@@ -508,7 +514,7 @@ Public Class ReservarHabitaciones3
             Catch ex As Exception
                 MsgBox("No se ha podido añadir las habitaciones reservadas" & vbLf & ex.Message, MsgBoxStyle.Critical)
                 Me.Cursor = Cursors.Default
-                sender.checked = False
+                conn.Close()
                 Exit Sub
             End Try
             Dim kk = VerHabitaNum
@@ -559,6 +565,7 @@ Public Class ReservarHabitaciones3
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conn.Close()
             Exit Sub
         End Try
 
@@ -611,6 +618,7 @@ Public Class ReservarHabitaciones3
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones disponibles" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conn.Close()
             Exit Sub
         End Try
 
@@ -709,6 +717,7 @@ Public Class ReservarHabitaciones3
             selecPAX = Rowt.Cells("DRES2PAXREAL").Value
             If CheckBoxresreforma.Checked = False And CheckBoxressinrefor.Checked = False And CheckBoxresignoraref.Checked = False Then
                 MsgBox("Selecciona que tipo de reforma quieres ver")
+                conn.Close()
                 Exit Sub
             End If
             If CheckBoxresreforma.Checked = True And CheckBoxressinrefor.Checked = True Then
@@ -726,6 +735,7 @@ Public Class ReservarHabitaciones3
             End If
             If CheckBoxresbañera.Checked = False And CheckBoxresducha.Checked = False And CheckBoxreslavabo.Checked = False And CheckBoxresWC.Checked = False And CheckBoxresignorabaño.Checked = False And CheckBoxressolosinbaño.Checked = False Then
                 MsgBox("Selecciona que tipo de baños quieres ver")
+                conn.Close()
                 Exit Sub
             End If
             If CheckBoxresbañera.Checked = True And CheckBoxresducha.Checked = True And CheckBoxreslavabo.Checked = True And CheckBoxresWC.Checked = True Then
@@ -793,7 +803,7 @@ Public Class ReservarHabitaciones3
             inner join TIPOHABITACION on HATIPOHABITACION = CHID
             where HAESTADO <= 2 and HATIPOESTACIA = 1 " & inserreforma & " " & inserbañera & " " & inserlavabo & " " & inserwwc & " " & inserducha & "
             and HATIPOHABITACION = " & tipohab & " and HAIDCAMA = " & tipocama & "
-            and HANUMEROHAB not in (select DRES2HABITACION from DETALLERESERVAS2 where (DRES2FECHAINI >= @fechaini and DRES2FECHAFIN <= @fechafin)
+            and HANUMEROHAB not in (select DRES2HABITACION from DETALLERESERVAS2 where (DRES2FECHAINI < @fechafin and DRES2FECHAFIN > @fechaini)
             and DRES2TIPOHAB = " & tipohab & " and DRES2TIPOCAMA = " & tipocama & " and DRES2HABITACION is not null)
             order by CAST(HANUMEROHAB AS INT)"
 
@@ -808,6 +818,7 @@ Public Class ReservarHabitaciones3
             Catch ex As Exception
                 MsgBox("No se ha podido obtener el filtro de las habitaciones" & vbLf & ex.Message, MsgBoxStyle.Critical)
                 Me.Cursor = Cursors.Default
+                conn.Close()
                 Exit Sub
             End Try
 
@@ -866,6 +877,7 @@ Public Class ReservarHabitaciones3
         Catch ex As Exception
             MsgBox("No se ha podido eliminar las habitaciones reservadas" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conn.Close()
             Exit Sub
         End Try
 
@@ -891,6 +903,7 @@ Public Class ReservarHabitaciones3
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones disponibles" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            conn.Close()
             Exit Sub
         End Try
 
@@ -984,6 +997,7 @@ Public Class ReservarHabitaciones3
 
             If CheckBoxresreforma.Checked = False And CheckBoxressinrefor.Checked = False And CheckBoxresignoraref.Checked = False Then
                 MsgBox("Selecciona que tipo de reforma quieres ver")
+                conn.Close()
                 Exit Sub
             End If
             If CheckBoxresreforma.Checked = True And CheckBoxressinrefor.Checked = True Then
@@ -1001,6 +1015,7 @@ Public Class ReservarHabitaciones3
             End If
             If CheckBoxresbañera.Checked = False And CheckBoxresducha.Checked = False And CheckBoxreslavabo.Checked = False And CheckBoxresWC.Checked = False And CheckBoxresignorabaño.Checked = False And CheckBoxressolosinbaño.Checked = False Then
                 MsgBox("Selecciona que tipo de baños quieres ver")
+                conn.Close()
                 Exit Sub
             End If
             If CheckBoxresbañera.Checked = True And CheckBoxresducha.Checked = True And CheckBoxreslavabo.Checked = True And CheckBoxresWC.Checked = True Then
@@ -1068,7 +1083,7 @@ Public Class ReservarHabitaciones3
             inner join TIPOHABITACION on HATIPOHABITACION = CHID
             where HAESTADO <= 2 and HATIPOESTACIA = 1 " & inserreforma & " " & inserbañera & " " & inserlavabo & " " & inserwwc & " " & inserducha & "
             and HATIPOHABITACION = " & tipohab & " and HAIDCAMA = " & tipocama & "
-            and HANUMEROHAB not in (select DRES2HABITACION from DETALLERESERVAS2 where (DRES2FECHAINI >= @fechaini and DRES2FECHAFIN <= @fechafin)
+            and HANUMEROHAB not in (select DRES2HABITACION from DETALLERESERVAS2 where (DRES2FECHAINI < @fechafin and DRES2FECHAFIN > @fechaini)
             and DRES2TIPOHAB = " & tipohab & " and DRES2TIPOCAMA = " & tipocama & " and DRES2HABITACION is not null)
             order by CAST(HANUMEROHAB AS INT) "
 
@@ -1083,6 +1098,7 @@ Public Class ReservarHabitaciones3
             Catch ex As Exception
                 MsgBox("No se ha podido obtener el filtro de las habitaciones" & vbLf & ex.Message, MsgBoxStyle.Critical)
                 Me.Cursor = Cursors.Default
+                conn.Close()
                 Exit Sub
             End Try
 
@@ -1094,6 +1110,7 @@ Public Class ReservarHabitaciones3
             DataGridViewhabdisp3.Columns(1).Width = 220
             DataGridViewhabdisp3.Columns(2).HeaderText = "Cama"
             DataGridViewhabdisp3.Columns(2).Width = 100
+        Next
 
             ' The pending list is reloaded here, after the free rooms were computed. The released
             ' line now appears as pending, while the selection fields still describe the earlier
@@ -1139,6 +1156,7 @@ Public Class ReservarHabitaciones3
             Catch ex As Exception
                 MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
                 Me.Cursor = Cursors.Default
+                conn.Close()
                 Exit Sub
             End Try
 
@@ -1170,6 +1188,5 @@ Public Class ReservarHabitaciones3
             DataGridViewtotales3.Columns(12).Visible = False
             DataGridViewtotales3.Columns(13).Visible = False
             conn.Close()
-        Next
     End Sub
 End Class
