@@ -77,9 +77,9 @@ Public Class ReservasWeb
       ,[RESCONTADOR2]
       ,[RESPROCEDENCIA]
       ,[RESCAUSASINFACTURA]
-      ,[RESTARJETA]
-      ,[RESCADUCUDAD]
-      ,[RESCVC]
+      ,NULL AS [RESTARJETA]
+      ,NULL AS [RESCADUCUDAD]
+      ,NULL AS [RESCVC]
       ,[RESFECHACORREO]
       ,[RESESTADO]
       ,[RESFECHHACANCEL]
@@ -88,8 +88,9 @@ Public Class ReservasWeb
       ,[RESCHECKOUT]
       ,[RESWEB]
       ,[RESRESERVADOWEB]
-  FROM [SHERCOGESTIONHOTEL].[dbo].[RESERVAS] where [RESFECHAINI] = '23/4/2024'"
+  FROM [SHERCOGESTIONHOTEL].[dbo].[RESERVAS] where [RESFECHAINI] = @fecha"
             Using dataAdapter As New SqlDataAdapter(queryRservas, connection)
+                dataAdapter.SelectCommand.Parameters.AddWithValue("@fecha", Date.Today)
                 Dim dataSet As New DataSet()
                 ' RESID is taken as text: each cell is replaced below by the booking's rooms, one per line.
                 dataSet.Tables.Add("RESERVAS").Columns.Add("RESID", GetType(String))
@@ -135,10 +136,11 @@ Public Class ReservasWeb
       ,[DRESTIPOHAB]
       ,[DRESTIPOCAMA]
       ,[DRESPREFACTURADA]
-  FROM [SHERCOGESTIONHOTEL].[dbo].[DETALLERESERVAS] where DRESFECHAINI = '23/4/2024' "
+  FROM [SHERCOGESTIONHOTEL].[dbo].[DETALLERESERVAS] where DRESFECHAINI = @fecha "
             ' All detail rows for the day are loaded at once and matched in memory, so each
             ' booking scans the whole detail table.
             Using dataAdapterDeDetalle As New SqlDataAdapter(queryDeDetalle, connection)
+                dataAdapterDeDetalle.SelectCommand.Parameters.AddWithValue("@fecha", Date.Today)
                 Dim dataSetDetalles As New DataSet()
                 dataAdapterDeDetalle.Fill(dataSetDetalles, "DETALLERESERVAS")
 
