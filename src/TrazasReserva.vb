@@ -38,6 +38,7 @@ Public Class TrazasReserva
         Try
             da.Fill(ds)
         Catch ex As Exception
+            Conexionmostrar.Close()
             MsgBox("No se ha podido mostrar las trazas", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
             Exit Sub
