@@ -18,22 +18,26 @@ Partial Public Class VerHabitaDisp
         ' AddDays rolls over month and year ends, so 31/12 becomes 01/01 of the following
         ' year.
         dia = dia.AddDays(1)
-        ' The end picker is set one day after the start picker. Value takes a DateTime, so the
-        ' "dd/MM/yyyy" text is turned back into a date using the current culture. The time of
+        ' The end picker is set one day after the start picker. Value takes the date part
+        ' directly, so no text is parsed. The time of
         ' day from the start picker is not carried over, so the end lands at midnight.
-        Me.DateTimePickerNRFINhd.Value = dia.ToString("dd/MM/yyyy")
+        Me.DateTimePickerNRFINhd.Value = dia.Date
 
 
         ' Create the database connection
         Dim cn As SqlClient.SqlConnection = New SqlClient.SqlConnection(LasVariables.CadenaConexionPrivaviaH)
         ' Open the database connection
-        cn.Open()
+        Try
+            cn.Open()
+        Catch ex As SqlClient.SqlException
+        End Try
         ' Check that you got an open connection
         If cn.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
             Exit Sub
         End If
+        Try
 
         ' Create a command to populate the ComboBox
         Dim cmHabiTipos As New SqlClient.SqlCommand("SELECT CHID,CHNOMBRE FROM SHERCOGESTIONHOTEL.dbo.TIPOHABITACION ORDER BY CHNOMBRE", cn)
@@ -1319,9 +1323,10 @@ Partial Public Class VerHabitaDisp
 
         Dim cmHabituplada As New SqlClient.SqlCommand("SELECT DRESIDRESERVA,DRESHABITACION,DRESDESCUENTO,DRESPRECIO,DRESFECHA,DRESFECHAINI, DRESFECHAFIN, HACAPACIDAD
         FROM DETALLERESERVAS inner join HABITACIONES on HANUMEROHAB = DRESHABITACION WHERE ((@fechaini between [DRESFECHAINI] and [DRESFECHAfin2] ) 
-        or (@fechafin between [DRESFECHAINI] and [DRESFECHAfin2]))", cn)
+        or (@fechafin between [DRESFECHAINI] and [DRESFECHAfin2]) or ([DRESFECHAINI] between @fechaini and @fechafin))", cn)
         ' A detail row is returned when the chosen start date or the chosen end date falls
-        ' inside that row's DRESFECHAINI to DRESFECHAfin2, with both ends counted. For
+        ' inside that row's DRESFECHAINI to DRESFECHAfin2, or when its DRESFECHAINI falls
+        ' inside the chosen range, with both ends counted. For
         ' example, a chosen stay from the 10th to the 12th returns a detail running from the
         ' 12th to the 15th, because the 12th lies inside it.
         cmHabituplada.Parameters.AddWithValue("@fechaini", If(LasVariables.rrfechaini, DBNull.Value))
@@ -1395,9 +1400,10 @@ Partial Public Class VerHabitaDisp
                 End If
             Next
 
-            ' The second checkbox panel, searched with the same name rule as the first.
+            ' The second checkbox panel, which also holds the boat checkboxes named "CheckBoxB"
+            ' plus the room number.
             For Each ctrl As Control In PanelPlanta2r.Controls
-                If ctrl.Name = "CheckBoxh" + cadenah.Trim Then
+                If ctrl.Name = "CheckBoxh" + cadenah.Trim Or ctrl.Name = "CheckBoxB" + cadenah.Trim Then
                     Dim elcheck As CheckBox
                     elcheck = CType(ctrl, CheckBox)
                     elcheck.Enabled = False
@@ -1534,7 +1540,7 @@ Partial Public Class VerHabitaDisp
             ' PLANTA 3 =Barco
 
             For Each ctrl As Control In Panelbarco1.Controls
-                If ctrl.Name = "Buttonh" + cadenah.Trim Then
+                If ctrl.Name = "ButtonB" + cadenah.Trim Then
 
                     Dim elboton = CType(ctrl, Button)
                     elboton.BackColor = Color.Red
@@ -1542,7 +1548,7 @@ Partial Public Class VerHabitaDisp
                 End If
             Next
             For Each ctrl As Control In Panelbarco2.Controls
-                If ctrl.Name = "Buttonh" + cadenah.Trim Then
+                If ctrl.Name = "ButtonB" + cadenah.Trim Then
 
                     Dim elboton = CType(ctrl, Button)
                     elboton.BackColor = Color.Red
@@ -1550,7 +1556,7 @@ Partial Public Class VerHabitaDisp
                 End If
             Next
             For Each ctrl As Control In Panelbarco3.Controls
-                If ctrl.Name = "Buttonh" + cadenah.Trim Then
+                If ctrl.Name = "ButtonB" + cadenah.Trim Then
 
                     Dim elboton = CType(ctrl, Button)
                     elboton.BackColor = Color.Red
@@ -1558,7 +1564,7 @@ Partial Public Class VerHabitaDisp
                 End If
             Next
             For Each ctrl As Control In Panelbarco4.Controls
-                If ctrl.Name = "Buttonh" + cadenah.Trim Then
+                If ctrl.Name = "ButtonB" + cadenah.Trim Then
 
                     Dim elboton = CType(ctrl, Button)
                     elboton.BackColor = Color.Red
@@ -1566,9 +1572,25 @@ Partial Public Class VerHabitaDisp
                 End If
             Next
 
-            ' Panel2dchabaj is the last panel searched. The two extra panels coloured in the
-            ' state loop are not among the panels searched in this reservation pass.
+            ' Panel2dchabaj and the two extra panels coloured in the state loop are the last
+            ' panels searched in this reservation pass.
             For Each ctrl As Control In Panel2dchabaj.Controls
+                If ctrl.Name = "Buttonh" + cadenah.Trim Then
+
+                    Dim elboton = CType(ctrl, Button)
+                    elboton.BackColor = Color.Red
+                    Exit For
+                End If
+            Next
+            For Each ctrl As Control In Panel2abajoextraiqz.Controls
+                If ctrl.Name = "Buttonh" + cadenah.Trim Then
+
+                    Dim elboton = CType(ctrl, Button)
+                    elboton.BackColor = Color.Red
+                    Exit For
+                End If
+            Next
+            For Each ctrl As Control In Panel2abajoextradch.Controls
                 If ctrl.Name = "Buttonh" + cadenah.Trim Then
 
                     Dim elboton = CType(ctrl, Button)
@@ -1580,8 +1602,10 @@ Partial Public Class VerHabitaDisp
 
         Next
 
-        ' Closes the single connection used by all five queries above.
-        cn.Close()
+        Finally
+            ' Closes the single connection used by all five queries above.
+            cn.Close()
+        End Try
     End Sub
 
 
