@@ -12,15 +12,17 @@ Partial Public Class VerHabitaDisp
         Dim Periodoinicial As String
 
         ' The end picker's date minus one day is used, so the range tested runs from the start day
-        ' up to the day before the end day. Mid keeps the first 10 characters of the date's text
-        ' in the current culture, which is the date part only when the culture writes dates in 10
-        ' characters.
-        FechaFinal = Mid(DateAdd("d", -1, DateTimePickerNRFINhd.Value), 1, 10)
-        Periodoinicial = Mid(DateTimePickerNRINIhd.Value, 1, 10)
+        ' up to the day before the end day. Both dates are written as yyyyMMdd text holding the
+        ' date part only, whatever the current culture.
+        FechaFinal = DateAdd("d", -1, DateTimePickerNRFINhd.Value).ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture)
+        Periodoinicial = DateTimePickerNRINIhd.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture)
 
         ' One connection serves all three queries and is closed at the end on the normal path.
         Dim ConexionHotel As New SqlConnection(CadenaConexionPrivaviaH)
-        ConexionHotel.Open()
+        Try
+            ConexionHotel.Open()
+        Catch ex As SqlException
+        End Try
         If ConexionHotel.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -55,6 +57,7 @@ Partial Public Class VerHabitaDisp
         Catch ex As Exception
             ' On failure nothing is coloured and the handler leaves at once.
             MsgBox("No se ha podido obtener las habitaciones disponibles" + vbLf + ex.Message, MsgBoxStyle.Critical)
+            ConexionHotel.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -665,14 +668,15 @@ SiguienteHabitacion:
         Dim DataTable5 As DataTable
 
         ' A detail row is returned when the range's first day or its last day lies between
-        ' DRESFECHAINI and DRESFECHAfin2, with both ends included. The filter uses DRESFECHAfin2,
+        ' DRESFECHAINI and DRESFECHAfin2, or when DRESFECHAINI lies inside the range, with both
+        ' ends included. The filter uses DRESFECHAfin2,
         ' not the DRESFECHAFIN column in the select list. Detail rows are joined to rooms by room
         ' number (HANUMEROHAB), not by HAID.
         SqlCommand5 = New SqlCommand("SELECT DRESIDRESERVA,DRESHABITACION,DRESDESCUENTO,DRESPRECIO,DRESFECHA,DRESFECHAINI, DRESFECHAFIN, HACAPACIDAD
         FROM DETALLERESERVAS inner join HABITACIONES on HANUMEROHAB = DRESHABITACION WHERE ((@PeriodoInicial between [DRESFECHAINI] and [DRESFECHAfin2] ) 
-        or (@FechaFinal between [DRESFECHAINI] and [DRESFECHAfin2]))", ConexionHotel)
-        ' AddWithValue with a String sends the dates as text. The server must read that text in
-        ' the same day and month order the client culture produced.
+        or (@FechaFinal between [DRESFECHAINI] and [DRESFECHAfin2]) or ([DRESFECHAINI] between @PeriodoInicial and @FechaFinal))", ConexionHotel)
+        ' AddWithValue with a String sends the dates as text. The yyyyMMdd form is read the same
+        ' way by the server whatever its date settings.
         SqlCommand5.Parameters.AddWithValue("@PeriodoInicial", Periodoinicial)
         SqlCommand5.Parameters.AddWithValue("@FechaFinal", FechaFinal)
 
@@ -683,6 +687,7 @@ SiguienteHabitacion:
             SqlDataAdapter5.Fill(DataTable5)
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones ocupadas" + vbLf + ex.Message, MsgBoxStyle.Critical)
+            ConexionHotel.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -693,11 +698,11 @@ SiguienteHabitacion:
         ' row. For example, with CapacidadActual 60 and matches of capacity 4, 2 and 2, ocupadas
         ' is 8 and Dipsponibles is 52. A room that appears in several matching detail rows is
         ' counted once per row.
-        Dim SqlCommandPaxdisponible As New SqlCommand("SELECT SUM(hacapacidad) as ocupadas  , " & CapacidadActual _
-                & " -  SUM(hacapacidad) as Dipsponibles
+        Dim SqlCommandPaxdisponible As New SqlCommand("SELECT ISNULL(SUM(hacapacidad), 0) as ocupadas  , " & CapacidadActual _
+                & " -  ISNULL(SUM(hacapacidad), 0) as Dipsponibles
                 FROM DETALLERESERVAS inner join HABITACIONES on HANUMEROHAB = DRESHABITACION
         WHERE ((@PeriodoInicial between [DRESFECHAINI] and [DRESFECHAfin2] )     
-        or (@FechaFinal  between [DRESFECHAINI] and [DRESFECHAfin2]))", ConexionHotel)
+        or (@FechaFinal  between [DRESFECHAINI] and [DRESFECHAfin2]) or ([DRESFECHAINI] between @PeriodoInicial and @FechaFinal))", ConexionHotel)
         SqlCommandPaxdisponible.Parameters.AddWithValue("@PeriodoInicial", Periodoinicial)
         SqlCommandPaxdisponible.Parameters.AddWithValue("@FechaFinal", FechaFinal)
         Dim SqlDataAdapterPaxdisponible As New SqlDataAdapter(SqlCommandPaxdisponible)
@@ -707,12 +712,13 @@ SiguienteHabitacion:
             SqlDataAdapterPaxdisponible.Fill(pudisponible)
         Catch ex As Exception
             MsgBox("No se ha podido obtener el PAX disponible" + vbLf + ex.Message, MsgBoxStyle.Critical)
+            ConexionHotel.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
         ' An aggregate with no GROUP BY always returns exactly one row, so Rows(0) exists. When
-        ' nothing matches, SUM gives NULL and the subtraction gives NULL too. Convert.ToString
-        ' turns DBNull into an empty string, which leaves both labels blank. The alias
+        ' nothing matches, ISNULL turns the NULL sum into 0, so the labels show 0 occupied and the
+        ' full capacity free. The alias
         ' Dipsponibles must be spelt the same here and in the query.
         LabelresPAXhd.Text = Convert.ToString(pudisponible.Rows(0).Item("Dipsponibles"))
         LabelPaxocuphd.Text = Convert.ToString(pudisponible.Rows(0).Item("ocupadas"))
@@ -728,8 +734,8 @@ SiguienteHabitacion:
             ' control names built below.
             Dim casasocupadas As String = Convert.ToString(DataTable5.Rows(p).Item("DRESHABITACION"))
             ' Booked rooms have their check box disabled so they cannot be picked. The check boxes
-            ' are named "CheckBoxh" plus the room number. Exit For stops at the first match in
-            ' each panel, but every panel is still searched.
+            ' are named "CheckBoxh" (boat ones "CheckBoxB") plus the room number. Exit For stops at
+            ' the first match in each panel, but every panel is still searched.
             For Each c As Control In Panel1Planta1r.Controls
                 If c.Name = "CheckBoxh" + casasocupadas.Trim Then
                     ' CType throws if a control with this name is not a CheckBox, so the name
@@ -740,15 +746,15 @@ SiguienteHabitacion:
                 End If
             Next
             For Each c As Control In PanelPlanta2r.Controls
-                If c.Name = "CheckBoxh" + casasocupadas.Trim Then
+                If c.Name = "CheckBoxh" + casasocupadas.Trim Or c.Name = "CheckBoxB" + casasocupadas.Trim Then
                     Dim pepe As CheckBox = CType(c, CheckBox)
                     pepe.Enabled = False
                     Exit For
                 End If
             Next
             ' This red pass must run after the state colouring above. Otherwise the state colours
-            ' would overwrite the booked marks. Here the whole name must equal "Buttonh" plus the
-            ' trimmed room number, unlike the three-character match used in the state pass.
+            ' would overwrite the booked marks. Here the whole name must equal "Buttonh" ("ButtonB" on
+            ' the boat) plus the trimmed room number, unlike the three-character match used in the state pass.
             For Each c As Control In Panel1arriba1.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
                     Dim pepe As Button = CType(c, Button)
@@ -841,27 +847,41 @@ SiguienteHabitacion:
                 End If
             Next
             For Each c As Control In Panelbarco1.Controls
-                If c.Name = "Buttonh" + casasocupadas.Trim Then
+                If c.Name = "ButtonB" + casasocupadas.Trim Then
                     Dim pepe As Button = CType(c, Button)
                     pepe.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panelbarco2.Controls
-                If c.Name = "Buttonh" + casasocupadas.Trim Then
+                If c.Name = "ButtonB" + casasocupadas.Trim Then
                     Dim pepe As Button = CType(c, Button)
                     pepe.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panelbarco3.Controls
-                If c.Name = "Buttonh" + casasocupadas.Trim Then
+                If c.Name = "ButtonB" + casasocupadas.Trim Then
                     Dim pepe As Button = CType(c, Button)
                     pepe.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panelbarco4.Controls
+                If c.Name = "ButtonB" + casasocupadas.Trim Then
+                    Dim pepe As Button = CType(c, Button)
+                    pepe.BackColor = Color.Red
+                    Exit For
+                End If
+            Next
+            For Each c As Control In Panel2abajoextraiqz.Controls
+                If c.Name = "Buttonh" + casasocupadas.Trim Then
+                    Dim pepe As Button = CType(c, Button)
+                    pepe.BackColor = Color.Red
+                    Exit For
+                End If
+            Next
+            For Each c As Control In Panel2abajoextradch.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
                     Dim pepe As Button = CType(c, Button)
                     pepe.BackColor = Color.Red
