@@ -5,8 +5,6 @@ Partial Public Class VerHabitaDisp
     Inherits System.Windows.Forms.Form
 
     Private Sub ReservarHabitaciones_Closing(sender As Object, e As ComponentModel.CancelEventArgs) Handles Me.Closing
-        MyBase.Dispose()
-        Me.Close()
         ' Setting Cancel to False lets the window close even if another handler cancelled it.
         e.Cancel = False
     End Sub
