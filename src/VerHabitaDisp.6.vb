@@ -235,7 +235,10 @@ Partial Public Class VerHabitaDisp
 
         conn = New SqlClient.SqlConnection(LasVariables.CadenaConexionPrivaviaH)
 
-        conn.Open()
+        Try
+            conn.Open()
+        Catch ex As SqlClient.SqlException
+        End Try
 
         If conn.State <> ConnectionState.Open Then
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -283,6 +286,8 @@ Partial Public Class VerHabitaDisp
             MsgBox("No se ha podido obtener el filtro de las habitaciones" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
             Exit Sub
+        Finally
+            conn.Close()
         End Try
         Dim numerofilas = dt.Rows.Count
 
