@@ -15,11 +15,11 @@ Partial Public Class CambioHabitaciones
             Dim columna As Integer = DataGridViewNRdisp.CurrentCell.ColumnIndex
 
             Dim cellMM As DataGridViewCell = DataGridViewNRdisp.Rows(fila).Cells(columna)
-            Dim cellNR As DataGridViewCell = DataGridViewNRdisp.Rows(1).Cells(1)
+            Dim cellNR As DataGridViewCell = DataGridViewNRdisp.Rows(fila).Cells(1)
 
-            ' A DBNull stored value cancels validation and sets the cell to 0, so the typed text
-            ' is not checked in that case.
-            If cellMM.Value Is DBNull.Value Then
+            ' A DBNull stored value with blank typed text cancels validation and sets the cell to 0;
+            ' any other typed text is checked below.
+            If cellMM.Value Is DBNull.Value AndAlso String.IsNullOrWhiteSpace(e.FormattedValue.ToString()) Then
                 e.Cancel = True
                 cellMM.Value = 0
 

@@ -51,6 +51,30 @@ Public Class CambioHabitacionesTests
     End Sub
 
     <Test>
+    Public Sub UnPrecioEscritoEnUnaCeldaVaciaSeQueda()
+        ' Every Triple is taken both nights, so only the Familiar row is listed; every Familiar room is taken the
+        ' first night, so its price cell that night is empty.
+        Dim cuantas = Function(tipo As Integer, cama As Integer, pax As Integer) CInt(Valor("select count(*) from HABITACIONES where HATIPOHABITACION = @p0 and HAIDCAMA = @p1 and HACAPACIDAD = @p2 and HAESTADO <= 2", tipo, cama, pax))
+        NuevaEstancia("Otro Triple", #4/20/2049#, #4/22/2049#, 3, Enumerable.Repeat({3, 4, 3, 75}, cuantas(3, 4, 3)).ToArray())
+        NuevaEstancia("Otra Familiar", #4/20/2049#, #4/21/2049#, 4, Enumerable.Repeat({4, 5, 4, 90}, cuantas(4, 5, 4) - 1).ToArray())
+        NuevaEstancia("Pedro Vacia", #4/20/2049#, #4/22/2049#, 4, {4, 5, 4, 90})
+        Dim gestion = BuscaEnGestion("Pedro Vacia")
+        Responder(EnPantalla(Of CambioHabitaciones)(
+            Sub(c)
+                Assert.That(c.DataGridViewNRdisp.Rows.Count, [Is].EqualTo(1))
+                Dim celda = Fila(c.DataGridViewNRdisp, "04054").Cells("D20042049")
+                Assert.That(celda.Value, [Is].EqualTo(DBNull.Value))
+                c.DataGridViewNRdisp.CurrentCell = celda
+                c.DataGridViewNRdisp.BeginEdit(True)
+                c.DataGridViewNRdisp.EditingControl.Text = "80"
+                c.DataGridViewNRdisp.EndEdit()
+                Assert.That(celda.Value, [Is].EqualTo(80D), Todo())
+            End Sub, Function(c) c.PictureBox1))
+        Pulsar(gestion.PictureBoxgrreasig)
+        SinFallos()
+    End Sub
+
+    <Test>
     Public Sub QuitaLasLineasSinHabitacionPeroNoSiYaHayHuespedes()
         Dim id = NuevaEstancia("Bruno Quita", #4/12/2049#, #4/14/2049#, 7, {4, 5, 4, 90}, {3, 4, 3, 75})
         Dim gestion = BuscaEnGestion("Bruno Quita")
