@@ -39,6 +39,7 @@ Public Class nuevoProveedor
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los proveedores" & ex.Message, MsgBoxStyle.Critical)
             Cursor = System.Windows.Forms.Cursors.Default
+            conx.Close()
             Exit Sub
         End Try
         DataGridViewnprov.DefaultCellStyle.WrapMode = DataGridViewTriState.True
@@ -253,6 +254,7 @@ Public Class nuevoProveedor
             ' Every failure is reported as a possible duplicate, with the server message appended.
             MsgBox("No se ha podido insertar el nuevo proveedor, posiblemente ya este repetido" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Cursor = System.Windows.Forms.Cursors.Default
+            conx.Close()
             Exit Sub
         End Try
 
@@ -273,6 +275,7 @@ Public Class nuevoProveedor
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los proveedores" & ex.Message, MsgBoxStyle.Critical)
             Cursor = System.Windows.Forms.Cursors.Default
+            conx.Close()
             Exit Sub
         End Try
         DataGridViewnprov.DefaultCellStyle.WrapMode = DataGridViewTriState.True
@@ -428,6 +431,7 @@ Public Class nuevoProveedor
 
         If Trim(LaIDProv) = 0 Then
             MsgBox("No se ha seleccionado ningun proveedor")
+            conx.Close()
             Exit Sub
         End If
 
@@ -471,6 +475,7 @@ Public Class nuevoProveedor
         Catch ex As Exception
             MsgBox("No se ha podido modificar el proveedor" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Cursor = System.Windows.Forms.Cursors.Default
+            conx.Close()
             Exit Sub
         End Try
 
@@ -489,6 +494,7 @@ Public Class nuevoProveedor
         Catch ex As Exception
             MsgBox("No se ha podido recuperar los proveedores" & ex.Message, MsgBoxStyle.Critical)
             Cursor = System.Windows.Forms.Cursors.Default
+            conx.Close()
             Exit Sub
         End Try
         DataGridViewnprov.DefaultCellStyle.WrapMode = DataGridViewTriState.True
@@ -564,21 +570,21 @@ Public Class nuevoProveedor
 
         For Each row As DataGridViewRow In DataGridViewnprov.SelectedRows
             LaIDProv = row.Cells("proid").Value
-            TextBoxcifpro.Text = row.Cells("PROCIF").Value
-            TextBoxNOMpro.Text = row.Cells("PRONOMBRE").Value
-            TextBoxdirpro.Text = row.Cells("PRODIRECCION").Value
-            TextBoxcppro.Text = row.Cells("PROCP").Value
-            TextBoxlocpro.Text = row.Cells("PROLOCALIDAD").Value
-            TextBoxpropro.Text = row.Cells("PROPROVINCIA").Value
-            TextBoxtelefpro.Text = row.Cells("PROMOVIL").Value
-            TextBoxfijopro.Text = row.Cells("PROFIJO").Value
-            TextBoxcontpro.Text = row.Cells("PROCONTACTO").Value
+            TextBoxcifpro.Text = Convert.ToString(row.Cells("PROCIF").Value)
+            TextBoxNOMpro.Text = Convert.ToString(row.Cells("PRONOMBRE").Value)
+            TextBoxdirpro.Text = Convert.ToString(row.Cells("PRODIRECCION").Value)
+            TextBoxcppro.Text = Convert.ToString(row.Cells("PROCP").Value)
+            TextBoxlocpro.Text = Convert.ToString(row.Cells("PROLOCALIDAD").Value)
+            TextBoxpropro.Text = Convert.ToString(row.Cells("PROPROVINCIA").Value)
+            TextBoxtelefpro.Text = Convert.ToString(row.Cells("PROMOVIL").Value)
+            TextBoxfijopro.Text = Convert.ToString(row.Cells("PROFIJO").Value)
+            TextBoxcontpro.Text = Convert.ToString(row.Cells("PROCONTACTO").Value)
 
             ' The category is chosen by its visible name, which is the combo's DisplayMember.
-            ComboBoxCatpro.Text = row.Cells("PROCATNOMBRE").Value
-            TextBoxobsrpro.Text = row.Cells("PROOBSERVACION").Value
-            TextBoxemailpro.Text = row.Cells("PROEMAIL").Value
-            ComboBoxproperi.Text = row.Cells("PROPERIOCIDAD").Value
+            ComboBoxCatpro.Text = Convert.ToString(row.Cells("PROCATNOMBRE").Value)
+            TextBoxobsrpro.Text = Convert.ToString(row.Cells("PROOBSERVACION").Value)
+            TextBoxemailpro.Text = Convert.ToString(row.Cells("PROEMAIL").Value)
+            ComboBoxproperi.Text = Convert.ToString(row.Cells("PROPERIOCIDAD").Value)
 
 
             ' Convert.ToString turns a null bank value into an empty string.

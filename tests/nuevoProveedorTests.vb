@@ -42,6 +42,15 @@ Public Class nuevoProveedorTests
     End Sub
 
     <Test>
+    Public Sub ProveedorConDatosSinRellenarSeElige()
+        Dim id = Valor("insert into PROVEEDORES (PRONOMBRE,PROIDCATEGORIA,PROCIF) values ('HUEVOS SIN DATOS',2,'B44444444'); select SCOPE_IDENTITY()")
+        Dim p As New nuevoProveedor()
+        p.Show()
+        CabeceraFila(p.DataGridViewnprov, p.DataGridViewnprov.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("proid").Value = id).Index)
+        Assert.That({p.TextBoxNOMpro.Text, p.TextBoxcifpro.Text, p.TextBoxtelefpro.Text, p.TextBoxcontpro.Text}, [Is].EqualTo({"HUEVOS SIN DATOS", "B44444444", "", ""}))
+    End Sub
+
+    <Test>
     Public Sub ModificarProveedorCompruebaElIban()
         Dim id = Valor("insert into PROVEEDORES (PRONOMBRE,PRODIRECCION,PROCP,PROLOCALIDAD,PROPROVINCIA,PROMOVIL,PROFIJO,PROCONTACTO,PROIDCATEGORIA,PROFORMAPAGO,PROOBSERVACION,PROCIF,PROEMAIL,PROBANCO,PROPERIOCIDAD)
             values ('BODEGAS MODIFICA','CALLE 1','28001','MADRID','MADRID','600000001','','PEPE',2,'3','','B33333333','b@example.com','','MENSUAL'); select SCOPE_IDENTITY()")
