@@ -192,7 +192,10 @@ Partial Public Class ReservarHabitaciones2
         End If
         Dim ConexionPrivaviaH As New SqlClient.SqlConnection(CadenaConexionPrivaviaH)
 
-        ConexionPrivaviaH.Open()
+        Try
+            ConexionPrivaviaH.Open()
+        Catch ex As Exception
+        End Try
 
         If ConexionPrivaviaH.State = ConnectionState.Open Then
             Cursor = Cursors.WaitCursor
@@ -226,6 +229,7 @@ Partial Public Class ReservarHabitaciones2
                 myAdapterd.Fill(dataTabled)
             Catch ex As Exception
                 MsgBox("No se ha podido eliminar de detalle de reservas", vbCritical)
+                ConexionPrivaviaH.Close()
                 Cursor = Cursors.Default
                 Return
             End Try
@@ -245,6 +249,7 @@ Partial Public Class ReservarHabitaciones2
                 myAdapterO.Fill(dataTableO)
             Catch ex As Exception
                 MsgBox("No se ha podido eliminar de detalle de ocupación", vbCritical)
+                ConexionPrivaviaH.Close()
                 Cursor = Cursors.Default
                 Return
             End Try
@@ -276,6 +281,7 @@ Partial Public Class ReservarHabitaciones2
                 myAdapter2.Fill(dataTable2)
             Catch ex As Exception
                 MsgBox("No se ha podido añadir la comida" + vbLf + ex.Message, vbCritical)
+                ConexionPrivaviaH.Close()
                 Cursor = Cursors.Default
                 Return
             End Try
@@ -293,6 +299,7 @@ Partial Public Class ReservarHabitaciones2
                 myAdaptere.Fill(dataTablee)
             Catch ex As Exception
                 MsgBox("No se ha podido borrar los extras" + vbLf + ex.Message, vbCritical)
+                ConexionPrivaviaH.Close()
                 Cursor = Cursors.Default
                 Return
             End Try
@@ -315,6 +322,7 @@ Partial Public Class ReservarHabitaciones2
                 myAdapterT.Fill(dataTableT)
             Catch ex As Exception
                 MsgBox("No se ha podido añadir la traza" + vbLf + ex.Message, vbCritical)
+                ConexionPrivaviaH.Close()
                 Cursor = Cursors.Default
                 Return
             End Try
@@ -342,6 +350,7 @@ Partial Public Class ReservarHabitaciones2
             myAdapter22.Fill(dataTable22)
         Catch ex As Exception
             MsgBox("No se ha podido obtener las habitaciones disponibles" + vbLf + ex.Message, vbCritical)
+            ConexionPrivaviaH.Close()
             Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -380,16 +389,21 @@ Partial Public Class ReservarHabitaciones2
 
         If dataTable22.Rows.Count > 0 Then
             Dim paxreales As Integer = 0
+            Dim habAnteriorPAX As String = ""
             For Each rrrr As DataGridViewRow In DataGridViewrhhabitas.Rows
                 ' Prices are rewritten as text with two decimals, for example 12.5 becomes
                 ' "12.50".
                 rrrr.Cells("DRESPRECIO").Value = Format(rrrr.Cells("DRESPRECIO").Value, "#.#0")
                 ' Sums the real guests of all loaded rooms, for example rooms with 2 and 3 give 5.
-                paxreales = paxreales + rrrr.Cells("DRESPAXREAL").Value
+                ' Rows come one per night ordered by room, so each room adds only on its first row.
+                If Convert.ToString(rrrr.Cells("DRESHABITACION").Value) <> habAnteriorPAX Then
+                    paxreales = paxreales + rrrr.Cells("DRESPAXREAL").Value
+                End If
+                habAnteriorPAX = Convert.ToString(rrrr.Cells("DRESHABITACION").Value)
             Next
             LabelresPAXrest.Text = paxreales
-            If LabelresPAX.Text < LabelresPAXrest.Text Then
-                LabelresPAXrest.BackColor = Color.LightGray
+            If Val(LabelresPAX.Text) <> Val(LabelresPAXrest.Text) Then
+                LabelresPAXrest.BackColor = Color.Red
             Else
                 LabelresPAXrest.BackColor = Color.LightGray
             End If

@@ -105,6 +105,7 @@ Public Class ReservarHabitaciones2Tests
                 Next
                 Pulsar(r.PictureBox5)
                 Assert.That(r.DataGridViewrhhabitas.Rows.Count, [Is].EqualTo(2))
+                Assert.That({r.LabelresPAXrest.Text, r.LabelresPAXrest.BackColor.Name}, [Is].EqualTo({"4", "Red"}))
             End Sub, MsgBoxResult.Yes, MsgBoxResult.Yes)
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0", id), [Is].EqualTo(2))
         Assert.That(Desayunos(id, "256"), [Is].EqualTo("0/"))
