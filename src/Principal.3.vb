@@ -317,7 +317,10 @@ Partial Public Class Principal
     Private Sub Timerchk_Tick(sender As Object, e As EventArgs) Handles Timerchk.Tick
 
         Dim conn As New SqlConnection(CadenaConexionPrivaviaH)
-        conn.Open()
+        Try
+            conn.Open()
+        Catch ex As Exception
+        End Try
         If conn.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", 16)
@@ -542,7 +545,10 @@ Partial Public Class Principal
 
         If avisado = 0 Then
             Dim cn As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-            cn.Open()
+            Try
+                cn.Open()
+            Catch ex As Exception
+            End Try
             If cn.State = ConnectionState.Open Then
             Else
                 MsgBox("No se ha podido conectar al servidor", 16)
@@ -558,7 +564,7 @@ Partial Public Class Principal
             Catch ex As Exception
                 MsgBox("No se ha podido conectar al servidor para ver la versión", 16)
                 Cursor = Cursors.Default
-
+                Exit Sub
             End Try
             Dim zVersion As String
             zVersion = Convert.ToString(detalle.Rows(0)("VERVERSION"))
