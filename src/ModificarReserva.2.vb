@@ -305,7 +305,7 @@ Partial Public Class ModificarReserva
             Dim MIMES As Integer = Mid(nrcaducidad, 1, 2)
             Dim MIANHO As String = Mid(nrcaducidad, 3, 2)
 
-            If MIANHO < Mid(Year(Now), 3, 2) Then
+            If MIANHO < Mid(Year(Now), 3, 2) Or MIMES < 1 Or MIMES > 12 Then
                 MsgBox("Fecha caducidad de la tarjeta no valida")
                 MaskedTextBox1.Text = ""
                 Exit Sub
