@@ -377,9 +377,8 @@ Partial Public Class CambioHabitaciones
         CheckBoxusoredMR.Checked = False
         CheckBoxcunaMR.Checked = False
         For Each row1 As DataGridViewRow In DataGridViewreservas.Rows
-            ' Unset flags are blanked so that only set flags show, and those are highlighted. IV
-            ' works the other way round: "1" is the value that gets blanked. These writes change
-            ' only the bound in-memory table.
+            ' Unset flags are blanked so that only set flags show, and those are highlighted. These
+            ' writes change only the bound in-memory table.
             If row1.Cells("Sp").Value = "0" Then
                 row1.Cells("Sp").Value = DBNull.Value
             Else
@@ -390,7 +389,7 @@ Partial Public Class CambioHabitaciones
             Else
                 row1.Cells("UR").Style.BackColor = Color.LightYellow
             End If
-            If row1.Cells("IV").Value = "1" Then
+            If row1.Cells("IV").Value = "0" Then
                 row1.Cells("IV").Value = DBNull.Value
             Else
                 row1.Cells("IV").Style.BackColor = Color.LightYellow

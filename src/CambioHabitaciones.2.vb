@@ -424,8 +424,7 @@ Partial Public Class CambioHabitaciones
         CheckBoxusoredMR.Checked = False
         CheckBoxcunaMR.Checked = False
 
-        ' A flag of 0 is blanked and any other value is highlighted. IV is the reverse: the value
-        ' 1 is blanked and anything else is highlighted.
+        ' A flag of 0 is blanked and any other value is highlighted.
         For Each fila As DataGridViewRow In DataGridViewreservas.Rows
             ' DataGridView looks up column names without regard to case, so "Sp" finds the SP
             ' column.
@@ -439,7 +438,7 @@ Partial Public Class CambioHabitaciones
             Else
                 fila.Cells.Item("UR").Style.BackColor = Color.LightYellow
             End If
-            If fila.Cells.Item("IV").Value = "1" Then
+            If fila.Cells.Item("IV").Value = "0" Then
                 fila.Cells.Item("IV").Value = DBNull.Value
             Else
                 fila.Cells.Item("IV").Style.BackColor = Color.LightYellow

@@ -132,7 +132,6 @@ Partial Public Class CambioHabitaciones
         DataGridViewreservas.Columns(4).Width = 75
         For Each dtrow2 As DataGridViewRow In DataGridViewreservas.Rows
             ' Zero flags are blanked so only extras that are set show up, highlighted in yellow.
-            ' IV works the other way round and is blanked on "1".
             If dtrow2.Cells("Sp").Value = "0" Then
                 dtrow2.Cells("Sp").Value = DBNull.Value
             Else
@@ -145,7 +144,7 @@ Partial Public Class CambioHabitaciones
                 dtrow2.Cells("UR").Style.BackColor = Color.LightYellow
             End If
 
-            If dtrow2.Cells("IV").Value = "1" Then
+            If dtrow2.Cells("IV").Value = "0" Then
                 dtrow2.Cells("IV").Value = DBNull.Value
             Else
                 dtrow2.Cells("IV").Style.BackColor = Color.LightYellow

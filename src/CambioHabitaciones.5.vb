@@ -434,8 +434,7 @@ Partial Public Class CambioHabitaciones
         CheckBoxviscrzMR.Checked = False
 
         For Each row As DataGridViewRow In DataGridViewreservas.Rows
-            ' Zero flags are blanked so that only rooms with extras stand out in yellow. IV is the
-            ' exception: "1" is blanked there and any other value is highlighted.
+            ' Zero flags are blanked so that only rooms with extras stand out in yellow.
             If row.Cells("Sp").Value = "0" Then
                 row.Cells("Sp").Value = DBNull.Value
             Else
@@ -446,7 +445,7 @@ Partial Public Class CambioHabitaciones
             Else
                 row.Cells("UR").Style.BackColor = Color.LightYellow
             End If
-            If row.Cells("IV").Value = "1" Then
+            If row.Cells("IV").Value = "0" Then
                 row.Cells("IV").Value = DBNull.Value
             Else
                 row.Cells("IV").Style.BackColor = Color.LightYellow

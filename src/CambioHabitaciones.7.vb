@@ -538,8 +538,7 @@ Partial Public Class CambioHabitaciones
 
                 fila1.Cells("UR").Style.BackColor = Color.LightYellow
             End If
-            ' IV works the other way round: "1" is blanked and anything else is highlighted.
-            If fila1.Cells("IV").Value = "1" Then
+            If fila1.Cells("IV").Value = "0" Then
                 fila1.Cells("IV").Value = DBNull.Value
             Else
                 fila1.Cells("IV").Style.BackColor = Color.LightYellow

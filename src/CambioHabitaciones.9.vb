@@ -296,8 +296,7 @@ Partial Public Class CambioHabitaciones
                 row.Cells("UR").Style.BackColor = Color.LightYellow
             End If
 
-            ' IV is the reverse case: "1" is blanked and any other value is highlighted.
-            If row.Cells("IV").Value = "1" Then
+            If row.Cells("IV").Value = "0" Then
                 row.Cells("IV").Value = DBNull.Value
             Else
                 row.Cells("IV").Style.BackColor = Color.LightYellow

@@ -515,8 +515,8 @@ Partial Public Class NuevaReserva2
         CheckBoxconsup.Checked = False
         CheckBoxcuna.Checked = False
 
-        ' A flag equal to "0" is blanked so that only set flags show, highlighted in yellow. IV is
-        ' inverted: "1" is blanked and any other value is highlighted. CZ is left as loaded.
+        ' A flag equal to "0" is blanked so that only set flags show, highlighted in yellow. CZ is
+        ' left as loaded.
         For Each row8 As DataGridViewRow In DataGridViewreservas.Rows
             If row8.Cells("Sp").Value = "0" Then
                 row8.Cells("Sp").Value = System.DBNull.Value
@@ -530,7 +530,7 @@ Partial Public Class NuevaReserva2
             Else
                 row8.Cells("UR").Style.BackColor = Color.LightYellow
             End If
-            If row8.Cells("IV").Value = "1" Then
+            If row8.Cells("IV").Value = "0" Then
                 row8.Cells("IV").Value = System.DBNull.Value
 
             Else

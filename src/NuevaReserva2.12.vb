@@ -285,7 +285,6 @@ Partial Public Class NuevaReserva2
             CheckBoxcuna.Checked = False
 
             ' Flag cells holding their default value are blanked, and all others are highlighted.
-            ' IV is the reverse of the rest: it is blanked when it is "1".
             For Each Row As DataGridViewRow In DataGridViewreservas.Rows ' recorremos el datagrid column por column mientras row filter no sea cero.
                 If Row.Cells("Sp").Value = "0" Then
                     Row.Cells("Sp").Value = DBNull.Value
@@ -297,7 +296,7 @@ Partial Public Class NuevaReserva2
                 Else
                     Row.Cells("UR").Style.BackColor = Color.LightYellow
                 End If
-                If Row.Cells("IV").Value = "1" Then
+                If Row.Cells("IV").Value = "0" Then
                     Row.Cells("IV").Value = DBNull.Value
                 Else
                     Row.Cells("IV").Style.BackColor = Color.LightYellow

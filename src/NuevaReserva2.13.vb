@@ -336,8 +336,7 @@ Partial Public Class NuevaReserva2
         CheckBoxconsup.Checked = False
         CheckBoxcuna.Checked = False
 
-        ' A flag value of 0 is shown blank and any other value is highlighted. IV is the reverse:
-        ' 1 is blanked.
+        ' A flag value of 0 is shown blank and any other value is highlighted.
         For Each fila As DataGridViewRow In DataGridViewreservas.Rows
             If fila.Cells("Sp").Value = "0" Then
                 fila.Cells("Sp").Value = DBNull.Value
@@ -349,7 +348,7 @@ Partial Public Class NuevaReserva2
             Else
                 fila.Cells("UR").Style.BackColor = Color.LightYellow
             End If
-            If fila.Cells("IV").Value = "1" Then
+            If fila.Cells("IV").Value = "0" Then
                 fila.Cells("IV").Value = DBNull.Value
             Else
                 fila.Cells("IV").Style.BackColor = Color.LightYellow

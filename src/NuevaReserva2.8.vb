@@ -588,8 +588,7 @@ Partial Public Class NuevaReserva2
             CheckBoxbañcomp.Checked = False
             CheckBoxwcext.Checked = False
             CheckBoxviscrz.Checked = False
-            ' Flags with value 0 are blanked and the rest are highlighted. IV works the other way:
-            ' it is blanked when it is 1.
+            ' Flags with value 0 are blanked and the rest are highlighted.
             For Each s As DataGridViewRow In DataGridViewreservas.Rows
                 If s.Cells("Sp").Value = "0" Then
                     s.Cells("Sp").Value = DBNull.Value
@@ -601,7 +600,7 @@ Partial Public Class NuevaReserva2
                 Else
                     s.Cells("UR").Style.BackColor = Color.LightYellow
                 End If
-                If s.Cells("IV").Value = "1" Then
+                If s.Cells("IV").Value = "0" Then
                     s.Cells("IV").Value = DBNull.Value
                 Else
                     s.Cells("IV").Style.BackColor = Color.LightYellow

@@ -200,6 +200,8 @@ Public Class NuevaReserva2Tests
         Assert.That(Tabla("select distinct DRES2SUBRES from DETALLERESERVAS where DRESIDRESERVA = @p0", numero).Rows.Count, [Is].EqualTo(3), "una subreserva por habitación")
         Dim reservadas = nr.DataGridViewreservas.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("codigo").Value & " " & CInt(r.Cells("Precio").Value) & " " & r.Cells("D13032048").Value & r.Cells("D15032048").Value)
         Assert.That(reservadas, [Is].EquivalentTo({"1515 70 20", "1515 90 02", "1616 45 10"}))
+        ' No line is invited, so IV is blank like the other flags that are not set.
+        Assert.That(nr.DataGridViewreservas.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("IV").Value), [Is].All.EqualTo(DBNull.Value))
         Assert.That(Fila(nr.DataGridViewnrdisp2, Doble), [Is].Null, "ya no quedan dobles")
         Assert.That(Fila(nr.DataGridViewnrdisp2, Individual).Cells("D14032048").Value, [Is].EqualTo(1))
     End Sub
