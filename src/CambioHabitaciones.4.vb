@@ -406,11 +406,11 @@ Partial Public Class CambioHabitaciones
         If IsNumeric(Mid$(strA, 1, 1)) = False Then
             Select Case Mid$(strA, 1, 1)
                 Case "X"
-                    strA = Replace(strA, "X", "0")
+                    strA = Replace(strA, "X", "0", 1, 1)
                 Case "Y"
-                    strA = Replace(strA, "Y", "1")
+                    strA = Replace(strA, "Y", "1", 1, 1)
                 Case "Z"
-                    strA = Replace(strA, "Z", "2")
+                    strA = Replace(strA, "Z", "2", 1, 1)
                 Case Else
                     Exit Function
             End Select
