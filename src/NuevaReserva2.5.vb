@@ -125,7 +125,7 @@ Partial Public Class NuevaReserva2
             Dim mesc As Integer
             mesc = CType(Mid(caducidad, 1, 2), Integer)
             Dim Yearc As String = Mid(caducidad, 3, 2)
-            If (Yearc < Mid(Year(Date.Now), 3, 2)) Then
+            If (Yearc < Mid(Year(Date.Now), 3, 2)) Or mesc < 1 Or mesc > 12 Then
                 MsgBox("Fecha caducidad de la tarjeta no valida")
                 MaskedTextBox2.Text = ""
                 Exit Sub
