@@ -165,7 +165,10 @@ Partial Public Class NuevaReserva2
 
         ' One connection is shared by all four queries below.
         Dim Myconexion3 As New SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-        Myconexion3.Open()
+        Try
+            Myconexion3.Open()
+        Catch ex As Exception
+        End Try
         If Myconexion3.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", 16 + 0)

@@ -116,7 +116,10 @@ Partial Public Class NuevaReserva2
         Dim cliente As Object = ListBoxbn.SelectedValue
 
         Dim con As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)   ' ABRIMOS CONEXION
-        con.Open()
+        Try
+            con.Open()
+        Catch ex As Exception
+        End Try
         If con.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)

@@ -30,7 +30,10 @@ Partial Public Class NuevaReserva2
             End If
 
             Dim connection As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-            connection.Open()
+            Try
+                connection.Open()
+            Catch ex As Exception
+            End Try
             Dim state As ConnectionState = connection.State
             If state = ConnectionState.Open Then
             Else

@@ -63,7 +63,10 @@ Partial Public Class NuevaReserva2
         End If
 
         cnx = New SqlConnection(CadenaConexionPrivaviaH)
-        cnx.Open()
+        Try
+            cnx.Open()
+        Catch ex As Exception
+        End Try
         If cnx.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)

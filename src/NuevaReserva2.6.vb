@@ -112,7 +112,10 @@ Partial Public Class NuevaReserva2
             TopMost = True
 
             Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-            CONN.Open()
+            Try
+                CONN.Open()
+            Catch ex As Exception
+            End Try
             If CONN.State = ConnectionState.Open Then
             Else
                 MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -152,7 +155,10 @@ Partial Public Class NuevaReserva2
         ' This is the group name bound as ValueMember in TextBoxnrgrupobus_TextChanged.
         Dim variable As Object = ListBoxnrgrupo.SelectedValue
         Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        CONN.Open()
+        Try
+            CONN.Open()
+        Catch ex As Exception
+        End Try
         If CONN.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -207,7 +213,10 @@ Partial Public Class NuevaReserva2
         End If
 
         Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        CONN.Open()
+        Try
+            CONN.Open()
+        Catch ex As Exception
+        End Try
         If CONN.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -274,7 +283,10 @@ Partial Public Class NuevaReserva2
         End If
 
         Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        CONN.Open()
+        Try
+            CONN.Open()
+        Catch ex As Exception
+        End Try
         If CONN.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -363,7 +375,10 @@ Partial Public Class NuevaReserva2
 
     Private Sub NuevaReserva_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        CONN.Open()
+        Try
+            CONN.Open()
+        Catch ex As Exception
+        End Try
         If CONN.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -432,7 +447,10 @@ Partial Public Class NuevaReserva2
 
     Private Sub PictureBox1_Click_1(sender As Object, e As EventArgs) Handles PictureBox1.Click
         Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        CONN.Open()
+        Try
+            CONN.Open()
+        Catch ex As Exception
+        End Try
         If CONN.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -516,7 +534,10 @@ Partial Public Class NuevaReserva2
             TopMost = True
 
             Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-            CONN.Open()
+            Try
+                CONN.Open()
+            Catch ex As Exception
+            End Try
             If CONN.State = ConnectionState.Open Then
             Else
                 MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
