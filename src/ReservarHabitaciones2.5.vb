@@ -27,7 +27,10 @@ Partial Public Class ReservarHabitaciones2
         Dim sql As String
         Dim traer As String
 
-        con.Open()
+        Try
+            con.Open()
+        Catch ex As Exception
+        End Try
 
         If con.State = ConnectionState.Open Then
 
@@ -762,16 +765,20 @@ Partial Public Class ReservarHabitaciones2
             'controles que hay que borrar LabelresPAX;LabelresPAXrest
 
             ' A copy of the rows is walked, as rows are removed on the way.
+            Dim habAnteriorPAX As String = ""
             For Each dgvr As DataGridViewRow In DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow).ToList()
-                ' Before this room's rows are removed from the grid, their DRESPAXREAL values are
-                ' added back to LabelresPAXrest, so "8" plus a row of 2 gives 10. Each dated row
-                ' of the room counts.
+                ' Before this room's rows (one per night) are removed from the grid, its DRESPAXREAL
+                ' is taken off the assigned guests (LabelresPAXrest) once, on its first row, so "10"
+                ' less a room of 2 gives 8. The reload below replaces this value while any room is left.
                 If dgvr.Cells("DRESHABITACION").Value = LasVariables.VerHabitaNum Then
 
-                    LabelresPAXrest.Text = LabelresPAXrest.Text + dgvr.Cells("DRESPAXREAL").Value
+                    If Convert.ToString(dgvr.Cells("DRESHABITACION").Value) <> habAnteriorPAX Then
+                        LabelresPAXrest.Text = LabelresPAXrest.Text - dgvr.Cells("DRESPAXREAL").Value
+                    End If
+                    habAnteriorPAX = Convert.ToString(dgvr.Cells("DRESHABITACION").Value)
 
-                    If LabelresPAX.Text < LabelresPAXrest.Text Then
-                        LabelresPAXrest.BackColor = Color.LightGray
+                    If Val(LabelresPAX.Text) <> Val(LabelresPAXrest.Text) Then
+                        LabelresPAXrest.BackColor = Color.Red
 
                     Else
 
@@ -1639,19 +1646,24 @@ Partial Public Class ReservarHabitaciones2
 
         If dt.Rows.Count > 0 Then
             Dim paxtotal As Integer = 0
+            Dim habAnteriorPAX As String = ""
 
             For Each dgvr As DataGridViewRow In DataGridViewrhhabitas.Rows
                 ' The price is shown with two decimals and no forced leading zero, so 85.5 becomes
                 ' "85.50" and 0.5 becomes ".50".
                 dgvr.Cells("DRESPRECIO").Value = Format(dgvr.Cells("DRESPRECIO").Value, "#.#0")
-                ' Every dated row adds its DRESPAXREAL, so two guests over three nights count 6.
-                paxtotal = paxtotal + dgvr.Cells("DRESPAXREAL").Value
+                ' Rows come one per night ordered by room, so each room adds its DRESPAXREAL only on
+                ' its first row: two guests over three nights count 2.
+                If Convert.ToString(dgvr.Cells("DRESHABITACION").Value) <> habAnteriorPAX Then
+                    paxtotal = paxtotal + dgvr.Cells("DRESPAXREAL").Value
+                End If
+                habAnteriorPAX = Convert.ToString(dgvr.Cells("DRESHABITACION").Value)
 
             Next
             ' This replaces the adjustments made to the label earlier in the handler.
             LabelresPAXrest.Text = paxtotal
-            If LabelresPAX.Text < LabelresPAXrest.Text Then
-                LabelresPAXrest.BackColor = Color.LightGray
+            If Val(LabelresPAX.Text) <> Val(LabelresPAXrest.Text) Then
+                LabelresPAXrest.BackColor = Color.Red
 
             Else
 

@@ -51,6 +51,8 @@ Public Class ReservarHabitaciones2Tests
                 Assert.That({r.Buttonh156.BackColor, r.Buttonh157.BackColor}, [Is].EqualTo({Color.LimeGreen, Color.LimeGreen}))
                 Pulsar(r.CheckBoxh156)
                 Assert.That(r.Buttonh156.BackColor, [Is].EqualTo(Color.Yellow))
+                ' The room's 4 guests count once for its two nights, short of the reservation's 7.
+                Assert.That({r.LabelresPAXrest.Text, r.LabelresPAXrest.BackColor.Name}, [Is].EqualTo({"4", "Red"}))
                 Pulsar(r.CheckBoxh157)
                 Assert.That(Todo(), Does.Contain("HAS SELECCIONADO MAS HABITACIONES DE LAS QUE HAS RESERVADO"))
                 Assert.That(r.CheckBoxh157.Checked, [Is].False)
@@ -75,9 +77,12 @@ Public Class ReservarHabitaciones2Tests
             Sub(r)
                 Assert.That(r.CheckBoxh156.Checked, [Is].True)
                 Pulsar(r.CheckBoxh156)
+                ' Releasing the only room takes its 4 guests off once, not once a night.
+                Assert.That({r.LabelresPAXrest.Text, r.LabelresPAXrest.BackColor.Name}, [Is].EqualTo({"0", "Red"}))
                 CabeceraFila(r.DataGridViewtotales1, Tipo(r, "0405"))
                 Pulsar(r.CheckBoxh157)
                 Assert.That(Todo(), Does.Contain("Huspedes cambiados con éxito"))
+                Assert.That({r.LabelresPAXrest.Text, r.LabelresPAXrest.BackColor.Name}, [Is].EqualTo({"4", "LightGray"}))
             End Sub, MsgBoxResult.Yes)
         Assert.That(Valor("select DONUMHABIACION from DETALLEOCUPACION where DOIDRESERVA = @p0 and DOIDCLIENTE = @p1", id, huesped), [Is].EqualTo("157"))
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '157'", id), [Is].EqualTo(2))
