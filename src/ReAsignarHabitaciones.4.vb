@@ -1471,16 +1471,18 @@ Partial Public Class ReAsignarHabitaciones
             Next
         Next
 
-        ' This final count adds DRESPAXREAL and DRESSUPLETORIA for every line of the booking, and
-        ' the label keeps this value. For example, two lines with 2 guests and 1 extra bed each
-        ' give 6. An empty grid shows 0.
+        ' This final count adds DRESPAXREAL and DRESSUPLETORIA once for each room of the booking,
+        ' however many nights (one line each) it has, and the label keeps this value. For example,
+        ' two rooms with 2 guests and 1 extra bed each give 6. An empty grid shows 0.
         If Me.DataGridViewrhhabitas.Rows.Count = 0 Then
             Me.LabelresPAXrest.Text = 0
         Else
             Dim contador As Integer = 0
+            Dim habsSumadas As New List(Of String)
             Dim fila As DataGridViewRow
             For Each fila In Me.DataGridViewrhhabitas.Rows
-                contador = contador + fila.Cells("drespaxreal").Value + fila.Cells("DRESSUPLETORIA").Value
+                If Not habsSumadas.Contains(Convert.ToString(fila.Cells("DRESHABITACION").Value)) Then contador = contador + fila.Cells("drespaxreal").Value + fila.Cells("DRESSUPLETORIA").Value
+                habsSumadas.Add(Convert.ToString(fila.Cells("DRESHABITACION").Value))
             Next
             Me.LabelresPAXrest.Text = contador
 

@@ -222,14 +222,16 @@ FinApagar:
         End If
 
         ' The final total is recomputed from the rows left in the grid. It is the real guests plus
-        ' extra beds over all assigned rooms. For example, rooms with 2+1 and 3+0 give 6. An empty
-        ' grid shows 0.
+        ' extra beds over all assigned rooms, each room once however many nights it has. For
+        ' example, rooms with 2+1 and 3+0 give 6. An empty grid shows 0.
         If DataGridViewrhhabitas.Rows.Count = 0 Then
             LabelresPAXrest.Text = 0
         Else
             Dim suma As Integer = 0
+            Dim habsSumadas As New List(Of String)
             For Each fila As DataGridViewRow In DataGridViewrhhabitas.Rows
-                suma = suma + fila.Cells("drespaxreal").Value + fila.Cells("DRESSUPLETORIA").Value
+                If Not habsSumadas.Contains(Convert.ToString(fila.Cells("DRESHABITACION").Value)) Then suma = suma + fila.Cells("drespaxreal").Value + fila.Cells("DRESSUPLETORIA").Value
+                habsSumadas.Add(Convert.ToString(fila.Cells("DRESHABITACION").Value))
             Next
 
             LabelresPAXrest.Text = suma

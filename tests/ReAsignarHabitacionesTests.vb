@@ -19,9 +19,11 @@ Public Class ReAsignarHabitacionesTests
         ' Vera's lines are as Nueva reserva writes them (no discount, heater or supplements): the plan opens on her room and saves it.
         Dim plano = AbrePlano("Vera Ocupa")
         Assert.That(plano.CheckBoxh256.Checked, [Is].True, Todo())
+        Assert.That(plano.LabelresPAXrest.Text, [Is].EqualTo("3"), "her 3 guests once, not once a night")
         Assert.That(plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CStr(f.Cells("DRESHABITACION").Value)), [Is].EqualTo({"256", "256"}))
         ' Unticking her room takes out both its nights and leaves the room ticked after them.
         Pulsar(plano.CheckBoxh156)
+        Assert.That(plano.LabelresPAXrest.Text, [Is].EqualTo(CStr(3 + plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Last().Cells("drespaxreal").Value)))
         Pulsar(plano.CheckBoxh256)
         Assert.That(plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CStr(f.Cells("DRESHABITACION").Value)), [Is].EqualTo({"156"}))
         Pulsar(plano.CheckBoxh256)
