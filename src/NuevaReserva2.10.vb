@@ -165,7 +165,10 @@ Partial Public Class NuevaReserva2
 
         ' One connection is shared by all four queries below.
         Dim Myconexion3 As New SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-        Myconexion3.Open()
+        Try
+            Myconexion3.Open()
+        Catch ex As Exception
+        End Try
         If Myconexion3.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", 16 + 0)
@@ -515,8 +518,8 @@ Partial Public Class NuevaReserva2
         CheckBoxconsup.Checked = False
         CheckBoxcuna.Checked = False
 
-        ' A flag equal to "0" is blanked so that only set flags show, highlighted in yellow. IV is
-        ' inverted: "1" is blanked and any other value is highlighted. CZ is left as loaded.
+        ' A flag equal to "0" is blanked so that only set flags show, highlighted in yellow. CZ is
+        ' left as loaded.
         For Each row8 As DataGridViewRow In DataGridViewreservas.Rows
             If row8.Cells("Sp").Value = "0" Then
                 row8.Cells("Sp").Value = System.DBNull.Value
@@ -530,7 +533,7 @@ Partial Public Class NuevaReserva2
             Else
                 row8.Cells("UR").Style.BackColor = Color.LightYellow
             End If
-            If row8.Cells("IV").Value = "1" Then
+            If row8.Cells("IV").Value = "0" Then
                 row8.Cells("IV").Value = System.DBNull.Value
 
             Else

@@ -28,7 +28,7 @@ Partial Public Class NuevaReserva2
                 rrfechafin = Mid(fila.Cells("RESFECHAFIN").Value, 1, 10)
                 rrfechafin2 = Mid(fila.Cells("RESFECHAFIN2").Value, 1, 10)
                 rrPAX = Trim(fila.Cells("RESPAX").Value)
-                rrLosDias = DateDiff("d", nrfechaini, nrfechafin)
+                rrLosDias = DateDiff("d", CDate(rrfechaini), CDate(rrfechafin))
 
                 ' The dialog is modal and opens once per selected row. The shared rr values above
                 ' are overwritten before each opening, so each dialog sees only its own row.
@@ -116,7 +116,10 @@ Partial Public Class NuevaReserva2
         Dim cliente As Object = ListBoxbn.SelectedValue
 
         Dim con As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)   ' ABRIMOS CONEXION
-        con.Open()
+        Try
+            con.Open()
+        Catch ex As Exception
+        End Try
         If con.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -134,6 +137,7 @@ Partial Public Class NuevaReserva2
         Catch ex As Exception
             MsgBox("Error al buscar el grupo", vbCritical)
             Me.Cursor = Cursors.Default
+            con.Close()
             Exit Sub
         End Try
 

@@ -30,7 +30,10 @@ Partial Public Class NuevaReserva2
             End If
 
             Dim connection As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-            connection.Open()
+            Try
+                connection.Open()
+            Catch ex As Exception
+            End Try
             Dim state As ConnectionState = connection.State
             If state = ConnectionState.Open Then
             Else
@@ -89,10 +92,12 @@ Partial Public Class NuevaReserva2
                 Catch ex As Exception
                     MsgBox("No se ha podido ver los nombres de las habitaciones" & vbLf & ex.Message, MsgBoxStyle.Critical, Nothing)
                     Cursor = Cursors.Default
+                    connection.Close()
                     Exit Sub
                 End Try
                 ' The names are read before the delete because, once the rows are gone, the join
                 ' has nothing left to return them from.
+                If datatablechk.Rows.Count = 0 Then Continue For
                 Dim nombrehabitacion As String = Convert.ToString(datatablechk.Rows(0)("CHNOMBRE"))
                 Dim nombrecama As String = Convert.ToString(datatablechk.Rows(0)("TCNOMBRECAMA"))
 
@@ -154,6 +159,7 @@ Partial Public Class NuevaReserva2
                 Catch ex As Exception
                     MsgBox("No se ha podido añadir la traza" & vbLf & ex.Message, MsgBoxStyle.Critical, Nothing)
                     Cursor = Cursors.Default
+                    connection.Close()
                     Exit Sub
                 End Try
             Next
@@ -282,7 +288,6 @@ Partial Public Class NuevaReserva2
             CheckBoxcuna.Checked = False
 
             ' Flag cells holding their default value are blanked, and all others are highlighted.
-            ' IV is the reverse of the rest: it is blanked when it is "1".
             For Each Row As DataGridViewRow In DataGridViewreservas.Rows ' recorremos el datagrid column por column mientras row filter no sea cero.
                 If Row.Cells("Sp").Value = "0" Then
                     Row.Cells("Sp").Value = DBNull.Value
@@ -294,7 +299,7 @@ Partial Public Class NuevaReserva2
                 Else
                     Row.Cells("UR").Style.BackColor = Color.LightYellow
                 End If
-                If Row.Cells("IV").Value = "1" Then
+                If Row.Cells("IV").Value = "0" Then
                     Row.Cells("IV").Value = DBNull.Value
                 Else
                     Row.Cells("IV").Style.BackColor = Color.LightYellow

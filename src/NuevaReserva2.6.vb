@@ -112,7 +112,10 @@ Partial Public Class NuevaReserva2
             TopMost = True
 
             Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-            CONN.Open()
+            Try
+                CONN.Open()
+            Catch ex As Exception
+            End Try
             If CONN.State = ConnectionState.Open Then
             Else
                 MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -132,6 +135,7 @@ Partial Public Class NuevaReserva2
             Try
                 Da2.Fill(Dt2)
             Catch ex As Exception
+                CONN.Close()
                 MsgBox("Error al buscar el grupo", MsgBoxStyle.Critical)
                 Cursor = Cursors.Default
                 Exit Sub
@@ -151,7 +155,10 @@ Partial Public Class NuevaReserva2
         ' This is the group name bound as ValueMember in TextBoxnrgrupobus_TextChanged.
         Dim variable As Object = ListBoxnrgrupo.SelectedValue
         Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        CONN.Open()
+        Try
+            CONN.Open()
+        Catch ex As Exception
+        End Try
         If CONN.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -170,13 +177,17 @@ Partial Public Class NuevaReserva2
         Try
             Da2.Fill(Dt2)
         Catch ex As Exception
-
+            CONN.Close()
             MsgBox("No se ha podido asignar el grupo", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
             Exit Sub
         End Try
 
 
+        If Dt2.Rows.Count = 0 Then
+            CONN.Close()
+            Exit Sub
+        End If
         TextBoxnrgrupobus.Text = Convert.ToString(Dt2.Rows(0).Item("USgrupo"))
         ' Hide the list only after setting the text. Setting it raises TextChanged, which runs the
         ' search again and shows the list whenever the text is longer than 2 characters.
@@ -202,7 +213,10 @@ Partial Public Class NuevaReserva2
         End If
 
         Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        CONN.Open()
+        Try
+            CONN.Open()
+        Catch ex As Exception
+        End Try
         If CONN.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -222,6 +236,7 @@ Partial Public Class NuevaReserva2
         Try
             Da2.Fill(Dt2)
         Catch ex As Exception
+            CONN.Close()
             MsgBox("No se ha podido obtener el NIF con ese nombre y apellido" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
             Exit Sub
@@ -230,6 +245,7 @@ Partial Public Class NuevaReserva2
         ' When no guest matches, the guest fields are cleared and the guest count goes back to
         ' "1".
         If Dt2.Rows.Count = 0 Then
+            CONN.Close()
             MsgBox("No hay ningun cliente con ese nombre y apellido", MsgBoxStyle.Critical)
             Me.TextBoxNRPAX.Text = ""
             Me.TextBoxNRNOM.Text = ""
@@ -267,7 +283,10 @@ Partial Public Class NuevaReserva2
         End If
 
         Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        CONN.Open()
+        Try
+            CONN.Open()
+        Catch ex As Exception
+        End Try
         If CONN.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -285,6 +304,7 @@ Partial Public Class NuevaReserva2
         Try
             Da2.Fill(Dt2)
         Catch ex As Exception
+            CONN.Close()
             MsgBox("No se ha podido obtener el teléfono" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
             Exit Sub
@@ -293,10 +313,12 @@ Partial Public Class NuevaReserva2
         ' A phone number shared by several guests of this booking is rejected rather than picking
         ' one of them.
         If Dt2.Rows.Count > 1 Then
+            CONN.Close()
             MsgBox("Hay mas de un resultado buscando solo por el teléfono, busca por nombre, apellido y teléfono", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
             Exit Sub
         ElseIf Dt2.Rows.Count = 0 Then
+            CONN.Close()
             MsgBox("No hay ningun cliente con ese NIF/CIF", MsgBoxStyle.Critical)
             Me.TextBoxNRPAX.Text = ""
             Me.TextBoxNRNOM.Text = ""
@@ -353,7 +375,10 @@ Partial Public Class NuevaReserva2
 
     Private Sub NuevaReserva_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        CONN.Open()
+        Try
+            CONN.Open()
+        Catch ex As Exception
+        End Try
         If CONN.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -422,7 +447,10 @@ Partial Public Class NuevaReserva2
 
     Private Sub PictureBox1_Click_1(sender As Object, e As EventArgs) Handles PictureBox1.Click
         Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        CONN.Open()
+        Try
+            CONN.Open()
+        Catch ex As Exception
+        End Try
         If CONN.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -506,7 +534,10 @@ Partial Public Class NuevaReserva2
             TopMost = True
 
             Dim CONN As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-            CONN.Open()
+            Try
+                CONN.Open()
+            Catch ex As Exception
+            End Try
             If CONN.State = ConnectionState.Open Then
             Else
                 MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -529,6 +560,7 @@ Partial Public Class NuevaReserva2
             Try
                 Da2.Fill(Dt2)
             Catch ex As Exception
+                CONN.Close()
                 MsgBox("Error al buscar el grupo", MsgBoxStyle.Critical)
                 Cursor = Cursors.Default
                 Exit Sub
@@ -553,16 +585,16 @@ Partial Public Class NuevaReserva2
         Dim esValido As Boolean = False
 
         ' Verificar el prefijo y longitud para determinar la marca
-        If numero Like "4###########" Or numero Like "4###############" Then
+        If numero Like "4############" Or numero Like "4###############" Then
             marca = "Visa"
             esValido = VerificarLuhn(numero)
-        ElseIf numero Like "5[1-5]############" Then
+        ElseIf numero Like "5[1-5]##############" Then
             marca = "MasterCard"
             esValido = VerificarLuhn(numero)
-        ElseIf numero Like "3[47]###########" Then
+        ElseIf numero Like "3[47]#############" Then
             marca = "American Express"
             esValido = VerificarLuhn(numero)
-        ElseIf numero Like "6[45]############" Or numero Like "6011###########" Then
+        ElseIf numero Like "6[45]##############" Or numero Like "6011############" Then
             marca = "Discover"
             esValido = VerificarLuhn(numero)
         End If

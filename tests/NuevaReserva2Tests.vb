@@ -131,6 +131,59 @@ Public Class NuevaReserva2Tests
     End Sub
 
     <Test>
+    Public Sub OtraPantallaDelMismoEmpleadoTomaOtroNumero()
+        Dim primera = Nueva(#4/3/2048#, #4/5/2048#)
+        Dim numero = CInt(primera.Labelnumres2NR.Text)
+        primera.CheckBoxnrsolo.Checked = True
+        Añadir(primera, Doble, 1, "03042048", "04042048")
+        ' The same employee opens Nueva reserva on another workstation.
+        Dim segunda = Nueva(#4/3/2048#, #4/5/2048#)
+        Assert.That(CInt(segunda.Labelnumres2NR.Text), [Is].Not.EqualTo(numero))
+        Assert.That(Lineas(numero), Has.Length.EqualTo(2), "la primera conserva sus habitaciones")
+    End Sub
+
+    <Test>
+    Public Sub TrasGuardarConMediaPensionAlmuerzoLaSiguientePideSuRegimen()
+        Dim nr = Nueva(#4/10/2048#, #4/11/2048#)
+        nr.CheckBoxMPAlmuerzo.Checked = True
+        Añadir(nr, Individual, 1, "10042048")
+        nr.TextBoxNRPAX.Text = "1"
+        nr.ComboBoxnrproced.SelectedIndex = 0
+        nr.TextBoxNRNOM.Text = "Marta"
+        nr.TextBoxNR1APE.Text = "Quince"
+        nr.TextBoxNRTELEF.Text = "600150444"
+        nr.TextBoxNREMAIL.Text = "marta@example.com"
+        Responder()
+        Pulsar(nr.PictureBoxGuardaRes)
+        Assert.That(Todo(), Does.Contain("Reserva guardada con exito"))
+
+        Responder()
+        nr.ToolStripMenuItem1.PerformClick()
+        Assert.That(Todo(), Does.Contain("Falta por poner el regimen"))
+    End Sub
+
+    <Test>
+    Public Sub SinPrecioDeLaCenaLoDiceAlGuardar()
+        Tabla("update TPVHOSPEDERIA.dbo.Productos set IDProducto = 99363 where IDProducto = 363")
+        Try
+            Dim nr = Nueva(#4/17/2048#, #4/18/2048#)
+            nr.CheckBoxnrMPce.Checked = True
+            Añadir(nr, Individual, 1, "17042048")
+            nr.TextBoxNRPAX.Text = "1"
+            nr.ComboBoxnrproced.SelectedIndex = 0
+            nr.TextBoxNRNOM.Text = "Nuria"
+            nr.TextBoxNR1APE.Text = "Quince"
+            nr.TextBoxNRTELEF.Text = "600150555"
+            nr.TextBoxNREMAIL.Text = "nuria@example.com"
+            Responder()
+            Pulsar(nr.PictureBoxGuardaRes)
+            Assert.That(Todo(), Does.Contain("No se ha podido obtener los precios del menu"))
+        Finally
+            Tabla("update TPVHOSPEDERIA.dbo.Productos set IDProducto = 363 where IDProducto = 99363")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub AñadeDosTiposDeHabitacionConElPrecioDeCadaNoche()
         Dim nr = Nueva(#3/13/2048#, #3/16/2048#)
         Dim numero = CInt(nr.Labelnumres2NR.Text)
@@ -147,6 +200,8 @@ Public Class NuevaReserva2Tests
         Assert.That(Tabla("select distinct DRES2SUBRES from DETALLERESERVAS where DRESIDRESERVA = @p0", numero).Rows.Count, [Is].EqualTo(3), "una subreserva por habitación")
         Dim reservadas = nr.DataGridViewreservas.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("codigo").Value & " " & CInt(r.Cells("Precio").Value) & " " & r.Cells("D13032048").Value & r.Cells("D15032048").Value)
         Assert.That(reservadas, [Is].EquivalentTo({"1515 70 20", "1515 90 02", "1616 45 10"}))
+        ' No line is invited, so IV is blank like the other flags that are not set.
+        Assert.That(nr.DataGridViewreservas.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("IV").Value), [Is].All.EqualTo(DBNull.Value))
         Assert.That(Fila(nr.DataGridViewnrdisp2, Doble), [Is].Null, "ya no quedan dobles")
         Assert.That(Fila(nr.DataGridViewnrdisp2, Individual).Cells("D14032048").Value, [Is].EqualTo(1))
     End Sub
@@ -350,5 +405,34 @@ Public Class NuevaReserva2Tests
                                       End Sub))
         Pulsar(nr.PictureBox2)
         Assert.That(visto, [Is].EqualTo("VerDisponibilidadTipologia"))
+    End Sub
+
+    <Test>
+    Public Sub LaCaducidadConUnMesQueNoExisteNoSeAcepta()
+        Dim nr = Nueva(#3/6/2048#, #3/7/2048#)
+        nr.MaskedTextBox2.Text = "4111 1111 1111 1111"
+        nr.MaskedTextBox1.Text = "13/99"
+        Responder()
+        Pulsar(nr.Button2)
+        Assert.That(Todo(), Does.Contain("Fecha caducidad de la tarjeta no valida"))
+        Assert.That(nr.PictureBoxtok.Visible, [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub QuitaDeUnaVezLasDosLineasDeUnMismoTipo()
+        Dim nr = Nueva(#5/22/2048#, #5/25/2048#)
+        Dim numero = CInt(nr.Labelnumres2NR.Text)
+        nr.CheckBoxnrMPce.Checked = True
+        Añadir(nr, Doble, 1, "22052048", "23052048", "24052048")
+        ' Weekday and weekend prices make two lines with the same code.
+        nr.DataGridViewreservas.ClearSelection()
+        For Each linea As DataGridViewRow In nr.DataGridViewreservas.Rows
+            linea.Selected = True
+        Next
+        Assert.That(nr.DataGridViewreservas.SelectedRows.Count, [Is].EqualTo(2))
+        Responder(MsgBoxResult.Yes)
+        nr.ToolStripMenuItem2.PerformClick()
+        Assert.That(Lineas(numero), [Is].Empty, Todo())
+        Assert.That(nr.DataGridViewreservas.Rows.Count, [Is].EqualTo(0))
     End Sub
 End Class

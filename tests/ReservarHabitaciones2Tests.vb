@@ -51,6 +51,8 @@ Public Class ReservarHabitaciones2Tests
                 Assert.That({r.Buttonh156.BackColor, r.Buttonh157.BackColor}, [Is].EqualTo({Color.LimeGreen, Color.LimeGreen}))
                 Pulsar(r.CheckBoxh156)
                 Assert.That(r.Buttonh156.BackColor, [Is].EqualTo(Color.Yellow))
+                ' The room's 4 guests count once for its two nights, short of the reservation's 7.
+                Assert.That({r.LabelresPAXrest.Text, r.LabelresPAXrest.BackColor.Name}, [Is].EqualTo({"4", "Red"}))
                 Pulsar(r.CheckBoxh157)
                 Assert.That(Todo(), Does.Contain("HAS SELECCIONADO MAS HABITACIONES DE LAS QUE HAS RESERVADO"))
                 Assert.That(r.CheckBoxh157.Checked, [Is].False)
@@ -75,9 +77,12 @@ Public Class ReservarHabitaciones2Tests
             Sub(r)
                 Assert.That(r.CheckBoxh156.Checked, [Is].True)
                 Pulsar(r.CheckBoxh156)
+                ' Releasing the only room takes its 4 guests off once, not once a night.
+                Assert.That({r.LabelresPAXrest.Text, r.LabelresPAXrest.BackColor.Name}, [Is].EqualTo({"0", "Red"}))
                 CabeceraFila(r.DataGridViewtotales1, Tipo(r, "0405"))
                 Pulsar(r.CheckBoxh157)
                 Assert.That(Todo(), Does.Contain("Huspedes cambiados con éxito"))
+                Assert.That({r.LabelresPAXrest.Text, r.LabelresPAXrest.BackColor.Name}, [Is].EqualTo({"4", "LightGray"}))
             End Sub, MsgBoxResult.Yes)
         Assert.That(Valor("select DONUMHABIACION from DETALLEOCUPACION where DOIDRESERVA = @p0 and DOIDCLIENTE = @p1", id, huesped), [Is].EqualTo("157"))
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '157'", id), [Is].EqualTo(2))
@@ -95,6 +100,8 @@ Public Class ReservarHabitaciones2Tests
         Tabla("insert into DETALLEOCUPACION (DOIDCLIENTE,DONUMHABIACION,DOIDRESERVA,DOFECHA,DODIAS) values (1,'157',@p0,'23/04/2049',2)", id)
         EnElPlano("Fausto Quita",
             Sub(r)
+                ' Guests are counted once a room, not once a night, against the reservation's 7.
+                Assert.That({r.LabelresPAX.Text, r.LabelresPAXrest.Text, r.LabelresPAXrest.BackColor.Name}, [Is].EqualTo({"7", "7", "LightGray"}))
                 r.DataGridViewrhhabitas.ClearSelection()
                 Pulsar(r.PictureBox5)
                 Assert.That(Todo(), Does.Contain("No has seleccionado nunguna"))
@@ -103,6 +110,7 @@ Public Class ReservarHabitaciones2Tests
                 Next
                 Pulsar(r.PictureBox5)
                 Assert.That(r.DataGridViewrhhabitas.Rows.Count, [Is].EqualTo(2))
+                Assert.That({r.LabelresPAXrest.Text, r.LabelresPAXrest.BackColor.Name}, [Is].EqualTo({"4", "Red"}))
             End Sub, MsgBoxResult.Yes, MsgBoxResult.Yes)
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0", id), [Is].EqualTo(2))
         Assert.That(Desayunos(id, "256"), [Is].EqualTo("0/"))
@@ -130,9 +138,19 @@ Public Class ReservarHabitaciones2Tests
                 r.TextBoxrhdto.Text = "10"
                 Pulsar(r.PictureBoxrhmodf)
                 Assert.That(r.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CDec(f.Cells("DRESPRECIO").Value)), [Is].EqualTo({81D, 81D}))
+                ' Reduced use: 0 guests is refused and asked again, 2 is taken, counted once for the room's two nights.
+                r.CheckBoxUsoRed.Checked = True
+                Pulsar(r.PictureBoxrhmodf)
+                Assert.That(Todo(), Does.Contain("Cantidad no valida"))
+                Assert.That(r.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CInt(f.Cells("DRESPAXREAL").Value)), [Is].EqualTo({2, 2}))
+                Assert.That(r.LabelresPAXrest.Text, [Is].EqualTo("2"))
+                ' Cancelling the question leaves the edit.
+                r.CheckBoxUsoRed.Checked = True
+                Pulsar(r.PictureBoxrhmodf)
+                r.CheckBoxUsoRed.Checked = False
                 Pulsar(r.PictureBox2)
                 Assert.That(Todo(), Does.Contain("Precios cambiados y trazados con éxito"))
-            End Sub)
+            End Sub, "0", "2")
         Assert.That(Tabla("select DRESPRECIO from DETALLERESERVAS where DRESIDRESERVA = @p0", id).Rows.Cast(Of DataRow)().Select(Function(f) f(0)), [Is].EqualTo({81D, 81D}))
         Assert.That(Valor("select count(*) from TRAZAS where TZRESERVA = @p0 and TZIDACCION = 37", id), [Is].EqualTo(2))
     End Sub
