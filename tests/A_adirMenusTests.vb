@@ -1,5 +1,5 @@
 ''' <summary>
-''' Control › Menús (issue 18): plan a day's menu with its children's dishes, find and delete dishes of a date, and
+''' Control › Menús: plan a day's menu with its children's dishes, find and delete dishes of a date, and
 ''' print the menu as PDF, through the screen's own buttons. Every test keeps to its own day of March 2051.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

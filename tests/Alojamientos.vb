@@ -1,5 +1,5 @@
 ''' <summary>
-''' Rooms, bookable nights and reservations for the tests of the room and guest screens (issue 16), made as
+''' Rooms, bookable nights and reservations for the tests of the room and guest screens, made as
 ''' the program makes them: rooms as ConfigHabitaciones saves them, a price row per room and night as
 ''' Creafechas writes it, and reservation lines as Nueva reserva adds them (one sub-reservation per room).
 ''' Rooms 156 and 157 are Familiar with a double and two single beds for 4, room 256 a Triple for 3.

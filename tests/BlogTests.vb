@@ -1,5 +1,5 @@
 ''' <summary>
-''' Reservas › Tareas pendientes (issue 20): listing tasks by dates and state with their Excel list, adding a task, and
+''' Reservas › Tareas pendientes: listing tasks by dates and state with their Excel list, adding a task, and
 ''' answering it until it is closed. Own tasks of February 2053 and of today.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Configuración › Bloqueo web (issue 20): listing the web room-nights of a range, blocking the chosen ones and
+''' Configuración › Bloqueo web: listing the web room-nights of a range, blocking the chosen ones and
 ''' unblocking them. Own rooms 2031 and 2032, March 2053.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Configuración › Cambiar precios › Habitaciones (issue 20): the price of each room type, bed and capacity per night, and
+''' Configuración › Cambiar precios › Habitaciones: the price of each room type, bed and capacity per night, and
 ''' a changed price written to every room of that type and bed. Own rooms 2011 to 2013, March 2053.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

@@ -1,4 +1,4 @@
-''' <summary>Configuración › Límite restaurante (issue 18): the covers and menus allowed each day, seen and changed for a week of April 2051.</summary>
+''' <summary>Configuración › Límite restaurante: the covers and menus allowed each day, seen and changed for a week of April 2051.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class BloqueoRestauranteTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Reservas › Cierre diario and Control › Control cierres (issue 19): the day's expected amounts against the
+''' Reservas › Cierre diario and Control › Control cierres: the day's expected amounts against the
 ''' counted ones, the closing refused with a difference and made without one, and the list of closings.
 ''' Other tests leave open invoices too, so the expected amounts are checked by what these invoices add.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Configuración › Habitaciones (issue 20): adding rooms with a price row for every bookable night, modifying and
+''' Configuración › Habitaciones: adding rooms with a price row for every bookable night, modifying and
 ''' blocking one with the warning about its reservations, and marking no-show rooms dirty; desarollo › fechas making a
 ''' month bookable for every room. Own rooms 2001 to 2009 and dates of 2053.
 ''' </summary>

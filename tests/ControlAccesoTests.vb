@@ -1,5 +1,5 @@
 ''' <summary>
-''' Control › Acceso (issue 20): the logins of a range of days with the user, and their Excel list. Own logins of
+''' Control › Acceso: the logins of a range of days with the user, and their Excel list. Own logins of
 ''' February 2053.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

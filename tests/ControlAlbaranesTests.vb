@@ -1,5 +1,5 @@
 ''' <summary>
-''' Proveedores › Control albaranes (issue 20): searching delivery notes line by line or grouped by note, filtering them,
+''' Proveedores › Control albaranes: searching delivery notes line by line or grouped by note, filtering them,
 ''' and the Excel list. Own suppliers, products and notes of April 2053.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

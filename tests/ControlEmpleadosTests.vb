@@ -1,5 +1,5 @@
 ''' <summary>
-''' Configuración › Usuarios (issue 20): the users' list, checking that a user name is free, and adding a user who can
+''' Configuración › Usuarios: the users' list, checking that a user name is free, and adding a user who can
 ''' then log in.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Facturas › Control facturas gestoria (issue 19): the accountant's list of today's invoices, their lines,
+''' Facturas › Control facturas gestoria: the accountant's list of today's invoices, their lines,
 ''' Excel, the reprints and the corrective invoice, through the screen's own buttons.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Facturas › Control Facturas (issue 19): the invoices of a day found by the client's name, their lines,
+''' Facturas › Control Facturas: the invoices of a day found by the client's name, their lines,
 ''' Excel, the reprints and the three dialogs, each through the screen's own buttons. Each test has its own
 ''' client, so the invoices of other tests do not matter.
 ''' </summary>
@@ -116,7 +116,7 @@ Public Class ControlFacturasTests
         Dim anulada = NuevaFactura(cli(1), cli(0), 0, {0D, 0D, 66D, 0D}, "Triple", 1, 60D)
         Dim control = Buscar("Cambia")
 
-        ' J98: the corrective invoice of the second one, after a try without the reason.
+        ' The corrective invoice of the second one, after a try without the reason.
         CabeceraFila(control.DataGridViconfac, Fila(control, "F" & anulada))
         Responder(CType(Sub(f As Form) f.BeginInvoke(New MethodInvoker(Sub()
                             Dim rect = CType(f, FacturaRectificativa)
@@ -130,7 +130,7 @@ Public Class ControlFacturasTests
         Assert.That({hecha(0), hecha(1), hecha(2)}, [Is].EqualTo({-66D, -60D, "Facturada a otra reserva"}))
         Assert.That(control.DataGridViconfac.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("Nº Factura").Value).StartsWith("R")), [Is].EqualTo(1))
 
-        ' J99: the first invoice goes to the other client.
+        ' The first invoice goes to the other client.
         control = Buscar("Pablo Cambia")
         CabeceraFila(control.DataGridViconfac, Fila(control, "F" & factura))
         Responder(MsgBoxResult.Yes, CType(Sub(f As Form) f.BeginInvoke(New MethodInvoker(Sub()
@@ -145,7 +145,7 @@ Public Class ControlFacturasTests
         Assert.That(Valor("select FACIDCLIENTE from FACTURAS where FACNUM = @p0", factura), [Is].EqualTo(otro(0)))
         Assert.That(Valor("select FACCAMBIADODATOS from FACTURAS where FACNUM = @p0", factura), [Is].EqualTo("S"))
 
-        ' J100: the payment split, refused while it does not add up to the total.
+        ' The payment split, refused while it does not add up to the total.
         Responder(CType(Sub(f As Form) f.BeginInvoke(New MethodInvoker(Sub()
                             Dim modf = CType(f, ModFactura)
                             modf.TextBoxmfnum.Text = "F" & factura

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Configuración › Bloqueo Habitaciones en la web (issue 20): the room × night grid, a day header blocking every room
+''' Configuración › Bloqueo Habitaciones en la web: the room × night grid, a day header blocking every room
 ''' that night, a price edited, and only the changes saved. Own rooms 2021 and 2022, March 2053.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

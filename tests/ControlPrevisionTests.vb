@@ -1,5 +1,5 @@
 ''' <summary>
-''' Control › Cuadrantes › Previsión comedor (issue 18): the diners of each day by service, hotel guests on their
+''' Control › Cuadrantes › Previsión comedor: the diners of each day by service, hotel guests on their
 ''' board and restaurant bookings together.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

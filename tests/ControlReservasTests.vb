@@ -1,4 +1,4 @@
-''' <summary>Trazas › Control Acciones Reservas Restaurante (issue 18): the traces of a customer's restaurant bookings.</summary>
+''' <summary>Trazas › Control Acciones Reservas Restaurante: the traces of a customer's restaurant bookings.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class ControlReservasTests
 

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Invoicing a stay (issue 9): the lines go onto the draft and the invoice is generated through the
+''' Invoicing a stay: the lines go onto the draft and the invoice is generated through the
 ''' screens' own buttons, then Control Facturas, its reprint and the cash closing read it. Each test
 ''' keeps to its own rooms and dates.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Reservas › Reservas restaurante (issue 18): a day's bookings and hotel meals with the totals by service, a new
+''' Reservas › Reservas restaurante: a day's bookings and hotel meals with the totals by service, a new
 ''' booking, changing one and its history, and the PDF, each through the screen's own handlers. Every test keeps to
 ''' its own day of March 2051 and its own names.
 ''' </summary>

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Gestión de reservas (issue 15, J15-J23) on reservations saved through Nueva reserva, each test on its own nights
+''' Gestión de reservas on reservations saved through Nueva reserva, each test on its own nights
 ''' of April 2048. Rooms and guests are put in as Asignar huéspedes and the room plan leave them.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

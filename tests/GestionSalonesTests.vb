@@ -1,5 +1,5 @@
 ''' <summary>
-''' Reservas › Salones (issue 18): Gestión Salones lists a day's salon bookings, cancels one with its reason, exports
+''' Reservas › Salones: Gestión Salones lists a day's salon bookings, cancels one with its reason, exports
 ''' the list to Excel and books a new one through Reservar salón; the Cuadrante salones shows the month. Every test
 ''' keeps to its own days of April and May 2051 and its own names.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Modificar reserva (issue 15, J24-J25), opened from Gestión de reservas on reservations saved through Nueva reserva,
+''' Modificar reserva, opened from Gestión de reservas on reservations saved through Nueva reserva,
 ''' each test on its own nights of May 2048. The dialog is worked from a message posted to it, so that its own
 ''' messages are answered while it stays open.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Rooms and priced nights of the reservation tests (issue 15), as ConfigHabitaciones and Creafechas leave them: two
+''' Rooms and priced nights of the reservation tests, as ConfigHabitaciones and Creafechas leave them: two
 ''' doubles and two singles of their own room and bed types, priced every night of March to May 2048 (doubles 70,
 ''' 90 on Saturday and Sunday; singles 45). Each test keeps to its own nights.
 ''' </summary>

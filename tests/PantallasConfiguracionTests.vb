@@ -1,5 +1,5 @@
 ''' <summary>
-''' The configuration and overview screens of issue 13, each driven through its own buttons on its own
+''' The configuration and overview screens, each driven through its own buttons on its own
 ''' names and dates (2041).
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

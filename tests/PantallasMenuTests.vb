@@ -1,5 +1,5 @@
 ''' <summary>
-''' The menu screens of invoices, door and police lists (issue 12), each driven through its own
+''' The menu screens of invoices, door and police lists, each driven through its own
 ''' buttons. Every test keeps to its own names and dates, so the shared database does not matter.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

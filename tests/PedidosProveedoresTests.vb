@@ -1,5 +1,5 @@
 ''' <summary>
-''' Proveedores › Añadir albaran (issue 20): the lines of a supplier's delivery note with the note's total, and deleting
+''' Proveedores › Añadir albaran: the lines of a supplier's delivery note with the note's total, and deleting
 ''' a line, with products made in Proveedores › Nuevo Producto. Own suppliers, products and notes of 2053.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

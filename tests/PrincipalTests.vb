@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' The main window (issue 8), reached as the program starts: through Acceso's login. Its menus open
+''' The main window, reached as the program starts: through Acceso's login. Its menus open
 ''' their screens in the panel with a tab button, its minute timer imports the online check-ins, and
 ''' its version timer warns once.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Nueva reserva restaurante (issue 18): book a table, refused on a closed day or without pax; the confirmation
+''' Nueva reserva restaurante: book a table, refused on a closed day or without pax; the confirmation
 ''' mail and the staff alert through the mail stand-in (messages in MAIL_DIR, as stubs/hosts-setup.sh starts it);
 ''' an earlier customer found by name or phone. Every test keeps to its own day of March 2051 and its own names.
 ''' </summary>

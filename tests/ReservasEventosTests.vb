@@ -1,5 +1,5 @@
 ''' <summary>
-''' Modifying a reservation from Gestión de reservas (issue 10) and the restaurant list's filters, each through the
+''' Modifying a reservation from Gestión de reservas and the restaurant list's filters, each through the
 ''' screens' own handlers. Every test keeps to its own names, room and dates.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' desarollo › Reservas web (issue 20): the day's bookings (today's), each with its rooms one per line,
+''' desarollo › Reservas web: the day's bookings (today's), each with its rooms one per line,
 ''' with no card data shown, and a click on the image cell making the row tall enough to read them.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

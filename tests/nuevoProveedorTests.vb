@@ -1,5 +1,5 @@
 ''' <summary>
-''' Proveedores › Nuevo Proveedor (issue 20): register suppliers and edit one with the IBAN check, through the
+''' Proveedores › Nuevo Proveedor: register suppliers and edit one with the IBAN check, through the
 ''' screen's own buttons.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
