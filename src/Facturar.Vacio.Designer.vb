@@ -1,4 +1,0 @@
-Partial Class Facturar
-    Inherits System.Windows.Forms.Form
-
-End Class
