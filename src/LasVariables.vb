@@ -62,7 +62,7 @@ Public Module LasVariables
     Public a3fechaini As String
     Public a3fechafin As String
 
-    ' ---- mr*: ModificarReserva (filled in GestionReservas.4.vb) ----
+    ' ---- mr*: ModificarReserva (filled in GestionReservas.ModificarReserva.vb) ----
     Public mridreserva As String
     Public mrfechaini As String
     Public mrfechafin As String
@@ -90,7 +90,7 @@ Public Module LasVariables
     Public mrobservapis As String
     Public mrobservamant As String
 
-    ' ---- mr*r: ModificarResRest (restaurant booking, GestionReservasRest.4.vb) ----
+    ' ---- mr*r: ModificarResRest (restaurant booking, GestionReservasRest.FiltrosYEstadoDia.vb) ----
     Public mridreservar As String
     Public mrfechar As String
     Public mrPAXr As String

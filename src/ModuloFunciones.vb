@@ -2,12 +2,12 @@ Imports System.Data.SqlClient
 
 ''' <summary>
 ''' The meal extras that a reservation's régimen (TIPOCOMIDA id) brings, kept in EXTRASRESERVA.
-''' Per-room lines (ARHABITACION set) follow ReAsignarHabitaciones.7.vb: one line a night with the room's PAX, 6/4/13 as
+''' Per-room lines (ARHABITACION set) follow ReAsignarHabitaciones.GuardarHabitaciones.vb: one line a night with the room's PAX, 6/4/13 as
 ''' product 356 at TIPOCOMIDA 4's price, 7 as 363 at TIPOCOMIDA 3's, 8/1 as breakfast 339 at TIPOCOMIDA 1's dated the
-''' next morning, and trace 17. Reservation lines ("bloque", no room, ARLISTADO 1) follow NuevaReserva2.5.vb: 7/15 as
+''' next morning, and trace 17. Reservation lines ("bloque", no room, ARLISTADO 1) follow NuevaReserva2.GuardarReserva.vb: 7/15 as
 ''' 363, 13/14 as 356, 8/1 as 339 on the night's date, priced from TPVHOSPEDERIA Productos (FinDeSemana on Saturday
 ''' and Sunday). Any other régimen has no meal extras.
-''' ReservarHabitaciones2.5.vb calls AñadeExtras2 and EliminarExtrasporHabitacion bare, the other callers write
+''' ReservarHabitaciones2.AsignarHabitacion.vb calls AñadeExtras2 and EliminarExtrasporHabitacion bare, the other callers write
 ''' Funciones.X: the class nested in this module serves both.
 ''' </summary>
 Public Module ModuloFunciones
