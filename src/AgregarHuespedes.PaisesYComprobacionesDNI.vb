@@ -34,7 +34,7 @@ Partial Public Class AgregarHuespedes
     End Sub
 
     ' Se ejecuta cuando el formulario se abre
-    Private Sub Form1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub AgregarHuespedes_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' The table must be filled before the combo. Preselecting Spain raises
         ' SelectedIndexChanged, which looks the name up in dtPaises.
         CargarPaisesDesdeBD()

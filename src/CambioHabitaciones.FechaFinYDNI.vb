@@ -508,7 +508,7 @@ Partial Public Class CambioHabitaciones
 
     End Function
 
-    Private Sub NuevaReserva_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
+    Private Sub CambioHabitaciones_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         For Each ctrl As Control In Principal.FlowLayoutBotones.Controls
             ' The toolbar button is matched by its caption, so changing that text stops it from
             ' being removed.

@@ -29,7 +29,7 @@ Partial Public Class GestionReservas
         ' from any field.
         Me.KeyPreview = True
     End Sub
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub GestionReservas_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Keeps the Enter from reaching the focused control after the refresh.
             e.SuppressKeyPress = True

@@ -4,7 +4,7 @@ Imports System.Data.SqlClient
 Partial Public Class ReAsignarHabitaciones
     Inherits System.Windows.Forms.Form
 
-    Private Sub ReservarHabitaciones_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
+    Private Sub ReAsignarHabitaciones_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         Me.Dispose()
         Me.Close()
         e.Cancel = False

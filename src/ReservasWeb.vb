@@ -23,7 +23,7 @@ Public Class ReservasWeb
     Private BotConfirma As New DataGridViewImageColumn
     Dim contaCOM2 = 0
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub ReservasWeb_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         BotConfirma.Name = "BConfirmar"
         BotConfirma.HeaderText = "C" ' Encabezado de la columna
         BotConfirma.Image = My.Resources.mas1 ' Imagen del botón (por ejemplo, un símbolo de más)

@@ -4,7 +4,7 @@ Imports System.Environment
 Partial Public Class VerHabitaDisp
     Inherits System.Windows.Forms.Form
 
-    Private Sub ReservarHabitaciones_Closing(sender As Object, e As ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub VerHabitaDisp_Closing(sender As Object, e As ComponentModel.CancelEventArgs) Handles Me.Closing
         ' Setting Cancel to False lets the window close even if another handler cancelled it.
         e.Cancel = False
     End Sub

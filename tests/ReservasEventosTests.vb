@@ -27,7 +27,7 @@ Public Class ReservasEventosTests
         gestion.Show()
         gestion.MaskedTextBoxCont.Text = "29/01/2032"
         gestion.TextBoxNomBus.Text = "ROSA MODIFICA"
-        gestion.GetType().GetMethod("Form1_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(gestion, {gestion, New KeyEventArgs(Keys.Enter)})
+        gestion.GetType().GetMethod("GestionReservas_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(gestion, {gestion, New KeyEventArgs(Keys.Enter)})
         Assert.That(gestion.DataGridViewgrreservas.Rows.Count, [Is].EqualTo(1), Todo())
         gestion.DataGridViewgrreservas.Rows(0).Selected = True
 
