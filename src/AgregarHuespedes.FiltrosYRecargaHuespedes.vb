@@ -31,7 +31,7 @@ Partial Public Class AgregarHuespedes
         ComboBoxahpais.SelectionLength = 0
         ComboBoxahpais.BackColor = Color.White
     End Sub
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBoxahsalir.Click
+    Private Sub PictureBoxahsalir_Click(sender As Object, e As EventArgs) Handles PictureBoxahsalir.Click
         Me.Close()
     End Sub
     Private Sub AgregarHuespedes_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing

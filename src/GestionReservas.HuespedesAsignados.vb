@@ -38,7 +38,7 @@ Partial Public Class GestionReservas
         End If
     End Sub
 
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBoxgrasig.Click
+    Private Sub PictureBoxgrasig_Click(sender As Object, e As EventArgs) Handles PictureBoxgrasig.Click
         ' Counts the selected rows. The id and checkout flag kept are those of the last row read,
         ' which is why exactly one row is required below.
         Dim contador As Integer = 0
@@ -417,7 +417,7 @@ Partial Public Class GestionReservas
         RELLEDAdETALLES()
     End Sub
 
-    Private Sub PictureBox3_Click(sender As Object, e As EventArgs) Handles PictureBoxgract.Click
+    Private Sub PictureBoxgract_Click(sender As Object, e As EventArgs) Handles PictureBoxgract.Click
         RellenaDatos()
         PintaReservas()
     End Sub

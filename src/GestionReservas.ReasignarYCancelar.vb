@@ -14,7 +14,7 @@ Partial Public Class GestionReservas
     ''' Reassigns rooms for exactly one selected booking, then deletes any occupation row for a room
     ''' the booking no longer lists in its details.
     ''' </summary>
-    Private Sub PictureBox5_Click(sender As Object, e As EventArgs) Handles PictureBoxgrreasig.Click
+    Private Sub PictureBoxgrreasig_Click(sender As Object, e As EventArgs) Handles PictureBoxgrreasig.Click
 
         Dim filasselecionadas As Integer = 0
         Dim filasselecionadas2 As Integer = 0
@@ -151,7 +151,7 @@ Partial Public Class GestionReservas
     ''' Cancels one booking. Every selected row is checked first, and one invoiced or checked-out
     ''' row stops the whole action before anything is deleted.
     ''' </summary>
-    Private Sub PictureBox6_Click(sender As Object, e As EventArgs) Handles PictureBoxgreli.Click
+    Private Sub PictureBoxgreli_Click(sender As Object, e As EventArgs) Handles PictureBoxgreli.Click
 
         ' eliminar todo
         Dim Respuesta As MsgBoxResult

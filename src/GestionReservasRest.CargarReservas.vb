@@ -5,7 +5,7 @@ Imports System.Drawing.Printing
 Partial Public Class GestionReservasRest
     Inherits Form
 
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBoxretact.Click
+    Private Sub PictureBoxretact_Click(sender As Object, e As EventArgs) Handles PictureBoxretact.Click
         iresrestID = ""
 
 

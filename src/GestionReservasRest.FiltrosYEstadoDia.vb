@@ -34,7 +34,7 @@ Partial Public Class GestionReservasRest
             ModificarResRest.ShowDialog()
         Next
         ' The list shows the bookings as saved, so the next change starts from them.
-        PictureBox1_Click(sender, e)
+        PictureBoxretact_Click(sender, e)
 
     End Sub
 
@@ -85,7 +85,7 @@ Partial Public Class GestionReservasRest
                 If caja IsNot marcada Then caja.Checked = False
             Next
             If DataGridViewgrrt.DataSource IsNot Nothing Then
-                PictureBox1_Click(sender, e)
+                PictureBoxretact_Click(sender, e)
             End If
         ElseIf Array.TrueForAll(grupo, Function(caja) caja.Checked = False) Then
             grupo(0).Checked = True
