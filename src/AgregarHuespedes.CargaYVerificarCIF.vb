@@ -470,7 +470,7 @@ Partial Public Class AgregarHuespedes
     ''' <summary>
     ''' Shows both entry panels, hides the group list and resets the group and country fields.
     ''' </summary>
-    Private Sub PictureBox5_Click(sender As System.Object, e As System.EventArgs) Handles PictureBoxahnuevohu.Click
+    Private Sub PictureBoxahnuevohu_Click(sender As System.Object, e As System.EventArgs) Handles PictureBoxahnuevohu.Click
 
         Panelahp2.Visible = True
         Panelahp1.Visible = True

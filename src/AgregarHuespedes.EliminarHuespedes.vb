@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Partial Public Class AgregarHuespedes
     Inherits System.Windows.Forms.Form
 
-    Private Sub PictureBox5_Click_1(sender As Object, e As EventArgs) Handles PictureBoxbtnelim.Click
+    Private Sub PictureBoxbtnelim_Click(sender As Object, e As EventArgs) Handles PictureBoxbtnelim.Click
         ' Ending any checkbox edit in progress on the grid commits it, so the count below reads
         ' the committed value.
         PictureBoxahasig.Select()

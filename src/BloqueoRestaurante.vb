@@ -5,7 +5,7 @@ Public Class BloqueoRestaurante
     ''' Holds the grid's previous table only so its rows can be cleared before reloading.
     ''' </summary>
     Dim dtLimpia As New DataTable
-    Private Sub PictureBox5_Click(sender As Object, e As EventArgs) Handles PictureBox5r.Click
+    Private Sub PictureBox5r_Click(sender As Object, e As EventArgs) Handles PictureBox5r.Click
         Dim sentencia As String = ""
         Me.Cursor = Cursors.WaitCursor
         Dim conexion As New SqlConnection(CadenaConexionPrivaviaH)
@@ -72,7 +72,7 @@ Public Class BloqueoRestaurante
         conexion.Close()
     End Sub
 
-    Private Sub PictureBox4_Click(sender As Object, e As EventArgs) Handles PictureBox4r.Click
+    Private Sub PictureBox4r_Click(sender As Object, e As EventArgs) Handles PictureBox4r.Click
         ' The button for this screen is found by its caption, so it must read exactly "Bloqueo
         ' Restaurante".
         For Each cts As Windows.Forms.Control In Principal.FlowLayoutBotones.Controls
@@ -85,7 +85,7 @@ Public Class BloqueoRestaurante
         Me.Close()
     End Sub
 
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1r.Click
+    Private Sub PictureBox1r_Click(sender As Object, e As EventArgs) Handles PictureBox1r.Click
         Me.Cursor = Cursors.WaitCursor
         Dim linea As Integer = 0
         Dim sentencia As String = ""

@@ -63,7 +63,7 @@ Partial Public Class CambioHabitaciones
         End If
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxvistdetMR.CheckedChanged
+    Private Sub CheckBoxvistdetMR_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxvistdetMR.CheckedChanged
         If CheckBoxvistdetMR.Checked = True Then
             DataGridViewreservas.Visible = True
             DataGridViewreservas2.Visible = False

@@ -1001,7 +1001,7 @@ Public Class ConfigHabitaciones
     ''' date. The reservation must have started before that date, have its key not handed over, and
     ''' have no occupancy row for the room.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Buttonlimp.Click
+    Private Sub Buttonlimp_Click(sender As Object, e As EventArgs) Handles Buttonlimp.Click
         ' BOTON PARA LIMPIAR SUCIAS
         If Nivelacceso = "10" Then
             DateTimePickerlimp.Visible = True

@@ -730,7 +730,7 @@ Public Class ControlDia
     ''' Checks out every selected room. All rows are validated first, so one row without a client
     ''' aborts before anything is written.
     ''' </summary>
-    Private Sub PictureBox3_Click(sender As Object, e As EventArgs) Handles PictureBoxout.Click
+    Private Sub PictureBoxout_Click(sender As Object, e As EventArgs) Handles PictureBoxout.Click
 
         Dim contadorreservas = 0
 
@@ -1414,7 +1414,7 @@ Public Class ControlDia
 
     End Sub
 
-    Private Sub PictureBox3_Click_1(sender As Object, e As EventArgs) Handles PictureBoxactcomd.Click
+    Private Sub PictureBoxactcomd_Click(sender As Object, e As EventArgs) Handles PictureBoxactcomd.Click
 
         'abre socket privavia
         Dim ConexionHotel As New SqlClient.SqlConnection(CadenaConexionPrivaviaH)

@@ -84,7 +84,7 @@ Partial Public Class NuevaReserva2
     ''' The two view checkboxes set each other, so exactly one grid is visible. Setting Checked to
     ''' the value it already has raises no event, so the mutual calls stop after one round.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxvistdet.CheckedChanged
+    Private Sub CheckBoxvistdet_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxvistdet.CheckedChanged
         If CheckBoxvistdet.Checked = True Then
             DataGridViewreservas.Visible = True
             DataGridViewreservas2.Visible = False

@@ -20,7 +20,7 @@ Public Class ReservaRest
     ''' Saves a new booking. Any check that fails shows a message and leaves the sub before anything
     ''' is written. After a successful save the form is reset and closed.
     ''' </summary>
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBoxguart.Click
+    Private Sub PictureBoxguart_Click(sender As Object, e As EventArgs) Handles PictureBoxguart.Click
         Dim conex As New SqlConnection(CadenaConexionPrivaviaH)
         conex.Open()
         If conex.State = ConnectionState.Open Then

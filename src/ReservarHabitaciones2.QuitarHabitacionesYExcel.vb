@@ -152,7 +152,7 @@ Partial Public Class ReservarHabitaciones2
     ''' must stay after the uncheck so this box's grid ends up shown. They also run when this box is
     ''' unchecked.
     ''' </summary>
-    Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxversaignados.CheckedChanged
+    Private Sub CheckBoxversaignados_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxversaignados.CheckedChanged
         If CheckBoxversaignados.Checked = True Then
             CheckBoxverpendientes.Checked = False
         End If
@@ -164,7 +164,7 @@ Partial Public Class ReservarHabitaciones2
     ''' Same pattern as the assigned-totals box: the uncheck comes first, then this grid is shown.
     ''' It is shown whether the box was checked or unchecked.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxverpendientes.CheckedChanged
+    Private Sub CheckBoxverpendientes_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxverpendientes.CheckedChanged
         If CheckBoxverpendientes.Checked = True Then
             CheckBoxversaignados.Checked = False
         End If
