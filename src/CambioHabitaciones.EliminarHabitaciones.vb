@@ -386,7 +386,7 @@ union all
     ''' Changing this option empties the bound availability table and unbinds the grid, so results
     ''' for the old options are not shown. The two handlers below do the same.
     ''' </summary>
-    Private Sub CheckBoxsilla_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxsillaMR.CheckedChanged
+    Private Sub CheckBoxsillaMR_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxsillaMR.CheckedChanged
         dtLimpia = DataGridViewNRdisp.DataSource
         If Not dtLimpia Is Nothing Then
             dtLimpia.Rows.Clear()
@@ -394,7 +394,7 @@ union all
         DataGridViewNRdisp.DataSource = Nothing
     End Sub
 
-    Private Sub CheckBoxresreforma_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxresreformaMR.CheckedChanged
+    Private Sub CheckBoxresreformaMR_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxresreformaMR.CheckedChanged
         dtLimpia = DataGridViewNRdisp.DataSource
         If Not dtLimpia Is Nothing Then
             dtLimpia.Rows.Clear()
@@ -402,7 +402,7 @@ union all
         DataGridViewNRdisp.DataSource = Nothing
     End Sub
 
-    Private Sub CheckBoxviscrz_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxviscrzMR.CheckedChanged
+    Private Sub CheckBoxviscrzMR_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxviscrzMR.CheckedChanged
         dtLimpia = DataGridViewNRdisp.DataSource
         If Not dtLimpia Is Nothing Then
             dtLimpia.Rows.Clear()

@@ -29,7 +29,7 @@ Partial Public Class CambioHabitaciones
 
     End Sub
 
-    Private Sub CheckBoxconsup_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxconsupMR.CheckedChanged
+    Private Sub CheckBoxconsupMR_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxconsupMR.CheckedChanged
         If CheckBoxconsupMR.Checked = True Then
             ComboBoxsup.Visible = True
             ' Each time the selector is shown, its quantity starts again at 1.
@@ -45,7 +45,7 @@ Partial Public Class CambioHabitaciones
 
     End Sub
 
-    Private Sub CheckBoxcuna_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxcunaMR.CheckedChanged
+    Private Sub CheckBoxcunaMR_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxcunaMR.CheckedChanged
         If CheckBoxcunaMR.Checked = True Then
             ComboBoxcuna.Visible = True
             ComboBoxcuna.Text = "1"
@@ -54,7 +54,7 @@ Partial Public Class CambioHabitaciones
         End If
     End Sub
 
-    Private Sub CheckBoxusored_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxusoredMR.CheckedChanged
+    Private Sub CheckBoxusoredMR_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxusoredMR.CheckedChanged
         If CheckBoxusoredMR.Checked = True Then
             ComboBoxUSORED.Visible = True
             ComboBoxUSORED.Text = "1"
@@ -86,7 +86,7 @@ Partial Public Class CambioHabitaciones
         DataGridViewNRdisp.DataSource = Nothing
     End Sub
 
-    Private Sub CheckBoxvistres_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxvistresMR.CheckedChanged
+    Private Sub CheckBoxvistresMR_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxvistresMR.CheckedChanged
         If CheckBoxvistresMR.Checked = True Then
             DataGridViewreservas2.Visible = True
             DataGridViewreservas.Visible = False

@@ -59,7 +59,7 @@ Partial Public Class CambioHabitaciones
     ''' Setting Checked to the value it already has raises no event, so calls between the paired
     ''' handlers stop after one round.
     ''' </summary>
-    Private Sub CheckBoxVprecios_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxVpreciosMR.CheckedChanged
+    Private Sub CheckBoxVpreciosMR_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxVpreciosMR.CheckedChanged
         If CheckBoxVpreciosMR.Checked = True Then
             CheckBoxVpreciosMR.Checked = True
             CheckBoxVdipMR.Checked = False
@@ -75,7 +75,7 @@ Partial Public Class CambioHabitaciones
         End If
     End Sub
 
-    Private Sub CheckBoxVdip_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxVdipMR.CheckedChanged
+    Private Sub CheckBoxVdipMR_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxVdipMR.CheckedChanged
         If CheckBoxVdipMR.Checked = True Then
             CheckBoxVpreciosMR.Checked = False
             CheckBoxVdipMR.Checked = True
@@ -93,7 +93,7 @@ Partial Public Class CambioHabitaciones
     End Sub
 
 
-    Private Sub CheckBoxwcext_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxwcextMR.CheckedChanged
+    Private Sub CheckBoxwcextMR_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxwcextMR.CheckedChanged
         If CheckBoxwcextMR.Checked = True Then
             CheckBoxwcextMR.Checked = True
             CheckBoxbañcompMR.Checked = False
@@ -113,7 +113,7 @@ Partial Public Class CambioHabitaciones
         DataGridViewNRdisp.DataSource = Nothing
     End Sub
 
-    Private Sub CheckBoxbañcomp_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxbañcompMR.CheckedChanged
+    Private Sub CheckBoxbañcompMR_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxbañcompMR.CheckedChanged
 
         If CheckBoxbañcompMR.Checked = True Then
             CheckBoxwcextMR.Checked = False

@@ -3,7 +3,7 @@ Imports System.IO.File
 Public Class ControlReservas
     Private idClienteRest As Object = 0
 
-    Private Sub TextBoxahnombus_TextChanged(sender As Object, e As EventArgs) Handles TextBoxahnombusacrt.TextChanged
+    Private Sub TextBoxahnombusacrt_TextChanged(sender As Object, e As EventArgs) Handles TextBoxahnombusacrt.TextChanged
         ' Suggestions start at three characters. Shorter text leaves the list as it was.
         If Len(TextBoxahnombusacrt.Text) > 2 Then
             Me.Cursor = Cursors.Default
@@ -48,7 +48,7 @@ Public Class ControlReservas
     ''' The chosen name is queried again by exact match, and the first row supplies the text box
     ''' value.
     ''' </summary>
-    Private Sub ListBoxahnom_Click(sender As Object, e As EventArgs) Handles ListBoxahnomacrt.Click
+    Private Sub ListBoxahnomacrt_Click(sender As Object, e As EventArgs) Handles ListBoxahnomacrt.Click
         Dim INaho As Object = ListBoxahnomacrt.SelectedValue
         Dim cnn As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
         Try

@@ -380,7 +380,7 @@ Public Class CuadranteRestaurante
     ''' Copies the visible grid to a new Excel sheet. Rows 1 to 6 are left for the logo and title,
     ''' headers go in row 7 and data starts at row 8.
     ''' </summary>
-    Private Sub PictureBox1CCLI_Click(sender As Object, e As EventArgs) Handles PictureBox1CCLIR.Click
+    Private Sub PictureBox1CCLIR_Click(sender As Object, e As EventArgs) Handles PictureBox1CCLIR.Click
         Me.Cursor = Cursors.WaitCursor
         'AHORA EXPORTAMOS A EXCEL LO EXISTENTE
         Dim ApExcel As Microsoft.Office.Interop.Excel.Application

@@ -10,7 +10,7 @@ Partial Public Class ReAsignarHabitaciones
     ''' panel is visible. Unchecking this box switches to the other floor instead of leaving no
     ''' floor shown.
     ''' </summary>
-    Private Sub CheckBoxverpla1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxverpla1r.CheckedChanged
+    Private Sub CheckBoxverpla1r_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxverpla1r.CheckedChanged
         If CheckBoxverpla1r.Checked Then
             ' Setting the other box raises its CheckedChanged. That handler then assigns this box
             ' the value it already has, so no further event fires and the pair does not loop.
@@ -28,7 +28,7 @@ Partial Public Class ReAsignarHabitaciones
     ''' This mirrors the floor-one handler, so either box can drive the switch and both end in the
     ''' same state.
     ''' </summary>
-    Private Sub CheckBoxverpla2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxverpla2r.CheckedChanged
+    Private Sub CheckBoxverpla2r_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxverpla2r.CheckedChanged
         If CheckBoxverpla2r.Checked = False Then
             CheckBoxverpla1r.Checked = True
             Panel1Planta1r.Visible = True

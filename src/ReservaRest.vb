@@ -539,7 +539,7 @@ Public Class ReservaRest
     ''' Searches only from 3 characters, and runs one query per keystroke after that. Any % or _
     ''' typed by the user also acts as a LIKE wildcard.
     ''' </summary>
-    Private Sub TextBoxbn_TextChanged(sender As Object, e As EventArgs) Handles TextBoxbnR.TextChanged
+    Private Sub TextBoxbnR_TextChanged(sender As Object, e As EventArgs) Handles TextBoxbnR.TextChanged
         If Len(TextBoxbnR.Text) > 2 Then
             Me.Cursor = Cursors.Default
             ListBoxbnR.Visible = True
@@ -586,7 +586,7 @@ Public Class ReservaRest
     ''' <summary>
     ''' Fills name, phone and email from the picked booking, then hides the list.
     ''' </summary>
-    Private Sub ListBoxbn_Click(sender As Object, e As EventArgs) Handles ListBoxbnR.Click
+    Private Sub ListBoxbnR_Click(sender As Object, e As EventArgs) Handles ListBoxbnR.Click
         Dim busqueda = ListBoxbnR.SelectedValue
         Dim conex As New SqlConnection(CadenaConexionPrivaviaH)
         conex.Open()

@@ -5,7 +5,7 @@ Partial Public Class VerHabitaDisp
     ''' Unchecking this box checks the other, so the pair acts like option buttons and exactly one
     ''' floor panel is visible at any time.
     ''' </summary>
-    Private Sub CheckBoxverpla1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxverpla1r.CheckedChanged
+    Private Sub CheckBoxverpla1r_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxverpla1r.CheckedChanged
         If CheckBoxverpla1r.Checked = True Then
             ' This raises the other box's CheckedChanged, which writes this box's current value
             ' back. An unchanged Checked raises no event, so the two handlers stop after one round
@@ -26,7 +26,7 @@ Partial Public Class VerHabitaDisp
     ''' This mirrors the handler above. Both must map each box to the same panel, or the outer
     ''' handler's lines would undo the inner one's.
     ''' </summary>
-    Private Sub CheckBoxverpla2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxverpla2r.CheckedChanged
+    Private Sub CheckBoxverpla2r_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxverpla2r.CheckedChanged
         If CheckBoxverpla2r.Checked = True Then
             CheckBoxverpla1r.Checked = False
             Panel1Planta1r.Visible = False
