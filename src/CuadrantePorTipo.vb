@@ -321,9 +321,9 @@ Public Class CuadrantePorTipo
             ' The day number is taken from the first two characters of the date's text form, so
             ' this relies on the current culture writing the day first with two digits.
             Dim Dianumero As Integer = CInt(Mid(Convert.ToString(dtpt.Rows(i)("dia")), 1, 2))
-            Dim pepe As String = "D" & Dianumero
+            Dim diamas As String = "D" & Dianumero
             For Each column As DataGridViewColumn In DataGridViewculib.Columns
-                If column.Name = pepe Then
+                If column.Name = diamas Then
                     column.HeaderCell.Style.BackColor = Color.LightSalmon
                 End If
             Next

@@ -493,8 +493,8 @@ Partial Public Class ModificarReserva
                 Dim fechaalta As Date = Mid(DateTimePickerNRFINMR.Value, 1, 10)
                 Dim fechabajaant As Date = fechambaja
                 Dim fechafin As String = Mid(DateAdd("d", -1, fechaalta), 1, 10)
-                Dim test As Long = DateDiff("d", fechambaja, fechafin)
-                For i = 0 To test
+                Dim diferencia As Long = DateDiff("d", fechambaja, fechafin)
+                For i = 0 To diferencia
                     Dim cmd4 As New SqlCommand("SELECT max(DRESFECHA) as DRESFECHA ,DRESIDRESERVA,DRESTIPOHAB,DRESTIPOCAMA,DRUSOREDUCIDO ,DRES2SUBRES, DRESHABITACION
                     FROM SHERCOGESTIONHOTEL.dbo.DETALLERESERVAS where DRESIDRESERVA = @resid
                     group by DRESIDRESERVA,DRESTIPOHAB,DRESTIPOCAMA,DRUSOREDUCIDO ,DRES2SUBRES, DRESHABITACION ORDER BY DRESFECHA", Cn)

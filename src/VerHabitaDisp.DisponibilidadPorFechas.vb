@@ -740,15 +740,15 @@ SiguienteHabitacion:
                 If c.Name = "CheckBoxh" + casasocupadas.Trim Then
                     ' CType throws if a control with this name is not a CheckBox, so the name
                     ' prefix and the control type must stay paired.
-                    Dim pepe As CheckBox = CType(c, CheckBox)
-                    pepe.Enabled = False
+                    Dim elcheck As CheckBox = CType(c, CheckBox)
+                    elcheck.Enabled = False
                     Exit For
                 End If
             Next
             For Each c As Control In PanelPlanta2r.Controls
                 If c.Name = "CheckBoxh" + casasocupadas.Trim Or c.Name = "CheckBoxB" + casasocupadas.Trim Then
-                    Dim pepe As CheckBox = CType(c, CheckBox)
-                    pepe.Enabled = False
+                    Dim elcheck As CheckBox = CType(c, CheckBox)
+                    elcheck.Enabled = False
                     Exit For
                 End If
             Next
@@ -757,141 +757,141 @@ SiguienteHabitacion:
             ' the boat) plus the trimmed room number, unlike the three-character match used in the state pass.
             For Each c As Control In Panel1arriba1.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel1arriba2.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel1dchlat.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel1izqlat.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel1iqzabaj.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel1iqzabaj2.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel1dchabaj2.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel1dchabaj.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel2arriba1.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel2arriba2.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel2dchlat.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel2izqlat.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel2iqzabaj.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panelbarco1.Controls
                 If c.Name = "ButtonB" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panelbarco2.Controls
                 If c.Name = "ButtonB" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panelbarco3.Controls
                 If c.Name = "ButtonB" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panelbarco4.Controls
                 If c.Name = "ButtonB" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel2abajoextraiqz.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel2abajoextradch.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
             For Each c As Control In Panel2dchabaj.Controls
                 If c.Name = "Buttonh" + casasocupadas.Trim Then
-                    Dim pepe As Button = CType(c, Button)
-                    pepe.BackColor = Color.Red
+                    Dim elboton As Button = CType(c, Button)
+                    elboton.BackColor = Color.Red
                     Exit For
                 End If
             Next
