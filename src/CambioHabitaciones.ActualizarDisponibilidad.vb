@@ -112,7 +112,7 @@ Partial Public Class CambioHabitaciones
 
         Dim sq3HABITACION1 As String = ""
 
-        Dim dateDifferenceca3 = DateDiff(DateInterval.Day, CDate(ca3fechaini), CDate(ca3hfechafin3))
+        Dim dateDifferenceca3 = DateDiff(DateInterval.Day, CDate(ca3fechaini), ca3hfechafin3)
 
         '//////////////////////////////////////////////
         '/////////////////////crear tabla////////////////

@@ -241,8 +241,8 @@ Partial Public Class FacturarSalones
         ' only where the comma is the decimal separator.
         Subtpendesp = Totpendesp / "1,1"
         Ivapendesp = Totpendesp - Subtpendesp
-        ' The gross total is shown as CDec text, without the N2 format used for net and VAT.
-        Labeltotp.Text = CDec(Totpendesp)
+        ' The gross total is shown as plain Decimal text, without the N2 format used for net and VAT.
+        Labeltotp.Text = Totpendesp
         Labelsubpd.Text = String.Format("{0:N2}", Subtpendesp)
         Labelivapd.Text = String.Format("{0:N2}", Ivapendesp)
         'FIN POR PERDIDAS DE TIEMPO
@@ -417,7 +417,7 @@ Partial Public Class FacturarSalones
         Totalsplmin = Tothospmin - Totalsmin
 
 
-        Labeltotfacf.Text = CDec(Tothospmin)
+        Labeltotfacf.Text = Tothospmin
         Labelsubfr.Text = String.Format("{0:N2}", Totalsmin)
         Labelivafr.Text = String.Format("{0:N2}", Totalsplmin)
 

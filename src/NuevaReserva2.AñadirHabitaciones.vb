@@ -66,7 +66,7 @@ Partial Public Class NuevaReserva2
                             ' A zero price with the invitation box ticked needs an authoriser name
                             ' of at least 3 characters. The name is asked once and kept in
                             ' personal for every later line.
-                            If CDbl(valor) = 0 And personal = "" And CheckBoxinvitacion.Checked = True Then
+                            If valor = 0 And personal = "" And CheckBoxinvitacion.Checked = True Then
                                 personal = (InputBox("¿Quien autoriza esta invitación"))
                                 If Len(personal) < 3 Then
                                     MsgBox("No se ha puesto quien lo autoriza. Operación cancelada")
@@ -288,7 +288,7 @@ Partial Public Class NuevaReserva2
                         Dim valor As Double
                         valor = celda.Value
 
-                        If CDbl(valor) = 0 And personal = "" And CheckBoxinvitacion.Checked = True Then
+                        If valor = 0 And personal = "" And CheckBoxinvitacion.Checked = True Then
                             personal = (InputBox("¿Quien autoriza esta invitación"))
                             If Len(personal) < 3 Then
                                 MsgBox("No se ha puesto quien lo autoriza. Operación cancelada")
@@ -297,7 +297,7 @@ Partial Public Class NuevaReserva2
                                 valorinvit = "1"
                             End If
                         End If
-                        If CDbl(valor) = 0 And personal <> "" And CheckBoxinvitacion.Checked = True Then valorinvit = "1" Else valorinvit = "0"
+                        If valor = 0 And personal <> "" And CheckBoxinvitacion.Checked = True Then valorinvit = "1" Else valorinvit = "0"
                         nomtipavi = DataGridViewNRdisp.Rows.Item(Selecteditem).Cells.Item(1).Value
                         codigo = DataGridViewNRdisp.Rows.Item(Selecteditem).Cells.Item(0).Value
                         Dim col3ab4 As String
