@@ -155,7 +155,7 @@ Partial Public Class CambioHabitaciones
         ' State 1 is ConnectionState.Open.
         If conex.State = 1 Then
         Else
-            MsgBox("No se ha podido conectar al servidor", 16)
+            MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
             Exit Sub
         End If
 
@@ -200,7 +200,7 @@ Partial Public Class CambioHabitaciones
             Try
                 dat4.Fill(dt4)
             Catch a As Exception
-                MsgBox("No se ha podido buscar el primer numero libre de subreserva" & vbLf & a.Message, 16)
+                MsgBox("No se ha podido buscar el primer numero libre de subreserva" & vbLf & a.Message, MsgBoxStyle.Critical)
                 Cursor = Cursors.Default
                 Exit Sub
             End Try
@@ -303,7 +303,7 @@ Partial Public Class CambioHabitaciones
                     Try
                         dat5.Fill(dt5)
                     Catch a As Exception
-                        MsgBox("No se ha podido reservar el nº de reserva" & vbLf & a.Message, 16)
+                        MsgBox("No se ha podido reservar el nº de reserva" & vbLf & a.Message, MsgBoxStyle.Critical)
                         Cursor = Cursors.Default
                         Exit Sub
                     End Try
@@ -323,7 +323,7 @@ Partial Public Class CambioHabitaciones
                     Try
                         dat7.Fill(dt7)
                     Catch a As Exception
-                        MsgBox("No se ha podido añadir la traza" & vbLf & a.Message, 16)
+                        MsgBox("No se ha podido añadir la traza" & vbLf & a.Message, MsgBoxStyle.Critical)
                         Cursor = Cursors.Default
                         Exit Sub
                     End Try
@@ -409,7 +409,7 @@ Partial Public Class CambioHabitaciones
         Try
             dat.Fill(dt)
         Catch a As Exception
-            MsgBox("No se ha podido recuperar los tipo de habitación", 16)
+            MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -501,7 +501,7 @@ union all
         Try
             dat00.Fill(dt00)
         Catch a As Exception
-            MsgBox("No se ha podido recuperar los tipo de habitación", 16)
+            MsgBox("No se ha podido recuperar los tipo de habitación", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -653,7 +653,7 @@ union all
         Try
             dat6.Fill(dt6)
         Catch a As Exception
-            MsgBox("No se ha podido recuperar los tipo de habitación con el filtro", 16)
+            MsgBox("No se ha podido recuperar los tipo de habitación con el filtro", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -742,7 +742,7 @@ union all
         Try
             dat66.Fill(dt66)
         Catch a As Exception
-            MsgBox("No se ha podido recuperar los tipo de habitación con filtro", 16)
+            MsgBox("No se ha podido recuperar los tipo de habitación con filtro", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try

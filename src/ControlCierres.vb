@@ -13,7 +13,7 @@ Public Class ControlCierres
         End Try
         If cn2.State = ConnectionState.Open Then
         Else
-            MsgBox("No se ha podido conectar al servidor", 16)
+            MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
             Exit Sub
         End If
         Dim sSQL2 As String = ""

@@ -24,8 +24,8 @@ Partial Public Class NuevaReserva2
             MsgBox("Selecciona al menos una linea para eliminar")
         Else
             opcion = MsgBox("¿Seguro que quiere eliminar " & elimina & " registros?", vbYesNo, "¿Eliminar?")
-            ' 7 is the value of MsgBoxResult.No. Any other answer goes on to delete.
-            If opcion = 7 Then
+            ' Any other answer goes on to delete.
+            If opcion = MsgBoxResult.No Then
                 Exit Sub 'Pulso no
             End If
 

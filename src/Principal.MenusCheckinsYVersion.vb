@@ -16,7 +16,7 @@ Partial Public Class Principal
         ' This name must match the one given to BotonArriba.Name below; both equal the class name.
         ' Only one instance of each screen is allowed.
         If VerFormAbierto("nuevoProveedor") Then
-            MsgBox("Ya esta abierto este formulario", 64)
+            MsgBox("Ya esta abierto este formulario", MsgBoxStyle.Information)
 
         Else
 
@@ -87,7 +87,7 @@ Partial Public Class Principal
         Dim newform As New VerDisponibilidad
 
         If VerFormAbierto("VerDisponibilidad") Then
-            MsgBox("Ya esta abierto este formulario", 64)
+            MsgBox("Ya esta abierto este formulario", MsgBoxStyle.Information)
 
         Else
 
@@ -147,7 +147,7 @@ Partial Public Class Principal
         Dim newform As New ControlReservas
 
         If VerFormAbierto("ControlReservas") Then
-            MsgBox("Ya esta abierto este formulario", 64)
+            MsgBox("Ya esta abierto este formulario", MsgBoxStyle.Information)
 
         Else
 
@@ -204,7 +204,7 @@ Partial Public Class Principal
         Dim newform As New ControlReservasHabit
 
         If VerFormAbierto("ControlReservasHabit") Then
-            MsgBox("Ya esta abierto este formulario", 64)
+            MsgBox("Ya esta abierto este formulario", MsgBoxStyle.Information)
 
         Else
 
@@ -262,7 +262,7 @@ Partial Public Class Principal
         Dim newform As New ListadoPuerta
 
         If VerFormAbierto("ListadoPuerta") Then
-            MsgBox("Ya esta abierto este formulario", 64)
+            MsgBox("Ya esta abierto este formulario", MsgBoxStyle.Information)
 
         Else
             Cursor = Cursors.WaitCursor
@@ -323,7 +323,7 @@ Partial Public Class Principal
         End Try
         If conn.State = ConnectionState.Open Then
         Else
-            MsgBox("No se ha podido conectar al servidor", 16)
+            MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
             Exit Sub
         End If
         ' Only check-ins still at CHVALIDADO = 0 are taken, and each is set to 1 at the end of its
@@ -338,7 +338,7 @@ Partial Public Class Principal
         Try
             adaptador.Fill(detalle)
         Catch ex As Exception
-            MsgBox("No se ha podido ver los datos de detalle de la reserva" + vbLf + ex.Message, 16)
+            MsgBox("No se ha podido ver los datos de detalle de la reserva" + vbLf + ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
 
             Exit Sub
@@ -357,7 +357,7 @@ Partial Public Class Principal
             Try
                 da.Fill(dt)
             Catch ex As Exception
-                MsgBox("No se ha podido comprobar el nuevo cliente" + vbLf + ex.Message, 16)
+                MsgBox("No se ha podido comprobar el nuevo cliente" + vbLf + ex.Message, MsgBoxStyle.Critical)
                 Cursor = Cursors.Default
 
                 Exit Sub
@@ -375,7 +375,7 @@ Partial Public Class Principal
                 Try
                     DA3.Fill(DT3)
                 Catch ex As Exception
-                    MsgBox("No se ha podido comprobar el nuevo cliente" + vbLf + ex.Message, 16)
+                    MsgBox("No se ha podido comprobar el nuevo cliente" + vbLf + ex.Message, MsgBoxStyle.Critical)
                     Cursor = Cursors.Default
 
                     Exit Sub
@@ -421,7 +421,7 @@ Partial Public Class Principal
                         ' DT1 empty, and a server error lands in the Catch below.
                         DA1.Fill(DT1)
                     Catch ex As Exception
-                        MsgBox("No se ha podido añadir el nuevo cliente" + vbLf + ex.Message, 16)
+                        MsgBox("No se ha podido añadir el nuevo cliente" + vbLf + ex.Message, MsgBoxStyle.Critical)
                         Cursor = Cursors.Default
                         Exit Sub
                     End Try
@@ -436,7 +436,7 @@ Partial Public Class Principal
                     DA2.Fill(DT2)
 
                 Catch ex As Exception
-                    MsgBox("No se ha podido comprobar el nuevo cliente" + vbLf + ex.Message, 16)
+                    MsgBox("No se ha podido comprobar el nuevo cliente" + vbLf + ex.Message, MsgBoxStyle.Critical)
                     Cursor = Cursors.Default
 
                     Exit Sub
@@ -455,7 +455,7 @@ Partial Public Class Principal
                     DA4.Fill(DT4)
 
                 Catch ex As Exception
-                    MsgBox("No se ha podido comprobar si el cliente esta en detalle de ocupacion" + vbLf + ex.Message, 16)
+                    MsgBox("No se ha podido comprobar si el cliente esta en detalle de ocupacion" + vbLf + ex.Message, MsgBoxStyle.Critical)
                     Cursor = Cursors.Default
 
                     Exit Sub
@@ -474,7 +474,7 @@ Partial Public Class Principal
                     Try
                         da5.Fill(dt5)
                     Catch ex As Exception
-                        MsgBox("No se ha podido verificar el nuevo nº de huesped" + vbLf + ex.Message, 16)
+                        MsgBox("No se ha podido verificar el nuevo nº de huesped" + vbLf + ex.Message, MsgBoxStyle.Critical)
                         Cursor = Cursors.Default
 
                         Exit Sub
@@ -506,7 +506,7 @@ Partial Public Class Principal
                     Try
                         DA6.Fill(detalle2)
                     Catch ex As Exception
-                        MsgBox("No se ha podido asignar la habitación" + vbLf + ex.Message, 16)
+                        MsgBox("No se ha podido asignar la habitación" + vbLf + ex.Message, MsgBoxStyle.Critical)
                         Cursor = Cursors.Default
 
                         Exit Sub
@@ -526,7 +526,7 @@ Partial Public Class Principal
                     DA22.Fill(DT22)
 
                 Catch ex As Exception
-                    MsgBox("No se ha podido ACTUALIZAR EL CHECK-IN" + vbLf + ex.Message, 16)
+                    MsgBox("No se ha podido ACTUALIZAR EL CHECK-IN" + vbLf + ex.Message, MsgBoxStyle.Critical)
                     Cursor = Cursors.Default
 
                     Exit Sub

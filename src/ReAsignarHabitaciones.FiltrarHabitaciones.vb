@@ -252,7 +252,7 @@ Partial Public Class ReAsignarHabitaciones
         End Try
         If con.State = ConnectionState.Open Then
         Else
-            MsgBox("No se ha podido conectar al servidor", 16)
+            MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
             Exit Sub
         End If
 
@@ -273,7 +273,7 @@ Partial Public Class ReAsignarHabitaciones
         Try
             adaptador.Fill(tablafiltro)
         Catch ex As Exception
-            MsgBox("No se ha podido obtener el filtro de las habitaciones" & vbLf & ex.Message, 16)
+            MsgBox("No se ha podido obtener el filtro de las habitaciones" & vbLf & ex.Message, MsgBoxStyle.Critical)
             ' The cursor is reset here so that a failed query does not leave the form showing a
             ' busy cursor.
             Cursor = Cursors.Default

@@ -60,7 +60,7 @@ Partial Public Class ReservarHabitaciones2
             ' and form reset below are skipped.
             If CheckBoxsupletoria.Checked = True Then
                 If vistasCr = "N" Then
-                    MsgBox("En la habitación " & habitOp & " no cabe una cama supletoria", 16)
+                    MsgBox("En la habitación " & habitOp & " no cabe una cama supletoria", MsgBoxStyle.Critical)
                     Exit Sub
                 End If
             End If
@@ -78,7 +78,7 @@ Partial Public Class ReservarHabitaciones2
             ' This is only a warning; the row is still saved.
             If CheckBoxvistcruz.Checked = True Then
                 If supletorFL = "N" Then
-                    MsgBox("En la habitación " & habitOp & " no hay vistas a la cruz, no se incluye el cargo", 16)
+                    MsgBox("En la habitación " & habitOp & " no hay vistas a la cruz, no se incluye el cargo", MsgBoxStyle.Critical)
                 End If
             End If
             Dim precsupl As Decimal
@@ -187,7 +187,7 @@ Partial Public Class ReservarHabitaciones2
         If sqlcon.State = ConnectionState.Open Then
             Cursor = Cursors.WaitCursor
         Else
-            MsgBox("No se ha podido conectar al servidor", 16)
+            MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
             Exit Sub
         End If
         Dim sqlCmd23 As New SqlCommand("select * from DETALLEOCUPACION where DONUMHABIACION not in (select DRESHABITACION from DETALLERESERVAS where dresidreserva = @idreserva) and DOIDRESERVA = @idreserva", sqlcon)
@@ -201,7 +201,7 @@ Partial Public Class ReservarHabitaciones2
             sqldt23.Fill(table23)
 
         Catch ex As Exception
-            MsgBox("No se ha podido comprobar clientes sin habitacion" & vbNewLine & ex.Message, 16)
+            MsgBox("No se ha podido comprobar clientes sin habitacion" & vbNewLine & ex.Message, MsgBoxStyle.Critical)
             Cursor = Cursors.Default
             sqlcon.Close()
             Exit Sub
@@ -224,7 +224,7 @@ Partial Public Class ReservarHabitaciones2
                 sqldadDO.Fill(tableDO)
 
             Catch ex As Exception
-                MsgBox("No se ha podido elimiar los huespedes sin habitacion" & vbNewLine & ex.Message, 16)
+                MsgBox("No se ha podido elimiar los huespedes sin habitacion" & vbNewLine & ex.Message, MsgBoxStyle.Critical)
                 Cursor = Cursors.Default
                 sqlcon.Close()
                 Exit Sub
