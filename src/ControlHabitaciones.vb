@@ -773,53 +773,52 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
 
             Dim celdaobsh11 As Object = New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase("OBSERVACIONES HABITACIÓN", iTextSharp.text.FontFactory.GetFont("Helvetica", 5, iTextSharp.text.BaseColor.BLACK)))
 
-            ' 1 is Element.ALIGN_CENTER and 4 is Element.ALIGN_TOP.
-            celdaok1.HorizontalAlignment = 1
-            celdaok1.VerticalAlignment = 4
+            celdaok1.HorizontalAlignment = Element.ALIGN_CENTER
+            celdaok1.VerticalAlignment = Element.ALIGN_TOP
             celdaok1.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
-            celdahabt2.HorizontalAlignment = 1
-            celdahabt2.VerticalAlignment = 4
+            celdahabt2.HorizontalAlignment = Element.ALIGN_CENTER
+            celdahabt2.VerticalAlignment = Element.ALIGN_TOP
             celdahabt2.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
-            celdaestado3.HorizontalAlignment = 1
-            celdaestado3.VerticalAlignment = 4
+            celdaestado3.HorizontalAlignment = Element.ALIGN_CENTER
+            celdaestado3.VerticalAlignment = Element.ALIGN_TOP
             celdaestado3.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
-            celdACONDICION4.HorizontalAlignment = 1
-            celdACONDICION4.VerticalAlignment = 4
+            celdACONDICION4.HorizontalAlignment = Element.ALIGN_CENTER
+            celdACONDICION4.VerticalAlignment = Element.ALIGN_TOP
             celdACONDICION4.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
-            celdaCambioSab5.HorizontalAlignment = 1
-            celdaCambioSab5.VerticalAlignment = 4
+            celdaCambioSab5.HorizontalAlignment = Element.ALIGN_CENTER
+            celdaCambioSab5.VerticalAlignment = Element.ALIGN_TOP
             celdaCambioSab5.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
-            celdaTipoCAMA5.HorizontalAlignment = 1
-            celdaTipoCAMA5.VerticalAlignment = 4
+            celdaTipoCAMA5.HorizontalAlignment = Element.ALIGN_CENTER
+            celdaTipoCAMA5.VerticalAlignment = Element.ALIGN_TOP
             celdaTipoCAMA5.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
-            celdaOBg6.HorizontalAlignment = 1
-            celdaOBg6.VerticalAlignment = 4
+            celdaOBg6.HorizontalAlignment = Element.ALIGN_CENTER
+            celdaOBg6.VerticalAlignment = Element.ALIGN_TOP
             celdaOBg6.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
-            celdaUrg7.HorizontalAlignment = 1
-            celdaUrg7.VerticalAlignment = 4
+            celdaUrg7.HorizontalAlignment = Element.ALIGN_CENTER
+            celdaUrg7.VerticalAlignment = Element.ALIGN_TOP
             celdaUrg7.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
-            celdacu8.HorizontalAlignment = 1
-            celdacu8.VerticalAlignment = 4
+            celdacu8.HorizontalAlignment = Element.ALIGN_CENTER
+            celdacu8.VerticalAlignment = Element.ALIGN_TOP
             celdacu8.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
-            celdasup9.HorizontalAlignment = 1
-            celdasup9.VerticalAlignment = 4
+            celdasup9.HorizontalAlignment = Element.ALIGN_CENTER
+            celdasup9.VerticalAlignment = Element.ALIGN_TOP
             celdasup9.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
-            celdacal10.HorizontalAlignment = 1
-            celdacal10.VerticalAlignment = 4
+            celdacal10.HorizontalAlignment = Element.ALIGN_CENTER
+            celdacal10.VerticalAlignment = Element.ALIGN_TOP
             celdacal10.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
-            celdaobsh11.HorizontalAlignment = 1
-            celdaobsh11.VerticalAlignment = 4
+            celdaobsh11.HorizontalAlignment = Element.ALIGN_CENTER
+            celdaobsh11.VerticalAlignment = Element.ALIGN_TOP
             celdaobsh11.BackgroundColor = iTextSharp.text.BaseColor.LightGray
 
             tabla.AddCell(celdaok1)

@@ -127,43 +127,41 @@ Partial Public Class GestionReservasRest
         Dim _CabComedor As Object = New PdfPCell(New Phrase("COMEDOR", FontFactory.GetFont(FontFactory.HELVETICA, 6, BaseColor.BLACK)))
         Dim _CabObserv As Object = New PdfPCell(New Phrase("OBSERVACIÓN", FontFactory.GetFont(FontFactory.HELVETICA, 6, BaseColor.BLACK)))
 
-        _CabOK.HorizontalAlignment = 1
-        ' In iTextSharp, horizontal alignment 1 centres the text and vertical alignment 4 sets it
-        ' to the top.
-        _CabOK.VerticalAlignment = 4
+        _CabOK.HorizontalAlignment = Element.ALIGN_CENTER
+        _CabOK.VerticalAlignment = Element.ALIGN_TOP
         _CabOK.BackgroundColor = BaseColor.LightGray
-        _CabMesa.HorizontalAlignment = 1
-        _CabMesa.VerticalAlignment = 4
+        _CabMesa.HorizontalAlignment = Element.ALIGN_CENTER
+        _CabMesa.VerticalAlignment = Element.ALIGN_TOP
         _CabMesa.BackgroundColor = BaseColor.LightGray
-        _CabPax.HorizontalAlignment = 1
-        _CabPax.VerticalAlignment = 4
+        _CabPax.HorizontalAlignment = Element.ALIGN_CENTER
+        _CabPax.VerticalAlignment = Element.ALIGN_TOP
         _CabPax.BackgroundColor = BaseColor.LightGray
-        _CabNombre.HorizontalAlignment = 1
-        _CabNombre.VerticalAlignment = 4
+        _CabNombre.HorizontalAlignment = Element.ALIGN_CENTER
+        _CabNombre.VerticalAlignment = Element.ALIGN_TOP
         _CabNombre.BackgroundColor = BaseColor.LightGray
-        _CabServicio.HorizontalAlignment = 1
-        _CabServicio.VerticalAlignment = 4
+        _CabServicio.HorizontalAlignment = Element.ALIGN_CENTER
+        _CabServicio.VerticalAlignment = Element.ALIGN_TOP
         _CabServicio.BackgroundColor = BaseColor.LightGray
-        _CabProc.HorizontalAlignment = 1
-        _CabProc.VerticalAlignment = 4
+        _CabProc.HorizontalAlignment = Element.ALIGN_CENTER
+        _CabProc.VerticalAlignment = Element.ALIGN_TOP
         _CabProc.BackgroundColor = BaseColor.LightGray
-        _CabHabit.HorizontalAlignment = 1
-        _CabHabit.VerticalAlignment = 4
+        _CabHabit.HorizontalAlignment = Element.ALIGN_CENTER
+        _CabHabit.VerticalAlignment = Element.ALIGN_TOP
         _CabHabit.BackgroundColor = BaseColor.LightGray
-        _CabResv.HorizontalAlignment = 1
-        _CabResv.VerticalAlignment = 4
+        _CabResv.HorizontalAlignment = Element.ALIGN_CENTER
+        _CabResv.VerticalAlignment = Element.ALIGN_TOP
         _CabResv.BackgroundColor = BaseColor.LightGray
-        _CabGrupo.HorizontalAlignment = 1
-        _CabGrupo.VerticalAlignment = 4
+        _CabGrupo.HorizontalAlignment = Element.ALIGN_CENTER
+        _CabGrupo.VerticalAlignment = Element.ALIGN_TOP
         _CabGrupo.BackgroundColor = BaseColor.LightGray
-        _CabHora.HorizontalAlignment = 1
-        _CabHora.VerticalAlignment = 4
+        _CabHora.HorizontalAlignment = Element.ALIGN_CENTER
+        _CabHora.VerticalAlignment = Element.ALIGN_TOP
         _CabHora.BackgroundColor = BaseColor.LightGray
-        _CabComedor.HorizontalAlignment = 1
-        _CabComedor.VerticalAlignment = 4
+        _CabComedor.HorizontalAlignment = Element.ALIGN_CENTER
+        _CabComedor.VerticalAlignment = Element.ALIGN_TOP
         _CabComedor.BackgroundColor = BaseColor.LightGray
-        _CabObserv.HorizontalAlignment = 1
-        _CabObserv.VerticalAlignment = 4
+        _CabObserv.HorizontalAlignment = Element.ALIGN_CENTER
+        _CabObserv.VerticalAlignment = Element.ALIGN_TOP
         _CabObserv.BackgroundColor = BaseColor.LightGray
         _pdftable.AddCell(_CabOK)
         _pdftable.AddCell(_CabMesa)
@@ -212,7 +210,7 @@ Partial Public Class GestionReservasRest
             salvaguarda = _serv
             ' _serv and _grupo are never assigned, so the OK and MESA columns always print empty.
             Dim _CeldaServ As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
-            Alinear = 1
+            Alinear = Element.ALIGN_CENTER
             _CeldaServ.HorizontalAlignment = Alinear
             _pdftable.AddCell(_CeldaServ)
 
@@ -221,28 +219,28 @@ Partial Public Class GestionReservasRest
             'NOMBRE DEL GRUPO
             salvaguarda = _grupo
             Dim _CeldaMesa As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
-            Alinear = 0
+            Alinear = Element.ALIGN_LEFT
             _CeldaMesa.HorizontalAlignment = Alinear
             _pdftable.AddCell(_CeldaMesa)
             '-----------------------------------------------------------
             'NUMERO DE PARTICIPANTES
             salvaguarda = Convert.ToString(_CajaNumR)
             Dim _CeldaPax As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
-            Alinear = 1
+            Alinear = Element.ALIGN_CENTER
             _CeldaPax.HorizontalAlignment = Alinear
             _pdftable.AddCell(_CeldaPax)
             '-----------------------------------------------------------
             'NOMBRE DEL PARTICIPANTE
             salvaguarda = Convert.ToString(_CajaNMbR)
             Dim _CeldaNombre As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
-            Alinear = 0
+            Alinear = Element.ALIGN_LEFT
             _CeldaNombre.HorizontalAlignment = Alinear
             _pdftable.AddCell(_CeldaNombre)
             '-----------------------------------------------------------
             'Tipo de comida (Cena, comida, desayuno)
             salvaguarda = Convert.ToString(_CajaHORAS)
             Dim _CeldaTipo As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
-            Alinear = 0
+            Alinear = Element.ALIGN_LEFT
             _CeldaTipo.HorizontalAlignment = Alinear
             _pdftable.AddCell(_CeldaTipo)
             '-----------------------------------------------------------
@@ -266,7 +264,7 @@ Partial Public Class GestionReservasRest
 
             salvaguarda = Procede
             Dim _CeldaProc As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
-            Alinear = 1
+            Alinear = Element.ALIGN_CENTER
             _CeldaProc.HorizontalAlignment = Alinear
             _pdftable.AddCell(_CeldaProc)
 
@@ -274,7 +272,7 @@ Partial Public Class GestionReservasRest
             If _ID_Mesa Is DBNull.Value Then _ID_Mesa = ""
             salvaguarda = _ID_Mesa
             Dim _CeldaHabit As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
-            Alinear = 1
+            Alinear = Element.ALIGN_CENTER
             _CeldaHabit.HorizontalAlignment = Alinear
             _pdftable.AddCell(_CeldaHabit)
 
@@ -283,7 +281,7 @@ Partial Public Class GestionReservasRest
             ' The RESV column always prints an empty cell.
             salvaguarda = ""
             Dim _CeldaResv As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
-            Alinear = 1
+            Alinear = Element.ALIGN_CENTER
             _CeldaResv.HorizontalAlignment = Alinear
             _pdftable.AddCell(_CeldaResv)
 
@@ -292,7 +290,7 @@ Partial Public Class GestionReservasRest
             If _ID_Grupo Is DBNull.Value Then _ID_Grupo = ""
             salvaguarda = _ID_Grupo
             Dim _CeldaGrupo As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
-            Alinear = 0
+            Alinear = Element.ALIGN_LEFT
             _CeldaGrupo.HorizontalAlignment = Alinear
             _pdftable.AddCell(_CeldaGrupo)
             '-----------------------------------------------------------
@@ -302,7 +300,7 @@ Partial Public Class GestionReservasRest
             ' converts to an empty string and prints an empty cell.
             salvaguarda = Mid(HoraCom, 1, 5)
             Dim _CeldaHora As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
-            Alinear = 1
+            Alinear = Element.ALIGN_CENTER
             _CeldaHora.HorizontalAlignment = Alinear
             _pdftable.AddCell(_CeldaHora)
             '-----------------------------------------------------------
@@ -310,7 +308,7 @@ Partial Public Class GestionReservasRest
             If _NombreComedor Is DBNull.Value Then _NombreComedor = ""
             salvaguarda = _NombreComedor
             Dim _CeldaComedor As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
-            Alinear = 0
+            Alinear = Element.ALIGN_LEFT
             _CeldaComedor.HorizontalAlignment = Alinear
             _pdftable.AddCell(_CeldaComedor)
             '-----------------------------------------------------------
@@ -318,7 +316,7 @@ Partial Public Class GestionReservasRest
             If _Observac Is DBNull.Value Then _Observac = ""
             salvaguarda = _Observac
             Dim _CeldaObserv As New PdfPCell(New Phrase(salvaguarda, _standardFont1))
-            _CeldaObserv.HorizontalAlignment = 0
+            _CeldaObserv.HorizontalAlignment = Element.ALIGN_LEFT
             _pdftable.AddCell(_CeldaObserv)
 
         Next
