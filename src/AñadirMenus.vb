@@ -34,16 +34,16 @@ Public Class AñadirMenus
             cba2.SetFontAndSize(iTextSharp.text.FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.BOLD).BaseFont, 34)
             ' Alignment 0 is left. Coordinates are points from the bottom-left of the page, where
             ' A4 is about 595 × 842.
-            cba2.ShowTextAligned(0, LasVariables.tEXTOMENU, 170, 780, 0)
+            cba2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, LasVariables.tEXTOMENU, 170, 780, 0)
 
 
             cba2.SetFontAndSize(iTextSharp.text.FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.NORMAL, BaseColor.BLACK).BaseFont, 12)
-            cba2.ShowTextAligned(0, "¿Has hecho tu reserva?", 23, 734, 0)
+            cba2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "¿Has hecho tu reserva?", 23, 734, 0)
 
             cba2.SetFontAndSize(iTextSharp.text.FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.BOLD).BaseFont, 14)
-            cba2.ShowTextAligned(0, "900 000 001", 48, 715, 0)
-            cba2.ShowTextAligned(0, "600 000 002", 48, 700, 0)
-            cba2.ShowTextAligned(0, FECHAFAA, 210, 755, 0)
+            cba2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "900 000 001", 48, 715, 0)
+            cba2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "600 000 002", 48, 700, 0)
+            cba2.ShowTextAligned(PdfContentByte.ALIGN_LEFT, FECHAFAA, 210, 755, 0)
             ' Every page start clears these shared values, so nothing set for another PDF survives
             ' into this one.
             LasVariables.NomcliPDF = ""
@@ -54,11 +54,11 @@ Public Class AñadirMenus
             cb = writer.DirectContent
             cb.BeginText()
             cb.SetFontAndSize(iTextSharp.text.FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.ITALIC, CFLetra).BaseFont, 16)
-            cb.ShowTextAligned(0, "(No se dan medios menús)", 220, 60, 0)
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "(No se dan medios menús)", 220, 60, 0)
             cb.SetFontAndSize(iTextSharp.text.FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.ITALIC, CFLetra).BaseFont, 12)
-            cb.ShowTextAligned(0, "En estos precios está incluido el IVA", 220, 45, 0)
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "En estos precios está incluido el IVA", 220, 45, 0)
             cb.SetFontAndSize(iTextSharp.text.FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.ITALIC, CFLetra).BaseFont, 7)
-            cb.ShowTextAligned(0, "Alojamiento Ejemplo CIF B00000000 - Calle Ejemplo S/n - 00000 Villa Ejemplo (Provincia)", 140, 29, 0)
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Alojamiento Ejemplo CIF B00000000 - Calle Ejemplo S/n - 00000 Villa Ejemplo (Provincia)", 140, 29, 0)
 
             cb.SetFontAndSize(iTextSharp.text.FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
             cb.SetColorFill(BaseColor.BLACK)

@@ -461,30 +461,30 @@ Public Class CClassPDFPagefacimpco
             ' only picks the base font.
             .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 10)
             .SetColorFill(BaseColor.BLACK)
-            .ShowTextAligned(0, "Alojamiento Los Olmos", 130.0F, 780.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Alojamiento Los Olmos", 130.0F, 780.0F, 0.0F)
             .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 8)
-            .ShowTextAligned(0, "CIF R0000000A", 130.0F, 770.0F, 0.0F)
-            .ShowTextAligned(0, "Calle Mayor 1", 130.0F, 760.0F, 0.0F)
-            .ShowTextAligned(0, "00000 Villaejemplo (Provincia)", 130.0F, 750.0F, 0.0F)
-            .ShowTextAligned(0, "Telf. 900000000 - 600000000", 130.0F, 740.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "CIF R0000000A", 130.0F, 770.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Calle Mayor 1", 130.0F, 760.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "00000 Villaejemplo (Provincia)", 130.0F, 750.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Telf. 900000000 - 600000000", 130.0F, 740.0F, 0.0F)
             .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 24)
-            .ShowTextAligned(0, "Factura", 250.0F, 695.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Factura", 250.0F, 695.0F, 0.0F)
             .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 10)
-            .ShowTextAligned(0, "Factura nº " & numfac1, 475.0F, 720.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Factura nº " & numfac1, 475.0F, 720.0F, 0.0F)
 
             ' Keeps the first 10 characters, so a date-time text shows only its date part.
-            .ShowTextAligned(0, "Fecha " & Mid(fechafac1, 1, 10), 475.0F, 700.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Fecha " & Mid(fechafac1, 1, 10), 475.0F, 700.0F, 0.0F)
 
             .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 8)
-            .ShowTextAligned(0, "Facturar a ", 30.0F, 680.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Facturar a ", 30.0F, 680.0F, 0.0F)
             .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, Font.NORMAL).BaseFont, 8)
-            .ShowTextAligned(0, NomcliPDF, 90.0F, 680.0F, 0.0F)
-            .ShowTextAligned(0, DNIPDF, 90.0F, 670.0F, 0.0F)
-            .ShowTextAligned(0, direccionPDF, 90.0F, 660.0F, 0.0F)
-            .ShowTextAligned(0, LocPDF, 90.0F, 650.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, NomcliPDF, 90.0F, 680.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, DNIPDF, 90.0F, 670.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, direccionPDF, 90.0F, 660.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, LocPDF, 90.0F, 650.0F, 0.0F)
 
             .SetFontAndSize(FontFactory.GetFont("Times-Italic", 12, Font.NORMAL).BaseFont, 20)
-            .ShowTextAligned(0, "¡¡ Gracias por su visita !!", 30.0F, 170.0F, 0.0F)
+            .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "¡¡ Gracias por su visita !!", 30.0F, 170.0F, 0.0F)
 
             ' Cleared after drawing, so the bill-to data appears only on the first page. Later
             ' pages draw empty strings. The values must be set again before each new document.

@@ -40,25 +40,25 @@ Partial Public Class Facturar
                 .SetColorFill(BaseColor.BLACK)
                 ' Alignment 0 means left-aligned at the given x. The final 0 is the rotation in
                 ' degrees.
-                .ShowTextAligned(0, "Albergue El Mirador", 130, 780, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Albergue El Mirador", 130, 780, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
-                .ShowTextAligned(0, "CIF R0000000A", 130, 770, 0)
-                .ShowTextAligned(0, "Calle Ejemplo 1", 130, 760, 0)
-                .ShowTextAligned(0, "00000 Villaejemplo (Provincia)", 130, 750, 0)
-                .ShowTextAligned(0, "Telf. 900000000 - 600000000", 130, 740, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "CIF R0000000A", 130, 770, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Calle Ejemplo 1", 130, 760, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "00000 Villaejemplo (Provincia)", 130, 750, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Telf. 900000000 - 600000000", 130, 740, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 24)
-                .ShowTextAligned(0, "Factura Simplificada", 150, 680, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Factura Simplificada", 150, 680, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
-                .ShowTextAligned(0, "Factura nº " & LasVariables.NumFacPDF, 475, 720, 0)
-                .ShowTextAligned(0, "Fecha " & FechaSin, 475, 700, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Factura nº " & LasVariables.NumFacPDF, 475, 720, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Fecha " & FechaSin, 475, 700, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
 
                 .SetFontAndSize(FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.NORMAL).BaseFont, 20)
-                .ShowTextAligned(0, "¡¡ Gracias por su visita !!", 32, 160, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "¡¡ Gracias por su visita !!", 32, 160, 0)
                 .EndText()
             End With
 
@@ -71,22 +71,22 @@ Partial Public Class Facturar
             With Cb
                 .BeginText()
                 .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.ITALIC, color).BaseFont, 6)
-                .ShowTextAligned(0, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", 32, 95, 0)
-                .ShowTextAligned(0, "la relación contractual. La legitimación para el tratamiento de sus datos es la ejecución de un contrato o medidas precontractuales.", 32, 87, 0)
-                .ShowTextAligned(0, "Los datos proporcionados se conservarán durante el tiempo necesario para cumplir con las exigencias legales y para determinar las posibles responsabilidades que se pudieran derivar de dicha  finalidad", 32, 79, 0)
-                .ShowTextAligned(0, "y del tratamiento de los datos. No se cederán datos a terceros, salvo obligación legal, y usted tiene derecho a presentar una reclamación ante la Agencia Española de Protección de Datos (www.aepd.es).", 32, 71, 0)
-                .ShowTextAligned(0, "Para el ejercicio de sus derechos de acceso, rectificación o supresión, limitación de su tratamiento, portabilidad y/u oposición podrá dirigirse al responsable del tratamiento:ENTIDAD TITULAR DEL", 32, 63, 0)
-                .ShowTextAligned(0, "ALBERGUE EL MIRADOR, Calle Ejemplo 1, 00000 Villaejemplo (Provincia) o contacto@albergue.example. Delegado de protección de datos: dpd@consultora.example", 32, 55, 0)
-                .ShowTextAligned(0, "Documento gestionado automáticamente por Gestión-Hospedería(" & LasVariables.VERSIONsght & ")", 32, 45, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", 32, 95, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "la relación contractual. La legitimación para el tratamiento de sus datos es la ejecución de un contrato o medidas precontractuales.", 32, 87, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Los datos proporcionados se conservarán durante el tiempo necesario para cumplir con las exigencias legales y para determinar las posibles responsabilidades que se pudieran derivar de dicha  finalidad", 32, 79, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "y del tratamiento de los datos. No se cederán datos a terceros, salvo obligación legal, y usted tiene derecho a presentar una reclamación ante la Agencia Española de Protección de Datos (www.aepd.es).", 32, 71, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Para el ejercicio de sus derechos de acceso, rectificación o supresión, limitación de su tratamiento, portabilidad y/u oposición podrá dirigirse al responsable del tratamiento:ENTIDAD TITULAR DEL", 32, 63, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "ALBERGUE EL MIRADOR, Calle Ejemplo 1, 00000 Villaejemplo (Provincia) o contacto@albergue.example. Delegado de protección de datos: dpd@consultora.example", 32, 55, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Documento gestionado automáticamente por Gestión-Hospedería(" & LasVariables.VERSIONsght & ")", 32, 45, 0)
                 ' PDFPorrah is cleared further down. Only the first page that starts after it is
                 ' set shows the number; later pages print the label with nothing after it.
-                .ShowTextAligned(0, "Número de documento: " & LasVariables.PDFPorrah, 32, 37, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Número de documento: " & LasVariables.PDFPorrah, 32, 37, 0)
 
-                .ShowTextAligned(0, "Albergue El Mirador", 32, 29, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Albergue El Mirador", 32, 29, 0)
                 .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
                 .SetColorFill(BaseColor.BLACK)
                 ' Alignment 1 centres the text on x 550. PageNumber is the page now starting.
-                .ShowTextAligned(1, "Página: " & writer.PageNumber, 550, 25, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_CENTER, "Página: " & writer.PageNumber, 550, 25, 0)
 
 
                 ' Each method whose amount is above zero is appended in a fixed order, separated
@@ -121,13 +121,13 @@ Partial Public Class Facturar
 
                 ' Still uses the 8-point font set above. The size only changes to 12 for the notes
                 ' line that follows.
-                .ShowTextAligned(0, "Forma de pago: " & Efec, 32, 120, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Forma de pago: " & Efec, 32, 120, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 12)
                 ' Facobserva is drawn as one unwrapped 12-point line at y 133, between the
                 ' thank-you line at 160 and the payment line at 120. A long note runs off the
                 ' page.
-                .ShowTextAligned(0, LasVariables.Facobserva, 32, 133, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, LasVariables.Facobserva, 32, 133, 0)
 
                 .EndText()
             End With
@@ -176,27 +176,27 @@ Partial Public Class Facturar
                 .BeginText()
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
                 .SetColorFill(BaseColor.BLACK)
-                .ShowTextAligned(0, "Albergue El Mirador", 130, 780, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Albergue El Mirador", 130, 780, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
-                .ShowTextAligned(0, "CIF R0000000A", 130, 770, 0)
-                .ShowTextAligned(0, "Calle Ejemplo 1", 130, 760, 0)
-                .ShowTextAligned(0, "00000 Villaejemplo (Provincia)", 130, 750, 0)
-                .ShowTextAligned(0, "Telf. 900000000 - 600000000", 130, 740, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "CIF R0000000A", 130, 770, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Calle Ejemplo 1", 130, 760, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "00000 Villaejemplo (Provincia)", 130, 750, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Telf. 900000000 - 600000000", 130, 740, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 24)
-                .ShowTextAligned(0, "Factura Simplificada", 150, 680, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Factura Simplificada", 150, 680, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
-                .ShowTextAligned(0, "Factura nº " & LasVariables.NumFacPDF, 475, 720, 0)
-                .ShowTextAligned(0, "Fecha " & FechaSin, 475, 700, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Factura nº " & LasVariables.NumFacPDF, 475, 720, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Fecha " & FechaSin, 475, 700, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
 
                 .SetFontAndSize(FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.NORMAL).BaseFont, 30)
                 ' At 30 points and y 200, this line sits above the payment line at 150 and the
                 ' notes at 133.
-                .ShowTextAligned(0, "¡¡ Gracias por su visita !!", 50, 200, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "¡¡ Gracias por su visita !!", 50, 200, 0)
 
                 ' Cleared at the start of the first page. Anything that reads these fields after
                 ' that page has begun gets empty strings.
@@ -211,19 +211,19 @@ Partial Public Class Facturar
             With Cb
                 .BeginText()
                 .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.ITALIC, color).BaseFont, 6)
-                .ShowTextAligned(0, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", 32, 95, 0)
-                .ShowTextAligned(0, "la relación contractual. La legitimación para el tratamiento de sus datos es la ejecución de un contrato o medidas precontractuales.", 32, 87, 0)
-                .ShowTextAligned(0, "Los datos proporcionados se conservarán durante el tiempo necesario para cumplir con las exigencias legales y para determinar las posibles responsabilidades que se pudieran derivar de dicha  finalidad", 32, 79, 0)
-                .ShowTextAligned(0, "y del tratamiento de los datos. No se cederán datos a terceros, salvo obligación legal, y usted tiene derecho a presentar una reclamación ante la Agencia Española de Protección de Datos (www.aepd.es).", 32, 71, 0)
-                .ShowTextAligned(0, "Para el ejercicio de sus derechos de acceso, rectificación o supresión, limitación de su tratamiento, portabilidad y/u oposición podrá dirigirse al responsable del tratamiento:ENTIDAD TITULAR DEL", 32, 63, 0)
-                .ShowTextAligned(0, "ALBERGUE EL MIRADOR, Calle Ejemplo 1, 00000 Villaejemplo (Provincia) o contacto@albergue.example. Delegado de protección de datos: dpd@consultora.example", 32, 55, 0)
-                .ShowTextAligned(0, "Documento gestionado automáticamente por Gestión-Hospedería(" & LasVariables.VERSIONsght & ")", 32, 45, 0)
-                .ShowTextAligned(0, "Número de documento: " & LasVariables.PDFPorrah, 32, 37, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", 32, 95, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "la relación contractual. La legitimación para el tratamiento de sus datos es la ejecución de un contrato o medidas precontractuales.", 32, 87, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Los datos proporcionados se conservarán durante el tiempo necesario para cumplir con las exigencias legales y para determinar las posibles responsabilidades que se pudieran derivar de dicha  finalidad", 32, 79, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "y del tratamiento de los datos. No se cederán datos a terceros, salvo obligación legal, y usted tiene derecho a presentar una reclamación ante la Agencia Española de Protección de Datos (www.aepd.es).", 32, 71, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Para el ejercicio de sus derechos de acceso, rectificación o supresión, limitación de su tratamiento, portabilidad y/u oposición podrá dirigirse al responsable del tratamiento:ENTIDAD TITULAR DEL", 32, 63, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "ALBERGUE EL MIRADOR, Calle Ejemplo 1, 00000 Villaejemplo (Provincia) o contacto@albergue.example. Delegado de protección de datos: dpd@consultora.example", 32, 55, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Documento gestionado automáticamente por Gestión-Hospedería(" & LasVariables.VERSIONsght & ")", 32, 45, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Número de documento: " & LasVariables.PDFPorrah, 32, 37, 0)
 
-                .ShowTextAligned(0, "Albergue El Mirador", 32, 29, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Albergue El Mirador", 32, 29, 0)
                 .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
                 .SetColorFill(BaseColor.BLACK)
-                .ShowTextAligned(1, "Página: " & writer.PageNumber, 550, 25, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_CENTER, "Página: " & writer.PageNumber, 550, 25, 0)
 
                 Efec = ""
                 If LasVariables.Efectivofac > 0 Then
@@ -253,10 +253,10 @@ Partial Public Class Facturar
 
                 ' Placed at y 150 here, above the notes at 133, instead of the y 120 used in
                 ' CClassPDFPagefacfS.
-                .ShowTextAligned(0, "Forma de pago: " & Efec, 32, 150, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Forma de pago: " & Efec, 32, 150, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 12)
-                .ShowTextAligned(0, LasVariables.Facobserva, 32, 133, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, LasVariables.Facobserva, 32, 133, 0)
 
                 .EndText()
             End With
@@ -299,25 +299,25 @@ Partial Public Class Facturar
                 .BeginText()
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
                 .SetColorFill(BaseColor.BLACK)
-                .ShowTextAligned(0, "Albergue El Mirador", 130, 780, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Albergue El Mirador", 130, 780, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
-                .ShowTextAligned(0, "CIF R0000000A", 130, 770, 0)
-                .ShowTextAligned(0, "Calle Ejemplo 1", 130, 760, 0)
-                .ShowTextAligned(0, "00000 Villaejemplo (Provincia)", 130, 750, 0)
-                .ShowTextAligned(0, "Telf. 900000000 - 600000000", 130, 740, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "CIF R0000000A", 130, 770, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Calle Ejemplo 1", 130, 760, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "00000 Villaejemplo (Provincia)", 130, 750, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Telf. 900000000 - 600000000", 130, 740, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 24)
-                .ShowTextAligned(0, "Factura Simplificada", 150, 680, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Factura Simplificada", 150, 680, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
-                .ShowTextAligned(0, "Factura nº " & LasVariables.NumFacPDF, 475, 720, 0)
-                .ShowTextAligned(0, "Fecha " & FechaSin, 475, 700, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Factura nº " & LasVariables.NumFacPDF, 475, 720, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Fecha " & FechaSin, 475, 700, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
 
                 .SetFontAndSize(FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.NORMAL).BaseFont, 20)
-                .ShowTextAligned(0, "¡¡ Gracias por su visita !!", 190, 170, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "¡¡ Gracias por su visita !!", 190, 170, 0)
 
                 LasVariables.NomcliPDF = ""
                 LasVariables.DNIPDF = ""
@@ -330,25 +330,25 @@ Partial Public Class Facturar
             With Cb
                 .BeginText()
                 .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.ITALIC, color).BaseFont, 6)
-                .ShowTextAligned(0, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", 32, 95, 0)
-                .ShowTextAligned(0, "la relación contractual. La legitimación para el tratamiento de sus datos es la ejecución de un contrato o medidas precontractuales.", 32, 87, 0)
-                .ShowTextAligned(0, "Los datos proporcionados se conservarán durante el tiempo necesario para cumplir con las exigencias legales y para determinar las posibles responsabilidades que se pudieran derivar de dicha  finalidad", 32, 79, 0)
-                .ShowTextAligned(0, "y del tratamiento de los datos. No se cederán datos a terceros, salvo obligación legal, y usted tiene derecho a presentar una reclamación ante la Agencia Española de Protección de Datos (www.aepd.es).", 32, 71, 0)
-                .ShowTextAligned(0, "Para el ejercicio de sus derechos de acceso, rectificación o supresión, limitación de su tratamiento, portabilidad y/u oposición podrá dirigirse al responsable del tratamiento:ENTIDAD TITULAR DEL", 32, 63, 0)
-                .ShowTextAligned(0, "ALBERGUE EL MIRADOR, Calle Ejemplo 1, 00000 Villaejemplo (Provincia) o contacto@albergue.example. Delegado de protección de datos: dpd@consultora.example", 32, 55, 0)
-                .ShowTextAligned(0, "Documento gestionado automáticamente por Gestión-Hospedería(" & LasVariables.VERSIONsght & ")", 32, 45, 0)
-                .ShowTextAligned(0, "Número de documento: " & LasVariables.PDFPorrah, 32, 37, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", 32, 95, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "la relación contractual. La legitimación para el tratamiento de sus datos es la ejecución de un contrato o medidas precontractuales.", 32, 87, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Los datos proporcionados se conservarán durante el tiempo necesario para cumplir con las exigencias legales y para determinar las posibles responsabilidades que se pudieran derivar de dicha  finalidad", 32, 79, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "y del tratamiento de los datos. No se cederán datos a terceros, salvo obligación legal, y usted tiene derecho a presentar una reclamación ante la Agencia Española de Protección de Datos (www.aepd.es).", 32, 71, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Para el ejercicio de sus derechos de acceso, rectificación o supresión, limitación de su tratamiento, portabilidad y/u oposición podrá dirigirse al responsable del tratamiento:ENTIDAD TITULAR DEL", 32, 63, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "ALBERGUE EL MIRADOR, Calle Ejemplo 1, 00000 Villaejemplo (Provincia) o contacto@albergue.example. Delegado de protección de datos: dpd@consultora.example", 32, 55, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Documento gestionado automáticamente por Gestión-Hospedería(" & LasVariables.VERSIONsght & ")", 32, 45, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Número de documento: " & LasVariables.PDFPorrah, 32, 37, 0)
 
-                .ShowTextAligned(0, "Albergue El Mirador", 32, 29, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Albergue El Mirador", 32, 29, 0)
                 .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
                 .SetColorFill(BaseColor.BLACK)
-                .ShowTextAligned(1, "Página: " & writer.PageNumber, 550, 25, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_CENTER, "Página: " & writer.PageNumber, 550, 25, 0)
 
                 ' imppartida is printed as it stands; an empty value leaves the label on its own.
-                .ShowTextAligned(0, "Forma de pago: " & LasVariables.imppartida, 32, 150, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Forma de pago: " & LasVariables.imppartida, 32, 150, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 12)
-                .ShowTextAligned(0, LasVariables.Facobserva, 32, 133, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, LasVariables.Facobserva, 32, 133, 0)
 
                 .EndText()
             End With
@@ -392,25 +392,25 @@ Partial Public Class Facturar
                 .BeginText()
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
                 .SetColorFill(BaseColor.BLACK)
-                .ShowTextAligned(0, "Albergue El Mirador", 130, 780, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Albergue El Mirador", 130, 780, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
-                .ShowTextAligned(0, "CIF R0000000A", 130, 770, 0)
-                .ShowTextAligned(0, "Calle Ejemplo 1", 130, 760, 0)
-                .ShowTextAligned(0, "00000 Villaejemplo (Provincia)", 130, 750, 0)
-                .ShowTextAligned(0, "Telf. 900000000 - 600000000", 130, 740, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "CIF R0000000A", 130, 770, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Calle Ejemplo 1", 130, 760, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "00000 Villaejemplo (Provincia)", 130, 750, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Telf. 900000000 - 600000000", 130, 740, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 24)
-                .ShowTextAligned(0, "Factura Simplificada", 150, 680, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Factura Simplificada", 150, 680, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 10)
-                .ShowTextAligned(0, "Factura nº " & LasVariables.NumFacPDF, 475, 720, 0)
-                .ShowTextAligned(0, "Fecha " & FechaSin, 475, 700, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Factura nº " & LasVariables.NumFacPDF, 475, 720, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Fecha " & FechaSin, 475, 700, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
 
                 .SetFontAndSize(FontFactory.GetFont("Times-Italic", 12, iTextSharp.text.Font.NORMAL).BaseFont, 20)
-                .ShowTextAligned(0, "¡¡ Gracias por su visita !!", 32, 160, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "¡¡ Gracias por su visita !!", 32, 160, 0)
                 .EndText()
             End With
 
@@ -419,19 +419,19 @@ Partial Public Class Facturar
             With Cb
                 .BeginText()
                 .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.ITALIC, color).BaseFont, 6)
-                .ShowTextAligned(0, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", 32, 95, 0)
-                .ShowTextAligned(0, "la relación contractual. La legitimación para el tratamiento de sus datos es la ejecución de un contrato o medidas precontractuales.", 32, 87, 0)
-                .ShowTextAligned(0, "Los datos proporcionados se conservarán durante el tiempo necesario para cumplir con las exigencias legales y para determinar las posibles responsabilidades que se pudieran derivar de dicha  finalidad", 32, 79, 0)
-                .ShowTextAligned(0, "y del tratamiento de los datos. No se cederán datos a terceros, salvo obligación legal, y usted tiene derecho a presentar una reclamación ante la Agencia Española de Protección de Datos (www.aepd.es).", 32, 71, 0)
-                .ShowTextAligned(0, "Para el ejercicio de sus derechos de acceso, rectificación o supresión, limitación de su tratamiento, portabilidad y/u oposición podrá dirigirse al responsable del tratamiento:ENTIDAD TITULAR DEL", 32, 63, 0)
-                .ShowTextAligned(0, "ALBERGUE EL MIRADOR, Calle Ejemplo 1, 00000 Villaejemplo (Provincia) o contacto@albergue.example. Delegado de protección de datos: dpd@consultora.example", 32, 55, 0)
-                .ShowTextAligned(0, "Documento gestionado automáticamente por Gestión-Hospedería(" & LasVariables.VERSIONsght & ")", 32, 45, 0)
-                .ShowTextAligned(0, "Número de documento: " & LasVariables.PDFPorrah, 32, 37, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", 32, 95, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "la relación contractual. La legitimación para el tratamiento de sus datos es la ejecución de un contrato o medidas precontractuales.", 32, 87, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Los datos proporcionados se conservarán durante el tiempo necesario para cumplir con las exigencias legales y para determinar las posibles responsabilidades que se pudieran derivar de dicha  finalidad", 32, 79, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "y del tratamiento de los datos. No se cederán datos a terceros, salvo obligación legal, y usted tiene derecho a presentar una reclamación ante la Agencia Española de Protección de Datos (www.aepd.es).", 32, 71, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Para el ejercicio de sus derechos de acceso, rectificación o supresión, limitación de su tratamiento, portabilidad y/u oposición podrá dirigirse al responsable del tratamiento:ENTIDAD TITULAR DEL", 32, 63, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "ALBERGUE EL MIRADOR, Calle Ejemplo 1, 00000 Villaejemplo (Provincia) o contacto@albergue.example. Delegado de protección de datos: dpd@consultora.example", 32, 55, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Documento gestionado automáticamente por Gestión-Hospedería(" & LasVariables.VERSIONsght & ")", 32, 45, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Número de documento: " & LasVariables.PDFPorrah, 32, 37, 0)
 
-                .ShowTextAligned(0, "Albergue El Mirador", 32, 29, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Albergue El Mirador", 32, 29, 0)
                 .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 8)
                 .SetColorFill(BaseColor.BLACK)
-                .ShowTextAligned(1, "Página: " & writer.PageNumber, 550, 25, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_CENTER, "Página: " & writer.PageNumber, 550, 25, 0)
 
 
                 Efec = ""
@@ -460,10 +460,10 @@ Partial Public Class Facturar
                     End If
                 End If
 
-                .ShowTextAligned(0, "Forma de pago: " & Efec, 32, 120, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Forma de pago: " & Efec, 32, 120, 0)
 
                 .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL).BaseFont, 12)
-                .ShowTextAligned(0, LasVariables.Facobserva, 32, 133, 0)
+                .ShowTextAligned(PdfContentByte.ALIGN_LEFT, LasVariables.Facobserva, 32, 133, 0)
 
                 .EndText()
             End With
