@@ -13,9 +13,9 @@ Public Class CClassPDFPagebajo2
     Public Overrides Sub OnEndPage(writer As PdfWriter, document As Document)
 
         Dim colorEncabeza As New BaseColor(0, 74, 75)
-        Dim letrita As Font = FontFactory.GetFont("Helvetica-Bold", 8, 0, colorEncabeza)
-        Dim callimp As Font = FontFactory.GetFont("Helvetica-Bold", 8, 0, BaseColor.BLACK)
-        Dim normalfac As Font = FontFactory.GetFont("Helvetica-Bold", 10, 0, BaseColor.BLACK)
+        Dim letrita As Font = FontFactory.GetFont("Helvetica-Bold", 8, Font.NORMAL, colorEncabeza)
+        Dim callimp As Font = FontFactory.GetFont("Helvetica-Bold", 8, Font.NORMAL, BaseColor.BLACK)
+        Dim normalfac As Font = FontFactory.GetFont("Helvetica-Bold", 10, Font.NORMAL, BaseColor.BLACK)
 
         Dim tabla As New PdfPTable(4)
         tabla.TotalWidth = 236

@@ -285,11 +285,11 @@ Partial Public Class ControlFacturas
             Dim letrita As Font
             Dim normal As Font
             Dim normalfac As Font
-            callimp = FontFactory.GetFont("Helvetica-Bold", 9, 0, BaseColor.BLACK)
-            siva = FontFactory.GetFont("Helvetica-Bold", 8, 0, colorTotales)
-            letrita = FontFactory.GetFont("Helvetica-Bold", 8, 0, colorEncabeza)
-            normal = FontFactory.GetFont("Helvetica-Bold", 12, 0, BaseColor.BLACK)
-            normalfac = FontFactory.GetFont("Helvetica-Bold", 10, 0, BaseColor.BLACK)
+            callimp = FontFactory.GetFont("Helvetica-Bold", 9, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+            siva = FontFactory.GetFont("Helvetica-Bold", 8, iTextSharp.text.Font.NORMAL, colorTotales)
+            letrita = FontFactory.GetFont("Helvetica-Bold", 8, iTextSharp.text.Font.NORMAL, colorEncabeza)
+            normal = FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+            normalfac = FontFactory.GetFont("Helvetica-Bold", 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
             Dim MiTablaConceptos As New PdfPTable(4)
             Dim Arreglo_objs(4) As Object
@@ -606,11 +606,11 @@ Partial Public Class ControlFacturas
             Dim letrita As Font
             Dim normal As Font
             Dim normalfac As Font
-            callimp = FontFactory.GetFont("Helvetica-Bold", 9, 0, BaseColor.BLACK)
-            siva = FontFactory.GetFont("Helvetica-Bold", 8, 0, colorTotales)
-            letrita = FontFactory.GetFont("Helvetica-Bold", 8, 0, colorEncabeza)
-            normal = FontFactory.GetFont("Helvetica-Bold", 12, 0, BaseColor.BLACK)
-            normalfac = FontFactory.GetFont("Helvetica-Bold", 10, 0, BaseColor.BLACK)
+            callimp = FontFactory.GetFont("Helvetica-Bold", 9, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+            siva = FontFactory.GetFont("Helvetica-Bold", 8, iTextSharp.text.Font.NORMAL, colorTotales)
+            letrita = FontFactory.GetFont("Helvetica-Bold", 8, iTextSharp.text.Font.NORMAL, colorEncabeza)
+            normal = FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+            normalfac = FontFactory.GetFont("Helvetica-Bold", 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
             Dim MiTablaConceptos As New PdfPTable(4)
             Dim Arreglo_objs(4) As Object

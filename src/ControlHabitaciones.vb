@@ -708,12 +708,12 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
             End If
 
             'SE DEFINE UNA FUENTE GENERAL PARA UTILIZAR EN EL REPORTE *************************************************
-            Dim fuente As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Helvetica", 9, 0, iTextSharp.text.BaseColor.BLACK)
-            Dim fuente2 As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Helvetica", 12, 0, iTextSharp.text.BaseColor.BLACK)
-            Dim fuente3 As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Helvetica-Bold", 8, 0, colorRoJo)
-            Dim fuente4 As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Helvetica-Bold", 8, 0, colorVerdeBandera)
-            Dim fuente5 As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Helvetica-Bold", 12, 0, iTextSharp.text.BaseColor.BLACK)
-            Dim fuente6 As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Helvetica-Bold", 10, 0, iTextSharp.text.BaseColor.BLACK)
+            Dim fuente As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Helvetica", 9, iTextSharp.text.Font.NORMAL, iTextSharp.text.BaseColor.BLACK)
+            Dim fuente2 As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.NORMAL, iTextSharp.text.BaseColor.BLACK)
+            Dim fuente3 As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Helvetica-Bold", 8, iTextSharp.text.Font.NORMAL, colorRoJo)
+            Dim fuente4 As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Helvetica-Bold", 8, iTextSharp.text.Font.NORMAL, colorVerdeBandera)
+            Dim fuente5 As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Helvetica-Bold", 12, iTextSharp.text.Font.NORMAL, iTextSharp.text.BaseColor.BLACK)
+            Dim fuente6 As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Helvetica-Bold", 10, iTextSharp.text.Font.NORMAL, iTextSharp.text.BaseColor.BLACK)
 
             ' 12 columns: the 12 header cells and the 12 cells added per row must match, because
             ' iTextSharp only writes complete rows.

@@ -46,7 +46,7 @@ Public Module DocumentosPDF
         doc.Open()
         writer.PageEvent = New CClassPDFPagebajo2
         Dim cabecera As Font = FontFactory.GetFont("Helvetica-Bold", 8, BaseColor.Black)
-        Dim callimp As Font = FontFactory.GetFont("Helvetica-Bold", 9, 0, BaseColor.Black)
+        Dim callimp As Font = FontFactory.GetFont("Helvetica-Bold", 9, Font.NORMAL, BaseColor.Black)
         Dim alineados() As Integer = {Element.ALIGN_CENTER, Element.ALIGN_LEFT, Element.ALIGN_RIGHT, Element.ALIGN_RIGHT}
         Dim tabla As New PdfPTable(4)
         tabla.WidthPercentage = 100

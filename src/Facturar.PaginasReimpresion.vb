@@ -106,7 +106,7 @@ Partial Public Class Facturar
             cb = writer.DirectContent
             With cb
                 .BeginText()
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, 2, footfont).BaseFont, 6)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.ITALIC, footfont).BaseFont, 6)
                 ' The footer lines are set in 6-point type, 8 points apart, from y=95 down to
                 ' y=29. The whole block sits below the remarks line at y=133.
                 .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", _
@@ -263,7 +263,7 @@ Partial Public Class Facturar
             cb = writer.DirectContent
             With cb
                 .BeginText()
-                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, 2, footfont).BaseFont, 6)
+                .SetFontAndSize(FontFactory.GetFont("Helvetica", 12, iTextSharp.text.Font.ITALIC, footfont).BaseFont, 6)
                 .ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Según lo dispuesto en la normativa de protección de datos de carácter personal, se le informa de que sus datos serán tratados e incorporados en una actividad de tratamiento, cuya finalidad es gestionar", _
                                 32, 95, 0)
 
