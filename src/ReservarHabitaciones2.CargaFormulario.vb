@@ -729,7 +729,7 @@ Partial Public Class ReservarHabitaciones2
 
         ' Runs before the colouring passes below, so whatever colours it sets are overwritten
         ' wherever those passes find a room.
-        TodoARojo()
+        TodoAGris()
 
         ' Re-enables the two filter checkboxes by name.
         For Each ctrl As Control In Panel1Planta1.Controls

@@ -238,7 +238,7 @@ Partial Public Class ReservarHabitaciones2
             Next
             ' The per-panel loops below run after this call, so their colours replace whatever it
             ' sets on the rooms the query returned.
-            TodoARojo()
+            TodoAGris()
 
             ' Rooms in DataGridViewrhhabitas are marked according to its ocupada column, where 0
             ' goes to PonAmarillo and anything else to PonNavajo. Returned rooms are recoloured

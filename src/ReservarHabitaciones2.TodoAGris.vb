@@ -9,7 +9,7 @@ Partial Public Class ReservarHabitaciones2
     ''' become LightGray, and any other color is left as it is, so a second call changes nothing. It
     ''' sets control properties, so it has to run on the thread that created the form.
     ''' </summary>
-    Function TodoARojo() As String
+    Function TodoAGris() As String
 
 
         ' Controls holds only the direct children of the panel, so a button placed inside another
