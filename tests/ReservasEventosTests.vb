@@ -1,5 +1,5 @@
 ''' <summary>
-''' Modifying a reservation from Gestión de reservas (issue 10) and the restaurant list's filters, each through the
+''' Modifying a reservation from Gestión de reservas and the restaurant list's filters, each through the
 ''' screens' own handlers. Every test keeps to its own names, room and dates.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
@@ -27,7 +27,7 @@ Public Class ReservasEventosTests
         gestion.Show()
         gestion.MaskedTextBoxCont.Text = "29/01/2032"
         gestion.TextBoxNomBus.Text = "ROSA MODIFICA"
-        gestion.GetType().GetMethod("Form1_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(gestion, {gestion, New KeyEventArgs(Keys.Enter)})
+        gestion.GetType().GetMethod("GestionReservas_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(gestion, {gestion, New KeyEventArgs(Keys.Enter)})
         Assert.That(gestion.DataGridViewgrreservas.Rows.Count, [Is].EqualTo(1), Todo())
         gestion.DataGridViewgrreservas.Rows(0).Selected = True
 
