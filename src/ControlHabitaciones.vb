@@ -553,9 +553,11 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
         If ConssiHay5 = "" And ConssiHay3 = "" And ConssiHay <> "" Then ConssiHay2 = ConssiHay
 
 
-        ' HANUMEROHAB is not cast in these blocks, so ordering casts it here. A non-numeric room
-        ' number makes this CAST fail, and the fill error box is shown.
-        ConssiHay2 = ConssiHay2 + " order by CAST(HANUMEROHAB AS INT)"
+        ' HANUMEROHAB is not cast in these blocks, so ordering casts it here, over the joined
+        ' blocks as one derived table: after DISTINCT or UNION, SQL Server only orders by items of
+        ' the select list. A non-numeric room number makes this CAST fail, and the fill error box
+        ' is shown.
+        ConssiHay2 = "SELECT * FROM (" + ConssiHay2 + ") t order by CAST(HANUMEROHAB AS INT)"
 
         consult = New SqlCommand(ConssiHay2, conellamadas)
         consult.Parameters.Add("@fecha", SqlDbType.VarChar).Value = Mid(DateTimePickerconhab.Value, 1, 10)
