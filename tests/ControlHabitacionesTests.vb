@@ -45,6 +45,8 @@ Public Class ControlHabitacionesTests
         Habitacion("1711", 2)
         Dim id = Reserva("Asigna Limpieza", Hoy.AddDays(-2), Hoy, "S", "1711")
         Huesped(id, "1711", "Asigna Limpieza", "17110000D")
+        ' The next guests of the room arrive today for two nights: two lines starting today, one URG.
+        Reserva("Llega Limpieza", Hoy, Hoy.AddDays(2), "N", "1711")
         IDEmpleado = "1"
         Dim control = Listar()
         Assert.That(control.ComboBoxAsgTra.Visible And control.PictureBoxAsigTra.Visible, "a la vista")
@@ -59,6 +61,7 @@ Public Class ControlHabitacionesTests
         Pulsar(control.PictureBoxAsigTra)
         Assert.That(Valor("select AHEMPLEADOASIG from ASIGNACIONHABITA where AHHABITACION = '1711' and AHIDRESERVA = @p0 and AHFECHA = @p1", id, Dia(Hoy)), [Is].EqualTo(limpiadora), Todo())
         Assert.That(Fila(control, "1711").Cells("EMNOMBRE").Value, [Is].EqualTo("Limpiadora Diecisiete"))
+        Assert.That(Fila(control, "1711").Cells("URG").Value, [Is].EqualTo("X"))
     End Sub
 
     <Test>
