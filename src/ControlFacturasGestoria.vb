@@ -333,9 +333,9 @@ Partial Public Class ControlFacturasGestoria
         Else
 
 
-            det_fact = "SELECT DFACCANTIDAD as Cant,DFACPRECIO as Precio,DFACCONCEPTO as Concepto
-        FROM [SHERCOGESTIONHOTEL].[dbo].[DETALLEFACTURAS]
-        where DFACFACNUM = @num"
+            det_fact = "SELECT '1' as Cant,FACRSUBTOTAL as Precio,FACRCONCEPTO as Concepto
+        FROM [SHERCOGESTIONHOTEL].[dbo].[FACTURASRECTIFICATIVAS]
+        where FACRNUM = @num"
 
             Dim dar_dato_comandoF_reserva As New SqlClient.SqlCommand(det_fact, conF_reserva)
             dar_dato_comandoF_reserva.Parameters.AddWithValue("@num", num)

@@ -89,10 +89,11 @@ Public Class ControlFacturasGestoriaTests
         carpeta = CarpetaVacia("gestoria-rectificativa")
         gestoria.FolderBrowserDialogch.SelectedPath = carpeta
         CabeceraFila(gestoria.DataGridViconfac, numeros.IndexOf("R" & rect))
+        Assert.That(gestoria.DataGridViewdetfac.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Concepto").Value)), [Is].EqualTo({"Anula la triple"}))
         Responder(Aceptar)
         Pulsar(gestoria.PictureBoxAsigTra)
         Dim pdf = IO.Directory.GetFiles(carpeta, "*FacturaSimplificada" & rect & "_*.pdf")
         Assert.That(pdf, Has.Length.EqualTo(1), Todo())
-        Assert.That(TextoPDF(pdf(0)), Does.Contain("Factura Rectificativa"))
+        Assert.That(TextoPDF(pdf(0)), Does.Contain("Factura Rectificativa").And.Contain("Anula la triple"))
     End Sub
 End Class
