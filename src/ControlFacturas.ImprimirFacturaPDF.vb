@@ -45,7 +45,10 @@ Partial Public Class ControlFacturas
 
         Dim idcli As Object
         Dim con1 As New SqlConnection(CadenaConexionPrivaviaH)
-        con1.Open()
+        Try
+            con1.Open()
+        Catch ex As Exception
+        End Try
 
         If con1.State = ConnectionState.Open Then
         Else

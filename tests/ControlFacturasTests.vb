@@ -30,6 +30,19 @@ Public Class ControlFacturasTests
         Return control
     End Function
 
+    ''' <summary>Runs a click with the server out of reach and returns the messages shown.</summary>
+    Private Shared Function SinServidor(accion As Action) As String
+        Dim servidor = CadenaConexionPrivaviaH
+        CadenaConexionPrivaviaH = "Data Source=127.0.0.1,9;User ID=sa;password=x;Connection Timeout=1"
+        Try
+            Responder()
+            accion()
+        Finally
+            CadenaConexionPrivaviaH = servidor
+        End Try
+        Return Todo()
+    End Function
+
     Private Shared Function Fila(control As ControlFacturas, numero As String) As Integer
         Return control.DataGridViconfac.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Nº Factura").Value) = numero).Index
     End Function
@@ -89,7 +102,11 @@ Public Class ControlFacturasTests
         Pulsar(control.PictureBoxAsigTra)
         Assert.That(Todo(), Does.Contain("Selecciona una y solo una factura"))
 
+        ' With the server out of reach, the screen's own message and no PDF.
         CabeceraFila(control.DataGridViconfac, Fila(control, "F" & simple))
+        Assert.That(SinServidor(Sub() Pulsar(control.PictureBoxAsigTra)), Does.Contain("No se ha podido conectar al servidor"))
+        Assert.That(IO.Directory.GetFiles(carpeta), [Is].Empty)
+
         Responder(Aceptar)
         Pulsar(control.PictureBoxAsigTra)
         Dim pdf = IO.Directory.GetFiles(carpeta, "*FacturaSimplificada" & simple & "_*.pdf")
