@@ -116,7 +116,10 @@ Partial Public Class ControlFacturasGestoria
 
 
         Dim conF_reserva As New SqlClient.SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-        conF_reserva.Open()
+        Try
+            conF_reserva.Open()
+        Catch ex As Exception
+        End Try
 
         If conF_reserva.State = ConnectionState.Open Then
 
@@ -297,7 +300,10 @@ Partial Public Class ControlFacturasGestoria
         End If
 
         Dim conF_reserva As New SqlClient.SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-        conF_reserva.Open()
+        Try
+            conF_reserva.Open()
+        Catch ex As Exception
+        End Try
 
         If conF_reserva.State = ConnectionState.Open Then
 

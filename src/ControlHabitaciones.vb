@@ -36,7 +36,10 @@ Public Class ControlHabitaciones
         Dim dta As DataTable
         Dim consult As SqlCommand
 
-        conellamadas.Open()
+        Try
+            conellamadas.Open()
+        Catch ex As Exception
+        End Try
         If conellamadas.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -83,7 +86,10 @@ Public Class ControlHabitaciones
         Dim consult As SqlCommand
 
 
-        conectareadosChsq.Open()
+        Try
+            conectareadosChsq.Open()
+        Catch ex As Exception
+        End Try
         If conectareadosChsq.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -337,7 +343,10 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
         Dim dta As DataTable
         Dim consult As SqlCommand
 
-        conellamadas.Open()
+        Try
+            conellamadas.Open()
+        Catch ex As Exception
+        End Try
         If conellamadas.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)

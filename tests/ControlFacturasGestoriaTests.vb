@@ -18,6 +18,19 @@ Public Class ControlFacturasGestoriaTests
         CerrarTodo()
     End Sub
 
+    ''' <summary>Runs a click with the server out of reach and returns the messages shown.</summary>
+    Private Shared Function SinServidor(accion As Action) As String
+        Dim servidor = CadenaConexionPrivaviaH
+        CadenaConexionPrivaviaH = "Data Source=127.0.0.1,9;User ID=sa;password=x;Connection Timeout=1"
+        Try
+            Responder()
+            accion()
+        Finally
+            CadenaConexionPrivaviaH = servidor
+        End Try
+        Return Todo()
+    End Function
+
     <Test>
     Public Sub ListaExportaReimprimeNormalYSimplificadaYRectifica()
         Dim cli = ClienteConReserva("Rosa", "Gestoria", "10000005G")
@@ -30,6 +43,9 @@ Public Class ControlFacturasGestoriaTests
         Pulsar(gestoria.PictureBox1)
         Dim numeros = gestoria.DataGridViconfac.Rows.Cast(Of DataGridViewRow).Select(Function(r) Trim(r.Cells("Nº Factura").Value)).ToList()
         Assert.That(numeros, [Is].EquivalentTo({"F" & normal, "F" & simple}), Todo())
+        ' With the server out of reach, the search and the lines show the screen's own message.
+        Assert.That(SinServidor(Sub() Pulsar(gestoria.PictureBox1)), Does.Contain("No se ha podido conectar al servidor"))
+        Assert.That(SinServidor(Sub() CabeceraFila(gestoria.DataGridViconfac, 0)), Does.Contain("No se ha podido conectar al servidor"))
 
         Dim hoja = ExcelMostrado(Sub() Pulsar(gestoria.PictureBox1CCLI))
         Assert.That({Leido(hoja.Cell(8, 1)), Leido(hoja.Cell(9, 1))}, [Is].EquivalentTo(numeros))

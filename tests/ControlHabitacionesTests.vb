@@ -20,6 +20,19 @@ Public Class ControlHabitacionesTests
         Return control
     End Function
 
+    ''' <summary>Runs a click with the server out of reach and returns the messages shown.</summary>
+    Private Shared Function SinServidor(accion As Action) As String
+        Dim servidor = CadenaConexionPrivaviaH
+        CadenaConexionPrivaviaH = "Data Source=127.0.0.1,9;User ID=sa;password=x;Connection Timeout=1"
+        Try
+            Responder()
+            accion()
+        Finally
+            CadenaConexionPrivaviaH = servidor
+        End Try
+        Return Todo()
+    End Function
+
     Private Shared Function Fila(control As ControlHabitaciones, habitacion As String) As DataGridViewRow
         Return control.DataGridViewconhab.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("HANUMEROHAB").Value) = habitacion)
     End Function
@@ -37,6 +50,10 @@ Public Class ControlHabitacionesTests
         Dim vista = {"1701", "1702", "1703", "1704"}.Select(Function(h) Fila(control, h)).
             Select(Function(r) String.Join("|", r.Cells("HANUMEROHAB").Value, r.Cells("estado").Value, r.Cells("CONDICION").Value, r.Cells("Cambio_Sabanas").Value, r.Cells("URG").Value, r.Cells("DRESCUNA").Value))
         Assert.That(vista, [Is].EqualTo({"1701|SALIDA|Sucia|SI||0", "1702|CLIENTE|Sucia|||0", "1703|AÑADIR|||X|1", "1704|SALIDA|No Show|?||0"}), Todo())
+
+        ' With the server out of reach, the screen and the list show their own message.
+        Assert.That(SinServidor(Sub() Call New ControlHabitaciones().Show()), Does.Contain("No se ha podido conectar al servidor"))
+        Assert.That(SinServidor(Sub() Pulsar(control.PictureBox1)), Does.Contain("No se ha podido conectar al servidor"))
     End Sub
 
     <Test>
@@ -62,6 +79,7 @@ Public Class ControlHabitacionesTests
         Assert.That(Valor("select AHEMPLEADOASIG from ASIGNACIONHABITA where AHHABITACION = '1711' and AHIDRESERVA = @p0 and AHFECHA = @p1", id, Dia(Hoy)), [Is].EqualTo(limpiadora), Todo())
         Assert.That(Fila(control, "1711").Cells("EMNOMBRE").Value, [Is].EqualTo("Limpiadora Diecisiete"))
         Assert.That(Fila(control, "1711").Cells("URG").Value, [Is].EqualTo("X"))
+        Assert.That(SinServidor(Sub() Pulsar(control.PictureBoxAsigTra)), Does.Contain("No se ha podido conectar al servidor"))
     End Sub
 
     <Test>
