@@ -640,7 +640,7 @@ Public Class ControlDia
             ' RESRTESTADO is NULL. It also adds category-10 extras for that date whose product
             ' name contains comida, from active reservations only. Productos lives in the
             ' TPVHOSPEDERIA database on the same server.
-            Dim consultacontarcomi As String = "SELECT SUM(RESRPAX) + ( SELECT sum(ARCANTIDAD) as ARCANTIDAD
+            Dim consultacontarcomi As String = "SELECT SUM(RESRPAX) + ( isnull((SELECT sum(ARCANTIDAD) as ARCANTIDAD
             FROM SHERCOGESTIONHOTEL.dbo.EXTRASRESERVA
             inner join EMPLEADOS on AREMPLEADO = EMID
             inner join [TPVHOSPEDERIA].[dbo].[Productos] on IDProducto  = ARTIPOPRODICTO
@@ -648,7 +648,7 @@ Public Class ControlDia
             inner join CLIENTES on USID = RESIDCLIENTE
             where ARFECHA = '" & Mid(DateTimePickerdia.Value, 1, 10) & "' " & " and IDCategoria = 10 and resestado = 0
 		    and (Productos.Nombre like '%comida%' )
-            group by  ARFECHA ) as total
+            group by  ARFECHA),0)) as total
             FROM SHERCOGESTIONHOTEL.dbo.RESERVASREST
             inner join EMPLEADOS on RESREMPLEADO = EMID
             left join TIPOCOMIDA on TCOID = RESRTIPOCOMIDA

@@ -124,10 +124,15 @@ Public Class ControlDiaTests
     Public Sub CierraYAbreLasReservasDelRestauranteDeHoy()
         Dim hoy = Dia(Date.Today)
         Tabla("delete from CIERRESRESTAURANTE where CRFECHA = @p0", hoy)
+        ' Restaurant lunches today and no board meals: opening the form counts them as the refresh does.
+        Tabla("insert into RESERVASREST (RESRPAX,RESRNOMBRECOMPLETO,RESRTIPOCOMIDA,RESRFECHARES,RESRHORA,RESREMPLEADO) values (7,'Comidas Hoy',11,@p0,'14:00',1)", hoy)
         Nivelacceso = "10"
         UsuarioActivo = "1"
         Dim pantalla As New ControlDia()
         pantalla.Show()
+        Dim alAbrir = pantalla.Labeltotcomidas.Text
+        Pulsar(pantalla.PictureBoxactcomd)
+        Assert.That(alAbrir, [Is].Not.Empty.And.EqualTo(pantalla.Labeltotcomidas.Text))
         Responder(MsgBoxResult.Yes, MsgBoxResult.Ok)
         pantalla.CheckBoxcerrarrest.Checked = True
         Assert.That(Todo(), Does.Contain("Reservas restaurante cerrado"))
