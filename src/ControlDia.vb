@@ -106,7 +106,7 @@ Public Class ControlDia
 
         If CheckBoxconout.Checked = True Then
 
-            filtrocerrados2 = "and ((RESID not in (select FACIDRESERVA from FACTURAS where FACIDRESERVA = RESID) and DOCHECKOUT = 'N' ) or (RESID in (select FACIDRESERVA from FACTURAS where FACIDRESERVA = RESID) and DOCHECKOUT = 'S'))"
+            filtrocerrados2 = "and ((RESID not in (select FACIDRESERVA from FACTURAS where FACIDRESERVA = RESID) and DOCHECKOUT = 'S' ) or (RESID in (select FACIDRESERVA from FACTURAS where FACIDRESERVA = RESID) and DOCHECKOUT = 'S'))"
 
         End If
 

@@ -84,6 +84,12 @@ Public Class ControlDiaTests
         Pulsar(pantalla.PictureBoxout)
         Assert.That(Valor("select DOCHECKOUT from DETALLEOCUPACION where DOIDRESERVA = @p0", sale), [Is].EqualTo("S"), Todo())
         Assert.That(Valor("select count(*) from TRAZAS where TZRESERVA = @p0 and TZIDACCION = 24", sale), [Is].EqualTo(1))
+        pantalla.CheckBoxconout.Checked = True
+        Pulsar(pantalla.PictureBoxgract)
+        Assert.That(Nombres(pantalla), [Is].EqualTo({"Sale Checkout"}), Todo())
+        pantalla.CheckBoxsinout.Checked = True
+        Pulsar(pantalla.PictureBoxgract)
+        Assert.That(Nombres(pantalla), [Is].EqualTo({"Invitado Uno", "Invitado Dos"}), Todo())
 
         pantalla.CheckBoxpagsinfac.Checked = True
         pantalla.CheckBoxcdinvitacion.Checked = True
