@@ -88,6 +88,10 @@ Public Class ControlDia
 
 
         End If
+        If filtrofecha = "" Then
+            MsgBox("Selecciona entrada, salida u hospedados", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         If CheckBoxsinch.Checked = False And CheckBoxconch.Checked = False Then
 
             filtrocheckin = ""
@@ -512,6 +516,10 @@ Public Class ControlDia
             filtrofecha = " '" & Mid(DateTimePickerdia.Value, 1, 10) & "' between RESFECHAINI and RESFECHAFIN "
 
 
+        End If
+        If filtrofecha = "" Then
+            MsgBox("Selecciona entrada, salida u hospedados", MsgBoxStyle.Critical)
+            Exit Sub
         End If
         If CheckBoxsinch.Checked = False And CheckBoxconch.Checked = False Then
 
@@ -1101,6 +1109,10 @@ Public Class ControlDia
             filtrofecha = " '" & Mid(DateTimePickerdia.Value, 1, 10) & "' between RESFECHAINI and RESFECHAFIN "
 
 
+        End If
+        If filtrofecha = "" Then
+            MsgBox("Selecciona entrada, salida u hospedados", MsgBoxStyle.Critical)
+            Exit Sub
         End If
         If CheckBoxsinch.Checked = False And CheckBoxconch.Checked = False Then
 

@@ -49,6 +49,15 @@ Public Class ControlDiaTests
         pantalla.CheckBoxsinch.Checked = True
         Pulsar(pantalla.PictureBoxgract)
         Assert.That(Nombres(pantalla), [Is].EqualTo({"Entra Marzo"}))
+
+        ' With no date box ticked the lists ask for one instead of sending a WHERE without its first condition.
+        pantalla.CheckBoxhospedados.Checked = False
+        Responder()
+        Pulsar(pantalla.PictureBoxgract)
+        Assert.That(Todo(), [Is].EqualTo("Selecciona entrada, salida u hospedados"))
+        Responder()
+        Pulsar(pantalla.PictureBox1)
+        Assert.That(Todo(), [Is].EqualTo("Selecciona entrada, salida u hospedados"))
     End Sub
 
     <Test>
@@ -96,8 +105,11 @@ Public Class ControlDiaTests
         pantalla.ComboBoxcddondeinv.SelectedItem = "Abadía"
         pantalla.TextBoxquieninv.Text = "Padre Abad"
         Elegir(pantalla, "1725", "1726")
+        ' The check-out is written even with no date box ticked; only the list after it asks for one.
+        pantalla.CheckBoxsalida.Checked = False
         Responder("Invitado por la comunidad", "Invitado por la comunidad")
         Pulsar(pantalla.PictureBoxout)
+        Assert.That(Todo(), Does.EndWith("Selecciona entrada, salida u hospedados"))
         Dim estado = Tabla("select RESPAGADO,RESCHECKOUT from RESERVAS where RESID = @p0", grupo).Rows(0)
         Assert.That({estado("RESPAGADO"), estado("RESCHECKOUT")}, [Is].EqualTo({"S", "S"}), Todo())
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESINVITADO = 1 and DRESQUIENINVITA = 'Padre Abad'", grupo), [Is].EqualTo(4))
