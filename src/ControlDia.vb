@@ -466,7 +466,8 @@ Public Class ControlDia
         Dim filtrocheckin As String = ""
         Dim filtrocerrados As String = ""
 
-        PictureBoxout.Visible = True
+        ' The cancelled list has no room column to check out, so the check-out button is hidden over it.
+        PictureBoxout.Visible = False
 
         If CheckBoxpagtodos.Checked = True Then
 

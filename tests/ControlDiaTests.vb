@@ -71,6 +71,7 @@ Public Class ControlDiaTests
         Pulsar(pantalla.PictureBox1)
         Assert.That(pantalla.DataGridViewgrreservase.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("RESID").Value), [Is].EqualTo({sinFactura}), Todo())
         Assert.That(pantalla.DataGridViewgrreservase.Rows(0).Cells("RESOBSCANCEL").Value, [Is].EqualTo("Enfermedad"))
+        Assert.That(pantalla.PictureBoxout.Visible, [Is].False)
     End Sub
 
     <Test>
