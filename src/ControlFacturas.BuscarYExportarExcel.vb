@@ -338,7 +338,10 @@ Partial Public Class ControlFacturas
             Me.Cursor = Cursors.Default
         Else
             connection = New SqlConnection(CadenaConexionPrivaviaH)
-            connection.Open()
+            Try
+                connection.Open()
+            Catch ex As Exception
+            End Try
             If connection.State = ConnectionState.Open Then
 
             Else

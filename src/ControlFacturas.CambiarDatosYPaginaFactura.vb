@@ -224,7 +224,10 @@ Partial Public Class ControlFacturas
         End If
 
         Dim conexionFA960 As SqlConnection = New SqlConnection(CadenaConexionPrivaviaH)
-        conexionFA960.Open()
+        Try
+            conexionFA960.Open()
+        Catch ex As Exception
+        End Try
         If conexionFA960.State = ConnectionState.Open Then
             Cursor = Cursors.WaitCursor
 

@@ -124,7 +124,10 @@ Partial Public Class ControlFacturas
         End If
 
         Dim conex = New SqlConnection(CadenaConexionPrivaviaH)
-        conex.Open()
+        Try
+            conex.Open()
+        Catch ex As Exception
+        End Try
         If conex.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)

@@ -125,7 +125,10 @@ Partial Public Class ControlFacturasGestoria
             End If
 
             Dim conexionh As New SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-            conexionh.Open()
+            Try
+                conexionh.Open()
+            Catch ex As Exception
+            End Try
             If conexionh.State = ConnectionState.Open Then
             Else
                 MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)

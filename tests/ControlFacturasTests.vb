@@ -61,6 +61,7 @@ Public Class ControlFacturasTests
                     [Is].EquivalentTo({"F" & normal & " 244,20 Normal", "F" & simple & " 55,00 Simplificada", rect & " -55,00 Simplificada"}), Todo())
         CabeceraFila(control.DataGridViconfac, Fila(control, "F" & normal))
         Assert.That(control.DataGridViewdetfac.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Concepto").Value)), [Is].EquivalentTo({"Doble", "Cena"}))
+        Assert.That(SinServidor(Sub() CabeceraFila(control.DataGridViconfac, Fila(control, "F" & normal))), Does.Contain("No se ha podido conectar al servidor"))
         CabeceraFila(control.DataGridViconfac, Fila(control, rect))
         Assert.That(control.DataGridViewdetfac.Rows(0).Cells("Concepto").Value, [Is].EqualTo("Anula la simplificada"))
 
