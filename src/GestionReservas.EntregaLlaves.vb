@@ -416,7 +416,7 @@ Partial Public Class GestionReservas
             If cko = "S" Then
                 MsgBox("Reserva ya con check out, no se puede añadir nada")
                 Dim ped = InputBox("Escribe el codigo de modificación")
-                If ped = "235724" Then
+                If ped = My.Settings.CodigoModificacion Then
                 Else
                     Exit Sub
                 End If

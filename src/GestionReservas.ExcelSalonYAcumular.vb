@@ -123,7 +123,7 @@ Partial Public Class GestionReservas
         If checkout = "S" Then
             MsgBox("Reserva ya con check out, no se puede añadir nada")
             Dim resColor As String = InputBox("Escribe el codigo de modificación", "")
-            If resColor = "235724" Then
+            If resColor = My.Settings.CodigoModificacion Then
                 'Seguimos adlante
             Else
                 Exit Sub

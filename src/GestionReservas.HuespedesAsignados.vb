@@ -60,7 +60,7 @@ Partial Public Class GestionReservas
         If ckin = "S" Then
             MsgBox("Reserva ya con check out, no se puede añadir nada")
             Dim pin As String = InputBox("Escribe el codigo de modificación")
-            If pin <> "235724" Then
+            If pin <> My.Settings.CodigoModificacion Then
                 Exit Sub
             End If
         End If

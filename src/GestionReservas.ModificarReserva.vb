@@ -35,7 +35,7 @@ Partial Public Class GestionReservas
                 Dim codigo As String = InputBox("Escribe el codigo de modificación")
                 ' Any other input, including cancelling the prompt, leaves without loading or
                 ' editing anything.
-                If Not codigo = "235734" Then
+                If Not codigo = My.Settings.CodigoModificacion Then
                     Exit Sub
                 End If
             End If

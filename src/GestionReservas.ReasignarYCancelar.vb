@@ -45,7 +45,7 @@ Partial Public Class GestionReservas
             ' input leaves without changes.
             If RESCHECKOUT = "S" Then
                 Codmod = InputBox("Escribe el codigo de modificación", "")
-                If Codmod <> "235724" Then
+                If Codmod <> My.Settings.CodigoModificacion Then
                     Exit Sub
                 Else
 

@@ -93,7 +93,7 @@ Public Class GestionReservas2
         ' A checked-out reservation goes on only with the modification code, as in Gestión de Reservas.
         If Convert.ToString(row.Cells("RESCHECKOUT").Value).Trim = "S" Then
             MsgBox("Reserva ya con check out, no se puede añadir nada")
-            If InputBox("Escribe el codigo de modificación", "") <> "235724" Then Exit Sub
+            If InputBox("Escribe el codigo de modificación", "") <> My.Settings.CodigoModificacion Then Exit Sub
         End If
         rridreserva = Trim(row.Cells("RESID").Value)
         rrfechaini = Mid(row.Cells("RESFECHAINI").Value, 1, 10)

@@ -293,7 +293,7 @@ Partial Public Class ModificarReserva
             'Servidor SMTP 
             .Host = "mail.hostalmiravista.example"
             'Credenciales basicas
-            .Credentials = New System.Net.NetworkCredential("reservas@hostalmiravista.example", "SMTP_PASSWORD")
+            .Credentials = New System.Net.NetworkCredential("reservas@hostalmiravista.example", My.Settings.ClaveCorreoReservas)
             .EnableSsl = True
         End With
         With MiEmail

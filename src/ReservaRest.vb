@@ -319,7 +319,7 @@ Public Class ReservaRest
                     'Servidor SMTP 
                     .Host = "mail.hostalmiravista.example"
                     'Credenciales basicas
-                    .Credentials = New System.Net.NetworkCredential("reservas@hostalmiravista.example", "SMTP_PASSWORD")
+                    .Credentials = New System.Net.NetworkCredential("reservas@hostalmiravista.example", My.Settings.ClaveCorreoReservas)
                     .EnableSsl = True
                 End With
                 With MiEmail
@@ -481,7 +481,7 @@ Public Class ReservaRest
                     'Servidor SMTP 
                     .Host = "mail.hostalmiravista.example"
                     'Credenciales basicas
-                    .Credentials = New System.Net.NetworkCredential("reservas@hostalmiravista.example", "SMTP_PASSWORD")
+                    .Credentials = New System.Net.NetworkCredential("reservas@hostalmiravista.example", My.Settings.ClaveCorreoReservas)
                     .EnableSsl = True
                 End With
                 With MiEmail

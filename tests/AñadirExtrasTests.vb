@@ -19,8 +19,12 @@ Public Class AñadirExtrasTests
         CreaHabitaciones(#5/21/2049#, 1)
         Dim id = NuevaEstancia("Sara Extras", #5/21/2049#, #5/24/2049#, 4, {4, 5, 4, 90})
         Tabla("update DETALLERESERVAS set DRESHABITACION = '156' where DRESIDRESERVA = @p0", id)
+        ' The stay is checked out: the extras open with the modification code that the settings give.
+        Tabla("update RESERVAS set RESCHECKOUT = 'S' where RESID = @p0", id)
+        Dim codigo = Global.SelbeVel.My.MySettings.Default.CodigoModificacion
+        Global.SelbeVel.My.MySettings.Default("CodigoModificacion") = "111222"
         Dim gestion = BuscaEnGestion("Sara Extras")
-        Responder(EnPantalla(Of AñadirExtras)(
+        Responder("111222", EnPantalla(Of AñadirExtras)(
             Sub(x)
                 Assert.That(x.Labelnumresañ.Text, [Is].EqualTo(CStr(id)))
                 x.DateTimePickerañfech.Value = #5/22/2049#
@@ -45,7 +49,12 @@ Public Class AñadirExtrasTests
                 x.DataGridViewprodaña.Rows.Cast(Of DataGridViewRow)().Single(Function(f) CStr(f.Cells("Nombre").Value) = "Comida").Selected = True
                 Pulsar(x.PictureBoxañel)
             End Sub, Function(x) x.PictureBox1), MsgBoxResult.Ok, MsgBoxResult.Yes)
-        Pulsar(gestion.PictureBox3)
+        Try
+            Pulsar(gestion.PictureBox3)
+        Finally
+            Global.SelbeVel.My.MySettings.Default("CodigoModificacion") = codigo
+        End Try
+        Assert.That(Todo(), Does.Contain("Reserva ya con check out"))
         SinFallos()
         Dim lineas = Tabla("select ARHABITACION,ARTIPOPRODICTO,ARCANTIDAD,ARPRECIO,ARFECHA from EXTRASRESERVA where ARRESERVA = @p0 and ARTIPOPRODICTO in (400,401)", id)
         Assert.That(lineas.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)), [Is].EqualTo({"156|401|2|18,00|22/05/2049 0:00:00"}))

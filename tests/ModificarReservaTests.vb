@@ -88,6 +88,27 @@ Public Class ModificarReservaTests
     End Sub
 
     <Test>
+    Public Sub ConCheckOutSeAbreConElCodigoDeModificacionDeLaConfiguracion()
+        Dim reserva = Guardada(#5/13/2048#, #5/14/2048#, "Lola")
+        Tabla("update RESERVAS set RESCHECKOUT = 'S' where RESID = @p0", reserva)
+        Dim gestion = BuscaEnGestion("LOLA QUINCE")
+        Dim codigo = Global.SelbeVel.My.MySettings.Default.CodigoModificacion
+        Global.SelbeVel.My.MySettings.Default("CodigoModificacion") = "111222"
+        Dim abierta = False
+        Try
+            Responder("111222", New Action(Of Form)(Sub(f)
+                                                      abierta = TypeOf f Is ModificarReserva
+                                                      f.BeginInvoke(New Action(AddressOf f.Close))
+                                                  End Sub))
+            Pulsar(gestion.PictureBoxmodres)
+        Finally
+            Global.SelbeVel.My.MySettings.Default("CodigoModificacion") = codigo
+        End Try
+        Assert.That(Todo(), Does.Contain("Reserva ya con check out"))
+        Assert.That(abierta, [Is].True)
+    End Sub
+
+    <Test>
     Public Sub EnviaElCorreoDeLaReserva()
         Guardada(#5/10/2048#, #5/11/2048#, "Julia")
         Dim buzon = If(Environment.GetEnvironmentVariable("MAIL_DIR"), IO.Path.Combine(IO.Path.GetTempPath(), "selbevel-mail"))

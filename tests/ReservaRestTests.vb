@@ -100,6 +100,20 @@ Public Class ReservaRestTests
         Assert.That(Todo(), Does.Contain("Reserva añadida con exito").And.Not.Contain("Su mensaje de correo ha sido enviado."))
         Dim id = Valor("select RESRID from RESERVASREST where RESRNOMBRECOMPLETO = 'PABLO SIN CORREO'")
         Assert.That(Valor("select count(*) from TRAZAS where TZRESERVA = @p0 and TZIDACCION = 42", id), [Is].EqualTo(0))
+        ' Nor when the settings give a password that the mail server refuses.
+        r = Formulario(#3/15/2051#, "Terraza", "2", "14:30", "Comida", "Paula Otra Clave")
+        r.CheckBoxcorreoconf.Checked = True
+        Dim clave = Global.SelbeVel.My.MySettings.Default.ClaveCorreoReservas
+        Global.SelbeVel.My.MySettings.Default("ClaveCorreoReservas") = "otra clave"
+        Try
+            Responder()
+            Pulsar(r.PictureBoxguart)
+        Finally
+            Global.SelbeVel.My.MySettings.Default("ClaveCorreoReservas") = clave
+        End Try
+        Assert.That(Todo(), Does.Contain("Reserva añadida con exito").And.Not.Contain("Su mensaje de correo ha sido enviado."))
+        id = Valor("select RESRID from RESERVASREST where RESRNOMBRECOMPLETO = 'PAULA OTRA CLAVE'")
+        Assert.That(Valor("select count(*) from TRAZAS where TZRESERVA = @p0 and TZIDACCION = 42", id), [Is].EqualTo(0))
     End Sub
 
     <Test>

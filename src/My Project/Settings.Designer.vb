@@ -1,6 +1,7 @@
 Namespace My
 
-    'The program's settings (app.config): the connection strings of the database server.
+    'The program's settings (app.config): the connection strings of the database server, the reservations mail account's
+    'password and the code that lets a checked-out booking be changed.
     <Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>
     Partial Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
@@ -37,6 +38,23 @@ Namespace My
         Public ReadOnly Property CadenaConexionLan() As String
             Get
                 Return CType(Me("CadenaConexionLan"), String)
+            End Get
+        End Property
+
+        'Password of reservas@hostalmiravista.example on the mail server (ReservaRest, ModificarReserva), from app.config only.
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()>
+        Public ReadOnly Property ClaveCorreoReservas() As String
+            Get
+                Return CType(Me("ClaveCorreoReservas"), String)
+            End Get
+        End Property
+
+        'The modification code asked before a checked-out booking is changed (GestionReservas, GestionReservas2), from
+        'app.config only.
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()>
+        Public ReadOnly Property CodigoModificacion() As String
+            Get
+                Return CType(Me("CodigoModificacion"), String)
             End Get
         End Property
     End Class
