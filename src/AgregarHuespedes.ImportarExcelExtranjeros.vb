@@ -571,7 +571,8 @@ Partial Public Class AgregarHuespedes
             contlista = 0
             errores = ""
             'vemos que la habitacion pertenece a la misma reserva
-            For VACIO = 9 To 400
+            ' Only the rows validated above: the list ends at two empty rows, like the validation.
+            For VACIO = 9 To conta - VACIO
 
 
                 Dim numhab As Object = oApp.Worksheets("hoja1").cells(VACIO, 2).value

@@ -570,12 +570,12 @@ Partial Public Class AgregarHuespedes
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
-        ' This second pass reads the fixed rows 9 to 400, not the range found by the empty-row
-        ' scan. It counts rows whose room number is above zero and checks that each room belongs
+        ' This second pass reads the rows validated above, up to where the empty-row scan stopped.
+        ' It counts rows whose room number is above zero and checks that each room belongs
         ' to the booking in column 1. One unknown room aborts the import before any insert.
         contestoerr = 0
         stringerrores = ""
-        For fila As Integer = 9 To 400 Step 1
+        For fila As Integer = 9 To contadorfilas - totalfilas Step 1
             If objExcel.Worksheets.Item("hoja1").cells(fila, 2).value > 0 Then
                 Dim numerohabit As String = objExcel.Worksheets.Item("hoja1").cells(fila, 2).value
                 Dim reservaexcel As String = objExcel.Worksheets.Item("hoja1").cells(fila, 1).value

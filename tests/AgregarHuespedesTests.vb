@@ -373,7 +373,9 @@ Public Class AgregarHuespedesTests
                 a.FolderBrowserDialogasg.SelectedPath = carpeta
                 Pulsar(a.Button2)
                 Assert.That(Todo(), Does.Contain("En la linea 11 el DNI/NIE 55555555A no es correcto"))
-                PlantillaJusta(fichero, viajero("Tere", "DNI", "44444444A", "m", Nothing), viajero("Ugo", "Pasaporte", "YA1234567", "H", "Vecino"), viajero("Vera", "DNI", "55555555K", "M", Nothing))
+                ' Two empty rows end the list: a guest written below them is neither checked nor imported.
+                PlantillaJusta(fichero, viajero("Tere", "DNI", "44444444A", "m", Nothing), viajero("Ugo", "Pasaporte", "YA1234567", "H", "Vecino"), viajero("Vera", "DNI", "55555555K", "M", Nothing),
+                               New Object() {}, New Object() {}, viajero("Xavi", "DNI", "12345678Z", "H", Nothing))
                 Pulsar(a.Button2)
                 Assert.That(Todo(), Does.Contain("3 Huespedes importados"))
             End Sub, Aceptar, Aceptar)
@@ -397,9 +399,12 @@ Public Class AgregarHuespedesTests
                 a.FolderBrowserDialogasg.SelectedPath = carpeta
                 Pulsar(a.Button4)
                 Assert.That(Todo(), Does.Contain("En la linea 10 el parentesco Vecino no es correcto").And.Contain("En la linea 13 el pais Narnia no es correcto"))
+                ' Two empty rows end the list: a guest written below them is neither checked nor imported.
                 PlantillaJusta(fichero, viajero("Rene", "FR1234567", "H", "Francia", Nothing), viajero("Sophie", "FR7654321", "m", "Francia", "Cónyuge"),
-                               viajero("Lea", Nothing, "M", "Francia", "Hijo/a"), viajero("Max", Nothing, "H", "Francia", "Hijo/a"), viajero("Theo", "FR1112223", "H", "Francia", Nothing))
+                               viajero("Lea", Nothing, "M", "Francia", "Hijo/a"), viajero("Max", Nothing, "H", "Francia", "Hijo/a"), viajero("Theo", "FR1112223", "H", "Francia", Nothing),
+                               New Object() {}, New Object() {}, viajero("Zoe", "FR5556667", "M", "Francia", Nothing))
                 Pulsar(a.Button4)
+                Assert.That(Todo(), Does.Contain("5 Huespedes importados"))
             End Sub, Aceptar, Aceptar)
         Assert.That(Tabla("select concat(USNOMBRE, '|', USSEXO, '|', USPARENTESCO, '|', DONUMHABIACION) from CLIENTES left join DETALLEOCUPACION on DOIDCLIENTE = USID
             where USRESERVA = @p0 order by USNOMBRE", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0)),
