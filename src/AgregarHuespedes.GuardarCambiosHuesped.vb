@@ -30,9 +30,11 @@ Partial Public Class AgregarHuespedes
             Exit Sub
         End If
 
-        ' EsMenor is set back to 0 only at the end of a successful save.
+        ' EsMenor follows the box on every save, so a tick left from a failed save does not stay.
         If CheckBoxMenor.Checked = True Then
             EsMenor = 1
+        Else
+            EsMenor = 0
         End If
 
         ' Upper-cased before the comparisons below, so the typed value is compared in capitals.

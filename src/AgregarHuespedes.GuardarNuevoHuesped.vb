@@ -20,9 +20,11 @@ Partial Public Class AgregarHuespedes
             Exit Sub
         Else
             If CheckBoxMenor.Checked Then
-                ' EsMenor is set to 1 only here and is reset to 0 only after a successful insert
-                ' further down.
+                ' EsMenor follows the box on every save, so a tick left from a failed save does
+                ' not stay.
                 EsMenor = 1   'dato global
+            Else
+                EsMenor = 0
             End If
 
 

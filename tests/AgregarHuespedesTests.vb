@@ -89,8 +89,11 @@ Public Class AgregarHuespedesTests
                 a.ComboBoxahmun.SelectedIndex = 0
                 a.TextBoxahcp.Text = "28001"
                 a.TextBoxahcalle.Text = "Calle Mayor 1"
+                ' Ticked as a minor by mistake, unticked before saving again.
+                a.CheckBoxMenor.Checked = True
                 Pulsar(a.PictureBoxahguarda)
                 Assert.That(Todo(), Does.Contain("El DNI no es correcto"))
+                a.CheckBoxMenor.Checked = False
                 a.TextBoxahdni2.Text = "12345678Z"
                 Pulsar(a.PictureBoxahguarda)
                 Assert.That(Nombres(a.DataGridViewghhuesp), [Is].EqualTo({"IRENE REGISTRA"}), Todo())
@@ -102,9 +105,9 @@ Public Class AgregarHuespedesTests
                 Pulsar(a.PictureBoxahasig)
                 Assert.That(Nombres(a.DataGridViewahhabconhuesp), [Is].EqualTo({"IRENE REGISTRA"}))
             End Sub)
-        Dim cliente = Tabla("select USID,USNOMBRE,USPAIS,USMUNICIPIO,USPROVINCIA,USNUMSOPORTE,USSEXO,USFECHANACIMIENTO from CLIENTES where USDNI = '12345678Z' and USRESERVA = @p0", id).Rows(0)
-        Assert.That({cliente("USNOMBRE"), cliente("USPAIS"), cliente("USMUNICIPIO"), cliente("USPROVINCIA"), cliente("USNUMSOPORTE"), cliente("USSEXO"), cliente("USFECHANACIMIENTO")},
-                    [Is].EqualTo(New Object() {"IRENE", "ESP", "Madrid", "Madrid", "ABC123456", 1, #2/1/1980#}))
+        Dim cliente = Tabla("select USID,USNOMBRE,USPAIS,USMUNICIPIO,USPROVINCIA,USNUMSOPORTE,USSEXO,USFECHANACIMIENTO,USMENOR from CLIENTES where USDNI = '12345678Z' and USRESERVA = @p0", id).Rows(0)
+        Assert.That({cliente("USNOMBRE"), cliente("USPAIS"), cliente("USMUNICIPIO"), cliente("USPROVINCIA"), cliente("USNUMSOPORTE"), cliente("USSEXO"), cliente("USFECHANACIMIENTO"), cliente("USMENOR")},
+                    [Is].EqualTo(New Object() {"IRENE", "ESP", "Madrid", "Madrid", "ABC123456", 1, #2/1/1980#, 0}))
         Assert.That(Valor("select DONUMHABIACION from DETALLEOCUPACION where DOIDRESERVA = @p0 and DOIDCLIENTE = @p1", id, cliente("USID")), [Is].EqualTo("156"))
     End Sub
 
@@ -167,15 +170,17 @@ Public Class AgregarHuespedesTests
                     {New DataGridViewCellMouseEventArgs(2, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})
                 Assert.That(a.TextBoxahnom.Text, [Is].EqualTo("JAIME"))
                 a.TextBoxahdni2.Text = "87654321B"
+                a.CheckBoxMenor.Checked = True
                 Pulsar(a.PictureBoxGUACLI)
                 Assert.That(Todo(), Does.Contain("El DNI no es correcto"))
+                a.CheckBoxMenor.Checked = False
                 a.TextBoxahdni2.Text = "87654321X"
                 a.TextBoxahtelef.Text = "611222333"
                 a.TextBoxahape2.Text = "Nuevo"
                 Pulsar(a.PictureBoxGUACLI)
             End Sub)
-        Dim cliente = Tabla("select USTELEFONOMOVIL,USAPELLIDO2,USPAIS,USMUNICIPIO,USPROVINCIA from CLIENTES where USRESERVA = @p0", id).Rows(0)
-        Assert.That(cliente.ItemArray, [Is].EqualTo({"611222333", "NUEVO", "ESP", "Madrid", "Madrid"}))
+        Dim cliente = Tabla("select USTELEFONOMOVIL,USAPELLIDO2,USPAIS,USMUNICIPIO,USPROVINCIA,USMENOR from CLIENTES where USRESERVA = @p0", id).Rows(0)
+        Assert.That(cliente.ItemArray, [Is].EqualTo({"611222333", "NUEVO", "ESP", "Madrid", "Madrid", 0}))
     End Sub
 
     <Test>
