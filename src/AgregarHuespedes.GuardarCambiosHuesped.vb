@@ -369,7 +369,7 @@ Partial Public Class AgregarHuespedes
         ,USTELEFONOMOVIL,USEMAIL,USOBSERVACION,USTIPODOC
         FROM SHERCOGESTIONHOTEL.dbo.CLIENTES
         WHERE usdni  = @dni and usreserva = @reserva
-        and usid not in (select DOIDRESERVA from DETALLEOCUPACION where DOIDRESERVA = @reserva  and USESHUESPED=1 
+        and usid not in (select DOIDCLIENTE from DETALLEOCUPACION where DOIDRESERVA = @reserva  and USESHUESPED=1 
         and DOIDCLIENTE <> 8 )
         "
         Dim sqlCommandghc6syf62 As New SqlCommand(cadc6syf62, sqlConnectionahhues)
@@ -385,8 +385,11 @@ Partial Public Class AgregarHuespedes
             Exit Sub
         End Try
 
-        TextBoxahnombus.Text = Convert.ToString(dt62syf.Rows(0).Item("nombre")).Trim
-        TextBoxahgrupo.Text = Convert.ToString(dt62syf.Rows(0).Item("USgrupo")).Trim
+        ' A guest already placed in a room is left out, and then there is no row to show.
+        If dt62syf.Rows.Count > 0 Then
+            TextBoxahnombus.Text = Convert.ToString(dt62syf.Rows(0).Item("nombre")).Trim
+            TextBoxahgrupo.Text = Convert.ToString(dt62syf.Rows(0).Item("USgrupo")).Trim
+        End If
 
         Try
             DataGridViewghhuesp.DataSource = dt62syf

@@ -33,8 +33,8 @@ Public Class AgregarHuespedesTests
 
     ''' <summary>A guest of the reservation, placed in the room when one is given.</summary>
     Private Shared Function Huesped(reserva As Integer, nombre As String, dni As String, Optional habitacion As String = Nothing, Optional grupo As String = "") As Integer
-        ' A guest numbered as the reservation drops out of the list refreshed after saving (it compares USID with
-        ' DOIDRESERVA): such a number is skipped.
+        ' The guest's number is kept apart from the reservation's, so a list that compared USID with DOIDRESERVA
+        ' instead of DOIDCLIENTE would show it.
         Dim id As Integer
         Do
             id = CInt(Valor("insert into CLIENTES (USNOMBRE,USAPELLIDO1,USAPELLIDO2,USDNI,USTIPODOC,USNUMSOPORTE,USTELEFONOMOVIL,USDIRECCION,USCP,USMUNICIPIO,
@@ -178,6 +178,9 @@ Public Class AgregarHuespedesTests
                 a.TextBoxahtelef.Text = "611222333"
                 a.TextBoxahape2.Text = "Nuevo"
                 Pulsar(a.PictureBoxGUACLI)
+                Assert.That(Todo(), Does.Contain("Huesped modificado con exito"))
+                ' He is in room 156, so he is not among the guests still to be placed.
+                Assert.That(Nombres(a.DataGridViewghhuesp), [Is].Empty)
             End Sub)
         Dim cliente = Tabla("select USTELEFONOMOVIL,USAPELLIDO2,USPAIS,USMUNICIPIO,USPROVINCIA,USMENOR from CLIENTES where USRESERVA = @p0", id).Rows(0)
         Assert.That(cliente.ItemArray, [Is].EqualTo({"611222333", "NUEVO", "ESP", "Madrid", "Madrid", 0}))
