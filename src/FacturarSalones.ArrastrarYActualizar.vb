@@ -58,6 +58,7 @@ Partial Public Class FacturarSalones
         ' and the queries would read "where  and ...".
         If TextBoxnumres.Text.Trim = "" And TextBoxhabcd.Text.Trim = "" Then
             MsgBox("no hay reserva ni habitación. Es necesario poner uno de esos dos campos", vbCritical)
+            Conexion.Close()
             Exit Sub
         End If
 
@@ -65,6 +66,7 @@ Partial Public Class FacturarSalones
         ' through. An empty box also matches, which the check above already handles.
         If Not System.Text.RegularExpressions.Regex.IsMatch(TextBoxnumres.Text.Trim, "^[0-9,\s]*$") Or Not System.Text.RegularExpressions.Regex.IsMatch(TextBoxhabcd.Text.Trim, "^[0-9,\s]*$") Then
             MsgBox("La reserva y la habitación solo pueden contener números separados por comas", vbCritical)
+            Conexion.Close()
             Exit Sub
         End If
 
@@ -155,6 +157,7 @@ Partial Public Class FacturarSalones
         Catch ex As Exception
             MsgBox("No se ha podido obtener los datos de la factura de la reserva" & vbLf & ex.Message, vbCritical)
             Me.Cursor = Cursors.Default
+            Conexion.Close()
             Exit Sub
         End Try
         ' The header setup below depends on the query's column order; a column added or moved in
@@ -206,6 +209,7 @@ Partial Public Class FacturarSalones
         Catch ex As Exception
             MsgBox("No se ha podido obtener los datos de la factura de la reserva" & vbLf & ex.Message, vbCritical)
             Me.Cursor = Cursors.Default
+            Conexion.Close()
             Exit Sub
         End Try
 
@@ -288,6 +292,7 @@ Partial Public Class FacturarSalones
         Catch ex As Exception
             MsgBox("No se ha podido obtener los datos de la prefactura de la reserva" & vbLf & ex.Message, vbCritical)
             Me.Cursor = Cursors.Default
+            Conexion.Close()
             Exit Sub
         End Try
         'asignamos al grid
@@ -335,6 +340,7 @@ Partial Public Class FacturarSalones
         Catch ex As Exception
             MsgBox("No se ha podido obtener los datos de la prefactura de la reserva" & vbLf & ex.Message, vbCritical)
             Me.Cursor = Cursors.Default
+            Conexion.Close()
             Exit Sub
         End Try
         'asignamos al grid
