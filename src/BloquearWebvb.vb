@@ -192,12 +192,12 @@ Public Class BloquearWebvb
                         ' digits.
                         Dim wTHCOD As String = Mid(row.Cells("codigo").Value, 1, 2) 'y codigo tipo habitacion
                         Dim wCTCOD As String = Mid(row.Cells("codigo").Value, 3, 2) 'y codigo tipo habitacion
-                        ' The key is date, room type and bed type only, so one grid cell sets the
-                        ' price for every room of that type and bed on that date. Rows that differ
-                        ' only in capacity write to the same records, and the later row in grid
-                        ' order wins.
+                        ' The key is date, room type, bed type and capacity (the rest of the code,
+                        ' read from the rooms), so one grid cell sets the price for every room of
+                        ' that row on that date, and rows that differ only in capacity keep their
+                        ' own prices.
                         Dim consulPrincipal = "update FECHASCONPRECIO set FPPRECIO = @precio where FPFECHA = @fecha
-                        and FPTIPOHAB = @tipohab and FPTIPOCAMA = @tipocama"
+                        and FPTIPOHAB = @tipohab and FPTIPOCAMA = @tipocama and FPNUMHABIT in (select HANUMEROHAB from HABITACIONES where HACAPACIDAD = @capacidad)"
                         Dim comandoPrincipal As New SqlCommand(consulPrincipal, connectionshercoh)
                         Dim adaptadorPrincipal As New SqlDataAdapter(comandoPrincipal)
                         Dim dtprincipal As New DataTable
@@ -208,6 +208,7 @@ Public Class BloquearWebvb
                             comandoPrincipal.Parameters.AddWithValue("@fecha", Date.ParseExact(wfechaconsulta, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture))
                             comandoPrincipal.Parameters.AddWithValue("@tipohab", wTHCOD)
                             comandoPrincipal.Parameters.AddWithValue("@tipocama", wCTCOD)
+                            comandoPrincipal.Parameters.AddWithValue("@capacidad", Mid(row.Cells("codigo").Value, 5))
 
                             ' Fill runs the UPDATE and returns no rows. If one update fails, the
                             ' ones already run stay in the database, because they are not in a
