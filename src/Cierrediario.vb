@@ -4,6 +4,9 @@ Imports System.Data.SqlClient
 ''' differences are all zero; transfers have no counted field and show only in the program total.
 ''' </summary>
 Public Class CierreDiario
+    ''' <summary>The highest invoice number when the amounts were read at load; the closing closes only up to it.</summary>
+    Dim UltimaFacturaContada As Integer = 0
+
     Private Sub CierreDiario_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim ConexionC As New SqlConnection(CadenaConexionPrivaviaH)
         Try
@@ -39,7 +42,7 @@ Public Class CierreDiario
         'Buscar las cantidades antes de cerrar 
         Dim CANTIDADESC As New SqlCommand("SELECT DISTINCT --FACFECHAPAGO,     
         ISNULL(sum(FACEFECTIVO),0) as FACEFECTIVO," & "ISNULL(sum(FACTARJETA),0) as FACTARJETA," & vbCrLf &
-"	     ISNULL(sum(FACTRANSFERENCIA),0) AS FACTRANSFERENCIA,ISNULL(SUM(FACBIZUM),0) AS FACBIZUM
+"	     ISNULL(sum(FACTRANSFERENCIA),0) AS FACTRANSFERENCIA,ISNULL(SUM(FACBIZUM),0) AS FACBIZUM,(SELECT ISNULL(MAX(FACNUM),0) FROM FACTURAS) AS ULTIMAFACTURA
         FROM SHERCOGESTIONHOTEL.dbo.FACTURAS
         WHERE --FACFECHAPAGO = '" & Fecha & "' AND 
         FACCERRADA = 0 and FACNUM not in (SELECT FACRNUMFAC  FROM FACTURASRECTIFICATIVAS)
@@ -61,6 +64,7 @@ Public Class CierreDiario
         TextBoxTJPROG.Text = Trim(Convert.ToString(DT_CANTIDADESC.Rows(0).Item("FACTARJETA")))
         TextBoxTRPROG.Text = Trim(Convert.ToString(DT_CANTIDADESC.Rows(0).Item("FACTRANSFERENCIA")))
         TextBoxBIPROG.Text = Trim(Convert.ToString(DT_CANTIDADESC.Rows(0).Item("FACBIZUM")))
+        UltimaFacturaContada = DT_CANTIDADESC.Rows(0).Item("ULTIMAFACTURA")
         ConexionC.Close()
 
     End Sub
@@ -226,6 +230,7 @@ Public Class CierreDiario
                 FECHA = FormFecha.InputText
             Else
                 MessageBox.Show("El usuario canceló la entrada.")
+                ConexionSh.Close()
                 Exit Sub
             End If
 
@@ -286,7 +291,9 @@ Public Class CierreDiario
                 Exit Sub
             End Try
             'PASO DOS PASAR FACTURAS CERRADA = 0 a cerradas = 1
-            Dim ConsultaC2_ As New SqlCommand("update FACTURAS set FACCERRADA = 1 where FACCERRADA = 0", ConexionSh)
+            ' Only the invoices there were when the amounts were read: one made since then waits for the next closing.
+            Dim ConsultaC2_ As New SqlCommand("update FACTURAS set FACCERRADA = 1 where FACCERRADA = 0 and FACNUM <= @ultima", ConexionSh)
+            ConsultaC2_.Parameters.AddWithValue("@ultima", UltimaFacturaContada)
 
 
             Dim DA_Consulta2_ As New SqlDataAdapter(ConsultaC2_)

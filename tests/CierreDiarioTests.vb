@@ -58,6 +58,8 @@ Public Class CierreDiarioTests
         Assert.That(Todo(), Does.Contain("No es posible cerrar por descuadre"))
         Assert.That(Valor("select count(*) from CIERRE"), [Is].EqualTo(cierres))
 
+        ' An invoice made while the screen is open: not in these amounts, so left for the next closing.
+        Dim f4 = NuevaFactura(cli(1), cli(0), 0, {30D, 0D, 0D, 0D}, "Doble", 1, 30D)
         cierre.TextBoxEFREAL.Text = previstos(0).ToString()
         Responder(CType(Sub(f As Form) Pulsar(CType(f, FechaCierre).PictureBoxacepfc), Action(Of Form)))
         Pulsar(cierre.PictureBox2)
@@ -67,11 +69,12 @@ Public Class CierreDiarioTests
                     [Is].EqualTo({previstos(0), previstos(0), previstos(1), previstos(2), 150D, fondo}))
         Assert.That(CDate(fila("CRRFECHACIERRE")), [Is].EqualTo(Date.Today))
         Assert.That(Valor("select count(*) from FACTURAS where FACNUM in (@p0,@p1,@p2) and FACCERRADA = 1", f1, f2, f3), [Is].EqualTo(3))
+        Assert.That(Valor("select FACCERRADA from FACTURAS where FACNUM = @p0", f4), [Is].EqualTo(0))
 
-        ' The next day starts from today's float and none of these invoices.
+        ' The next day starts from today's float and, of these invoices, only the late one.
         cierre = New CierreDiario()
         cierre.Show()
-        Assert.That(Previsto(cierre), [Is].EqualTo({0D, 0D, 0D, 0D}))
+        Assert.That(Previsto(cierre), [Is].EqualTo({30D, 0D, 0D, 0D}))
         Assert.That(CDec(cierre.TextBoxFONDOAYER.Text), [Is].EqualTo(150D))
     End Sub
 
