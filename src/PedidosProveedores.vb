@@ -456,9 +456,14 @@ Public Class PedidosProveedores
         TextBoxprecio.Text = Replace(TextBoxprecio.Text, ".", ",")
         TextBoxdto.Text = Replace(TextBoxdto.Text, ".", ",")
         TextBoxpdcant.Text = Replace(TextBoxpdcant.Text, ".", ",")
+        If Not IsNumeric(TextBoxprecio.Text) Or Not IsNumeric(TextBoxdto.Text) Or Not IsNumeric(TextBoxpdcant.Text) Then
+            MsgBox("El importe, el descuento y la cantidad han de ser números. Operación cancelada", MsgBoxStyle.Critical)
+            Cursor = Cursors.Default
+            Exit Sub
+        End If
 
         Dim proveed = ComboBoxprov.SelectedValue
-        ' Non-numeric text makes these conversions throw, and there is no handler around them.
+        ' The check above lets only numbers reach these conversions.
         ' Price goes as Decimal, discount and quantity as Double, and AddWithValue types the
         ' parameters from these.
         Dim pdimportdeci As Decimal = CDec(TextBoxprecio.Text)
@@ -526,6 +531,7 @@ Public Class PedidosProveedores
                     & ex.Message, MsgBoxStyle.Critical)
 
             Cursor = Cursors.Default
+            cn1.Close()
             Exit Sub
         End Try
 
@@ -727,6 +733,7 @@ Public Class PedidosProveedores
                     & ex.Message, MsgBoxStyle.Critical)
 
                 Cursor = Cursors.Default
+                cn1.Close()
                 Exit Sub
             End Try
 

@@ -55,6 +55,9 @@ Public Class PedidosProveedoresTests
         p.TextBoxalbaran.Text = "ALB-2053-1"
         Linea(p, "TOMATE ALBARAN 2053", "", "2,50")
         Assert.That(Todo(), Does.Contain("No se ha puesto la cantidad"))
+        Linea(p, "TOMATE ALBARAN 2053", "4", "dos")
+        Assert.That(Todo(), Does.Contain("han de ser números"))
+        Assert.That(p.DataGridViewañaped.Rows.Count, [Is].EqualTo(0))
 
         Linea(p, "TOMATE ALBARAN 2053", "4", "2.5")
         Linea(p, "ZUMO ALBARAN 2053", "3", "1,20")
