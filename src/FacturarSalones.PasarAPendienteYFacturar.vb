@@ -44,6 +44,7 @@ Partial Public Class FacturarSalones
             Catch ex As Exception
                 MsgBox("No se ha podido obtener los datos de la factura de la reserva" & vbLf & ex.Message, vbCritical)
                 Me.Cursor = Cursors.Default
+                Conexion.Close()
                 Exit Sub
             End Try
         Next
