@@ -13,9 +13,9 @@ Partial Public Class NuevaReserva2
             Dim filaActual = DataGridViewNRdisp.CurrentCell.RowIndex
             Dim columnaActual = DataGridViewNRdisp.CurrentCell.ColumnIndex
             Dim cellActual = DataGridViewNRdisp.Rows(filaActual).Cells(columnaActual)
-            ' This checks the stored value, not the typed text. An empty cell is reset to 0 and
-            ' the edit stays open.
-            If cellActual.Value Is DBNull.Value Then
+            ' An empty cell with blank typed text is reset to 0 and the edit stays open; any other
+            ' typed text is checked below.
+            If cellActual.Value Is DBNull.Value AndAlso String.IsNullOrWhiteSpace(e.FormattedValue.ToString()) Then
 
                 e.Cancel = True
                 cellActual.Value = 0

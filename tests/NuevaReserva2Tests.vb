@@ -435,4 +435,21 @@ Public Class NuevaReserva2Tests
         Assert.That(Lineas(numero), [Is].Empty, Todo())
         Assert.That(nr.DataGridViewreservas.Rows.Count, [Is].EqualTo(0))
     End Sub
+
+    <Test>
+    Public Sub UnPrecioEscritoEnUnaCeldaVaciaSeQueda()
+        ' Another reservation takes both doubles the night of the 4th, so that night's double price cell is empty.
+        Dim otra = Valor("insert into RESERVAS (RESFECHAINI,RESFECHAFIN,RESOBSERVACION) values ('04/05/2048','05/05/2048','Otra quince'); select SCOPE_IDENTITY()")
+        For Each subreserva In {0, 1}
+            Tabla("insert into DETALLERESERVAS (DRESIDRESERVA,DRESFECHA,DRESTIPOHAB,DRESTIPOCAMA,DRESPRECIO,DRESPAXREAL,DRES2SUBRES) values (@p0,'04/05/2048',15,15,70,2,@p1)", otra, subreserva)
+        Next
+        Dim nr = Nueva(#5/4/2048#, #5/6/2048#)
+        Dim celda = Fila(nr.DataGridViewNRdisp, Doble).Cells("D04052048")
+        Assert.That(celda.Value, [Is].EqualTo(DBNull.Value), Todo())
+        nr.DataGridViewNRdisp.CurrentCell = celda
+        nr.DataGridViewNRdisp.BeginEdit(True)
+        nr.DataGridViewNRdisp.EditingControl.Text = "80"
+        nr.DataGridViewNRdisp.EndEdit()
+        Assert.That(celda.Value, [Is].EqualTo(80), Todo())
+    End Sub
 End Class
