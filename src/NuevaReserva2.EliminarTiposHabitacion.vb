@@ -75,12 +75,18 @@ Partial Public Class NuevaReserva2
         when '8' then '0' + '8'
         when '9' then '0' + '9'
         else CAST([DRESTIPOCAMA] AS varchar)
-        end  = @codigo and DRESIDRESERVA = @reserva"
+        end  = @codigo and DRESIDRESERVA = @reserva and DRESSUPLETORIA = isnull(@sp,0) and DRESCUNA = isnull(@cu,0)
+        and DRUSOREDUCIDO = isnull(@ur,0) and DRES2VERCRUZ = @cz and dressilla = @sll"
                 Dim SQLChk As New SqlCommand(nochk, connection)
                 ' The code is sent as text so it compares against the varchar expression. The
                 ' booking number is the label text with spaces trimmed.
                 SQLChk.Parameters.AddWithValue("@codigo", Convert.ToString(codigo))
                 SQLChk.Parameters.AddWithValue("@reserva", Labelnumres2NR.Text.Trim)
+                SQLChk.Parameters.AddWithValue("@sp", fila.Cells("SP").Value)
+                SQLChk.Parameters.AddWithValue("@cu", fila.Cells("CU").Value)
+                SQLChk.Parameters.AddWithValue("@ur", fila.Cells("UR").Value)
+                SQLChk.Parameters.AddWithValue("@cz", fila.Cells("CZ").Value)
+                SQLChk.Parameters.AddWithValue("@sll", fila.Cells("SLL").Value)
                 Dim idadapterchk As New SqlDataAdapter(SQLChk)
                 Dim datatablechk As New DataTable
                 ' 100 seconds, above the 30-second SqlCommand default.
@@ -101,8 +107,9 @@ Partial Public Class NuevaReserva2
                 Dim nombrehabitacion As String = Convert.ToString(datatablechk.Rows(0)("CHNOMBRE"))
                 Dim nombrecama As String = Convert.ToString(datatablechk.Rows(0)("TCNOMBRECAMA"))
 
-                ' This removes every per-day row of that room and bed combination in the booking,
-                ' for all dates, not just one night.
+                ' This removes every per-day row of that room and bed combination in the booking
+                ' with the line's extra bed, cot, reduced use, view and wheelchair values, for all
+                ' dates, not just one night. A blank flag cell stands for 0.
                 Dim eliminachk As String = "delete FROM SHERCOGESTIONHOTEL.dbo.DETALLERESERVAS where case CAST([DRESTIPOHAB] AS varchar)
         when '1' then '0' + '1'
         when '2' then '0' + '2'
@@ -125,10 +132,16 @@ Partial Public Class NuevaReserva2
         when '8' then '0' + '8'
         when '9' then '0' + '9'
         else CAST([DRESTIPOCAMA] AS varchar)
-        end  = @codigo and DRESIDRESERVA = @reserva"
+        end  = @codigo and DRESIDRESERVA = @reserva and DRESSUPLETORIA = isnull(@sp,0) and DRESCUNA = isnull(@cu,0)
+        and DRUSOREDUCIDO = isnull(@ur,0) and DRES2VERCRUZ = @cz and dressilla = @sll"
                 Dim sqlelicakculo As New SqlCommand(eliminachk, connection)
                 sqlelicakculo.Parameters.AddWithValue("@codigo", Convert.ToString(codigo))
                 sqlelicakculo.Parameters.AddWithValue("@reserva", Labelnumres2NR.Text.Trim)
+                sqlelicakculo.Parameters.AddWithValue("@sp", fila.Cells("SP").Value)
+                sqlelicakculo.Parameters.AddWithValue("@cu", fila.Cells("CU").Value)
+                sqlelicakculo.Parameters.AddWithValue("@ur", fila.Cells("UR").Value)
+                sqlelicakculo.Parameters.AddWithValue("@cz", fila.Cells("CZ").Value)
+                sqlelicakculo.Parameters.AddWithValue("@sll", fila.Cells("SLL").Value)
                 Dim idelicalculo As New SqlDataAdapter(sqlelicakculo)
                 Dim delicalculo As New DataTable
                 sqlelicakculo.CommandTimeout = 100

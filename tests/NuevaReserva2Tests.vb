@@ -424,6 +424,17 @@ Public Class NuevaReserva2Tests
         Dim numero = CInt(nr.Labelnumres2NR.Text)
         nr.CheckBoxnrMPce.Checked = True
         Añadir(nr, Doble, 1, "22052048", "23052048", "24052048")
+        ' The other double with a cot: its lines have the same code and only the cot's go.
+        nr.CheckBoxcuna.Checked = True
+        Añadir(nr, Doble, 1, "22052048", "23052048", "24052048")
+        nr.DataGridViewreservas.ClearSelection()
+        For Each linea As DataGridViewRow In nr.DataGridViewreservas.Rows
+            linea.Selected = Not IsDBNull(linea.Cells("CU").Value)
+        Next
+        Assert.That(nr.DataGridViewreservas.SelectedRows.Count, [Is].EqualTo(2), Todo())
+        Responder(MsgBoxResult.Yes)
+        nr.ToolStripMenuItem2.PerformClick()
+        Assert.That(Lineas(numero), [Is].EqualTo({"15 22 70", "15 23 90", "15 24 90"}), Todo())
         ' Weekday and weekend prices make two lines with the same code.
         nr.DataGridViewreservas.ClearSelection()
         For Each linea As DataGridViewRow In nr.DataGridViewreservas.Rows
