@@ -155,8 +155,10 @@ Partial Public Class ReAsignarHabitaciones
                 Dim cantsup As Integer
                 ' Accepts a whole number from 0 up to, but not including, 3.
                 If Integer.TryParse(TextBoxahsupcant.Text.Trim, cantsup) AndAlso cantsup >= 0 AndAlso cantsup < 3 Then
+                    ' The grid price already holds the charge of the extra beds the row has, so it
+                    ' is added only for another count or to a newly typed price.
+                    If row.Cells("DRESSUPLETORIA").Value <> cantsup Or (TextBoxresPrecio2.Text.Trim <> "0" And TextBoxresPrecio2.Text.Trim <> "") Then camasup = CDec(TextBoxprecamsup.Text.Trim)
                     row.Cells("DRESSUPLETORIA").Value = TextBoxahsupcant.Text.Trim
-                    camasup = CDec(TextBoxprecamsup.Text.Trim)
                     preciochabi = preciochabi + camasup
                     miotrotexto = miotrotexto & "Añadida supletoria de la " & habibelegi & " a " & camasup & Chr(10) & ""
 

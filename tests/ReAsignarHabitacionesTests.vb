@@ -169,5 +169,29 @@ Public Class ReAsignarHabitacionesTests
         Assert.That(Columna(plano, "DRESPRECIO"), [Is].EqualTo({"90", "90", "90", "90"}))
         Assert.That(Columna(plano, "DRESSUPLETORIA").Concat(Columna(plano, "DRESCUNA")).Distinct(), [Is].EqualTo({"0"}))
         Assert.That(Columna(plano, "DRESPAXREAL"), [Is].EqualTo({"4", "4", "4", "4"}))
+        ' 157 takes an extra bed of 20.
+        plano.CheckBoxUsoRed.Checked = False
+        For Each fila As DataGridViewRow In plano.DataGridViewrhhabitas.Rows
+            fila.Selected = CStr(fila.Cells("DRESHABITACION").Value) = "157"
+        Next
+        plano.CheckBoxsupletoria.Checked = True
+        Responder()
+        Pulsar(plano.PictureBoxrhmodfa)
+        Assert.That(Todo(), [Is].EqualTo("Modificado con éxito"))
+        Assert.That(Columna(plano, "DRESPRECIO"), [Is].EqualTo({"90", "90", "110", "110"}))
+        ' Edited again for a heater with its extra bed still ticked: the bed is charged once.
+        plano.CheckBoxsupletoria.Checked = True
+        plano.CheckBoxreCalef.Checked = True
+        Responder()
+        Pulsar(plano.PictureBoxrhmodfa)
+        Assert.That(Todo(), [Is].EqualTo("Modificado con éxito"))
+        Assert.That(Columna(plano, "DRESPRECIO"), [Is].EqualTo({"90", "90", "110", "110"}))
+        ' A new price of 100 with its extra bed: 120 less the stored 10 %.
+        plano.TextBoxresPrecio2.Text = "100"
+        plano.CheckBoxsupletoria.Checked = True
+        Responder()
+        Pulsar(plano.PictureBoxrhmodfa)
+        Assert.That(Columna(plano, "DRESPRECIO"), [Is].EqualTo({"90", "90", "108", "108"}))
+        Assert.That(Columna(plano, "DRESSUPLETORIA"), [Is].EqualTo({"0", "0", "1", "1"}))
     End Sub
 End Class
