@@ -166,7 +166,7 @@ Partial Public Class ReservarHabitaciones2
             suple = row.Cells("DRESSUPLETORIA").Value
             cuna = row.Cells("DRESCUNA").Value
             reduc = row.Cells("DRUSOREDUCIDO").Value
-            dresvercruz = row.Cells("DRES2VERCRUZ").Value
+            dresvercruz = Convert.ToString(row.Cells("DRES2VERCRUZ").Value)
             refor = row.Cells("DRESINVITADO").Value
             fecha1 = Mid(row.Cells("RESFECHAINI").Value, 1, 10)
             fecha2 = Mid(row.Cells("RESFECHAFIN2").Value, 1, 10)

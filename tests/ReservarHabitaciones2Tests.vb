@@ -45,6 +45,8 @@ Public Class ReservarHabitaciones2Tests
     Public Sub AsignaUnaHabitacionLibreDelTipoReservadoYNoMasDeLasReservadas()
         Asigna(NuevaEstancia("Olga Ocupa", #4/16/2049#, #4/18/2049#, 3, {3, 4, 3, 75}), "256", 3)
         Dim id = NuevaEstancia("Dario Plano", #4/16/2049#, #4/18/2049#, 7, {4, 5, 4, 90}, {3, 4, 3, 75})
+        ' The Triple's lines were written without a view request.
+        Tabla("update DETALLERESERVAS set DRES2VERCRUZ = null where DRESIDRESERVA = @p0 and DRESTIPOHAB = 3", id)
         EnElPlano("Dario Plano",
             Sub(r)
                 CabeceraFila(r.DataGridViewtotales1, Tipo(r, "0405"))
