@@ -18,19 +18,6 @@ Public Class ControlFacturasGestoriaTests
         CerrarTodo()
     End Sub
 
-    ''' <summary>Runs a click with the server out of reach and returns the messages shown.</summary>
-    Private Shared Function SinServidor(accion As Action) As String
-        Dim servidor = CadenaConexionPrivaviaH
-        CadenaConexionPrivaviaH = "Data Source=127.0.0.1,9;User ID=sa;password=x;Connection Timeout=1"
-        Try
-            Responder()
-            accion()
-        Finally
-            CadenaConexionPrivaviaH = servidor
-        End Try
-        Return Todo()
-    End Function
-
     <Test>
     Public Sub ListaExportaReimprimeNormalYSimplificadaYRectifica()
         Dim cli = ClienteConReserva("Rosa", "Gestoria", "10000005G")

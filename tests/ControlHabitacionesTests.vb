@@ -20,19 +20,6 @@ Public Class ControlHabitacionesTests
         Return control
     End Function
 
-    ''' <summary>Runs a click with the server out of reach and returns the messages shown.</summary>
-    Private Shared Function SinServidor(accion As Action) As String
-        Dim servidor = CadenaConexionPrivaviaH
-        CadenaConexionPrivaviaH = "Data Source=127.0.0.1,9;User ID=sa;password=x;Connection Timeout=1"
-        Try
-            Responder()
-            accion()
-        Finally
-            CadenaConexionPrivaviaH = servidor
-        End Try
-        Return Todo()
-    End Function
-
     Private Shared Function Fila(control As ControlHabitaciones, habitacion As String) As DataGridViewRow
         Return control.DataGridViewconhab.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("HANUMEROHAB").Value) = habitacion)
     End Function

@@ -19,6 +19,19 @@ Public Module Datos
         Return If(resultado.Rows.Count = 0, Nothing, resultado.Rows(0)(0))
     End Function
 
+    ''' <summary>Runs a click with the server out of reach and returns the messages shown.</summary>
+    Public Function SinServidor(accion As Action) As String
+        Dim servidor = CadenaConexionPrivaviaH
+        CadenaConexionPrivaviaH = "Data Source=127.0.0.1,9;User ID=sa;password=x;Connection Timeout=1"
+        Try
+            Responder()
+            accion()
+        Finally
+            CadenaConexionPrivaviaH = servidor
+        End Try
+        Return Todo()
+    End Function
+
     ''' <summary>
     ''' An invoice of today as Facturar leaves it (all at 10 %, open in the cash register), with one line per
     ''' concept, quantity and price pair given; pagos are cash, card, transfer and Bizum. Returns its number.
