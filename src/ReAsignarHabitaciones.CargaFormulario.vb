@@ -1005,7 +1005,7 @@ Partial Public Class ReAsignarHabitaciones
         DataGridViewrhhabitas.DataSource = Nothing
 
         Dim comandor As New SqlCommand("SELECT DRESIDRESERVA,DRESHABITACION,DRESDESCUENTO,DRESPRECIO,DRESFECHA,DRESFECHAINI, DRESFECHAFIN, DRESPAXREAL,DRESID
-        ,DRESSUPLETORIA,DRESCUNA,DRESCALENTADOR,DRESSUPCAMBHAB,DRESDIASSUP,DRESINVITADO,DRESQUIENINVITA
+        ,DRESSUPLETORIA,DRESCUNA,DRESCALENTADOR,DRESSUPCAMBHAB,DRESDIASSUP,DRESINVITADO,DRESQUIENINVITA,DRESSUPCRUZ
         FROM DETALLERESERVAS WHERE DRESIDRESERVA = @idreserva", conrrh)
         ' The booking id is sent as text, so the server converts it to DRESIDRESERVA's type when
         ' comparing.
@@ -1053,6 +1053,7 @@ Partial Public Class ReAsignarHabitaciones
             .Columns(13).Visible = False
             .Columns(14).Visible = False
             .Columns(15).Visible = False
+            .Columns(16).Visible = False
         End With
         If dtr.Rows.Count > 0 Then
 

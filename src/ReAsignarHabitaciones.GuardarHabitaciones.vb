@@ -102,7 +102,7 @@ Partial Public Class ReAsignarHabitaciones
                     Dim CONEXION2 As New SqlClient.SqlCommand("update DETALLERESERVAS set DRESHABITACION = @habitacion, DRESPRECIO = @param2,DRESDESCUENTO = @descuento, DRESFECHA = @fecha
                     ,DRESIDRESERVA = @idreserva,DRESFECHAINI = @fechaini, DRESFECHAFIN = @fechafin, DRESSUPLETORIA = @supletoria,DRESCUNA = @cuna
                     ,DRESCALENTADOR = @calentador,DRESSUPCAMBHAB = @param1,DRESDIASSUP = @diassup, DRESFECHAFIN2 = @fechafin2,DRESINVITADO = @invitado
-                    ,DRESQUIENINVITA = @quieninvita,DRESPAXREAL = @paxreal where DRESHABITACION = @habitacion and DRESIDRESERVA = @idreserva", cone)
+                    ,DRESQUIENINVITA = @quieninvita,DRESPAXREAL = @paxreal,DRESSUPCRUZ = @supcruz where DRESHABITACION = @habitacion and DRESIDRESERVA = @idreserva", cone)
                     Dim ADAPTADOR2 As New SqlClient.SqlDataAdapter(CONEXION2)
                     Dim ds2 As New DataTable
                     CONEXION2.CommandTimeout = 100
@@ -126,6 +126,7 @@ Partial Public Class ReAsignarHabitaciones
                         CONEXION2.Parameters.AddWithValue("@invitado", CStr(invitado))
                         CONEXION2.Parameters.AddWithValue("@quieninvita", quieninvita1)
                         CONEXION2.Parameters.AddWithValue("@paxreal", CStr(pax))
+                        CONEXION2.Parameters.AddWithValue("@supcruz", fila.Cells("DRESSUPCRUZ").Value)
                         ' Fill only runs the statement here; no rows come back and the table stays
                         ' empty.
                         ADAPTADOR2.Fill(ds2)
@@ -586,10 +587,10 @@ Aqui:
 
 
                 Dim CONEXION2 = New SqlClient.SqlCommand("insert into DETALLERESERVAS (DRESHABITACION,DRESPRECIO,DRESDESCUENTO,DRESFECHA,DRESIDRESERVA
-                ,DRESFECHAINI, DRESFECHAFIN, DRESSUPLETORIA,DRESCUNA,DRESCALENTADOR,DRESSUPCAMBHAB,DRESDIASSUP, DRESFECHAFIN2,DRESINVITADO,DRESQUIENINVITA,DRESPAXREAL)
+                ,DRESFECHAINI, DRESFECHAFIN, DRESSUPLETORIA,DRESCUNA,DRESCALENTADOR,DRESSUPCAMBHAB,DRESDIASSUP, DRESFECHAFIN2,DRESINVITADO,DRESQUIENINVITA,DRESPAXREAL,DRESSUPCRUZ)
                 values (@habitacion,@param2,@descuento,@fecha,@idreserva,@fechaini,
                 @fechafin,@supletoria,@cuna,@calentador,@param1,@diassup,
-                @fechafin2,@invitado,@quieninvita,@paxreal)", cone)
+                @fechafin2,@invitado,@quieninvita,@paxreal,@supcruz)", cone)
                 Dim ADAPTADOR2 = New SqlClient.SqlDataAdapter(CONEXION2)
                 Dim ds2 = New DataTable
                 CONEXION2.CommandTimeout = 100
@@ -610,6 +611,7 @@ Aqui:
                     CONEXION2.Parameters.AddWithValue("@invitado", CStr(invitado))
                     CONEXION2.Parameters.AddWithValue("@quieninvita", quieninvita1)
                     CONEXION2.Parameters.AddWithValue("@paxreal", CStr(pax))
+                    CONEXION2.Parameters.AddWithValue("@supcruz", fila.Cells("DRESSUPCRUZ").Value)
                     ADAPTADOR2.Fill(ds2)
                 Catch ex As Exception
                     MsgBox("No se ha podido añadir las habitaciones reservadas" & vbLf & ex.Message, MsgBoxStyle.Critical)

@@ -139,9 +139,9 @@ Partial Public Class ReAsignarHabitaciones
                     If row.Cells("DRESSUPcruz").Value Is DBNull.Value Then
                         row.Cells("DRESSUPcruz").Value = "0"
                     End If
-                    ' The surcharge is added only when it differs from the stored one, so
-                    ' repeating the same change does not charge twice.
-                    If row.Cells("DRESSUPcruz").Value <> cruzvistap Then
+                    ' The surcharge is added to a newly typed price, or when it differs from the
+                    ' stored one, so repeating the same change does not charge twice.
+                    If row.Cells("DRESSUPcruz").Value <> cruzvistap Or (TextBoxresPrecio2.Text.Trim <> "0" And TextBoxresPrecio2.Text.Trim <> "") Then
                         miotrotexto = miotrotexto & "El precio de vistas a la cruz de la " & habibelegi & " a " & cruzvistap & Chr(10) & ""
                         preciochabi = preciochabi + cruzvistap
                         row.Cells("DRESSUPcruz").Value = cruzvistap

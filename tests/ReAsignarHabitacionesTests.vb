@@ -34,7 +34,9 @@ Public Class ReAsignarHabitacionesTests
         Pulsar(plano.PictureBox2)
         Assert.That(Todo(), Does.StartWith("Manda otra vez el correo para el check-in"))
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '256' and DRESDESCUENTO = 0", otra), [Is].EqualTo(2))
+        Tabla("update HABITACIONES set HAVISTACRUZ = 'S' where HANUMEROHAB = '157'")
         plano = AbrePlano("Ursula Web")
+        Tabla("update HABITACIONES set HAVISTACRUZ = 'N' where HANUMEROHAB = '157'")
         Assert.That(plano.Labelresid.Text, [Is].EqualTo(CStr(id)), Todo())
         ' The Triple is another reservation's those nights.
         Assert.That(plano.CheckBoxh256.Enabled, [Is].False)
@@ -42,8 +44,14 @@ Public Class ReAsignarHabitacionesTests
             Pulsar(casilla)
         Next
         Assert.That(plano.DataGridViewrhhabitas.Rows.Cast(Of DataGridViewRow)().Select(Function(f) CStr(f.Cells("DRESHABITACION").Value)), [Is].EqualTo({"156", "157"}))
+        ' 157 looks onto the cross: its view is saved with its new line.
+        plano.DataGridViewrhhabitas.Rows(0).Selected = False
+        plano.DataGridViewrhhabitas.Rows(1).Selected = True
+        plano.CheckBoxvistcruz.Checked = True
+        Pulsar(plano.PictureBoxrhmodfa)
         Pulsar(plano.PictureBox2)
         Assert.That(Todo(), Does.Contain("Manda otra vez el correo para el check-in"))
+        Assert.That(Valor("select DRESSUPCRUZ from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '157'", id), [Is].EqualTo(5))
         ' One line a room for the whole stay, and the breakfast of each night.
         Assert.That(Tabla("select DRESHABITACION from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESFECHAINI = '05/06/2049' order by DRESHABITACION", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0)),
                     [Is].EqualTo({"156", "157"}))
@@ -125,10 +133,10 @@ Public Class ReAsignarHabitacionesTests
         Dim id = NuevaEstancia("Rita Rebaja", #8/3/2057#, #8/5/2057#, 8, {4, 5, 4, 100}, {4, 5, 4, 100})
         Tabla("update DETALLERESERVAS set DRESHABITACION = '156', DRESDESCUENTO = 10 where DRESIDRESERVA = @p0 and DRES2SUBRES = 0", id)
         Tabla("update DETALLERESERVAS set DRESHABITACION = '157', DRESDESCUENTO = 10 where DRESIDRESERVA = @p0 and DRES2SUBRES = 1", id)
-        ' 157 takes an extra bed, 156 does not.
-        Tabla("update HABITACIONES set HASISUPLETORIA = 'S' where HANUMEROHAB = '157'")
+        ' 157 takes an extra bed and looks onto the cross, 156 neither.
+        Tabla("update HABITACIONES set HASISUPLETORIA = 'S', HAVISTACRUZ = 'S' where HANUMEROHAB = '157'")
         Dim plano = AbrePlano("Rita Rebaja")
-        Tabla("update HABITACIONES set HASISUPLETORIA = 'N' where HANUMEROHAB = '157'")
+        Tabla("update HABITACIONES set HASISUPLETORIA = 'N', HAVISTACRUZ = 'N' where HANUMEROHAB = '157'")
         Assert.That(Columna(plano, "DRESPRECIO"), [Is].EqualTo({"90", "90", "90", "90"}), Todo())
         For Each fila As DataGridViewRow In plano.DataGridViewrhhabitas.Rows
             fila.Selected = True
@@ -193,5 +201,37 @@ Public Class ReAsignarHabitacionesTests
         Pulsar(plano.PictureBoxrhmodfa)
         Assert.That(Columna(plano, "DRESPRECIO"), [Is].EqualTo({"90", "90", "108", "108"}))
         Assert.That(Columna(plano, "DRESSUPLETORIA"), [Is].EqualTo({"0", "0", "1", "1"}))
+        ' 157's view of the cross at 5 a night, ticked twice: charged once.
+        plano.CheckBoxvistcruz.Checked = True
+        Responder()
+        Pulsar(plano.PictureBoxrhmodfa)
+        Assert.That(Todo(), [Is].EqualTo("Modificado con éxito"))
+        Assert.That(Columna(plano, "DRESPRECIO"), [Is].EqualTo({"90", "90", "113", "113"}))
+        plano.CheckBoxvistcruz.Checked = True
+        Responder()
+        Pulsar(plano.PictureBoxrhmodfa)
+        Assert.That(Columna(plano, "DRESPRECIO"), [Is].EqualTo({"90", "90", "113", "113"}))
+        ' Saved with its lines, the view is not charged again once the plan is reopened.
+        Responder()
+        Pulsar(plano.PictureBox2)
+        Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION = '157' and DRESSUPCRUZ = 5 and DRESPRECIO = 113", id), [Is].EqualTo(2), Todo())
+        Tabla("update HABITACIONES set HAVISTACRUZ = 'S' where HANUMEROHAB = '157'")
+        plano = AbrePlano("Rita Rebaja")
+        Tabla("update HABITACIONES set HAVISTACRUZ = 'N' where HANUMEROHAB = '157'")
+        Dim reabierto = Columna(plano, "DRESPRECIO")
+        For Each fila As DataGridViewRow In plano.DataGridViewrhhabitas.Rows
+            fila.Selected = CStr(fila.Cells("DRESHABITACION").Value) = "157"
+        Next
+        plano.CheckBoxvistcruz.Checked = True
+        Responder()
+        Pulsar(plano.PictureBoxrhmodfa)
+        Assert.That(Todo(), [Is].EqualTo("Modificado con éxito"))
+        Assert.That(Columna(plano, "DRESPRECIO"), [Is].EqualTo(reabierto))
+        ' A new price of 95 with the view: 100 less the stored 10 %.
+        plano.TextBoxresPrecio2.Text = "95"
+        plano.CheckBoxvistcruz.Checked = True
+        Responder()
+        Pulsar(plano.PictureBoxrhmodfa)
+        Assert.That(Columna(plano, "DRESPRECIO").Skip(2), [Is].EqualTo({"90", "90"}))
     End Sub
 End Class
