@@ -88,6 +88,10 @@ Public Class ControlDia
 
 
         End If
+        If filtrofecha = "" Then
+            MsgBox("Selecciona entrada, salida u hospedados", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         If CheckBoxsinch.Checked = False And CheckBoxconch.Checked = False Then
 
             filtrocheckin = ""
@@ -106,7 +110,7 @@ Public Class ControlDia
 
         If CheckBoxconout.Checked = True Then
 
-            filtrocerrados2 = "and ((RESID not in (select FACIDRESERVA from FACTURAS where FACIDRESERVA = RESID) and DOCHECKOUT = 'N' ) or (RESID in (select FACIDRESERVA from FACTURAS where FACIDRESERVA = RESID) and DOCHECKOUT = 'S'))"
+            filtrocerrados2 = "and ((RESID not in (select FACIDRESERVA from FACTURAS where FACIDRESERVA = RESID) and DOCHECKOUT = 'S' ) or (RESID in (select FACIDRESERVA from FACTURAS where FACIDRESERVA = RESID) and DOCHECKOUT = 'S'))"
 
         End If
 
@@ -462,7 +466,8 @@ Public Class ControlDia
         Dim filtrocheckin As String = ""
         Dim filtrocerrados As String = ""
 
-        PictureBoxout.Visible = True
+        ' The cancelled list has no room column to check out, so the check-out button is hidden over it.
+        PictureBoxout.Visible = False
 
         If CheckBoxpagtodos.Checked = True Then
 
@@ -512,6 +517,10 @@ Public Class ControlDia
             filtrofecha = " '" & Mid(DateTimePickerdia.Value, 1, 10) & "' between RESFECHAINI and RESFECHAFIN "
 
 
+        End If
+        If filtrofecha = "" Then
+            MsgBox("Selecciona entrada, salida u hospedados", MsgBoxStyle.Critical)
+            Exit Sub
         End If
         If CheckBoxsinch.Checked = False And CheckBoxconch.Checked = False Then
 
@@ -640,7 +649,7 @@ Public Class ControlDia
             ' RESRTESTADO is NULL. It also adds category-10 extras for that date whose product
             ' name contains comida, from active reservations only. Productos lives in the
             ' TPVHOSPEDERIA database on the same server.
-            Dim consultacontarcomi As String = "SELECT SUM(RESRPAX) + ( SELECT sum(ARCANTIDAD) as ARCANTIDAD
+            Dim consultacontarcomi As String = "SELECT SUM(RESRPAX) + ( isnull((SELECT sum(ARCANTIDAD) as ARCANTIDAD
             FROM SHERCOGESTIONHOTEL.dbo.EXTRASRESERVA
             inner join EMPLEADOS on AREMPLEADO = EMID
             inner join [TPVHOSPEDERIA].[dbo].[Productos] on IDProducto  = ARTIPOPRODICTO
@@ -648,7 +657,7 @@ Public Class ControlDia
             inner join CLIENTES on USID = RESIDCLIENTE
             where ARFECHA = '" & Mid(DateTimePickerdia.Value, 1, 10) & "' " & " and IDCategoria = 10 and resestado = 0
 		    and (Productos.Nombre like '%comida%' )
-            group by  ARFECHA ) as total
+            group by  ARFECHA),0)) as total
             FROM SHERCOGESTIONHOTEL.dbo.RESERVASREST
             inner join EMPLEADOS on RESREMPLEADO = EMID
             left join TIPOCOMIDA on TCOID = RESRTIPOCOMIDA
@@ -1101,6 +1110,10 @@ Public Class ControlDia
             filtrofecha = " '" & Mid(DateTimePickerdia.Value, 1, 10) & "' between RESFECHAINI and RESFECHAFIN "
 
 
+        End If
+        If filtrofecha = "" Then
+            MsgBox("Selecciona entrada, salida u hospedados", MsgBoxStyle.Critical)
+            Exit Sub
         End If
         If CheckBoxsinch.Checked = False And CheckBoxconch.Checked = False Then
 

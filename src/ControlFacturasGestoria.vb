@@ -116,7 +116,10 @@ Partial Public Class ControlFacturasGestoria
 
 
         Dim conF_reserva As New SqlClient.SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-        conF_reserva.Open()
+        Try
+            conF_reserva.Open()
+        Catch ex As Exception
+        End Try
 
         If conF_reserva.State = ConnectionState.Open Then
 
@@ -297,7 +300,10 @@ Partial Public Class ControlFacturasGestoria
         End If
 
         Dim conF_reserva As New SqlClient.SqlConnection(LasVariables.CadenaConexionPrivaviaH)
-        conF_reserva.Open()
+        Try
+            conF_reserva.Open()
+        Catch ex As Exception
+        End Try
 
         If conF_reserva.State = ConnectionState.Open Then
 
@@ -333,9 +339,9 @@ Partial Public Class ControlFacturasGestoria
         Else
 
 
-            det_fact = "SELECT DFACCANTIDAD as Cant,DFACPRECIO as Precio,DFACCONCEPTO as Concepto
-        FROM [SHERCOGESTIONHOTEL].[dbo].[DETALLEFACTURAS]
-        where DFACFACNUM = @num"
+            det_fact = "SELECT '1' as Cant,FACRSUBTOTAL as Precio,FACRCONCEPTO as Concepto
+        FROM [SHERCOGESTIONHOTEL].[dbo].[FACTURASRECTIFICATIVAS]
+        where FACRNUM = @num"
 
             Dim dar_dato_comandoF_reserva As New SqlClient.SqlCommand(det_fact, conF_reserva)
             dar_dato_comandoF_reserva.Parameters.AddWithValue("@num", num)

@@ -36,7 +36,10 @@ Public Class ControlHabitaciones
         Dim dta As DataTable
         Dim consult As SqlCommand
 
-        conellamadas.Open()
+        Try
+            conellamadas.Open()
+        Catch ex As Exception
+        End Try
         If conellamadas.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -83,7 +86,10 @@ Public Class ControlHabitaciones
         Dim consult As SqlCommand
 
 
-        conectareadosChsq.Open()
+        Try
+            conectareadosChsq.Open()
+        Catch ex As Exception
+        End Try
         If conectareadosChsq.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -337,7 +343,10 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
         Dim dta As DataTable
         Dim consult As SqlCommand
 
-        conellamadas.Open()
+        Try
+            conellamadas.Open()
+        Catch ex As Exception
+        End Try
         If conellamadas.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -439,7 +448,7 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
         ' This refresh filters on the detail-line dates DRESFECHAINI/DRESFECHAFIN, whereas the
         ' refresh button filters on RESFECHAINI/RESFECHAFIN of the reservation.
         If CheckBoxVSali.Checked = True Then ConssiHay3 = " SELECT distinct HANUMEROHAB,'Salida' as ESTADO,HAESTADO,'Sucia' as CONDICION,'SI' as Cambio_Sabanas ,CHNOMBRE,TCNOMBRECAMA ,RESOBSERVAPISOS as RESOBSERVACION,EMNOMBRE,DRESIDRESERVA 
-,(select 'X' from DETALLERESERVAS where  DRESHABITACION = res.DRESHABITACION  and DRESFECHAINI = @fecha ) as URG,DRESCUNA,DRESSUPLETORIA,DRESCALENTADOR,DRESOBSERVAPISOS
+,(select 'X' from DETALLERESERVAS where  DRESHABITACION = res.DRESHABITACION  and DRESFECHAINI = @fecha  group by DRESHABITACION ) as URG,DRESCUNA,DRESSUPLETORIA,DRESCALENTADOR,DRESOBSERVAPISOS
   FROM SHERCOGESTIONHOTEL.dbo.HABITACIONES
   inner join TIPOCAMA on HAIDCAMA = TCID
   inner join TIPOHABITACION on HATIPOHABITACION = CHID
@@ -469,7 +478,7 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
         ' No-show covers four cases: staying with no key, departing today with no key, and
         ' departing or staying with no occupancy record for the reservation.
         If CheckBoxNoShow.Checked = True Then ConssiHay = "SELECT distinct HANUMEROHAB,'No show' as estado,HAESTADO,'Revisar' as CONDICION,'' as Cambio_Sabanas ,CHNOMBRE,TCNOMBRECAMA ,RESOBSERVAPISOS as RESOBSERVACION,EMNOMBRE ,DRESIDRESERVA
-,(select 'X' from DETALLERESERVAS where  DRESHABITACION = res.DRESHABITACION  and DRESFECHAINI = @fecha ) as URG,DRESCUNA,DRESSUPLETORIA,DRESCALENTADOR,DRESOBSERVAPISOS
+,(select 'X' from DETALLERESERVAS where  DRESHABITACION = res.DRESHABITACION  and DRESFECHAINI = @fecha  group by DRESHABITACION ) as URG,DRESCUNA,DRESSUPLETORIA,DRESCALENTADOR,DRESOBSERVAPISOS
   FROM SHERCOGESTIONHOTEL.dbo.HABITACIONES
   inner join TIPOCAMA on HAIDCAMA = TCID
   inner join TIPOHABITACION on HATIPOHABITACION = CHID
@@ -486,7 +495,7 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
   union 
 
   SELECT distinct HANUMEROHAB,'No show' as estado,HAESTADO,'Revisar' as CONDICION,'' as Cambio_Sabanas ,CHNOMBRE,TCNOMBRECAMA ,RESOBSERVAPISOS as RESOBSERVACION,EMNOMBRE ,DRESIDRESERVA    
-  ,(select 'X' from DETALLERESERVAS where  DRESHABITACION = res.DRESHABITACION  and DRESFECHAINI = @fecha ) as URG,DRESCUNA,DRESSUPLETORIA,DRESCALENTADOR,DRESOBSERVAPISOS
+  ,(select 'X' from DETALLERESERVAS where  DRESHABITACION = res.DRESHABITACION  and DRESFECHAINI = @fecha  group by DRESHABITACION ) as URG,DRESCUNA,DRESSUPLETORIA,DRESCALENTADOR,DRESOBSERVAPISOS
   FROM SHERCOGESTIONHOTEL.dbo.HABITACIONES
   inner join TIPOCAMA on HAIDCAMA = TCID
   inner join TIPOHABITACION on HATIPOHABITACION = CHID
@@ -502,7 +511,7 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
   union
 
   SELECT distinct HANUMEROHAB,'No show' as estado,HAESTADO,'Revisar' as CONDICION,'' as Cambio_Sabanas ,CHNOMBRE,TCNOMBRECAMA ,RESOBSERVAPISOS as RESOBSERVACION,EMNOMBRE,DRESIDRESERVA    
-  ,(select 'X' from DETALLERESERVAS where  DRESHABITACION = res.DRESHABITACION  and DRESFECHAINI = @fecha ) as URG,DRESCUNA,DRESSUPLETORIA,DRESCALENTADOR,DRESOBSERVAPISOS
+  ,(select 'X' from DETALLERESERVAS where  DRESHABITACION = res.DRESHABITACION  and DRESFECHAINI = @fecha  group by DRESHABITACION ) as URG,DRESCUNA,DRESSUPLETORIA,DRESCALENTADOR,DRESOBSERVAPISOS
   FROM SHERCOGESTIONHOTEL.dbo.HABITACIONES
   inner join TIPOCAMA on HAIDCAMA = TCID
   inner join TIPOHABITACION on HATIPOHABITACION = CHID
@@ -517,7 +526,7 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
   union 
 
   SELECT distinct HANUMEROHAB,'No show' as estado,HAESTADO,'Revisar' as CONDICION,'' as Cambio_Sabanas ,CHNOMBRE,TCNOMBRECAMA ,RESOBSERVAPISOS as RESOBSERVACION,EMNOMBRE ,DRESIDRESERVA 
-  ,(select 'X' from DETALLERESERVAS where  DRESHABITACION = res.DRESHABITACION  and DRESFECHAINI = @fecha ) as URG,DRESCUNA,DRESSUPLETORIA,DRESCALENTADOR,DRESOBSERVAPISOS
+  ,(select 'X' from DETALLERESERVAS where  DRESHABITACION = res.DRESHABITACION  and DRESFECHAINI = @fecha  group by DRESHABITACION ) as URG,DRESCUNA,DRESSUPLETORIA,DRESCALENTADOR,DRESOBSERVAPISOS
   FROM SHERCOGESTIONHOTEL.dbo.HABITACIONES
   inner join TIPOCAMA on HAIDCAMA = TCID
   inner join TIPOHABITACION on HATIPOHABITACION = CHID
@@ -553,9 +562,11 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
         If ConssiHay5 = "" And ConssiHay3 = "" And ConssiHay <> "" Then ConssiHay2 = ConssiHay
 
 
-        ' HANUMEROHAB is not cast in these blocks, so ordering casts it here. A non-numeric room
-        ' number makes this CAST fail, and the fill error box is shown.
-        ConssiHay2 = ConssiHay2 + " order by CAST(HANUMEROHAB AS INT)"
+        ' HANUMEROHAB is not cast in these blocks, so ordering casts it here, over the joined
+        ' blocks as one derived table: after DISTINCT or UNION, SQL Server only orders by items of
+        ' the select list. A non-numeric room number makes this CAST fail, and the fill error box
+        ' is shown.
+        ConssiHay2 = "SELECT * FROM (" + ConssiHay2 + ") t order by CAST(HANUMEROHAB AS INT)"
 
         consult = New SqlCommand(ConssiHay2, conellamadas)
         consult.Parameters.Add("@fecha", SqlDbType.VarChar).Value = Mid(DateTimePickerconhab.Value, 1, 10)

@@ -139,9 +139,9 @@ Partial Public Class ReAsignarHabitaciones
                     If row.Cells("DRESSUPcruz").Value Is DBNull.Value Then
                         row.Cells("DRESSUPcruz").Value = "0"
                     End If
-                    ' The surcharge is added only when it differs from the stored one, so
-                    ' repeating the same change does not charge twice.
-                    If row.Cells("DRESSUPcruz").Value <> cruzvistap Then
+                    ' The surcharge is added to a newly typed price, or when it differs from the
+                    ' stored one, so repeating the same change does not charge twice.
+                    If row.Cells("DRESSUPcruz").Value <> cruzvistap Or (TextBoxresPrecio2.Text.Trim <> "0" And TextBoxresPrecio2.Text.Trim <> "") Then
                         miotrotexto = miotrotexto & "El precio de vistas a la cruz de la " & habibelegi & " a " & cruzvistap & Chr(10) & ""
                         preciochabi = preciochabi + cruzvistap
                         row.Cells("DRESSUPcruz").Value = cruzvistap
@@ -155,8 +155,10 @@ Partial Public Class ReAsignarHabitaciones
                 Dim cantsup As Integer
                 ' Accepts a whole number from 0 up to, but not including, 3.
                 If Integer.TryParse(TextBoxahsupcant.Text.Trim, cantsup) AndAlso cantsup >= 0 AndAlso cantsup < 3 Then
+                    ' The grid price already holds the charge of the extra beds the row has, so it
+                    ' is added only for another count or to a newly typed price.
+                    If row.Cells("DRESSUPLETORIA").Value <> cantsup Or (TextBoxresPrecio2.Text.Trim <> "0" And TextBoxresPrecio2.Text.Trim <> "") Then camasup = CDec(TextBoxprecamsup.Text.Trim)
                     row.Cells("DRESSUPLETORIA").Value = TextBoxahsupcant.Text.Trim
-                    camasup = CDec(TextBoxprecamsup.Text.Trim)
                     preciochabi = preciochabi + camasup
                     miotrotexto = miotrotexto & "Añadida supletoria de la " & habibelegi & " a " & camasup & Chr(10) & ""
 

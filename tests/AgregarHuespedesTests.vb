@@ -33,8 +33,8 @@ Public Class AgregarHuespedesTests
 
     ''' <summary>A guest of the reservation, placed in the room when one is given.</summary>
     Private Shared Function Huesped(reserva As Integer, nombre As String, dni As String, Optional habitacion As String = Nothing, Optional grupo As String = "") As Integer
-        ' A guest numbered as the reservation drops out of the list refreshed after saving (it compares USID with
-        ' DOIDRESERVA): such a number is skipped.
+        ' The guest's number is kept apart from the reservation's, so a list that compared USID with DOIDRESERVA
+        ' instead of DOIDCLIENTE would show it.
         Dim id As Integer
         Do
             id = CInt(Valor("insert into CLIENTES (USNOMBRE,USAPELLIDO1,USAPELLIDO2,USDNI,USTIPODOC,USNUMSOPORTE,USTELEFONOMOVIL,USDIRECCION,USCP,USMUNICIPIO,
@@ -89,8 +89,11 @@ Public Class AgregarHuespedesTests
                 a.ComboBoxahmun.SelectedIndex = 0
                 a.TextBoxahcp.Text = "28001"
                 a.TextBoxahcalle.Text = "Calle Mayor 1"
+                ' Ticked as a minor by mistake, unticked before saving again.
+                a.CheckBoxMenor.Checked = True
                 Pulsar(a.PictureBoxahguarda)
                 Assert.That(Todo(), Does.Contain("El DNI no es correcto"))
+                a.CheckBoxMenor.Checked = False
                 a.TextBoxahdni2.Text = "12345678Z"
                 Pulsar(a.PictureBoxahguarda)
                 Assert.That(Nombres(a.DataGridViewghhuesp), [Is].EqualTo({"IRENE REGISTRA"}), Todo())
@@ -102,9 +105,9 @@ Public Class AgregarHuespedesTests
                 Pulsar(a.PictureBoxahasig)
                 Assert.That(Nombres(a.DataGridViewahhabconhuesp), [Is].EqualTo({"IRENE REGISTRA"}))
             End Sub)
-        Dim cliente = Tabla("select USID,USNOMBRE,USPAIS,USMUNICIPIO,USPROVINCIA,USNUMSOPORTE,USSEXO,USFECHANACIMIENTO from CLIENTES where USDNI = '12345678Z' and USRESERVA = @p0", id).Rows(0)
-        Assert.That({cliente("USNOMBRE"), cliente("USPAIS"), cliente("USMUNICIPIO"), cliente("USPROVINCIA"), cliente("USNUMSOPORTE"), cliente("USSEXO"), cliente("USFECHANACIMIENTO")},
-                    [Is].EqualTo(New Object() {"IRENE", "ESP", "Madrid", "Madrid", "ABC123456", 1, #2/1/1980#}))
+        Dim cliente = Tabla("select USID,USNOMBRE,USPAIS,USMUNICIPIO,USPROVINCIA,USNUMSOPORTE,USSEXO,USFECHANACIMIENTO,USMENOR from CLIENTES where USDNI = '12345678Z' and USRESERVA = @p0", id).Rows(0)
+        Assert.That({cliente("USNOMBRE"), cliente("USPAIS"), cliente("USMUNICIPIO"), cliente("USPROVINCIA"), cliente("USNUMSOPORTE"), cliente("USSEXO"), cliente("USFECHANACIMIENTO"), cliente("USMENOR")},
+                    [Is].EqualTo(New Object() {"IRENE", "ESP", "Madrid", "Madrid", "ABC123456", 1, #2/1/1980#, 0}))
         Assert.That(Valor("select DONUMHABIACION from DETALLEOCUPACION where DOIDRESERVA = @p0 and DOIDCLIENTE = @p1", id, cliente("USID")), [Is].EqualTo("156"))
     End Sub
 
@@ -167,15 +170,20 @@ Public Class AgregarHuespedesTests
                     {New DataGridViewCellMouseEventArgs(2, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})
                 Assert.That(a.TextBoxahnom.Text, [Is].EqualTo("JAIME"))
                 a.TextBoxahdni2.Text = "87654321B"
+                a.CheckBoxMenor.Checked = True
                 Pulsar(a.PictureBoxGUACLI)
                 Assert.That(Todo(), Does.Contain("El DNI no es correcto"))
+                a.CheckBoxMenor.Checked = False
                 a.TextBoxahdni2.Text = "87654321X"
                 a.TextBoxahtelef.Text = "611222333"
                 a.TextBoxahape2.Text = "Nuevo"
                 Pulsar(a.PictureBoxGUACLI)
+                Assert.That(Todo(), Does.Contain("Huesped modificado con exito"))
+                ' He is in room 156, so he is not among the guests still to be placed.
+                Assert.That(Nombres(a.DataGridViewghhuesp), [Is].Empty)
             End Sub)
-        Dim cliente = Tabla("select USTELEFONOMOVIL,USAPELLIDO2,USPAIS,USMUNICIPIO,USPROVINCIA from CLIENTES where USRESERVA = @p0", id).Rows(0)
-        Assert.That(cliente.ItemArray, [Is].EqualTo({"611222333", "NUEVO", "ESP", "Madrid", "Madrid"}))
+        Dim cliente = Tabla("select USTELEFONOMOVIL,USAPELLIDO2,USPAIS,USMUNICIPIO,USPROVINCIA,USMENOR from CLIENTES where USRESERVA = @p0", id).Rows(0)
+        Assert.That(cliente.ItemArray, [Is].EqualTo({"611222333", "NUEVO", "ESP", "Madrid", "Madrid", 0}))
     End Sub
 
     <Test>
@@ -373,7 +381,9 @@ Public Class AgregarHuespedesTests
                 a.FolderBrowserDialogasg.SelectedPath = carpeta
                 Pulsar(a.Button2)
                 Assert.That(Todo(), Does.Contain("En la linea 11 el DNI/NIE 55555555A no es correcto"))
-                PlantillaJusta(fichero, viajero("Tere", "DNI", "44444444A", "m", Nothing), viajero("Ugo", "Pasaporte", "YA1234567", "H", "Vecino"), viajero("Vera", "DNI", "55555555K", "M", Nothing))
+                ' Two empty rows end the list: a guest written below them is neither checked nor imported.
+                PlantillaJusta(fichero, viajero("Tere", "DNI", "44444444A", "m", Nothing), viajero("Ugo", "Pasaporte", "YA1234567", "H", "Vecino"), viajero("Vera", "DNI", "55555555K", "M", Nothing),
+                               New Object() {}, New Object() {}, viajero("Xavi", "DNI", "12345678Z", "H", Nothing))
                 Pulsar(a.Button2)
                 Assert.That(Todo(), Does.Contain("3 Huespedes importados"))
             End Sub, Aceptar, Aceptar)
@@ -397,9 +407,12 @@ Public Class AgregarHuespedesTests
                 a.FolderBrowserDialogasg.SelectedPath = carpeta
                 Pulsar(a.Button4)
                 Assert.That(Todo(), Does.Contain("En la linea 10 el parentesco Vecino no es correcto").And.Contain("En la linea 13 el pais Narnia no es correcto"))
+                ' Two empty rows end the list: a guest written below them is neither checked nor imported.
                 PlantillaJusta(fichero, viajero("Rene", "FR1234567", "H", "Francia", Nothing), viajero("Sophie", "FR7654321", "m", "Francia", "Cónyuge"),
-                               viajero("Lea", Nothing, "M", "Francia", "Hijo/a"), viajero("Max", Nothing, "H", "Francia", "Hijo/a"), viajero("Theo", "FR1112223", "H", "Francia", Nothing))
+                               viajero("Lea", Nothing, "M", "Francia", "Hijo/a"), viajero("Max", Nothing, "H", "Francia", "Hijo/a"), viajero("Theo", "FR1112223", "H", "Francia", Nothing),
+                               New Object() {}, New Object() {}, viajero("Zoe", "FR5556667", "M", "Francia", Nothing))
                 Pulsar(a.Button4)
+                Assert.That(Todo(), Does.Contain("5 Huespedes importados"))
             End Sub, Aceptar, Aceptar)
         Assert.That(Tabla("select concat(USNOMBRE, '|', USSEXO, '|', USPARENTESCO, '|', DONUMHABIACION) from CLIENTES left join DETALLEOCUPACION on DOIDCLIENTE = USID
             where USRESERVA = @p0 order by USNOMBRE", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0)),

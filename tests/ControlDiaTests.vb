@@ -49,6 +49,15 @@ Public Class ControlDiaTests
         pantalla.CheckBoxsinch.Checked = True
         Pulsar(pantalla.PictureBoxgract)
         Assert.That(Nombres(pantalla), [Is].EqualTo({"Entra Marzo"}))
+
+        ' With no date box ticked the lists ask for one instead of sending a WHERE without its first condition.
+        pantalla.CheckBoxhospedados.Checked = False
+        Responder()
+        Pulsar(pantalla.PictureBoxgract)
+        Assert.That(Todo(), [Is].EqualTo("Selecciona entrada, salida u hospedados"))
+        Responder()
+        Pulsar(pantalla.PictureBox1)
+        Assert.That(Todo(), [Is].EqualTo("Selecciona entrada, salida u hospedados"))
     End Sub
 
     <Test>
@@ -62,6 +71,7 @@ Public Class ControlDiaTests
         Pulsar(pantalla.PictureBox1)
         Assert.That(pantalla.DataGridViewgrreservase.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("RESID").Value), [Is].EqualTo({sinFactura}), Todo())
         Assert.That(pantalla.DataGridViewgrreservase.Rows(0).Cells("RESOBSCANCEL").Value, [Is].EqualTo("Enfermedad"))
+        Assert.That(pantalla.PictureBoxout.Visible, [Is].False)
     End Sub
 
     <Test>
@@ -84,14 +94,23 @@ Public Class ControlDiaTests
         Pulsar(pantalla.PictureBoxout)
         Assert.That(Valor("select DOCHECKOUT from DETALLEOCUPACION where DOIDRESERVA = @p0", sale), [Is].EqualTo("S"), Todo())
         Assert.That(Valor("select count(*) from TRAZAS where TZRESERVA = @p0 and TZIDACCION = 24", sale), [Is].EqualTo(1))
+        pantalla.CheckBoxconout.Checked = True
+        Pulsar(pantalla.PictureBoxgract)
+        Assert.That(Nombres(pantalla), [Is].EqualTo({"Sale Checkout"}), Todo())
+        pantalla.CheckBoxsinout.Checked = True
+        Pulsar(pantalla.PictureBoxgract)
+        Assert.That(Nombres(pantalla), [Is].EqualTo({"Invitado Uno", "Invitado Dos"}), Todo())
 
         pantalla.CheckBoxpagsinfac.Checked = True
         pantalla.CheckBoxcdinvitacion.Checked = True
         pantalla.ComboBoxcddondeinv.SelectedItem = "Abadía"
         pantalla.TextBoxquieninv.Text = "Padre Abad"
         Elegir(pantalla, "1725", "1726")
+        ' The check-out is written even with no date box ticked; only the list after it asks for one.
+        pantalla.CheckBoxsalida.Checked = False
         Responder("Invitado por la comunidad", "Invitado por la comunidad")
         Pulsar(pantalla.PictureBoxout)
+        Assert.That(Todo(), Does.EndWith("Selecciona entrada, salida u hospedados"))
         Dim estado = Tabla("select RESPAGADO,RESCHECKOUT from RESERVAS where RESID = @p0", grupo).Rows(0)
         Assert.That({estado("RESPAGADO"), estado("RESCHECKOUT")}, [Is].EqualTo({"S", "S"}), Todo())
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESINVITADO = 1 and DRESQUIENINVITA = 'Padre Abad'", grupo), [Is].EqualTo(4))
@@ -124,10 +143,15 @@ Public Class ControlDiaTests
     Public Sub CierraYAbreLasReservasDelRestauranteDeHoy()
         Dim hoy = Dia(Date.Today)
         Tabla("delete from CIERRESRESTAURANTE where CRFECHA = @p0", hoy)
+        ' Restaurant lunches today and no board meals: opening the form counts them as the refresh does.
+        Tabla("insert into RESERVASREST (RESRPAX,RESRNOMBRECOMPLETO,RESRTIPOCOMIDA,RESRFECHARES,RESRHORA,RESREMPLEADO) values (7,'Comidas Hoy',11,@p0,'14:00',1)", hoy)
         Nivelacceso = "10"
         UsuarioActivo = "1"
         Dim pantalla As New ControlDia()
         pantalla.Show()
+        Dim alAbrir = pantalla.Labeltotcomidas.Text
+        Pulsar(pantalla.PictureBoxactcomd)
+        Assert.That(alAbrir, [Is].Not.Empty.And.EqualTo(pantalla.Labeltotcomidas.Text))
         Responder(MsgBoxResult.Yes, MsgBoxResult.Ok)
         pantalla.CheckBoxcerrarrest.Checked = True
         Assert.That(Todo(), Does.Contain("Reservas restaurante cerrado"))

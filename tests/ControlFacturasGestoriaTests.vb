@@ -30,6 +30,9 @@ Public Class ControlFacturasGestoriaTests
         Pulsar(gestoria.PictureBox1)
         Dim numeros = gestoria.DataGridViconfac.Rows.Cast(Of DataGridViewRow).Select(Function(r) Trim(r.Cells("Nº Factura").Value)).ToList()
         Assert.That(numeros, [Is].EquivalentTo({"F" & normal, "F" & simple}), Todo())
+        ' With the server out of reach, the search and the lines show the screen's own message.
+        Assert.That(SinServidor(Sub() Pulsar(gestoria.PictureBox1)), Does.Contain("No se ha podido conectar al servidor"))
+        Assert.That(SinServidor(Sub() CabeceraFila(gestoria.DataGridViconfac, 0)), Does.Contain("No se ha podido conectar al servidor"))
 
         Dim hoja = ExcelMostrado(Sub() Pulsar(gestoria.PictureBox1CCLI))
         Assert.That({Leido(hoja.Cell(8, 1)), Leido(hoja.Cell(9, 1))}, [Is].EquivalentTo(numeros))
@@ -89,10 +92,11 @@ Public Class ControlFacturasGestoriaTests
         carpeta = CarpetaVacia("gestoria-rectificativa")
         gestoria.FolderBrowserDialogch.SelectedPath = carpeta
         CabeceraFila(gestoria.DataGridViconfac, numeros.IndexOf("R" & rect))
+        Assert.That(gestoria.DataGridViewdetfac.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Concepto").Value)), [Is].EqualTo({"Anula la triple"}))
         Responder(Aceptar)
         Pulsar(gestoria.PictureBoxAsigTra)
         Dim pdf = IO.Directory.GetFiles(carpeta, "*FacturaSimplificada" & rect & "_*.pdf")
         Assert.That(pdf, Has.Length.EqualTo(1), Todo())
-        Assert.That(TextoPDF(pdf(0)), Does.Contain("Factura Rectificativa"))
+        Assert.That(TextoPDF(pdf(0)), Does.Contain("Factura Rectificativa").And.Contain("Anula la triple"))
     End Sub
 End Class

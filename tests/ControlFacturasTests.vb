@@ -48,6 +48,7 @@ Public Class ControlFacturasTests
                     [Is].EquivalentTo({"F" & normal & " 244,20 Normal", "F" & simple & " 55,00 Simplificada", rect & " -55,00 Simplificada"}), Todo())
         CabeceraFila(control.DataGridViconfac, Fila(control, "F" & normal))
         Assert.That(control.DataGridViewdetfac.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Concepto").Value)), [Is].EquivalentTo({"Doble", "Cena"}))
+        Assert.That(SinServidor(Sub() CabeceraFila(control.DataGridViconfac, Fila(control, "F" & normal))), Does.Contain("No se ha podido conectar al servidor"))
         CabeceraFila(control.DataGridViconfac, Fila(control, rect))
         Assert.That(control.DataGridViewdetfac.Rows(0).Cells("Concepto").Value, [Is].EqualTo("Anula la simplificada"))
 
@@ -89,7 +90,11 @@ Public Class ControlFacturasTests
         Pulsar(control.PictureBoxAsigTra)
         Assert.That(Todo(), Does.Contain("Selecciona una y solo una factura"))
 
+        ' With the server out of reach, the screen's own message and no PDF.
         CabeceraFila(control.DataGridViconfac, Fila(control, "F" & simple))
+        Assert.That(SinServidor(Sub() Pulsar(control.PictureBoxAsigTra)), Does.Contain("No se ha podido conectar al servidor"))
+        Assert.That(IO.Directory.GetFiles(carpeta), [Is].Empty)
+
         Responder(Aceptar)
         Pulsar(control.PictureBoxAsigTra)
         Dim pdf = IO.Directory.GetFiles(carpeta, "*FacturaSimplificada" & simple & "_*.pdf")

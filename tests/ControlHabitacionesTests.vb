@@ -37,6 +37,10 @@ Public Class ControlHabitacionesTests
         Dim vista = {"1701", "1702", "1703", "1704"}.Select(Function(h) Fila(control, h)).
             Select(Function(r) String.Join("|", r.Cells("HANUMEROHAB").Value, r.Cells("estado").Value, r.Cells("CONDICION").Value, r.Cells("Cambio_Sabanas").Value, r.Cells("URG").Value, r.Cells("DRESCUNA").Value))
         Assert.That(vista, [Is].EqualTo({"1701|SALIDA|Sucia|SI||0", "1702|CLIENTE|Sucia|||0", "1703|AÑADIR|||X|1", "1704|SALIDA|No Show|?||0"}), Todo())
+
+        ' With the server out of reach, the screen and the list show their own message.
+        Assert.That(SinServidor(Sub() Call New ControlHabitaciones().Show()), Does.Contain("No se ha podido conectar al servidor"))
+        Assert.That(SinServidor(Sub() Pulsar(control.PictureBox1)), Does.Contain("No se ha podido conectar al servidor"))
     End Sub
 
     <Test>
@@ -45,6 +49,8 @@ Public Class ControlHabitacionesTests
         Habitacion("1711", 2)
         Dim id = Reserva("Asigna Limpieza", Hoy.AddDays(-2), Hoy, "S", "1711")
         Huesped(id, "1711", "Asigna Limpieza", "17110000D")
+        ' The next guests of the room arrive today for two nights: two lines starting today, one URG.
+        Reserva("Llega Limpieza", Hoy, Hoy.AddDays(2), "N", "1711")
         IDEmpleado = "1"
         Dim control = Listar()
         Assert.That(control.ComboBoxAsgTra.Visible And control.PictureBoxAsigTra.Visible, "a la vista")
@@ -59,6 +65,8 @@ Public Class ControlHabitacionesTests
         Pulsar(control.PictureBoxAsigTra)
         Assert.That(Valor("select AHEMPLEADOASIG from ASIGNACIONHABITA where AHHABITACION = '1711' and AHIDRESERVA = @p0 and AHFECHA = @p1", id, Dia(Hoy)), [Is].EqualTo(limpiadora), Todo())
         Assert.That(Fila(control, "1711").Cells("EMNOMBRE").Value, [Is].EqualTo("Limpiadora Diecisiete"))
+        Assert.That(Fila(control, "1711").Cells("URG").Value, [Is].EqualTo("X"))
+        Assert.That(SinServidor(Sub() Pulsar(control.PictureBoxAsigTra)), Does.Contain("No se ha podido conectar al servidor"))
     End Sub
 
     <Test>

@@ -424,6 +424,17 @@ Public Class NuevaReserva2Tests
         Dim numero = CInt(nr.Labelnumres2NR.Text)
         nr.CheckBoxnrMPce.Checked = True
         Añadir(nr, Doble, 1, "22052048", "23052048", "24052048")
+        ' The other double with a cot: its lines have the same code and only the cot's go.
+        nr.CheckBoxcuna.Checked = True
+        Añadir(nr, Doble, 1, "22052048", "23052048", "24052048")
+        nr.DataGridViewreservas.ClearSelection()
+        For Each linea As DataGridViewRow In nr.DataGridViewreservas.Rows
+            linea.Selected = Not IsDBNull(linea.Cells("CU").Value)
+        Next
+        Assert.That(nr.DataGridViewreservas.SelectedRows.Count, [Is].EqualTo(2), Todo())
+        Responder(MsgBoxResult.Yes)
+        nr.ToolStripMenuItem2.PerformClick()
+        Assert.That(Lineas(numero), [Is].EqualTo({"15 22 70", "15 23 90", "15 24 90"}), Todo())
         ' Weekday and weekend prices make two lines with the same code.
         nr.DataGridViewreservas.ClearSelection()
         For Each linea As DataGridViewRow In nr.DataGridViewreservas.Rows
@@ -434,5 +445,22 @@ Public Class NuevaReserva2Tests
         nr.ToolStripMenuItem2.PerformClick()
         Assert.That(Lineas(numero), [Is].Empty, Todo())
         Assert.That(nr.DataGridViewreservas.Rows.Count, [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub UnPrecioEscritoEnUnaCeldaVaciaSeQueda()
+        ' Another reservation takes both doubles the night of the 4th, so that night's double price cell is empty.
+        Dim otra = Valor("insert into RESERVAS (RESFECHAINI,RESFECHAFIN,RESOBSERVACION) values ('04/05/2048','05/05/2048','Otra quince'); select SCOPE_IDENTITY()")
+        For Each subreserva In {0, 1}
+            Tabla("insert into DETALLERESERVAS (DRESIDRESERVA,DRESFECHA,DRESTIPOHAB,DRESTIPOCAMA,DRESPRECIO,DRESPAXREAL,DRES2SUBRES) values (@p0,'04/05/2048',15,15,70,2,@p1)", otra, subreserva)
+        Next
+        Dim nr = Nueva(#5/4/2048#, #5/6/2048#)
+        Dim celda = Fila(nr.DataGridViewNRdisp, Doble).Cells("D04052048")
+        Assert.That(celda.Value, [Is].EqualTo(DBNull.Value), Todo())
+        nr.DataGridViewNRdisp.CurrentCell = celda
+        nr.DataGridViewNRdisp.BeginEdit(True)
+        nr.DataGridViewNRdisp.EditingControl.Text = "80"
+        nr.DataGridViewNRdisp.EndEdit()
+        Assert.That(celda.Value, [Is].EqualTo(80), Todo())
     End Sub
 End Class
