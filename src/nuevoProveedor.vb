@@ -154,7 +154,8 @@ Public Class nuevoProveedor
 
 
     ''' <summary>
-    ''' Adds a new supplier. Only CIF and name are required here, and the IBAN is not validated.
+    ''' Adds a new supplier. Only CIF, name and category are required here, and the IBAN is not
+    ''' validated.
     ''' </summary>
     Private Sub PictureBoxguapro_Click(sender As Object, e As EventArgs) Handles PictureBoxguapro.Click
 
@@ -165,6 +166,11 @@ Public Class nuevoProveedor
 
         If TextBoxNOMpro.Text.Trim = "" Then
             MsgBox("Falta poner el Nombre")
+            Exit Sub
+        End If
+
+        If ComboBoxCatpro.Text.Trim = "" Then
+            MsgBox("Falta poner la categoría")
             Exit Sub
         End If
 
@@ -341,7 +347,7 @@ Public Class nuevoProveedor
 
     ''' <summary>
     ''' Saves changes to the picked supplier. It needs more fields than adding does: at least one
-    ''' phone, a contact, a category, a payment method and a valid IBAN.
+    ''' phone, a contact, a payment method and a valid IBAN.
     ''' </summary>
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
 

@@ -25,10 +25,14 @@ Public Class nuevoProveedorTests
     Public Sub AltaDeDosProveedores()
         Dim p As New nuevoProveedor()
         p.Show()
-        Rellenar(p, "Frutas Alta Uno", "", "Bebidas", "Tarjeta", "")
+        Rellenar(p, "Frutas Alta Uno", "", "", "Tarjeta", "")
         Responder()
         Pulsar(p.PictureBoxguapro)
         Assert.That(Todo(), Does.Contain("Falta poner el CIF/DNI"))
+        p.TextBoxcifpro.Text = "B11111111"
+        Responder()
+        Pulsar(p.PictureBoxguapro)
+        Assert.That(Todo(), Does.Contain("Falta poner la categoría"))
 
         For Each alta In {("Frutas Alta Uno", "B11111111", "Bebidas", "Tarjeta"), ("Limpiezas Alta Dos", "B22222222", "Limpieza", "Domiciliado")}
             Rellenar(p, alta.Item1, alta.Item2, alta.Item3, alta.Item4, "ES9121000418450200051332")
