@@ -995,7 +995,7 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
                 celdaK333.HorizontalAlignment = tipoalin
                 tabla.AddCell(celdaK333)
 
-                COMPATR3 = OBSPISO
+                COMPATR3 = Convert.ToString(OBSPISO)
                 Dim celdaK3333 As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(COMPATR3, fuente2))
                 tipoalin = 0
                 celdaK3333.HorizontalAlignment = tipoalin

@@ -72,7 +72,10 @@ Public Class ControlHabitacionesTests
     <Test>
     Public Sub ImprimeElListadoDeLimpiezaEnPdf()
         Habitacion("1705", 2)
-        Huesped(Reserva("Pdf Limpieza", Hoy.AddDays(-1), Hoy, "S", "1705"), "1705", "Pdf Limpieza", "17050000E")
+        Dim id = Reserva("Pdf Limpieza", Hoy.AddDays(-1), Hoy, "S", "1705")
+        Huesped(id, "1705", "Pdf Limpieza", "17050000E")
+        ' A line without a room observation (NULL) is printed with that cell empty.
+        Tabla("update DETALLERESERVAS set DRESOBSERVAPISOS = NULL where DRESIDRESERVA = @p0", id)
         Dim control = Listar()
         Dim carpeta = CarpetaVacia("limpieza")
         control.FolderBrowserDialogch.SelectedPath = carpeta
