@@ -365,8 +365,8 @@ and HANUMEROHAB not in (SELECT distinct HANUMEROHAB
         Dim dtasig As DataTable
 
         For Fx As Integer = 0 To DataGridViewconhab.Rows.Count - 1
-            ' A row counts if its box is ticked or if its checkbox cell is merely selected, so the
-            ' cell last clicked is taken even when its tick has not been committed to Value.
+            ' A row counts if its box is ticked or if its checkbox cell is selected. The grid is
+            ' ReadOnly (Designer), so no box can be ticked: a row is chosen by selecting its cell in L.
             If DataGridViewconhab.Rows(Fx).Cells("Selhb").Value = True Or DataGridViewconhab.Rows(Fx).Cells("Selhb").Selected = True Then
                 obserasig = ""
                 Dim AHHABITACIONz As String = Trim(Convert.ToString(DataGridViewconhab.Rows(Fx).Cells("HANUMEROHAB").Value))
