@@ -10,8 +10,8 @@ Public Class ControlDia
     ''' <summary>
     ''' Guard for CheckBoxcerrarrest_CheckedChanged. While it is 0, a change of the box only records
     ''' the state and writes nothing to the database. Load, the handler and the meal refresh set it
-    ''' to 1, and a date change sets it back to 0. This lets Load and the refresh tick the box from
-    ''' CIERRESRESTAURANTE without inserting or deleting a closure.
+    ''' to 1, and a date change sets it back to 0 just before it runs that refresh. This lets Load
+    ''' and the refresh tick the box from CIERRESRESTAURANTE without inserting or deleting a closure.
     ''' </summary>
     Dim primerabr = 0
     Dim fachantcd = ""
@@ -1270,7 +1270,7 @@ Public Class ControlDia
     Private Sub CheckBoxcerrarrest_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxcerrarrest.CheckedChanged
 
         ' Only when primerabr is 1 is a change treated as the user's action. At 0 the code skips
-        ' down to the two assignments at the end, so the first change after a date change
+        ' down to the two assignments at the end, so the sync of the box after a date change
         ' touches no table.
         If primerabr = 1 Then
 
@@ -1532,9 +1532,10 @@ Public Class ControlDia
 
 
     Private Sub DateTimePickerdia_ValueChanged(sender As Object, e As EventArgs) Handles DateTimePickerdia.ValueChanged
-        ' A new date invalidates the box state, so the next sync from CIERRESRESTAURANTE for that
-        ' date must not count as a user action.
+        ' A new date invalidates the box state, so the sync from CIERRESRESTAURANTE for that date,
+        ' run here at once, must not count as a user action. The user's next tick then acts.
         primerabr = 0
+        If PictureBoxactcomd.Visible Then PictureBoxactcomd_Click(sender, e)
     End Sub
 
     ''' <summary>

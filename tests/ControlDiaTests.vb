@@ -161,6 +161,14 @@ Public Class ControlDiaTests
         pantalla.CheckBoxcerrarrest.Checked = False
         Assert.That(Todo(), Does.Contain("Reservas restaurante abierto"))
         Assert.That(Valor("select count(*) from CIERRESRESTAURANTE where CRFECHA = @p0", hoy), [Is].EqualTo(0))
+
+        ' After a date change the first tick closes the new date too.
+        Dim manana = Dia(Date.Today.AddDays(1))
+        Tabla("delete from CIERRESRESTAURANTE where CRFECHA = @p0", manana)
+        pantalla.DateTimePickerdia.Value = Date.Today.AddDays(1)
+        Responder(MsgBoxResult.Yes, MsgBoxResult.Ok)
+        pantalla.CheckBoxcerrarrest.Checked = True
+        Assert.That(Valor("select count(*) from CIERRESRESTAURANTE where CRFECHA = @p0", manana), [Is].EqualTo(1), Todo())
     End Sub
 
     <Test>
