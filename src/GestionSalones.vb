@@ -180,7 +180,9 @@ Public Class GestionSalones
         End Try
 
         ' The DataSource is cleared first, because Items cannot be changed while the combo is
-        ' bound. Only rooms with SALUSO = 0 are listed.
+        ' bound. Only rooms with SALUSO = 0 are listed. The room the user chose is picked again
+        ' after the rebind, so the next search filters by it and not by the first room.
+        Dim SalonElegido = ComboBoxSalonGS.SelectedValue
         ComboBoxSalonGS.DataSource = Nothing
         ComboBoxSalonGS.Items.Clear()
         With ComboBoxSalonGS
@@ -188,6 +190,7 @@ Public Class GestionSalones
             .DisplayMember = "SALNOMBRE"
             .ValueMember = "SALID"
         End With
+        If SalonElegido IsNot Nothing Then ComboBoxSalonGS.SelectedValue = SalonElegido
 
         conn.Close()
         Me.Cursor = Cursors.Default

@@ -45,6 +45,9 @@ Public Class GestionSalonesTests
         pantalla.ComboBoxSalonGS.SelectedIndex = pantalla.ComboBoxSalonGS.FindStringExact("Salón pequeño")
         Pulsar(pantalla.PictureBoxgract)
         Assert.That(Filas(pantalla.DataGridViewgrreservasSal, "DSALRESPONSABLE"), [Is].EqualTo({"BODA ABRIL"}))
+        ' The search keeps the chosen room, so searching again lists the same.
+        Pulsar(pantalla.PictureBoxgract)
+        Assert.That(Filas(pantalla.DataGridViewgrreservasSal, "DSALRESPONSABLE"), [Is].EqualTo({"BODA ABRIL"}))
 
         pantalla.CheckBoxSinSalon.Checked = True
         pantalla.CheckBoxSalcancel.Checked = True
