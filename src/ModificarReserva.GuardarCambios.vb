@@ -120,7 +120,7 @@ Partial Public Class ModificarReserva
                 End Try
 
                 Dim cadena6 As Object
-                cadena6 = "SELECT DRESTIPOHAB,DRESTIPOCAMA FROM DETALLERESERVAS where DRESIDRESERVA = @resid group by DRESTIPOHAB,DRESTIPOCAMA"
+                cadena6 = "SELECT DRESTIPOHAB,DRESTIPOCAMA,count(*) as cantidad FROM DETALLERESERVAS where DRESIDRESERVA = @resid group by DRESTIPOHAB,DRESTIPOCAMA"
                 Dim cmd6 As New SqlCommand(cadena6, Cn)
                 cmd6.Parameters.AddWithValue("@resid", LasVariables.mridreserva)
                 Dim dt6 As New DataTable
@@ -175,9 +175,9 @@ Partial Public Class ModificarReserva
                     Dim tipocama As Integer = 0
                     Dim listado As String = ""
                     For j = 0 To max6 - 1
-                        totales = Convert.ToString(dt7.Rows(j).Item("cantidad"))
-                        tipohab = Convert.ToString(dt7.Rows(j).Item("DRESTIPOHAB"))
-                        tipocama = Convert.ToString(dt7.Rows(j).Item("DRESTIPOCAMA"))
+                        totales = Convert.ToString(dt6.Rows(j).Item("cantidad"))
+                        tipohab = Convert.ToString(dt6.Rows(j).Item("DRESTIPOHAB"))
+                        tipocama = Convert.ToString(dt6.Rows(j).Item("DRESTIPOCAMA"))
                         For i = 0 To dt13.Rows.Count - 1
                             Dim mihab As String = Convert.ToString(dt13.Rows(i).Item("DRESHABITACION"))
                             Dim cadena12 As Object

@@ -88,6 +88,22 @@ Public Class ModificarReservaTests
     End Sub
 
     <Test>
+    Public Sub NoAlargaSiNoQuedaDelTipoQueSoloTieneLaSegundaNoche()
+        Dim reserva = Guardada(#5/26/2048#, #5/28/2048#, "Rosa")
+        ' The single is only booked the second night, and another reservation takes both singles the night added.
+        Tabla("delete from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESTIPOHAB = 16 and DRESFECHA = '26/05/2048'", reserva)
+        Tabla("update DETALLERESERVAS set DRESHABITACION = case when DRESTIPOHAB = 15 then '1501' else '1511' end where DRESIDRESERVA = @p0", reserva)
+        Dim otra = Valor("insert into RESERVAS (RESFECHAINI,RESFECHAFIN,RESOBSERVACION) values ('28/05/2048','29/05/2048','Otra quince'); select SCOPE_IDENTITY()")
+        Tabla("insert into DETALLERESERVAS (DRESIDRESERVA,DRESFECHA,DRESTIPOHAB,DRESTIPOCAMA,DRESPRECIO,DRES2SUBRES) values (@p0,'28/05/2048',16,16,45,0),(@p0,'28/05/2048',16,16,45,1)", otra)
+        Modificar("ROSA QUINCE", Sub(m)
+                                     m.DateTimePickerNRFINMR.Value = #5/29/2048#
+                                     Pulsar(m.PictureBox1MR)
+                                 End Sub, MsgBoxResult.Ok, MsgBoxResult.Ok)
+        Assert.That(Todo(), Does.Contain("No hay tipo de habitación disponible para el cambio de fechas, tipo Estudio prueba"))
+        Assert.That(Valor("select RESFECHAFIN from RESERVAS where RESID = @p0", reserva), [Is].EqualTo(#5/28/2048#))
+    End Sub
+
+    <Test>
     Public Sub ConCheckOutSeAbreConElCodigoDeModificacionDeLaConfiguracion()
         Dim reserva = Guardada(#5/13/2048#, #5/14/2048#, "Lola")
         Tabla("update RESERVAS set RESCHECKOUT = 'S' where RESID = @p0", reserva)
