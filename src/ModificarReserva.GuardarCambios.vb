@@ -319,6 +319,23 @@ Partial Public Class ModificarReserva
             End If
         End If
         TextBoxnrpreciogrupoMR.Text = Replace(TextBoxnrpreciogrupoMR.Text, ",", ".")
+        ' The group price, with its point for the server, is written while it is set or was set when loaded.
+        If preciogrupo = "S" Or LasVariables.mrESpreciogrupo = "S" Then
+            Dim cmdpg As New SqlCommand("update RESERVAS set RESCONPRECIOGRUPO = @conprecio, RESPRECIOGRUPO = @precio where resid = @resid", Cn)
+            cmdpg.Parameters.AddWithValue("@conprecio", preciogrupo)
+            cmdpg.Parameters.AddWithValue("@precio", TextBoxnrpreciogrupoMR.Text.Trim)
+            cmdpg.Parameters.AddWithValue("@resid", LasVariables.mridreserva)
+            Dim dapg As New SqlDataAdapter(cmdpg)
+            Dim dtpg As New DataTable
+            cmdpg.CommandTimeout = 100
+            Try
+                dapg.Fill(dtpg)
+            Catch ex As Exception
+                MsgBox("No se ha podido modificar el precio de grupo de la reserva" & Chr(10) & ex.Message, MsgBoxStyle.Critical)
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End Try
+        End If
         If TextBoxNRPAXMR.Text.Trim <> paxant Then
 
             Dim cadena As Object

@@ -72,18 +72,19 @@ Public Class ModificarReservaTests
     <Test>
     Public Sub NoAlargaSiLaHabitacionEstaOcupadaEsaNoche()
         Dim reserva = Guardada(#5/6/2048#, #5/8/2048#, "Ines")
-        Tabla("update RESERVAS set RESTARJETA = '4111111111111111', RESCADUCUDAD = '1299' where RESID = @p0", reserva)
+        Tabla("update RESERVAS set RESTARJETA = '4111111111111111', RESCADUCUDAD = '1299', RESCONPRECIOGRUPO = 'S', RESPRECIOGRUPO = 25 where RESID = @p0", reserva)
         Tabla("update DETALLERESERVAS set DRESHABITACION = '1502' where DRESIDRESERVA = @p0 and DRESTIPOHAB = 15", reserva)
         Dim otra = Valor("insert into RESERVAS (RESFECHAINI,RESFECHAFIN,RESOBSERVACION) values ('08/05/2048','09/05/2048','Otra quince'); select SCOPE_IDENTITY()")
         Tabla("insert into DETALLERESERVAS (DRESIDRESERVA,DRESFECHA,DRESTIPOHAB,DRESTIPOCAMA,DRESPRECIO,DRESHABITACION) values (@p0,'08/05/2048',15,15,70,'1502')", otra)
         Modificar("INES QUINCE", Sub(m)
                                      m.DateTimePickerNRFINMR.Value = #5/9/2048#
                                      m.TextBoxNRPAXMR.Text = "2"
+                                     m.TextBoxnrpreciogrupoMR.Text = "30,5"
                                      Pulsar(m.PictureBox1MR)
                                  End Sub, MsgBoxResult.Ok, MsgBoxResult.Ok)
         Assert.That(Todo(), Does.Contain("No están disponibles para el cambio de fechas las habitaciones 1502"))
         Assert.That(Todo(), Does.Contain("Reserva modificada con éxito salvo el cambio de fecha"))
-        Assert.That(Tabla("select RESFECHAFIN,RESPAX from RESERVAS where RESID = @p0", reserva).Rows(0).ItemArray, [Is].EqualTo(New Object() {#5/8/2048#, 2}))
+        Assert.That(Tabla("select RESFECHAFIN,RESPAX,RESCONPRECIOGRUPO,RESPRECIOGRUPO from RESERVAS where RESID = @p0", reserva).Rows(0).ItemArray, [Is].EqualTo(New Object() {#5/8/2048#, 2, "S", 30.5D}))
         Assert.That(Valor("select count(*) from TRAZAS where TZRESERVA = @p0 and TZOBSERVACION like '%tarjeta%'", reserva), [Is].EqualTo(0), "la tarjeta no ha cambiado")
     End Sub
 
