@@ -145,9 +145,10 @@ Partial Public Class ReservarHabitaciones2
 
                 If CheckBoxConUsoRed.Checked Then
                     ' The combo text is converted to a number for the comparison, and accepted
-                    ' values are 1 to 4. The same value is written to both DRUSOREDUCIDO and
-                    ' DRESPAXREAL, so it replaces the room's guest count.
-                    If ComboBoxUsoReducido.Text > 0 And ComboBoxUsoReducido.Text < 5 Then
+                    ' values are 1 to 4; empty or other text gets the message. The same value is
+                    ' written to both DRUSOREDUCIDO and DRESPAXREAL, so it replaces the room's
+                    ' guest count.
+                    If IsNumeric(ComboBoxUsoReducido.Text) AndAlso (ComboBoxUsoReducido.Text > 0 And ComboBoxUsoReducido.Text < 5) Then
                         ' Each fragment starts with a comma because it is appended to the SET list
                         ' after DRESOBSERVAPISOS.
                         extras = ",DRUSOREDUCIDO = @usoreducido,DRESPAXREAL = @usoreducido"

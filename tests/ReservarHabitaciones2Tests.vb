@@ -51,6 +51,12 @@ Public Class ReservarHabitaciones2Tests
             Sub(r)
                 CabeceraFila(r.DataGridViewtotales1, Tipo(r, "0405"))
                 Assert.That({r.Buttonh156.BackColor, r.Buttonh157.BackColor}, [Is].EqualTo({Color.LimeGreen, Color.LimeGreen}))
+                ' Reduced use with a quantity that is not a number is refused with its message.
+                r.CheckBoxConUsoRed.Checked = True
+                r.ComboBoxUsoReducido.Text = "dos"
+                Pulsar(r.CheckBoxh156)
+                Assert.That(Todo(), Does.Contain("No se ha puesto la cantidad correcta en uso reducido"))
+                r.CheckBoxConUsoRed.Checked = False
                 Pulsar(r.CheckBoxh156)
                 Assert.That(r.Buttonh156.BackColor, [Is].EqualTo(Color.Yellow))
                 ' The room's 4 guests count once for its two nights, short of the reservation's 7.
