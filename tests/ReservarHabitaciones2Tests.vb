@@ -68,6 +68,8 @@ Public Class ReservarHabitaciones2Tests
                 CabeceraFila(r.DataGridViewtotales1, Tipo(r, "0304"))
                 Assert.That(r.CheckBoxh256.Enabled, [Is].False)
                 Assert.That(r.Buttonh256.BackColor, [Is].Not.EqualTo(Color.LimeGreen))
+                ' With the server out of reach, ticking a room shows its own message.
+                Assert.That(SinServidor(Sub() Pulsar(r.CheckBoxh157)), Does.Contain("No se ha podido conectar al servidor"))
             End Sub)
         Assert.That(Tabla("select distinct DRESHABITACION from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESTIPOHAB = 4", id).Rows(0)(0), [Is].EqualTo("156"))
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION is null", id), [Is].EqualTo(2))
