@@ -1431,7 +1431,10 @@ Public Class ControlDia
 
         'abre socket privavia
         Dim ConexionHotel As New SqlClient.SqlConnection(CadenaConexionPrivaviaH)
-        ConexionHotel.Open()
+        Try
+            ConexionHotel.Open()
+        Catch ex As Exception
+        End Try
 
 
         If ConexionHotel.State = ConnectionState.Open Then

@@ -169,6 +169,7 @@ Public Class ControlDiaTests
         Responder(MsgBoxResult.Yes, MsgBoxResult.Ok)
         pantalla.CheckBoxcerrarrest.Checked = True
         Assert.That(Valor("select count(*) from CIERRESRESTAURANTE where CRFECHA = @p0", manana), [Is].EqualTo(1), Todo())
+        Assert.That(SinServidor(Sub() pantalla.DateTimePickerdia.Value = Date.Today), Does.Contain("No se ha podido conectar al servidor"))
     End Sub
 
     <Test>
