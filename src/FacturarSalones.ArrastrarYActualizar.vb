@@ -35,7 +35,11 @@ Partial Public Class FacturarSalones
         r.Selected = True
         PictureBoxañañ_Click(sender, e)
     End Sub
+    ' True while a totals loop lets clicks through with DoEvents; a search or an add clicked
+    ' meanwhile is ignored, as it would rebind the grid being walked.
+    Dim Sumando As Boolean = False
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+        If Sumando Then Exit Sub
 
         Dim Conexion As New SqlConnection(CadenaConexionPrivaviaH)
         Conexion.Open()
@@ -228,6 +232,7 @@ Partial Public Class FacturarSalones
         Dim DRoWCountp As Integer = DataGridPendFact.Rows.Count
         ' Rounds the displayed values to 2 decimals and sums the gross total2. The labels show
         ' totals of what the grid holds, not a separate query.
+        Sumando = True
         For Each row As DataGridViewRow In DataGridPendFact.Rows
             ' 5. Precio
             row.Cells("PRECIO").Value = Math.Round(row.Cells("PRECIO").Value, 2)
@@ -240,6 +245,7 @@ Partial Public Class FacturarSalones
             ' Lets the form handle pending messages while the loop runs, including further clicks.
             My.Application.DoEvents()
         Next
+        Sumando = False
         ' Every row is treated as 10% VAT: a gross total of 330 gives a subtotal of 300.00 and VAT
         ' of 30.00. The string "1,1" is converted to a number by the current culture, so it is 1.1
         ' only where the comma is the decimal separator.
@@ -404,6 +410,7 @@ Partial Public Class FacturarSalones
         Dim Totalsmin As Decimal = 0
         Dim Totalsplmin As Decimal = 0
         ' Same rounding and summing as the pending grid, over the to-be-billed rows.
+        Sumando = True
         For Each row As DataGridViewRow In DataGridVParaFacturar.Rows
             ' 5. Precio
             row.Cells("PRECIO").Value = Math.Round(row.Cells("PRECIO").Value, 2)
@@ -417,6 +424,7 @@ Partial Public Class FacturarSalones
 
             My.Application.DoEvents()
         Next
+        Sumando = False
 
         ' The same 10% split and culture-dependent "1,1" conversion as the pending totals.
         Totalsmin = Tothospmin / "1,1"

@@ -14,6 +14,7 @@ Partial Public Class FacturarSalones
     ''' in DataGridVParaFacturar2. All commands share the one connection opened below.
     ''' </summary>
     Private Sub PictureBoxañañ_Click(sender As Object, e As EventArgs) Handles PictureBoxañañ.Click
+        If Sumando Then Exit Sub
         Dim reserva As Integer = 0
         Dim habit As String = ""
         Dim concepto As String = ""
@@ -227,6 +228,7 @@ Partial Public Class FacturarSalones
         Dim sumhotel As Decimal = 0.0
         Dim sumbase As Decimal = 0.0
         Dim sumiva As Decimal = 0.0
+        Sumando = True
         For Each row As DataGridViewRow In DataGridVParaFacturar.Rows
             ' Rounding is applied to the bound table's cells before summing. TOTAL2, the gross
             ' amount, and TOTAL, the net amount, are what get added up.
@@ -242,6 +244,7 @@ Math.Round(row.Cells("total").Value, 2)
             ' Keeps the form responsive while long result sets are walked.
             My.Application.DoEvents()
         Next
+        Sumando = False
         ' The base is the sum of the net totals, each row at its own VAT rate, and the VAT is the
         ' remainder. Example: 220.00 gross with 200.00 net gives VAT of 20.00.
         sumiva = sumhotel - sumbase
@@ -346,6 +349,7 @@ Math.Round(row.Cells("total").Value, 2)
         Dim sumhotelpend As Decimal = 0.0
         Dim sumbasepend As Decimal = 0.0
         Dim sumivapend As Decimal = 0.0
+        Sumando = True
         For Each row As DataGridViewRow In DataGridPendFact.Rows
             row.Cells("PRECIO").Value =
 Math.Round(row.Cells("PRECIO").Value, 2)
@@ -358,6 +362,7 @@ Math.Round(row.Cells("total").Value, 2)
 
             My.Application.DoEvents()
         Next
+        Sumando = False
         ' Same split as for the pre-invoiced totals: the base is the sum of the net totals, and
         ' the VAT is the remainder.
         sumivapend = sumhotelpend - sumbasepend
