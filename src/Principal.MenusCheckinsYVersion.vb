@@ -362,7 +362,9 @@ Partial Public Class Principal
 
                 Exit Sub
             End Try
-            ' Assumes the reservation exists; an empty result makes Rows(0) throw.
+            ' A check-in whose reservation is not there is skipped and stays pending, so the others
+            ' are still imported.
+            If dt.Rows.Count = 0 Then Continue For
             Dim gruporeserva As String = Convert.ToString(dt.Rows(0)("resgrupo"))
             Dim RESFECHAINI As String = Convert.ToString(dt.Rows(0)("RESFECHAINI"))
             Dim RESFECHAfin As String = Convert.ToString(dt.Rows(0)("RESFECHAfin"))

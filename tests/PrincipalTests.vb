@@ -115,6 +115,8 @@ Public Class PrincipalTests
     <Test>
     Public Sub CadaCheckInDeLaWebTomaLasFechasDeSuReserva()
         Tabla("delete from CHECKIN")
+        ' First, a check-in whose reservation is not there: it waits, and does not stop the others.
+        Tabla("insert into CHECKIN (CHNOMBRE,CHDNI,CHVALIDADO,CHRESERVA,CHHABITACION,CHEMPLEADO) values ('Web','17600000Z',0,-1,'1761',7)")
         Dim reservas As New List(Of Integer)
         For Each r In {("10/09/2050", "12/09/2050", "uno", "17610000A"), ("20/09/2050", "27/09/2050", "dos", "17620000B")}
             Tabla("delete from CLIENTES where USDNI = @p0", r.Item4)
@@ -129,6 +131,7 @@ Public Class PrincipalTests
         Dim ocupa = Tabla("select DOIDRESERVA,DOFECHA,DODIAS,USGRUPO from DETALLEOCUPACION inner join CLIENTES on USID = DOIDCLIENTE where USDNI in ('17610000A','17620000B') order by DOIDRESERVA")
         Assert.That(ocupa.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r(0), Format(r(1), "dd/MM/yyyy"), r(2), r(3))),
                     [Is].EqualTo({reservas(0) & "|10/09/2050|2|uno", reservas(1) & "|20/09/2050|7|dos"}), Todo())
+        Assert.That(Valor("select CHVALIDADO from CHECKIN where CHDNI = '17600000Z'"), [Is].EqualTo(0))
     End Sub
 
     <Test>
