@@ -409,8 +409,8 @@ Partial Public Class Principal
                     CN1.Parameters.AddWithValue("@tipodoc", Convert.ToString(detalle.Rows(i)("CHTIPODOC")))
                     CN1.Parameters.AddWithValue("@sexo", Convert.ToString(detalle.Rows(i)("CHSEXO")))
                     CN1.Parameters.AddWithValue("@pais", Convert.ToString(detalle.Rows(i)("CHPAIS")))
-                    CN1.Parameters.AddWithValue("@fechanacimiento", Convert.ToString(detalle.Rows(i)("CHFECHANACIMIENTO")))
-                    CN1.Parameters.AddWithValue("@fechaexpedicion", Convert.ToString(detalle.Rows(i)("CHFECHAEXPEDICION")))
+                    CN1.Parameters.AddWithValue("@fechanacimiento", detalle.Rows(i)("CHFECHANACIMIENTO"))
+                    CN1.Parameters.AddWithValue("@fechaexpedicion", detalle.Rows(i)("CHFECHAEXPEDICION"))
                     CN1.Parameters.AddWithValue("@cp", Convert.ToString(detalle.Rows(i)("CHCP")))
                     CN1.Parameters.AddWithValue("@municipio", Convert.ToString(detalle.Rows(i)("CHMUNICIPIO")))
                     CN1.Parameters.AddWithValue("@provincia", Convert.ToString(detalle.Rows(i)("CHPROVINCIA")))
@@ -497,11 +497,11 @@ Partial Public Class Principal
                     CN6.Parameters.AddWithValue("@idcliente", idCliente)
                     CN6.Parameters.AddWithValue("@habitacion", Convert.ToString(detalle.Rows(i)("CHHABITACION")))
                     CN6.Parameters.AddWithValue("@reserva", Convert.ToString(detalle.Rows(i)("CHRESERVA")))
-                    CN6.Parameters.AddWithValue("@fecha", RESFECHAINI)
+                    CN6.Parameters.AddWithValue("@fecha", dt.Rows(0)("RESFECHAINI"))
                     CN6.Parameters.AddWithValue("@dias", CStr(dias))
-                    ' CStr formats the date with the current culture, so the server must accept
-                    ' that format.
-                    CN6.Parameters.AddWithValue("@fechaemp", CStr(Date.Now))
+                    ' Both dates go as dates, not as text in the current culture, so the server
+                    ' reads them the same under any culture.
+                    CN6.Parameters.AddWithValue("@fechaemp", Date.Now)
                     Dim DA6 As SqlDataAdapter = New SqlDataAdapter(CN6)
                     Dim detalle2 As DataTable = New DataTable()
                     CN6.CommandTimeout = 100

@@ -95,11 +95,19 @@ Public Class PrincipalTests
             values ('Ana','Web','Prueba','99999999R',1,'01/02/1990',0,@p0,'101','ESP',7)", reserva)
         Dim p = Entrar("admin", "admin")
 
-        Pasa(p.Timerchk)
+        ' A workstation with month-first dates: the dates still reach the server as the same days.
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Pasa(p.Timerchk)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
 
-        Dim cliente = Tabla("select USID,USNOMBRE,USGRUPO from CLIENTES where USDNI = '99999999R'")
+        Dim cliente = Tabla("select USID,USNOMBRE,USGRUPO,USFECHANACIMIENTO from CLIENTES where USDNI = '99999999R'")
         Assert.That(cliente.Rows.Count, [Is].EqualTo(1), Todo())
         Assert.That(cliente.Rows(0)("USGRUPO"), [Is].EqualTo("web"))
+        Assert.That(cliente.Rows(0)("USFECHANACIMIENTO"), [Is].EqualTo(#2/1/1990#))
         Dim ocupa = Tabla("select DONUMHABIACION,DODIAS,DOFECHA from DETALLEOCUPACION where DOIDCLIENTE = @p0 and DOIDRESERVA = @p1", cliente.Rows(0)("USID"), reserva)
         Assert.That(ocupa.Rows.Count, [Is].EqualTo(1))
         Assert.That(ocupa.Rows(0)("DONUMHABIACION"), [Is].EqualTo("101"))
