@@ -120,7 +120,7 @@ Partial Public Class ModificarReserva
                 End Try
 
                 Dim cadena6 As Object
-                cadena6 = "SELECT DRESTIPOHAB,DRESTIPOCAMA FROM DETALLERESERVAS where DRESIDRESERVA = @resid group by DRESTIPOHAB,DRESTIPOCAMA"
+                cadena6 = "SELECT DRESTIPOHAB,DRESTIPOCAMA,count(*) as cantidad FROM DETALLERESERVAS where DRESIDRESERVA = @resid group by DRESTIPOHAB,DRESTIPOCAMA"
                 Dim cmd6 As New SqlCommand(cadena6, Cn)
                 cmd6.Parameters.AddWithValue("@resid", LasVariables.mridreserva)
                 Dim dt6 As New DataTable
@@ -175,9 +175,9 @@ Partial Public Class ModificarReserva
                     Dim tipocama As Integer = 0
                     Dim listado As String = ""
                     For j = 0 To max6 - 1
-                        totales = Convert.ToString(dt7.Rows(j).Item("cantidad"))
-                        tipohab = Convert.ToString(dt7.Rows(j).Item("DRESTIPOHAB"))
-                        tipocama = Convert.ToString(dt7.Rows(j).Item("DRESTIPOCAMA"))
+                        totales = Convert.ToString(dt6.Rows(j).Item("cantidad"))
+                        tipohab = Convert.ToString(dt6.Rows(j).Item("DRESTIPOHAB"))
+                        tipocama = Convert.ToString(dt6.Rows(j).Item("DRESTIPOCAMA"))
                         For i = 0 To dt13.Rows.Count - 1
                             Dim mihab As String = Convert.ToString(dt13.Rows(i).Item("DRESHABITACION"))
                             Dim cadena12 As Object
@@ -319,6 +319,23 @@ Partial Public Class ModificarReserva
             End If
         End If
         TextBoxnrpreciogrupoMR.Text = Replace(TextBoxnrpreciogrupoMR.Text, ",", ".")
+        ' The group price, with its point for the server, is written while it is set or was set when loaded.
+        If preciogrupo = "S" Or LasVariables.mrESpreciogrupo = "S" Then
+            Dim cmdpg As New SqlCommand("update RESERVAS set RESCONPRECIOGRUPO = @conprecio, RESPRECIOGRUPO = @precio where resid = @resid", Cn)
+            cmdpg.Parameters.AddWithValue("@conprecio", preciogrupo)
+            cmdpg.Parameters.AddWithValue("@precio", TextBoxnrpreciogrupoMR.Text.Trim)
+            cmdpg.Parameters.AddWithValue("@resid", LasVariables.mridreserva)
+            Dim dapg As New SqlDataAdapter(cmdpg)
+            Dim dtpg As New DataTable
+            cmdpg.CommandTimeout = 100
+            Try
+                dapg.Fill(dtpg)
+            Catch ex As Exception
+                MsgBox("No se ha podido modificar el precio de grupo de la reserva" & Chr(10) & ex.Message, MsgBoxStyle.Critical)
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End Try
+        End If
         If TextBoxNRPAXMR.Text.Trim <> paxant Then
 
             Dim cadena As Object

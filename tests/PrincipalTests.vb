@@ -95,11 +95,19 @@ Public Class PrincipalTests
             values ('Ana','Web','Prueba','99999999R',1,'01/02/1990',0,@p0,'101','ESP',7)", reserva)
         Dim p = Entrar("admin", "admin")
 
-        Pasa(p.Timerchk)
+        ' A workstation with month-first dates: the dates still reach the server as the same days.
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Pasa(p.Timerchk)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
 
-        Dim cliente = Tabla("select USID,USNOMBRE,USGRUPO from CLIENTES where USDNI = '99999999R'")
+        Dim cliente = Tabla("select USID,USNOMBRE,USGRUPO,USFECHANACIMIENTO from CLIENTES where USDNI = '99999999R'")
         Assert.That(cliente.Rows.Count, [Is].EqualTo(1), Todo())
         Assert.That(cliente.Rows(0)("USGRUPO"), [Is].EqualTo("web"))
+        Assert.That(cliente.Rows(0)("USFECHANACIMIENTO"), [Is].EqualTo(#2/1/1990#))
         Dim ocupa = Tabla("select DONUMHABIACION,DODIAS,DOFECHA from DETALLEOCUPACION where DOIDCLIENTE = @p0 and DOIDRESERVA = @p1", cliente.Rows(0)("USID"), reserva)
         Assert.That(ocupa.Rows.Count, [Is].EqualTo(1))
         Assert.That(ocupa.Rows(0)("DONUMHABIACION"), [Is].EqualTo("101"))
@@ -115,6 +123,8 @@ Public Class PrincipalTests
     <Test>
     Public Sub CadaCheckInDeLaWebTomaLasFechasDeSuReserva()
         Tabla("delete from CHECKIN")
+        ' First, a check-in whose reservation is not there: it waits, and does not stop the others.
+        Tabla("insert into CHECKIN (CHNOMBRE,CHDNI,CHVALIDADO,CHRESERVA,CHHABITACION,CHEMPLEADO) values ('Web','17600000Z',0,-1,'1761',7)")
         Dim reservas As New List(Of Integer)
         For Each r In {("10/09/2050", "12/09/2050", "uno", "17610000A"), ("20/09/2050", "27/09/2050", "dos", "17620000B")}
             Tabla("delete from CLIENTES where USDNI = @p0", r.Item4)
@@ -129,6 +139,7 @@ Public Class PrincipalTests
         Dim ocupa = Tabla("select DOIDRESERVA,DOFECHA,DODIAS,USGRUPO from DETALLEOCUPACION inner join CLIENTES on USID = DOIDCLIENTE where USDNI in ('17610000A','17620000B') order by DOIDRESERVA")
         Assert.That(ocupa.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r(0), Format(r(1), "dd/MM/yyyy"), r(2), r(3))),
                     [Is].EqualTo({reservas(0) & "|10/09/2050|2|uno", reservas(1) & "|20/09/2050|7|dos"}), Todo())
+        Assert.That(Valor("select CHVALIDADO from CHECKIN where CHDNI = '17600000Z'"), [Is].EqualTo(0))
     End Sub
 
     <Test>

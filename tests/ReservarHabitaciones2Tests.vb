@@ -51,6 +51,12 @@ Public Class ReservarHabitaciones2Tests
             Sub(r)
                 CabeceraFila(r.DataGridViewtotales1, Tipo(r, "0405"))
                 Assert.That({r.Buttonh156.BackColor, r.Buttonh157.BackColor}, [Is].EqualTo({Color.LimeGreen, Color.LimeGreen}))
+                ' Reduced use with a quantity that is not a number is refused with its message.
+                r.CheckBoxConUsoRed.Checked = True
+                r.ComboBoxUsoReducido.Text = "dos"
+                Pulsar(r.CheckBoxh156)
+                Assert.That(Todo(), Does.Contain("No se ha puesto la cantidad correcta en uso reducido"))
+                r.CheckBoxConUsoRed.Checked = False
                 Pulsar(r.CheckBoxh156)
                 Assert.That(r.Buttonh156.BackColor, [Is].EqualTo(Color.Yellow))
                 ' The room's 4 guests count once for its two nights, short of the reservation's 7.
@@ -62,6 +68,8 @@ Public Class ReservarHabitaciones2Tests
                 CabeceraFila(r.DataGridViewtotales1, Tipo(r, "0304"))
                 Assert.That(r.CheckBoxh256.Enabled, [Is].False)
                 Assert.That(r.Buttonh256.BackColor, [Is].Not.EqualTo(Color.LimeGreen))
+                ' With the server out of reach, ticking a room shows its own message.
+                Assert.That(SinServidor(Sub() Pulsar(r.CheckBoxh157)), Does.Contain("No se ha podido conectar al servidor"))
             End Sub)
         Assert.That(Tabla("select distinct DRESHABITACION from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESTIPOHAB = 4", id).Rows(0)(0), [Is].EqualTo("156"))
         Assert.That(Valor("select count(*) from DETALLERESERVAS where DRESIDRESERVA = @p0 and DRESHABITACION is null", id), [Is].EqualTo(2))
