@@ -319,8 +319,8 @@ Partial Public Class ModificarReserva
             End If
         End If
         TextBoxnrpreciogrupoMR.Text = Replace(TextBoxnrpreciogrupoMR.Text, ",", ".")
-        ' The group price, with its point for the server, is written while it is set or was set when loaded.
-        If preciogrupo = "S" Or LasVariables.mrESpreciogrupo = "S" Then
+        ' The group price, with its point for the server, is written while it is set.
+        If preciogrupo = "S" Then
             Dim cmdpg As New SqlCommand("update RESERVAS set RESCONPRECIOGRUPO = @conprecio, RESPRECIOGRUPO = @precio where resid = @resid", Cn)
             cmdpg.Parameters.AddWithValue("@conprecio", preciogrupo)
             cmdpg.Parameters.AddWithValue("@precio", TextBoxnrpreciogrupoMR.Text.Trim)
